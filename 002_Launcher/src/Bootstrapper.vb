@@ -1,0 +1,24 @@
+Friend NotInheritable Class Bootstrapper
+    Private Shared host As c.f.ApplicationHost
+
+    Private Sub New()
+    End Sub
+
+    ''' <summary>
+    ''' Main object for the project
+    ''' </summary>
+    Public Shared ReadOnly Property GetHost As c.f.ApplicationHost
+        Get
+            ' Returns Nothing until Main has created the host.
+            Return host
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Windows Forms needs a single-threaded apartment on the UI thread.
+    ''' </summary>
+    <STAThread()> Public Shared Sub Main(ByVal args As String())
+        host = New c.f.ApplicationHost(args, GetType(MainForm), MineLor.WellaLor.ApplicationName.DeleteOnReboot)
+        Call DirectCast(host, c.IRunnable).Start()
+    End Sub
+End Class

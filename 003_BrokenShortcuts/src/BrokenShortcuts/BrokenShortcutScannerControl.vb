@@ -1,0 +1,78 @@
+Imports System.Windows.Forms
+Imports ComponentFactory.Krypton.Toolkit
+Imports System.Drawing
+Namespace BrokenShortcuts
+Partial Class BrokenShortcutScannerControl
+    Implements IScanItem
+
+#Region "Properties"
+
+    Public ReadOnly Property ListView() As ListView
+        Get
+            Return LV
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' True limits the scan to folders that hold many shortcuts. The box starts checked.
+    ''' </summary>
+    Public ReadOnly Property CommonPath() As Boolean
+        Get
+            Return CBCommonPath.Checked
+        End Get
+    End Property
+
+#End Region
+
+
+    Private ReadOnly FRM As ScanHost
+    Private WithEvents EventHandler As ResultsBinder
+    ''' <summary>
+    ''' Shared, so every instance sorts the same way. The comparers multiply by it, so a negative
+    ''' value reverses the order.
+    ''' </summary>
+    Private Shared ORDER As Integer
+
+
+    Public Sub New(ByVal host As ScanHost)
+        InitializeComponent()
+        ' Must follow InitializeComponent, because LV is still Nothing before it runs.
+        EventHandler = New ResultsBinder(LV)
+        AddHandler EventHandler.ResultsChanged, AddressOf OnScanCompleted
+        FRM = host
+    End Sub
+
+    Friend Class ShortcutComparer
+
+        Public Sub New()
+        End Sub
+
+        <DebuggerStepThrough()> _
+        Public Function CompareByName(ByVal x As ShortcutItem, ByVal y As ShortcutItem) As Integer
+            ' Ignores case, so paths differing only in letter case sort as equal.
+            Return ORDER * String.Compare(x.FullPath, y.FullPath, True)
+        End Function
+
+        <DebuggerStepThrough()> _
+        Public Function CompareByDisplayKey(ByVal x As ShortcutItem, ByVal y As ShortcutItem) As Integer
+            Return ORDER * String.Compare(x.TargetPath, y.TargetPath, True)
+        End Function
+    End Class
+
+#Region "Interface Implements"
+    Public Sub OnScanStarted(ByVal entry As ScanEntry) Implements IScanItem.OnScanStarted
+
+    End Sub
+
+    Public Sub OnScanCompleted(ByVal entry As ScanEntry) Implements IScanItem.OnScanCompleted
+
+    End Sub
+
+    Public Function ControlId() As String Implements IScanItem.ControlId
+        Return "DiskCleaner.BrokenShortcutScannerControl"
+    End Function
+#End Region
+
+
+End Class
+End Namespace

@@ -1,0 +1,32 @@
+Namespace BrokenShortcuts
+Friend NotInheritable Class CleanerHost
+
+    Private Shared host As ApplicationHost
+    Public Shared ReadOnly Settings As New CleanerSettings
+
+    Private Sub New()
+    End Sub
+
+    Public Shared Function GetContext() As ApplicationHost
+        Return host
+    End Function
+
+    <System.STAThread>
+    Public Shared Sub Main(ByVal args As String())
+
+        host = New ApplicationHost(args, GetType(MainForm), MineLor.WellaLor.ApplicationName.DiskCleaner)
+        DirectCast(host, IAppLifecycle).SingleInstance = True
+
+        ' Loaded before Run so the main window starts with stored options.
+        Settings.Load(host.GetSettingsStore().GetKey())
+        Control.CheckForIllegalCrossThreadCalls = False
+
+        DirectCast(host, IAppLifecycle).Run()
+
+        ' Reached only after Run returns, so session changes are written on exit.
+        Settings.Save(host.GetSettingsStore().GetKey())
+
+    End Sub
+
+End Class
+End Namespace

@@ -1,0 +1,6 @@
+Namespace App.Controls
+Partial Class ToolTipForm
+    Inherits System.Windows.Forms.Form
+
+End Class
+End Namespace

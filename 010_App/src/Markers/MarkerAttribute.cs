@@ -1,0 +1,4 @@
+using System;
+namespace App.Markers {public class MarkerAttribute : Attribute {public MarkerAttribute() {}
+}
+}

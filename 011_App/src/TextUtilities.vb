@@ -1,0 +1,26 @@
+Friend NotInheritable Class TextUtilities
+    Public Shared ReadOnly DefaultOptions As New DocumentNode.NodeOptions() With {.Encoding = System.Text.Encoding.UTF8}
+
+    Public Shared Function ReadExpandedText(ByVal A_0 As DocumentNode.NodeContent) As String
+        If (A_0.Value IsNot Nothing) Then
+            Return DirectCast(A_0.Value, String).Replace("{ET}", vbCrLf)
+        Else
+            Return Nothing
+        End If
+    End Function
+
+    Public Shared Sub ReorderItems(ByVal A_0 As DocumentNode, ByVal A_1 As IEnumerable(Of String))
+        ' Starts at zero, so found keys fill the leading slots in list order.
+        Dim l_index As Integer
+        Dim l_itemId As Integer
+        For Each l_name As String In A_1
+            l_itemId = A_0.Mapping.GetItemId(l_name)
+            ' Keys the file lacks give a negative id; they are skipped without advancing the
+            ' target slot.
+            If (l_itemId >= 0) Then
+                ListOps.Move(Of DocumentNode)(A_0.Items, l_itemId, l_index)
+                l_index += 1
+            End If
+        Next
+    End Sub
+End Class

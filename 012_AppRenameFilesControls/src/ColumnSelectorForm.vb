@@ -1,0 +1,59 @@
+Imports ComponentFactory.Krypton.Toolkit
+Imports TextKeys
+
+Partial Friend NotInheritable Class ColumnSelectorForm
+    Implements IColumnSelector
+
+    Public Sub New()
+        MyBase.New()
+        Me.InitializeComponent()
+        Me.LV.InitializeStyle()
+        Me.LV.InitializeHeader()
+        ColumnSorter.Attach(Me.LV, New ColumnSorter.SortKind() {ColumnSorter.SortKind.Checked, ColumnSorter.SortKind.Number, ColumnSorter.SortKind.Text})
+
+        Localizer.Add(Me)
+        Localizer.Translate(Me)
+
+        For i As Integer = 0 To FileRenamerSettings.SpecialFoldersUnfiltered.Length - 1
+            Dim item As ListViewItem = Me.LV.Items.Add(String.Empty)
+            item.SubItems.Add(i.ToString())
+            item.SubItems.Add(FileRenamerSettings.SpecialFoldersUnfiltered(i))
+            item.Checked = FileRenamerSettings.ExplorerColumnIndexes.Contains(i)
+        Next
+    End Sub
+
+
+    Public Sub CheckItemsFromSettings()
+        Try
+            Dim num As Integer
+            For Each num In FileRenamerSettings.ExplorerColumnIndexes
+                Me.LV.Items(num).Checked = True
+            Next
+        Catch
+        End Try
+    End Sub
+
+
+    Private Sub OnColumnChanging(ByVal e As ColumnChangeArgs) Implements IColumnSelector.OnColumnChanging
+    End Sub
+
+
+    Private Sub OnColumnChanged(ByVal e As ColumnChangeArgs) Implements IColumnSelector.OnColumnChanged
+    End Sub
+
+
+    Private Function GetSelectorKey() As String Implements IColumnSelector.GetSelectorKey
+        Return "RenameFiles.ExplorerColumnSelector"
+    End Function
+
+    Private Sub ButOk_Click(sender As Object, e As EventArgs) Handles ButOk.Click
+        Dim selected_item As Integer
+        Dim selected As List(Of Integer) = FileRenamerSettings.ExplorerColumnIndexes
+        selected.Clear()
+        selected.Capacity = Me.LV.CheckedIndices.Count
+        For Each selected_item In Me.LV.CheckedIndices
+            selected.Add(selected_item)
+        Next
+    End Sub
+
+End Class

@@ -1,0 +1,110 @@
+Partial Friend NotInheritable Class MacroForm
+    Implements IColumnSelector
+    Private cr_macroKey As Microsoft.Win32.RegistryKey = MainReg.CreateSubKey("Macro")
+
+    Public Sub New()
+        InitializeComponent()
+        CbB.CBInitialize()
+        ButLoad.RBInitialize()
+
+        Localizer.AddLangEvent(Me)
+        Localizer.LangMenu(Me)
+        MacroList.ContextMenuStrip = New ContextMenuFactory().InitMenu(TS2)
+        ' Each value name under the Macro key is one saved macro.
+        For Each proName As String In cr_macroKey.GetValueNames
+            CbB.Items.Add(proName)
+        Next
+    End Sub
+
+    Public Event HideRequested As EventHandler
+    Protected Overrides Sub OnFormClosing(ByVal e As System.Windows.Forms.FormClosingEventArgs)
+        RaiseEvent HideRequested(Me, EventArgs.Empty)
+        Me.Hide()
+        ' Cancelling the close keeps this instance alive so it can be shown again. Listeners get
+        ' HideRequested before the form hides.
+        e.Cancel = True
+        MyBase.OnFormClosing(e)
+    End Sub
+
+    Public Sub AddRecordedItem(ByVal _data As NameSpec)
+        ' Steps are kept only while recording is on. Each is stored as serialized text that
+        ' NameSpec.Parse turns back into a step on replay.
+        If RecordButton.Checked Then MacroList.Items.Add(_data.Serialize())
+    End Sub
+
+    Private Sub AddIntoUp(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButUp.Click
+        ListViewHelper.AddIntoAtIndex(MacroList, SortDirection.Up)
+    End Sub
+    Private Sub AddIntoDown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButDown.Click
+        ListViewHelper.AddIntoAtIndex(MacroList, SortDirection.Down)
+    End Sub
+
+    Private Sub ButRemove_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButRemove.Click
+        For Each item As ListViewItem In MacroList.SelectedItems
+            item.Remove()
+        Next
+    End Sub
+
+    Private Sub ButSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButSave.Click
+        ' An unnamed macro is saved under the current date and time text.
+        If TB.TextLength = 0 Then TB.Text = Now.ToString
+        cr_macroKey.SetValue(TB.Text, ListViewHelper.SaveLV(MacroList))
+        CbB.Items.Add(TB.Text)
+    End Sub
+
+    Private Sub ButDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButDel.Click
+        If CbB.SelectedIndex >= 0 Then
+            cr_macroKey.DeleteValue(TB.Text)
+            CbB.Items.RemoveAt(CbB.SelectedIndex)
+        End If
+    End Sub
+
+    Private Sub ButOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButOk.Click
+        ' Replays every step in its list order, not only the selected ones.
+        For Each item As ListViewItem In MacroList.Items
+            DirectCast(DirectCast(Startup.GetApplication(), AppConfig).MainRF, MainForm).RF_function(NameSpec.Parse(item.Text))
+        Next
+    End Sub
+
+    Private Sub ButLoad_ButtonClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButLoad.ButtonClick
+        If TB.Text.Length = 0 Then Exit Sub
+        ' Open replaces the current steps, while the Add item below appends them.
+        MacroList.Items.Clear()
+
+        Dim proVal As String() = RegistryReader.GetVal(Of String())(cr_macroKey, TB.Text)
+        ' A name with no stored value returns Nothing and leaves the list unchanged.
+        If Not proVal Is Nothing Then Call VoChu(proVal)
+    End Sub
+
+    Private Sub MIAdd_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MIAdd.Click
+        If TB.Text.Length = 0 Then Exit Sub
+        Dim proVal As String() = RegistryReader.GetVal(Of String())(cr_macroKey, TB.Text)
+        If Not proVal Is Nothing Then Call VoChu(proVal)
+    End Sub
+
+    Private Sub VoChu(ByVal _val As String())
+        For Each item As String In _val
+            MacroList.Items.Add(item)
+        Next
+    End Sub
+
+    Private Sub ButRun_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButRun.Click
+        For Each item As ListViewItem In MacroList.SelectedItems
+            DirectCast(DirectCast(Startup.GetApplication(), AppConfig).MainRF, MainForm).RF_function(NameSpec.Parse(item.Text))
+        Next
+    End Sub
+
+#Region "On Language Change"
+    Private Sub BeforeLoad(ByVal str As ColumnChangeArgs) Implements IColumnSelector.BeforeLoad
+    End Sub
+
+    Private Sub AfterLoad(ByVal str As ColumnChangeArgs) Implements IColumnSelector.AfterLoad
+    End Sub
+
+    Private Function GetID() As String Implements IColumnSelector.GetID
+        Return "RenameFiles.MacroForm"
+    End Function
+
+#End Region
+
+End Class

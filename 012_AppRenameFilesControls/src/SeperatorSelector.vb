@@ -1,0 +1,61 @@
+Friend NotInheritable Class SeperatorSelector : Implements c.IRenameOptionControl
+    Public Sub New()
+        'This call is required by the Windows Form Designer.
+        InitializeComponent()
+
+        'Add any initialization after the InitializeComponent() call.
+
+    End Sub
+
+    ''' <summary>
+    ''' With no button checked the getter reaches End Get and returns Nothing, the enum's default
+    ''' value. Values other than the three kinds leave the buttons as they are.
+    ''' </summary>
+    Public Property SeparatorMode As SeparatorKind
+        Get
+            If RBSpace.Checked Then
+                Return SeparatorKind.WhiteSpaces
+            Else : If RBAllPunctuationMarks.Checked Then
+                    Return SeparatorKind.PunctuationMarks
+                Else : If RBCustom.Checked Then
+                        Return SeparatorKind.Custom
+                    End If
+                End If
+            End If
+        End Get
+        Set(ByVal value As SeparatorKind)
+            Select Case value
+                Case SeparatorKind.WhiteSpaces
+                    Me.RBSpace.Checked = True
+                Case SeparatorKind.PunctuationMarks
+                    Me.RBAllPunctuationMarks.Checked = True
+                Case SeparatorKind.Custom
+                    Me.RBCustom.Checked = True
+            End Select
+        End Set
+    End Property
+
+    ''' <summary>
+    ''' Kept exactly as typed. The &lt;...&gt; group syntax shown in the label is not checked here.
+    ''' </summary>
+    Public Property CustomText As String
+        Get
+            Return TBCustomSeperator.Text
+        End Get
+        Set(ByVal value As String)
+            TBCustomSeperator.Text = value
+        End Set
+    End Property
+
+    Private Sub Init(ByVal context As c.ColumnContext) Implements c.IRenameOptionControl.Init
+
+    End Sub
+
+
+    Private Sub Init_NoParent(ByVal context As c.ColumnContext) Implements c.IRenameOptionControl.InitNoParent
+    End Sub
+
+    Private Function GetOptionName() As String Implements c.IRenameOptionControl.GetOptionName
+        Return "RenameFiles.SeperatorSelector"
+    End Function
+End Class

@@ -1,0 +1,24 @@
+Friend NotInheritable Class ApplicationLauncher
+
+    Private Shared myapp As ApplicationHost
+
+    Private Sub New()
+    End Sub
+
+    Public Shared ReadOnly Property Application() As ApplicationHost
+        Get
+            ' Returns Nothing until Main has created the host.
+            Return myapp
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Windows Forms needs a single-threaded apartment on the UI thread.
+    ''' </summary>
+    <Global.System.STAThreadAttribute()> _
+    Public Shared Sub Main(ByVal A_0() As String)
+        myapp = New ApplicationHost(A_0, GetType(MainForm), MineLor.WellaLor.ApplicationName.MemoryCleaner)
+        DirectCast(myapp, IApplicationRuntime).isrun = True
+        DirectCast(myapp, IApplicationRuntime).Run()
+    End Sub
+End Class

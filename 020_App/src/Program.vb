@@ -1,0 +1,29 @@
+Imports MineLor.WellaLor
+
+Friend NotInheritable Class Program
+	Private Shared host As AppHost
+
+	''' <summary>
+	''' Private so Program is never instantiated; it has only shared members.
+	''' </summary>
+	Private Sub New()
+	End Sub
+
+	''' <summary>
+	''' Returns Nothing until Main has created the host.
+	''' </summary>
+	Public Shared ReadOnly Property GetHost() As AppHost
+		Get
+			Return host
+		End Get
+	End Property
+
+	' The main entry point for the application.
+	<STAThread()> _
+	Public Shared Sub Main(ByVal args() As String)
+		host = New AppHost(args, GetType(MainForm), ApplicationName.RegistryBackup)
+		DirectCast(host, IApplicationHost).NoBasicPlus = True
+		''Run the application
+		DirectCast(host, IApplicationHost).Run()
+	End Sub
+End Class

@@ -1,0 +1,4 @@
+Partial Friend NotInheritable Class ComponentHost
+    Implements IActivatable, IOptionsPage
+
+End Class

@@ -1,0 +1,4 @@
+Partial Class ComponentHostControl
+	Implements IActivatable, IOptionsPage
+
+End Class

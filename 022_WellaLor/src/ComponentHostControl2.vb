@@ -1,0 +1,4 @@
+Partial Class ComponentHostControl2
+    Implements IActivatable, IOptionsPage
+
+End Class

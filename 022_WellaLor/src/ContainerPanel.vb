@@ -1,0 +1,4 @@
+Partial Class ContainerPanel
+    Implements IActivatable, IContainerEvents
+
+End Class

@@ -1,0 +1,6 @@
+Partial Friend NotInheritable Class DesktopPanel
+    Inherits UserControl
+    Implements IActivatable
+    Implements IOptionsPage
+
+End Class

@@ -1,0 +1,198 @@
+Imports Microsoft.Win32
+Imports System.IO, System.Environment
+
+''' <summary>
+''' Row indexes in LV are tied to actions in SS and BOK_Clicked, and each row's Tag names its saved
+''' checkbox value, so reordering designer rows means updating both methods.
+''' </summary>
+Friend NotInheritable Class FastCleanupForm
+    Implements IExtensionForm
+
+#Region "Fields"
+    Private Settings As Boolean
+
+    Private key As RegistryKey
+#End Region
+
+#Region "Constuctor"
+    Public Sub New()
+        Me.InitializeComponent()
+
+        Me.BW.c()
+        Me.BW.b()
+
+        ShellExtensionHost.c(Me)
+        ShellExtensionHost.b(Me)
+    End Sub
+#End Region
+
+    Protected Overrides Sub OnLoad(ByVal e As EventArgs)
+        For Each lsv As ListViewItem In LV.Items
+            ' Adds the size cell that SS writes as SubItems(1); it must exist before SS runs.
+            lsv.SubItems.Add(String.Empty)
+        Next
+
+        key = RegistryHelper.a("HKEY_CURRENT_USER\Software\KN\WellaLor\ContextMenu\Settings\FastCleanup", Settings, True)
+        If key IsNot Nothing Then
+            For Each item As ListViewItem In LV.Items
+                ' A missing value defaults to "True", so rows start checked until a state has been
+                ' saved.
+                item.Checked = CBool(key.GetValue(CStr(item.Tag), "True"))
+            Next
+        End If
+
+        MyBase.OnLoad(e)
+        Me.Show()
+
+        ThreadHelper.a(AddressOf SS, True)
+    End Sub
+    Protected Overrides Sub OnClosed(ByVal e As System.EventArgs)
+        If Settings Then
+            For Each item As ListViewItem In LV.Items
+                key.SetValue(CStr(item.Tag), item.Checked)
+            Next
+        End If
+
+        MyBase.OnClosed(e)
+    End Sub
+    ''' <summary>
+    ''' Row 6 clears registry traces and has no folder, so its size cell stays empty.
+    ''' </summary>
+    Private Sub SS()
+        LV.Items.Item(0).SubItems(1).Text = Me._size(System.IO.Path.GetTempPath, "*")
+        ' Mode 0 is TopDirectoryOnly, so only *.log files directly in that folder count, plus the
+        ' whole wbem\Logs tree; BOK_Clicked deletes the same set.
+        LV.Items.Item(1).SubItems(1).Text = Me._size(AppEnvironment.e, "*.log", 0) + Me._size(AppEnvironment.d & "\wbem\Logs")
+        LV.Items.Item(2).SubItems(1).Text = Me._size(GetFolderPath(SpecialFolder.Recent), "*")
+        LV.Items.Item(3).SubItems(1).Text = Me._size(GetFolderPath(SpecialFolder.History), "*")
+        LV.Items.Item(4).SubItems(1).Text = Me._size(GetFolderPath(SpecialFolder.InternetCache), "*")
+        LV.Items.Item(5).SubItems(1).Text = Me._size(GetFolderPath(SpecialFolder.Cookies), "*")
+
+        LV.Items.Item(7).SubItems(1).Text = Me._size(GetFolderPath(SpecialFolder.CommonApplicationData) & "\Microsoft\Windows\WER", "*")
+        LV.Items.Item(8).SubItems(1).Text = Me._size(GetFolderPath(SpecialFolder.LocalApplicationData) & "\Microsoft\Windows\WER", "*")
+    End Sub
+    ''' <summary>
+    ''' Returns megabytes rounded to three places, or 0 when the folder does not exist; mode carries
+    ''' a SearchOption value. Example: 1,500,000 bytes gives 1.431.
+    ''' </summary>
+    Private Function _size(ByVal folder As String, Optional ByVal pattern As String = "*", Optional ByVal mode As Integer = System.IO.SearchOption.AllDirectories) As Double
+        If System.IO.Directory.Exists(folder) Then
+            Dim LongFileInDir As Long = 0L
+            Dim FD As String
+            For Each FD In System.IO.Directory.GetFiles(folder, pattern, CType(mode, System.IO.SearchOption))
+                ' A Long total keeps sums above 2 GB from overflowing.
+                LongFileInDir = LongFileInDir + (New System.IO.FileInfo(FD)).Length
+            Next FD
+            Return Math.Round(((LongFileInDir / 1024) / 1024), 3)
+        End If
+
+        Return 0.0R
+    End Function
+
+#Region "Event Handles"
+    Private Sub BOK_Clicked(ByVal sender As Object, ByVal e As EventArgs) Handles BOK.Click
+        If LV.Items(0).Checked Then Me._clean(System.IO.Path.GetTempPath)
+        If LV.Items(1).Checked Then
+            ' Each delete failure is ignored, so locked logs are skipped and the rest still go.
+            For Each File As String In System.IO.Directory.GetFiles(AppEnvironment.e, "*.log")
+                Try
+                    System.IO.File.Delete(File)
+                Catch
+                End Try
+            Next File
+            Me._clean(AppEnvironment.d & "\wbem\Logs")
+        End If
+        If LV.Items(2).Checked Then Me._clean(GetFolderPath(SpecialFolder.Recent))
+        If LV.Items(3).Checked Then Me._clean(GetFolderPath(SpecialFolder.History))
+        If LV.Items(4).Checked Then Me._clean(GetFolderPath(SpecialFolder.InternetCache))
+        If LV.Items(5).Checked Then Me._clean(GetFolderPath(SpecialFolder.Cookies))
+        If LV.Items(6).Checked Then
+            RegistryHelper.a("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\RunMRU")
+            RegistryHelper.a("HKEY_CURRENT_USER\Software\Microsoft\Search Assistant\ACMru")
+            RegistryHelper.a("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\RecentDocs")
+            RegistryHelper.a("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\TrayNotify", "IconStreams")
+            RegistryHelper.a("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\TrayNotify", "PastIconsStream")
+            RegistryHelper.a("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\ComDlg32\LastVisitedMRU")
+            RegistryHelper.a("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\ComDlg32\OpenSaveMRU")
+            RegistryHelper.a("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\CopyMoveTo", "LastFolder")
+            RegistryHelper.a("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Applets\Regedit", "LastKey")
+            RegistryHelper.a("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\StreamMRU")
+            RegistryHelper.a("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\Wallpaper\MRU")
+            RegistryHelper.a("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\UserAssist\{75048700-EF1F-11D0-9888-006097DEACF9}\Count")
+            RegistryHelper.a("HKEY_CURRENT_USER\Software\Microsoft\Office\8.0\Word\Data", "Settings")
+            RegistryHelper.a("HKEY_CURRENT_USER\Software\Microsoft\Office\9.0\Word\Data", "Settings")
+            RegistryHelper.a("HKEY_CURRENT_USER\Software\Microsoft\Office\10.0\Word\Data", "Settings")
+            RegistryHelper.a("HKEY_CURRENT_USER\Software\Microsoft\Office\11.0\Word\Data", "Settings")
+            RegistryHelper.a("HKEY_CURRENT_USER\Software\Microsoft\Office\12.0\Word\Data", "Settings")
+            RegistryHelper.a("HKEY_CURRENT_USER\Software\Microsoft\MediaPlayer\Player\RecentFileList")
+            RegistryHelper.a("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Applets\Paint\Recent File List")
+            RegistryHelper.a("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Applets\Wordpad\Recent File List")
+            RegistryHelper.a("HKEY_CURRENT_USER\Software\Microsoft\Internet Explorer\TypedURLs")
+            RegistryHelper.a("HKEY_CURRENT_USER\Software\Microsoft\Conferencing\UI\CallMRU")
+            RegistryHelper.a("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\Map Network Drive MRU")
+        End If
+        If LV.Items(7).Checked Then Me._clean(GetFolderPath(SpecialFolder.CommonApplicationData) & "\Microsoft\Windows\WER")
+        If LV.Items(8).Checked Then Me._clean(GetFolderPath(SpecialFolder.LocalApplicationData) & "\Microsoft\Windows\WER")
+
+        Me.SS()
+    End Sub
+
+    ''' <summary>
+    ''' Any failure is swallowed; for a folder that does not exist, listing throws, so it is not
+    ''' created here.
+    ''' </summary>
+    Private Sub _clean(ByVal folder As String)
+        Try
+            Me._clr(folder, False)
+
+            ' Recreates the emptied folder so the path exists again after _clr removed the root.
+            System.IO.Directory.CreateDirectory(folder)
+        Catch
+        End Try
+    End Sub
+    Private Sub _clr(ByVal folder As String, Optional ByVal keepRoot As Boolean = False)
+        ' Files go first so that emptied directories can then be removed; each locked file is
+        ' skipped on its own.
+        For Each FD As String In System.IO.Directory.GetFiles(folder, "*", System.IO.SearchOption.AllDirectories)
+            Try
+                System.IO.File.Delete(FD)
+            Catch
+            End Try
+        Next FD
+
+        For Each FD As String In System.IO.Directory.GetDirectories(folder, "*", System.IO.SearchOption.AllDirectories)
+            Try
+                ' Non-recursive delete fails on any folder still holding a file or subfolder; that
+                ' folder is left for the recursive delete below.
+                System.IO.Directory.Delete(FD)
+            Catch
+            End Try
+        Next FD
+
+        ' Only False is passed here, so the root and whatever survived the passes above are
+        ' removed recursively.
+        If keepRoot = False Then
+            Try
+                System.IO.Directory.Delete(folder, True)
+            Catch
+            End Try
+        End If
+    End Sub
+
+#End Region
+
+#Region "Interface"
+    Private Sub First_Event(ByVal e As FormEventArgs) Implements IExtensionForm.b
+
+    End Sub
+
+    Private Sub Latest_Event(ByVal e As FormEventArgs) Implements IExtensionForm.a
+
+    End Sub
+
+    Private Function FormName() As String Implements IExtensionForm.a
+        Return "RTShellExt.FastCleanup"
+    End Function
+#End Region
+
+End Class

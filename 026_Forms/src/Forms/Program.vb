@@ -1,0 +1,41 @@
+Namespace Forms
+ Friend NotInheritable Class Program
+#Region ""
+  Private Shared _host As ScreenSaverHost
+
+  Public Shared ReadOnly Property Host As ScreenSaverHost
+   Get
+    Return _host
+   End Get
+  End Property
+
+#End Region
+
+#Region ""
+  <STAThread()>
+  Public Shared Sub Main(ByVal A_0() As String)
+   Dim visible As Boolean
+   ' Any first argument other than "/p" or "/s" keeps these defaults: a visible MainForm.
+   Dim formType As Type = GetType(MainForm)
+   visible = True
+
+   If A_0.Length > 0 Then
+    ' Preview returns before _host is set, so Host stays Nothing.
+    If String.Compare(A_0(0), "/p", StringComparison.CurrentCultureIgnoreCase) = 0 Then
+     ' do nothing
+     Return
+    ElseIf String.Compare(A_0(0), "/s", StringComparison.CurrentCultureIgnoreCase) = 0 Then
+     formType = GetType(ScreenSaverCycleForm)
+     visible = False
+    End If
+   End If
+
+   _host = New ScreenSaverHost(A_0, formType, MineLor.WellaLor.ApplicationName.ScreenSaverRandomizer)
+   _host.WindowBehaviour = DisplayMode.independent_window
+   _host.Visible = visible
+   _host.Run()
+  End Sub
+
+#End Region
+ End Class
+End Namespace

@@ -1,0 +1,231 @@
+#Region "Imports"
+Imports Microsoft.Win32
+Imports ComponentFactory.Krypton.Toolkit
+#End Region
+
+Partial Friend NotInheritable Class MainForm
+    Implements IExplorerSelector
+
+    Private sw As Boolean
+    Private ci As SettingsBinder
+    Private Shared ReadOnly guids() As String = {"{26121986-0000-0000-0000-000000000001}", _
+                                           "{26121986-0000-0000-0000-000000000021}", _
+                                           "{26121986-0000-0000-0000-000000000013}", _
+                                           "{26121986-0000-0000-0000-000000000012}", _
+                                           "{26121986-0000-0000-0000-000000000011}"}
+
+#Region "Form Load"
+    Public Sub New()
+        InitializeComponent()
+
+        ci = New SettingsBinder(HandlerKeys.ContextMenuHandlerKey)
+        With DirectCast(ci, IBindable)
+            .AddControl(CBOwnerDraw, "OwnerDraw", True, True)
+            .AddControl(CBShowDesc, "ShowDescription", True, True)
+            .AddControl(CBShowIcon, "ShowIcon", True, True)
+        End With
+    End Sub
+
+    Protected Overrides Sub OnLoad(ByVal e As EventArgs)
+        StatusBar.Initialize()
+        MenuCommands.Initialize()
+        FormHost.Register(Me)
+        FormHost.Activate()
+        LoadSettings()
+        ' The base call raises Load, so Load handlers already see the loaded settings.
+        MyBase.OnLoad(e)
+    End Sub
+
+    ''' <summary>
+    ''' sw is True while controls are filled from stored settings, so the change handlers skip
+    ''' their writes and do not mark the cache.
+    ''' </summary>
+    Private Sub LoadSettings()
+        sw = True
+        DirectCast(ci, IBindable).Load()
+        CBCMCustomOnRoot.Checked = RegistryHelper.ReadValue(Of Boolean)(HandlerKeys.ContextMenuHandlerKey, "CustomMenu", "ShowOnRoot", False)
+        If RegistryHelper.ReadValue(Of Boolean)(HandlerKeys.ContextMenuHandlerKey, "AdvancedCustomization", False) Then
+            RBCMAdvanced.Checked = True
+        Else
+            RBCMSimple.Checked = True
+        End If
+        ' reload sets sw back to False when it ends, so the two editor reloads below run with
+        ' sw already False.
+        reload()
+        simpleMenuEditor.Reload()
+        advancedMenuEditor.Reload()
+        sw = False
+    End Sub
+#End Region
+
+#Region "Reload"
+    ''' <summary>
+    ''' Only the cache is marked here; the values bound through ci are not written by this
+    ''' handler.
+    ''' </summary>
+    Private Sub MenuOptionChanged(ByVal A_0 As Object, ByVal A_1 As EventArgs) Handles CBShowIcon.CheckedChanged, CBShowDesc.CheckedChanged, CBOwnerDraw.CheckedChanged
+        If sw = False Then ContextMenuExtension.MarkCacheForUpdate()
+    End Sub
+
+    Private Sub CustomOnRoot(ByVal A_0 As Object, ByVal A_1 As EventArgs) Handles CBCMCustomOnRoot.CheckedChanged
+        If sw = False Then
+            RegistryHelper.WriteValue(HandlerKeys.ContextMenuHandlerKey, "CustomMenu", "ShowOnRoot", CBCMCustomOnRoot.Checked)
+            ContextMenuExtension.MarkCacheForUpdate()
+        End If
+    End Sub
+
+    Private Sub ShowLinkMenu(ByVal A_0 As Object, ByVal A_1 As EventArgs) Handles RBCMAdvanced.CheckedChanged, RBCMSimple.CheckedChanged
+        ' A radio switch raises CheckedChanged on both buttons, so acting only for the sender
+        ' that became checked writes the mode once per switch.
+        If sw = False AndAlso CType(A_0, KryptonRadioButton).Checked Then
+            HandlerKeys.ContextMenuHandlerKey.SetValue("AdvancedCustomization", RBCMAdvanced.Checked)
+            ContextMenuExtension.MarkCacheForUpdate()
+        End If
+    End Sub
+
+    Private Sub reload()
+        sw = True
+        CBse.Checked = HasCLSIDS
+        CBCM.Checked = ContextMenuExtension.IsServerRegistered()
+        CBCmLnk.Checked = ContextMenuExtension.IsLinkRegistered()
+        CBIOJt.Checked = JunctionOverlay.IsRegistered()
+        CBIOHl.Checked = HardLinkOverlay.IsRegistered()
+        CBIOAsm.Checked = AssemblyOverlay.IsRegistered()
+        CBIOAsmFilter.Checked = AssemblyOverlay.GetEnableFilter()
+        TBIOAsmFilter.Text = AssemblyOverlay.GetFilter()
+        CBCH.Checked = ColumnHandler.IsColumnHandlerRegistered()
+        ' A stored size of -1 is replaced with 10 before it is shown.
+        If ColumnHandler.GetMaxFileSize() = -1 Then
+            ColumnHandler.SetMaxFileSize(10)
+        End If
+        ' Setting Value outside Minimum..Maximum throws, so the stored size is clamped first;
+        ' a stored 5000 shows as 1000, and the clamped value is not written back because sw is
+        ' still True.
+        NUDCSsize.Value = Math.Min(NUDCSsize.Maximum, Math.Max(NUDCSsize.Minimum, New Decimal(ColumnHandler.GetMaxFileSize())))
+        ' The stored method is used as an index into the combo list, Adler at 0 through SHA512
+        ' at 6, so that list order must match what ColumnHandler stores.
+        CbBCs.SelectedIndex = ColumnHandler.GetChecksumMethod()
+        sw = False
+    End Sub
+
+    ''' <summary>
+    ''' True only when all five CLSID keys exist; the first missing key returns False.
+    ''' </summary>
+    Private Shared ReadOnly Property HasCLSIDS() As Boolean
+        Get
+            For Each guid As String In guids
+                If Registry.ClassesRoot.OpenSubKey("CLSID\" & guid) Is Nothing Then _
+                    Return False 'Kiểm tra sự tồn tại của key
+            Next
+            Return True
+        End Get
+    End Property
+#End Region
+#Region "TẠB CONTEXT MENU"
+    Private Sub ChangeShellExt(ByVal A_0 As System.Object, ByVal A_1 As System.EventArgs) Handles CBse.CheckedChanged
+        If sw = False Then _
+            RegisterClsids(CBse.Checked)
+        ' reload runs even while sw is set, so the box and the other controls show the
+        ' registry state read back after the register call.
+        reload()
+    End Sub
+
+    Private Sub CheckAdmin(ByVal A_0 As Object, ByVal A_1 As EventArgs) Handles CBCM.CheckedChanged
+        If sw = False Then
+            Try
+                ContextMenuExtension.SetServerRegistration(CBCM.Checked)
+            Catch ex As Exception
+                ErrorLog.Show(ex.Message, Me.Text)
+            End Try
+        End If
+    End Sub
+
+    Private Sub CMLnk(ByVal A_0 As Object, ByVal A_1 As EventArgs) Handles CBCmLnk.CheckedChanged
+        If sw = False Then ContextMenuExtension.SetLinkRegistration(CBCmLnk.Checked)
+    End Sub
+#End Region
+#Region "Checksum"
+    Private Sub ChangeSize(ByVal A_0 As Object, ByVal A_1 As EventArgs) Handles NUDCSsize.ValueChanged
+        ' CInt takes the whole count of MB shown in the box.
+        If sw = False Then ColumnHandler.SetMaxFileSize(CInt(NUDCSsize.Value))
+    End Sub
+
+    Private Sub CbBCs_SelectedIndexChanged(ByVal A_0 As Object, ByVal A_1 As EventArgs) Handles CbBCs.SelectedIndexChanged
+        If sw = False Then ColumnHandler.SetChecksumMethod(CbBCs.SelectedIndex)
+    End Sub
+#End Region
+#Region " ix : IO & Speed"
+    Private Sub IOJt(ByVal A_0 As Object, ByVal A_1 As EventArgs) Handles CBIOJt.CheckedChanged
+        If sw = False Then
+            Try
+                JunctionOverlay.SetRegistered(CBIOJt.Checked)
+            Catch ex As Exception
+                ErrorLog.Show(ex.Message, Me.Text)
+            End Try
+        End If
+    End Sub
+
+    Private Sub cIOH(ByVal A_0 As Object, ByVal A_1 As EventArgs) Handles CBIOHl.CheckedChanged
+        If sw = False Then
+            Try
+                HardLinkOverlay.SetRegistered(CBIOHl.Checked)
+            Catch ex As Exception
+                ErrorLog.Show(ex.Message)
+            End Try
+        End If
+    End Sub
+
+    Private Sub cIOAsm(ByVal A_0 As Object, ByVal A_1 As EventArgs) Handles CBIOAsm.CheckedChanged
+        If sw = False Then
+            Try
+                AssemblyOverlay.SetRegistered(CBIOAsm.Checked)
+            Catch ex As Exception
+                ErrorLog.Show(ex.Message, Me.Text)
+            End Try
+        End If
+    End Sub
+
+    Private Sub cAsmFilter(ByVal A_0 As Object, ByVal A_1 As EventArgs) Handles CBIOAsmFilter.CheckedChanged
+        If sw = False Then AssemblyOverlay.SetEnableFilter(CBIOAsmFilter.Checked)
+    End Sub
+
+    ''' <summary>
+    ''' A click is not guarded by sw, so the filter is written on every press, even when it is
+    ''' empty.
+    ''' </summary>
+    Private Sub SetFilerAsm(ByVal A_0 As Object, ByVal A_1 As EventArgs) Handles ButIOAsmFilter.Click
+        Dim TBT As String = TBIOAsmFilter.Text
+        ' Pipes at either end are removed before separators are collapsed, so "|exe|dll|" is
+        ' saved as "exe|dll".
+        TBT = DelimitedText.CollapseSeparators(TBT.Trim("|"c), "|"c)
+        TBIOAsmFilter.Text = TBT
+        AssemblyOverlay.SetFilter(TBT)
+    End Sub
+
+    Private Sub RtExplr(ByVal A_0 As Object, ByVal A_1 As EventArgs) Handles ButRtExplr.Click
+        ShellLauncher.RestartExplorer()
+    End Sub
+
+    Private Sub ChecksumContentMenu(ByVal A_0 As Object, ByVal A_1 As EventArgs) Handles CBCH.CheckedChanged
+        If sw = False Then
+            Try
+                ColumnHandler.SetColumnHandlerRegistered(CBCH.Checked)
+            Catch ex As Exception
+                ErrorLog.Show(ex.Message, Me.Text)
+            End Try
+        End If
+    End Sub
+#End Region
+
+#Region "IExplorerSelector"
+    Private Sub SelectionChanged(ByVal A_0 As ChangeArgs) Implements IExplorerSelector.SelectionChanged
+    End Sub
+
+    Private Sub SelectionChanging(ByVal A_0 As ChangeArgs) Implements IExplorerSelector.SelectionChanging
+    End Sub
+
+    Private Function GetSelectorName() As String Implements IExplorerSelector.GetSelectorName
+        Return "ShellExtension.MainForm"
+    End Function
+#End Region
+End Class

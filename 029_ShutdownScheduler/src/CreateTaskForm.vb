@@ -1,0 +1,173 @@
+''' <summary>
+''' Hiển thị wizard để tạo nhiệm vụ tắt máy
+''' </summary>
+''' <remarks></remarks>
+Partial Friend NotInheritable Class CreateTaskForm
+    Inherits Global.c.c.BaseDialog
+    Private WithEvents pUI As WizardNavigator
+    Private pOptions As TaskSettings
+    Private pShown As Boolean
+
+    Protected Overrides Sub a(ByVal A_0 As System.EventArgs)
+        CommandBar1.d()
+        CommandBar1.c()
+
+        If pShown = False Then
+            ' Tạo giao diện và gắn mấy thứ này vào
+            If pUI Is Nothing Then
+                pUI = New WizardNavigator(Me, New Point(0, 10))
+                pUI.AddPage(New TaskInformationControl(pOptions))
+                pUI.AddPage(New TaskTimeControl(pOptions))
+                pUI.AddPage(New RunAsSettingsControl(pOptions))
+                pUI.AddPage(New TaskNameControl(pOptions))
+            End If
+            ' Vẽ các giao diện
+            pUI.Start()
+            pShown = True
+        End If
+        Global.c.AppRegistry.b(Me)
+
+        MyBase.a(A_0)
+    End Sub
+    Private Sub ButNext_Click(ByVal A_0 As Object, ByVal A_1 As System.EventArgs) Handles ButNext.Click
+        pUI.Next()
+        If pUI.a() = 3 Then
+            If Global.c.AppRegistry.a() = True Then
+                ButNext.Text = "Hoàn thành"
+            Else
+                Global.c.AppRegistry.a(ButNext, CType(25, MineLor.CommonText))
+            End If
+        Else
+            If Global.c.AppRegistry.a() = True Then
+                ButNext.Text = "Tiếp theo"
+            Else
+                Global.c.AppRegistry.a(ButNext, CType(39, MineLor.CommonText))
+            End If
+        End If
+    End Sub
+    Private Sub ButBack_Click(ByVal A_0 As Object, ByVal A_1 As System.EventArgs) Handles ButBack.Click
+        pUI.Previous()
+
+        If Global.c.AppRegistry.a() = True Then
+            ButNext.Text = "Tiếp theo"
+        Else
+            Global.c.AppRegistry.a(ButNext, CType(39, MineLor.CommonText))
+        End If
+    End Sub
+    Private Sub ButCancel_Click(ByVal A_0 As Object, ByVal A_1 As System.EventArgs) Handles ButCancel.Click
+        CommandBar1.d()
+    End Sub
+#Region "   Declare Variable   "
+    Public Sub New()
+        pOptions = New TaskSettings
+        InitializeComponent()
+    End Sub
+#End Region
+    ' Lưu options vào danh sách tác vụ chạy và tắt wizard
+    Private Sub SaveTask() Handles pUI.Finished
+        Dim aCreator As TaskDefinition
+        Dim aOption As OptionFlags
+
+        With pOptions
+            aCreator = Program.ShutdownApp.b(.i)
+            aCreator.a(CObj("WellaLor"))
+            aCreator.e(System.Reflection.Assembly.GetExecutingAssembly.Location)
+            aCreator.a(BuildArguments())
+            aCreator.b(.j)
+            aCreator.d("WellaLor - Shutdown Scheduler")
+            aCreator.c(IO.Path.GetDirectoryName(aCreator.c()))
+            aCreator.a(.g, .h)
+            aCreator.a(System.Diagnostics.ProcessPriorityClass.High)
+
+            ' Xét các option
+            If .d = True Then
+                aOption = aOption Or OptionFlags.Flag512
+            End If
+            If .c = True Then
+                aOption = aOption Or OptionFlags.Flag8192
+            End If
+            aCreator.a(aOption)
+
+            ' Lắp trigger vào
+            ApplyTrigger(aCreator)
+            aCreator.f(.i)
+            If .e = True Then
+                aCreator.kj()
+            End If
+
+        End With
+        Me.DialogResult = DialogResult.OK
+        Me.Close()
+
+    End Sub
+    Private Sub ApplyTrigger(ByVal A_0 As TaskDefinition)
+        Dim aTrigger As TriggerDefinition = A_0.kl()
+
+        With pOptions
+            aTrigger.b(Date.Now)
+            aTrigger.f(CUShort(.fw.Hour))
+            aTrigger.gt(CUShort(.fw.Minute))
+
+            ' Xét lần chạy đầu tiên
+            Select Case .fv
+                Case Level.Level0
+                    ' Once . Lưu 1 dòng khi đã là 1 lần chạy gần nhất
+                    aTrigger.a([Step].Step0)
+                Case Level.Level1
+                    ' Daily . Cũng có 1 trigger như Once
+                    aTrigger.a([Step].Step1)
+                    aTrigger.b(1US)
+                Case Level.Level2
+                    ' Weekly . Lưu từng ngày .
+                    aTrigger.a([Step].Step2)
+                    aTrigger.a(1US, CUShort(.fx))
+                Case Level.Level3
+                    ' Monthly . Lưu từng ngày 
+                    aTrigger.a([Step].Step3)
+                    aTrigger.a(CUInt(.fy), CType(4095US, ControlFlags))
+                Case Level.Level4
+                    aTrigger.a([Step].Step7)
+            End Select
+        End With
+        aTrigger.kr()
+
+    End Sub
+
+    Private Function BuildArguments() As String
+        Dim aResult As New System.Text.StringBuilder
+
+        With pOptions
+            Select Case .a
+                Case Toggle.Disabled
+                    aResult.Append(" /Shutdown")
+                    aResult.Append(" /ExitOption:" & CStr(CInt(.fm)))
+                    ' Tắt kèm 1 số option khác
+                    If .fn Then
+                        aResult.Append(" /ShowMessage")
+                        aResult.Append(" /Title:" & Utilities.EncodeUnicodeHex(.fo))
+                        aResult.Append(" /Content:" & Utilities.EncodeUnicodeHex(.fp))
+                        If .f.Length > 0 Then
+                            aResult.Append(" /Password:" & Utilities.HashPassword(.f))
+                        End If
+                        aResult.Append(" /Time:" & .ft)
+                    End If
+
+                Case Toggle.Enabled
+                    aResult.Append(" /Message")
+                    aResult.Append(" /Title:" & Utilities.EncodeUnicodeHex(.fr))
+                    aResult.Append(" /Content:" & Utilities.EncodeUnicodeHex(.fq))
+                    aResult.Append(" /Time:" & .fu)
+            End Select
+            If .b Then
+                aResult.Append(" /Sound")
+                If .fs.Length > 0 Then
+                    aResult.Append(" /SoundFile:""" & .fs & """")
+                End If
+            End If
+
+        End With
+
+        Return aResult.ToString
+
+    End Function
+End Class

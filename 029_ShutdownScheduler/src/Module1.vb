@@ -1,0 +1,148 @@
+''' <summary>
+''' Điểm kết nối
+''' </summary>
+''' <remarks></remarks>
+Friend Class Program
+    Public Shared ReadOnly Property App() As Global.c.f.TaskRunner
+        Get
+            Return pApplication
+        End Get
+    End Property
+    Private Shared pApplication As Global.c.f.TaskRunner
+    Public Shared ReadOnly Property ShutdownApp() As SessionState
+        Get
+            If pShutdownApp Is Nothing = True Then pShutdownApp = New SessionState
+            Return pShutdownApp
+        End Get
+    End Property
+    Private Shared pShutdownApp As SessionState
+    <STAThread()> _
+    Public Shared Sub Main(ByVal A_0 As String())
+
+        Dim aMode As Type
+        ' Kiểm tra tham số truyền vào
+        If Global.c.d.b.ArgumentParser.a(A_0, "/Shutdown") = False AndAlso Global.c.d.b.ArgumentParser.a(A_0, "/Message") = False Then
+            ' Tiếp tục chương trình bình thường
+            aMode = GetType(MainForm)
+        Else
+            If Global.c.d.b.ArgumentParser.a(A_0, "/Shutdown") = True AndAlso _
+                Global.c.d.b.ArgumentParser.a(A_0, "/ShowMessage") = False Then
+                ' Chạy thẳng quá trình tắt máy
+                Global.c.ExitOptionService.a(CType(Global.c.d.b.ArgumentParser.a(Of Integer)(A_0, "/ExitOption", 0), Global.c.a.a.ExitOption))
+                Global.c.ShutdownLauncher.a()
+
+                Return
+            Else
+                aMode = GetType(NotifierForm)
+            End If
+        End If
+        Control.CheckForIllegalCrossThreadCalls = False
+        pApplication = New Global.c.f.TaskRunner(A_0, aMode, CType(24, MineLor.WellaLor.ApplicationName))
+        CType(pApplication, Global.c.CommandLineSource).a = CType(1, Global.c.RunMode)
+        CType(pApplication, Global.c.CommandLineSource).c()
+
+    End Sub
+
+End Class
+''' <summary>
+''' Các hàm tiện ích được chia sẻ
+''' </summary>
+''' <remarks></remarks>
+Friend Module Utilities
+    Public Messages() As String = { _
+"Serive Task Scheduler không tồn tại , có thể nó đã bị xóa . Chương trình sẽ không thể tạo tác vụ để chạy theo lịch", _
+"Serive Task Scheduler đã bị vô hiệu hoặc bị dừng . Bấm 'Yes' để khởi động service và cho nó chạy lúc khởi động", _
+"Chủ nhật|Thứ hai|Thứ ba|Thứ tư|Thứ năm|Thứ sáu|Thứ bảy", _
+"Máy tính đang tắt" & ControlChars.NewLine & _
+"Hãy lưu những công việc đang làm" & ControlChars.NewLine & _
+"Tất cả những thay đổi chưa được lưu sẽ bị mất", _
+"Bạn đã chọn kiểu tắt 'Trạng thái chờ Standby' , nhưng không hiện thông báo trước khi tắt , điều này có thể làm bạn không Standby được và hư đĩa cứng" & ControlChars.NewLine & _
+"Bạn có muốn tiếp tục ?", _
+"Bạn đã chọn tắt máy vào lúc đăng nhập , bạn có thể sẽ không vào được Windows" & ControlChars.NewLine & _
+"Bạn có muốn tiếp tục ?", _
+"Đã có 1 tác vụ khác mang tên này , bạn hãy chọn 1 tên khác", _
+"Bạn cần chọn sẽ làm gì sau khi các tiến trình ngừng chạy"}
+
+    Public Function ReadUnmanagedString(ByVal A_0 As IntPtr) As String
+        ' Nhận kết quả
+        ReadUnmanagedString = Runtime.InteropServices.Marshal.PtrToStringAuto(A_0)
+        Runtime.InteropServices.Marshal.FreeCoTaskMem(A_0)
+    End Function
+    Public Function ToHexString(ByVal A_0() As Byte) As String
+        ' Chuỗi rỗng
+        If A_0.Length = 0 Then Return ""
+
+        ' Duyệt qua toàn bộ
+        With New Text.StringBuilder
+            For Each aByte As Byte In A_0
+                .Append(aByte.ToString("x").PadLeft(2, "0"c))
+            Next
+            Return .ToString
+        End With
+
+    End Function
+    Public Function FromHexString(ByVal A_0 As String) As Byte()
+        Try
+            Dim aParts As String() = SplitFixedLength(A_0, 2)
+            If aParts.Length = 0 Then Return New Byte() {}
+            Dim aBytes(aParts.Length - 1) As Byte
+            For i As Integer = 0 To aParts.Length - 1
+                aBytes(i) = CByte(Convert.ToInt32(aParts(i), 16))
+            Next
+            Return aBytes
+        Catch
+            Return New Byte() {}
+        End Try
+
+    End Function
+    Public Function EncodeUnicodeHex(ByVal A_0 As String) As String
+        ' Chuỗi rỗng
+        If A_0.Length = 0 Then Return ""
+
+        Return ToHexString(Text.Encoding.Unicode.GetBytes(A_0))
+
+    End Function
+    Public Function DecodeUnicodeHex(ByVal A_0 As String) As String
+        ' Chuỗi rỗng
+        If A_0.Length = 0 Then Return ""
+
+        Return Text.Encoding.Unicode.GetString(FromHexString(A_0))
+
+    End Function
+
+    Public Function SplitFixedLength(ByVal A_0 As String, ByVal A_1 As Integer, Optional ByVal A_2 As Boolean = False) As String()
+        ' Kiểm tra tính hợp lệ của 1 chuỗi
+        If A_2 = False AndAlso A_0.Length Mod A_1 > 0 Then Return New String() {}
+
+        With New List(Of String)
+            For i As Integer = 0 To A_0.Length - 1 Step A_1
+                .Add(A_0.Substring(i, Math.Min(A_1, A_0.Length - i)))
+            Next
+            Return .ToArray
+        End With
+
+    End Function
+    Public Function HashPassword(ByVal A_0 As String) As String
+        ' Dùng thuật toán MD5 để mã hóa
+        With New System.Security.Cryptography.MD5CryptoServiceProvider
+            Return ToHexString(.ComputeHash(Text.Encoding.Unicode.GetBytes(A_0)))
+        End With
+    End Function
+
+End Module
+''' <summary>
+''' TUỳ chọn tắt máy
+''' </summary>
+''' <remarks></remarks>
+Friend NotInheritable Class ScheduleOptions
+    Public _mode As Toggle
+    Public _title As String ' Cập nhật title
+    Public _password As String
+    Public _content As String
+    Public _soundFile As String
+    Public _time As Integer
+    Public _trigger As Global.c.a.a.ExitOption
+    Public _silent As Boolean
+    Public Sub New()
+    End Sub
+End Class

@@ -1,0 +1,77 @@
+Imports MineLor
+Imports System.Runtime.CompilerServices
+Imports System.Security.Principal
+
+Friend NotInheritable Class RunAsSettingsControl : Implements IWizardPage, Global.c.IComponentView
+    Sub New(ByVal UserTask As TaskSettings)
+
+        ' This call is required by the Windows Form Designer.
+        InitializeComponent()
+
+        ' Add any initialization after the InitializeComponent() call.
+        Call Global.c.AppRegistry.c(Me)
+        m_UserTask = UserTask
+    End Sub
+    Private m_Validator As New Global.c.c.ValidationProvider
+
+#Region " Interface stuff "
+    Sub ReadyToSave() Implements IWizardPage.ReadyToSave
+        ' This uses the same current-user fallback as Validated, but applies it whatever the
+        ' checkbox state.
+        If TBAcc.TextLength = 0 Then TBAcc.Text = WindowsIdentity.GetCurrent.Name
+    End Sub
+
+    Private m_CompletedHandler As IWizardPage.PageCompletedHandler
+
+    <MethodImpl(MethodImplOptions.Synchronized)>
+    Sub AddCompletedHandler(ByVal handler As IWizardPage.PageCompletedHandler) Implements IWizardPage.AddCompletedHandler
+        ' The Synchronized attribute locks the instance so that concurrent add and remove calls
+        ' cannot lose a handler. Remove yields Nothing once the last handler is gone.
+        m_CompletedHandler = DirectCast([Delegate].Combine(m_CompletedHandler, handler), IWizardPage.PageCompletedHandler)
+    End Sub
+
+    <MethodImpl(MethodImplOptions.Synchronized)>
+    Sub RemoveCompletedHandler(ByVal handler As IWizardPage.PageCompletedHandler) Implements IWizardPage.RemoveCompletedHandler
+        m_CompletedHandler = DirectCast([Delegate].Remove(m_CompletedHandler, handler), IWizardPage.PageCompletedHandler)
+    End Sub
+
+    Function Validated() As Boolean Implements IWizardPage.Validated
+        With m_UserTask
+            ' An empty account is filled with the current Windows user only in logged-on mode.
+            ' Otherwise it is flagged and validation fails.
+            If TBAcc.TextLength = 0 Then
+                If CBLogged.Checked Then
+                    TBAcc.Text = WindowsIdentity.GetCurrent.Name
+                Else
+                    m_Validator.a(TBAcc, Global.c.ErrorKind.a)
+                    Return False
+                End If
+            End If
+            ' A password is required only when running under a given account. Each failure returns
+            ' before any setting is written, so m_UserTask stays unchanged.
+            If CBLogged.Checked = False AndAlso TBPw.TextLength = 0 Then m_Validator.a(TBPw, Global.c.ErrorKind.a) : Return False
+            .IsRunWhenUserLogged = CBLogged.Checked
+            .UserName = TBAcc.Text
+            .Password = TBPw.Text
+        End With
+
+        Return True
+    End Function
+#End Region
+
+    Private m_UserTask As TaskSettings
+    Private Sub CBLogged_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBLogged.CheckedChanged
+        TBAcc.Enabled = Not CBLogged.Checked
+        TBPw.Enabled = Not CBLogged.Checked
+    End Sub
+
+    Private Sub OnLanguageChanged(ByVal e As Global.c.ComponentMessage) Implements Global.c.IComponentView.OnLanguageChanged
+    End Sub
+
+    Private Sub OnThemeChanged(ByVal e As Global.c.ComponentMessage) Implements Global.c.IComponentView.OnThemeChanged
+    End Sub
+
+    Private Function CtrlName() As String Implements Global.c.IComponentView.CtrlName
+        Return "ShutdownScheduler.TaskUserControl"
+    End Function
+End Class

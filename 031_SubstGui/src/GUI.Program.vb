@@ -1,0 +1,43 @@
+Friend NotInheritable Class Program
+    Private Shared _Context As AppLauncher
+    Private Sub New()
+    End Sub
+    Public Shared ReadOnly Property GetContext() As AppLauncher
+        Get
+            Return _Context
+        End Get
+    End Property
+    <STAThread()> _
+    Public Shared Sub Main(ByVal se() As String)
+        ' The context must exist before anything calls GetContext, including MainForm.
+        _Context = New AppLauncher(se, GetType(MainForm), MineLor.WellaLor.ApplicationName.SubstGUI)
+        If _Context.CanRun Then 'allow run
+            ' This reads the AutoChooseDrive option that MainForm saves on close.
+            Dim LoadVirtualDriveAtLogon As Boolean = RegistryReader.Read(_Context.Config.Key, "AutoChooseDrive", False)
+            Dim s() As String = RegistryReader.Read(GetContext.Config.Key, "VirtualDrives", New String() {})
+            ' On this path, Main only restores saved drives. With nothing saved it ends at once.
+            If s.Length = 0 Then Exit Sub
+            Dim availableIdx As List(Of String) = If(LoadVirtualDriveAtLogon, New List(Of String), Nothing)
+            For Each item As String In s
+                Dim Drive As String = item.Substring(0, 2)
+                Dim path As String = item.Substring(2)
+                If IO.Directory.Exists(Drive) Then 'item already assigned
+                    ' The folder of a taken letter is queued only when auto-choose is on.
+                    ' Otherwise it is dropped.
+                    If LoadVirtualDriveAtLogon Then availableIdx.Add(path)
+                Else
+                    SubstCommand.Add(Drive, path, True)
+                End If
+            Next
+            If LoadVirtualDriveAtLogon AndAlso availableIdx.Count > 0 Then
+                Dim letters As Char() = DriveLetters.GetAvailable
+                For i As Integer = 0 To availableIdx.Count - 1
+                    SubstCommand.Add(CStr(letters(i)), availableIdx(i), True)
+                Next
+            End If
+        Else
+            CType(_Context, AppSettings).IOMode = True
+            CType(_Context, AppSettings).ShowExitDialog()
+        End If
+    End Sub
+End Class

@@ -1,0 +1,33 @@
+Namespace Resources
+<Global.System.CodeDom.Compiler.GeneratedCodeAttribute("System.Resources.Tools.StronglyTypedResourceBuilder", "2.0.0.0"), _
+ Global.System.Diagnostics.DebuggerNonUserCodeAttribute(), _
+ Global.Microsoft.VisualBasic.HideModuleNameAttribute()> _
+Friend Module TimeResources
+
+    Private resourceMan As Global.System.Resources.ResourceManager
+
+    Private resourceCulture As Global.System.Globalization.CultureInfo
+
+    <Global.System.Diagnostics.CodeAnalysis.SuppressMessageAttribute("Microsoft.Performance", "CA1811:AvoidUncalledPrivateCode")> _
+    Friend ReadOnly Property ResourceManager() As Global.System.Resources.ResourceManager
+        Get
+            If Object.ReferenceEquals(resourceMan, Nothing) Then
+                Dim temp As Global.System.Resources.ResourceManager = New Global.System.Resources.ResourceManager("TimeAttributes.Resources", GetType(TimeResources).Assembly)
+                resourceMan = temp
+            End If
+            Return resourceMan
+        End Get
+    End Property
+
+    <Global.System.Diagnostics.CodeAnalysis.SuppressMessageAttribute("Microsoft.Performance", "CA1811:AvoidUncalledPrivateCode")> _
+    Friend Property Culture() As Global.System.Globalization.CultureInfo
+        Get
+            Return resourceCulture
+        End Get
+        Set(ByVal value As Global.System.Globalization.CultureInfo)
+            resourceCulture = value
+        End Set
+    End Property
+
+End Module
+End Namespace

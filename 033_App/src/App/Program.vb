@@ -1,0 +1,37 @@
+Imports MineLor.WellaLor
+Imports c.f
+Imports System.Windows.Forms
+Imports System.Threading.Thread
+
+Namespace App
+Friend NotInheritable Class Program
+
+    Private Shared _application As c.f.g
+
+    Private Sub New()
+    End Sub
+
+    ''' <summary>
+    ''' Returns Nothing until Main has assigned it.
+    ''' </summary>
+    Public Shared ReadOnly Property GetApplication As c.f.g
+        Get
+            Return _application
+        End Get
+    End Property
+
+    ''' <summary>
+    ''' Windows Forms needs a single-threaded apartment for COM-based features such as the clipboard
+    ''' and common dialogs.
+    ''' </summary>
+    <STAThread()> _
+    Public Shared Sub Main(ByVal args As String())
+        Control.CheckForIllegalCrossThreadCalls = False
+
+        _application = New c.f.g(args, GetType(MainForm), CType(31, ApplicationName))
+        DirectCast(_application, c.ca).a = True
+        DirectCast(_application, c.ca).c()
+    End Sub
+
+End Class
+End Namespace

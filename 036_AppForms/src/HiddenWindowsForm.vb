@@ -1,0 +1,79 @@
+Partial Friend NotInheritable Class HiddenWindowsForm
+    Inherits Global.c.c.WindowFormBase
+
+    Sub New()
+        InitializeComponent()
+    End Sub
+
+    ''' <summary>
+    ''' Closing is cancelled and the form only hidden, so the same instance can be shown again and
+    ''' keeps its list.
+    ''' </summary>
+    Protected Overrides Sub OnClosing(ByVal e As System.ComponentModel.CancelEventArgs)
+        e.Cancel = True
+        Me.Hide()
+    End Sub
+
+    Public Sub RefreshProcessList()
+        LV.Items.Clear()
+        Dim LII As ListViewItem
+        For Each i As Global.c.WindowInfo In ShellWindow._openWindows
+            LII = LV.Items.Add(i.Caption)
+            LII.SubItems.Add(i.Process.MainModule.FileName)
+            ' Must equal the key used for the image added to IL below, or the row shows no icon.
+            LII.ImageKey = i.Handle.ToString
+            Using p = i.GetIcon(True)
+                IL.Images.Add(i.Handle.ToString, p.ToBitmap)
+            End Using
+            ' Show and ShowSysMenu read the WindowInfo back from Tag.
+            LII.Tag = i
+        Next
+    End Sub
+
+    Private Sub TSBRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSBRefresh.Click
+        RefreshProcessList()
+    End Sub
+
+    Private Sub ShowWindowClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSBShowWindow.Click
+        If Me.LV.SelectedItems.Count = 1 Then _
+            Me.Show(Me.LV.SelectedItems(0))
+    End Sub
+
+    Private Sub SysMenuClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TSBShowWindowSytemMenu.Click
+        If Me.LV.SelectedItems.Count = 1 Then _
+            Me.ShowSysMenu(Me.LV.SelectedItems(0))
+    End Sub
+
+    Private Sub LVMouseDoubleClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles LV.MouseDoubleClick
+        If e.Button = Windows.Forms.MouseButtons.Left Then
+            Dim LII As ListViewItem = LV.GetItemAt(e.X, e.Y)
+            If LII IsNot Nothing Then _
+                Me.Show(LII)
+        End If
+    End Sub
+
+    Private Sub LVMouseClick(ByVal sender As Object, ByVal e As System.Windows.Forms.MouseEventArgs) Handles LV.MouseClick
+        If e.Button = Windows.Forms.MouseButtons.Right Then
+            Dim LII As ListViewItem = LV.GetItemAt(e.X, e.Y)
+            If LII IsNot Nothing Then _
+                Me.ShowSysMenu(LII)
+        End If
+    End Sub
+
+    Private Sub Show(ByVal LII As ListViewItem)
+        Dim w As Global.c.WindowInfo = CType(LII.Tag, Global.c.WindowInfo)
+        w.Restore()
+        ' The row is removed only if restoring made the window visible, so a failed restore can be
+        ' retried.
+        If w.IsVisible Then _
+            LII.Remove()
+    End Sub
+
+    Private Sub ShowSysMenu(ByVal LII As ListViewItem)
+        Dim w As Global.c.WindowInfo = CType(LII.Tag, Global.c.WindowInfo)
+        Dim tw As ShellWindow = ShellWindow.ActiveWindows.GetWindow(w.Handle)
+        ' Nothing happens when the handle is no longer among the active windows.
+        If tw IsNot Nothing Then _
+            tw.ShowContextMenu(Me.Handle)
+    End Sub
+End Class

@@ -1,0 +1,3 @@
+Partial Class TakeSnapshotOptionPanel
+
+End Class

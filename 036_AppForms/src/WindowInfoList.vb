@@ -1,0 +1,255 @@
+Imports UiResources
+Imports c
+Imports c.c
+Imports c.f
+
+Partial Friend NotInheritable Class WindowInfoList
+    Inherits UserControl
+
+    Public Event ListChanged As EventHandler
+
+    Private Sorter As ColumnSorter
+
+    Public Property ShowAll() As Boolean
+
+    Public Sub New()
+        InitializeComponent()
+
+        LV.d()
+
+        Sorter = New ColumnSorter(LV, New ColumnSorter.SortColumn() {})
+
+        LV.ContextMenuStrip = New ContextMenuFactory().a(LV)
+    End Sub
+
+    Public Sub RefreshItems()
+        LV.Items.Clear()
+        Me.SmallIcons.Images.Clear()
+
+        updating = True
+
+        If Me.ShowAll Then
+            For Each X As WindowRule In ShellWindow._pendingHooks
+                Me.AddIconA(X, False)
+            Next
+        Else
+            For Each X As WindowRule In ShellWindow._hookedWindows
+                Me.AddIconA(X, False)
+            Next
+        End If
+
+        updating = False
+
+    End Sub
+
+    Private Overloads Sub AddIconA(ByVal Icon1 As WindowRule, ByVal Doclon As Boolean)
+
+        Dim LVI As ListViewItem
+
+        ' Pasted rules are cloned so the list never shares an object with the copy buffer.
+        If Doclon Then Icon1 = DirectCast(Icon1.Clone(), WindowRule)
+
+        'Update RAM data------------
+        Dim K As String
+        K = ListViewHelper2.a(Me.LV, Icon1.Name)
+
+        ' The rule name is overwritten with the text shown in the list, so the two always match.
+        Icon1.Name = K
+
+        LVI = Me.LV.Items.Add(K)
+
+        LVI.SubItems.Add(Icon1.ClassName)
+        LVI.SubItems.Add(Icon1.Caption)
+        LVI.SubItems.Add(Icon1.Program)
+
+        Try
+            ' ImageIndex = Count - 1 works because images are cleared together with the items. If
+            ' the icon cast fails, the row is still added with no image.
+            Me.SmallIcons.Images.Add(DirectCast(Icon1.Icon, System.Drawing.Image))
+            LVI.ImageIndex = Me.SmallIcons.Images.Count - 1
+        Catch
+        End Try
+
+        LVI.Checked = Icon1.Enabled
+
+        LVI.Tag = Icon1
+    End Sub
+
+    Private Sub SaveChanges(ByVal o As Object, ByVal e As EventArgs) Handles ButSave.Click
+        ' Clearing the selection fires ItemSelectionChanged, which applies pending editor changes
+        ' to the rule before the rules are collected.
+        LV.SelectedItems.Clear()
+
+        Dim R As New List(Of WindowRule)(LV.Items.Count)
+
+        For Each X As ListViewItem In LV.Items
+            R.Add(DirectCast(X.Tag, WindowRule))
+        Next
+
+        ' ShowAll rows are saved with SetHookedWindows. The other rows are saved with
+        ' SetTaskbarWindows.
+        If Me.ShowAll Then
+            ShellWindow.SetHookedWindows(R)
+        Else
+            ShellWindow.SetTaskbarWindows(R)
+        End If
+
+        Me.RefreshItems()
+
+        RaiseEvent ListChanged(Me, EventArgs.Empty)
+    End Sub
+
+    Private Sub RefreshList(ByVal o As Object, ByVal e As EventArgs) Handles ButRefresh.Click
+        Me.RefreshItems()
+    End Sub
+
+    Private Sub AddNewItem(ByVal o As Object, ByVal e As EventArgs) Handles ButAdd.Click
+        updating = True
+        ' Setting Checked raises ItemChecked, so the updating flag keeps that handler from writing
+        ' into a rule or the editor while items are added.
+        Dim Ys As New WindowRule With {.Name = ListViewHelper2.a(Me.LV, "New")}
+        Dim NewLVI = Me.LV.Items.Add(Ys.Name)
+        NewLVI.SubItems.Add(String.Empty)
+        NewLVI.SubItems.Add(String.Empty)
+        NewLVI.SubItems.Add(String.Empty)
+        ' The three empty subitems keep SubItems(1) to (3) present, which H1 relies on.
+        NewLVI.Checked = True
+        NewLVI.Tag = Ys
+        updating = False
+    End Sub
+
+    Private Sub DeleteSelectedIcon(ByVal o As Object, ByVal e As EventArgs) Handles ButDelete.Click
+        ListViewHelper2.b(Me.LV, ListViewHelper2.ListAction.Delete)
+    End Sub
+
+    Private Sub CopyIcons(ByVal o As Object, ByVal e As EventArgs) Handles ButCopy.Click
+        ' Only references are stored here; paste clones them.
+        DirectCast(Launcher.Host.b(), WindowManagerForm)._selectedItems.Clear()
+
+        For Each X As ListViewItem In LV.SelectedItems
+            Dim K = DirectCast(X.Tag, WindowRule)
+
+            DirectCast(Launcher.Host.b(), WindowManagerForm)._selectedItems.Add(K)
+        Next
+    End Sub
+
+    Private Sub PasteIcons(ByVal o As Object, ByVal e As EventArgs) Handles ButPaste.Click
+
+        updating = True
+
+        For Each X As WindowRule In DirectCast(Launcher.Host.b(), WindowManagerForm)._selectedItems
+            Me.AddIconA(X, True)
+        Next
+
+        updating = False
+    End Sub
+
+    Private Sub ShowIconInfo(ByVal o As Object, ByVal e As ListViewItemSelectionChangedEventArgs) Handles LV.ItemSelectionChanged
+        Dim C = Me.LV.SelectedItems.Count
+
+        Try
+
+            If e.IsSelected Then
+                ' The editor shows a rule only when exactly one item is selected.
+                If C = 1 Then
+                    Me.SW.Rule = DirectCast(e.Item.Tag, WindowRule)
+                Else
+                    Me.SW.Rule = Nothing
+                End If
+            Else
+                ' Editor changes are applied only once nothing is selected. An empty name is
+                ' replaced, and a name that differs from the rule's name, ignoring case, is passed
+                ' through ListViewHelper2.a.
+                If C = 0 AndAlso Me.SW.Rule IsNot Nothing Then
+                    If Me.SW.WindowName.Length = 0 Then
+                        Me.SW.WindowName = ListViewHelper2.a(Me.LV, "New")
+                    End If
+
+                    If String.Compare(Me.SW.WindowName, Me.SW.Rule.Name, True) <> 0 Then
+                        Me.SW.WindowName = ListViewHelper2.a(Me.LV, Me.SW.WindowName)
+                    End If
+
+                    If Me.SW.ApplyToRule() Then H1(e.Item)
+
+                    Me.SW.Rule = Nothing
+                End If
+            End If
+        Catch ex As Exception
+            MessageBox.Show(ex.ToString)
+        End Try
+
+    End Sub
+
+    Private Sub UpdateCheckBoxForCurrentIcon(ByVal o As Object, ByVal Er As ItemCheckedEventArgs) Handles LV.ItemChecked
+
+        If updating Then Return
+
+        ' For the item shown in the editor, the check goes to the editor. It reaches the rule on
+        ' ApplyToRule, so it isn't overwritten there.
+        If Er.Item.Selected AndAlso Me.LV.SelectedItems.Count = 1 Then
+            Me.SW.EnableChecked = Er.Item.Checked
+        Else
+            Dim C = DirectCast(Er.Item.Tag, WindowRule)
+            C.Enabled = Er.Item.Checked
+        End If
+    End Sub
+
+    Private Shared Sub H1(ByVal item As ListViewItem)
+        Dim Icon1 = DirectCast(item.Tag, WindowRule)
+        item.Checked = Icon1.Enabled
+
+        item.Text = Icon1.Name
+
+        item.SubItems(1).Text = Icon1.ClassName
+        item.SubItems(2).Text = Icon1.Caption
+        item.SubItems(3).Text = Icon1.Program
+    End Sub
+
+    Private Sub DuplicateSelectedIcon(ByVal o As Object, ByVal e As EventArgs) Handles ButDuplicate.Click
+        updating = True
+
+        For Each X As ListViewItem In LV.SelectedItems
+            Dim Icon1 = DirectCast(X.Tag, WindowRule)
+
+            AddIconA(DirectCast(Icon1.Clone(), WindowRule), True)
+        Next
+
+        updating = False
+    End Sub
+
+    Private updating As Boolean
+
+End Class
+
+Friend NotInheritable Class Launcher
+
+    Private Shared _host As AppHost
+
+    Public Shared ReadOnly _context As New AppContext()
+
+    Public Shared ReadOnly Property Host() As AppHost
+        Get
+            Return _host
+        End Get
+    End Property
+
+    Private Sub New()
+    End Sub
+
+    <STAThread()> _
+    Public Shared Sub Run(ByVal args As String())
+        ' This turns off the cross-thread control-access check for the whole process.
+        Control.CheckForIllegalCrossThreadCalls = False
+
+        _host = New AppHost(args, GetType(WindowManagerForm), WellaLor.ApplicationName.WindowManager)
+
+        _host.a = True
+
+        _host.c()
+
+        _context.Dispose()
+
+        Application.[Exit]()
+    End Sub
+
+End Class
