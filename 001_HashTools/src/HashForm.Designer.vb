@@ -2,7 +2,7 @@ Imports ComponentFactory.Krypton.Toolkit
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Friend NotInheritable Class HashForm
-    Inherits c.c.r
+    Inherits App.Controls.BaseForm
 
     Private components As System.ComponentModel.IContainer
     Private WithEvents CbBMethod As KryptonComboBox
@@ -10,7 +10,7 @@ Partial Friend NotInheritable Class HashForm
     Private WithEvents BStop As KryptonButton
     Private WithEvents TBcs As KryptonTextBox
     Private WithEvents BCopy As KryptonButton
-    Private WithEvents TextProvider As c.c.c
+    Private WithEvents TextProvider As MineLor.CommonTextProvider
     Private WithEvents HPath As KryptonHeader
     Private WithEvents CBAutoHash As KryptonCheckBox
     Private WithEvents CBAutoCopy As KryptonCheckBox
@@ -32,7 +32,7 @@ Partial Friend NotInheritable Class HashForm
         Me.BStart = New KryptonButton
         Me.CbBMethod = New KryptonComboBox
         Me.HPath = New KryptonHeader
-        Me.TextProvider = New c.c.c
+        Me.TextProvider = New MineLor.CommonTextProvider
         Me.CBAutoHash = New KryptonCheckBox
         Me.CBAutoCopy = New KryptonCheckBox
         Me.CBLower = New KryptonCheckBox
@@ -54,7 +54,7 @@ Partial Friend NotInheritable Class HashForm
         '
         'BStop
         '
-        Me.TextProvider.a(Me.BStop, CType(68, MineLor.CommonText))
+        Me.TextProvider.SetCommonText(Me.BStop, CType(68, MineLor.CommonText))
         Me.BStop.Location = New System.Drawing.Point(12, 103)
         Me.BStop.Name = "BStop"
         Me.BStop.Size = New System.Drawing.Size(100, 24)
@@ -78,7 +78,7 @@ Partial Friend NotInheritable Class HashForm
         '
         'BStart
         '
-        Me.TextProvider.a(Me.BStart, CType(67, MineLor.CommonText))
+        Me.TextProvider.SetCommonText(Me.BStart, CType(67, MineLor.CommonText))
         Me.BStart.Location = New System.Drawing.Point(12, 73)
         Me.BStart.Name = "BStart"
         Me.BStart.Size = New System.Drawing.Size(100, 24)
@@ -164,12 +164,12 @@ Partial Friend NotInheritable Class HashForm
         Me.Controls.Add(Me.CbBMethod)
         Me.Controls.Add(Me.BStart)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
-        Me.a().i(True)
-        Me.a().d(True)
-        Me.a().h(True)
-        Me.a().e(True)
-        Me.a().f(True)
-        Me.a().g(True)
+        Me.FormSettings.RememberSplitter = True
+        Me.FormSettings.RememberLocation = True
+        Me.FormSettings.RememberColumns = True
+        Me.FormSettings.RememberSize = True
+        Me.FormSettings.RememberState = True
+        Me.FormSettings.RememberTab = True
         Me.MaximizeBox = False
         Me.Name = "MainForm"
         Me.Text = "Checksum"

@@ -7,7 +7,7 @@ Imports ComponentFactory.Krypton.Toolkit
 ''' Giao diện chính
 ''' </summary>
 Partial Friend NotInheritable Class HashForm
-    Implements c.aq
+    Implements IMenuVisitor
 
     ''' <summary>
     ''' File cần tính
@@ -16,7 +16,7 @@ Partial Friend NotInheritable Class HashForm
     ''' <summary>
     ''' Trình báo lỗi
     ''' </summary>
-    Private errorReporter As c.c.g = New c.c.g
+    Private errorReporter As c.c.ErrorNotifier = New c.c.ErrorNotifier
     ''' <summary>
     ''' Thuật toán băm
     ''' </summary>
@@ -32,15 +32,15 @@ Partial Friend NotInheritable Class HashForm
 
     Public Sub New()
         InitializeComponent()
-        Me.TextProvider.d()
-        Me.TextProvider.c()
-        Global.c.br.c(Me)
-        Global.c.br.b(Me)
+        Me.TextProvider.LoadTexts()
+        Me.TextProvider.ApplyTexts()
+        FormRegistry.RegisterVisitor(Me)
+        FormRegistry.FormProcessing(Me)
         ' Names come back ordered by value, and SelectedIndex is cast straight to the enum. Enum
         ' values must therefore run 0, 1, 2 and so on with no gaps.
         Me.CbBMethod.Items.AddRange([Enum].GetNames(GetType(MineLor.HashAlgorithm)))
         'Đọc sốc Regs
-        Dim args As CommandLineArgs = New CommandLineArgs(CType(Program.GetApplication, c.ca).a())
+        Dim args As CommandLineArgs = New CommandLineArgs(CType(Program.GetApplication, c.IApplicationHost).CommandLine)
         Dim index As Integer
         If args.HasName(SettingNames.HashArgument) Then
             index += 1
@@ -51,17 +51,17 @@ Partial Friend NotInheritable Class HashForm
             Catch
             End Try
         End If
-        Dim regk As Microsoft.Win32.RegistryKey = Program.GetApplication.a().b()
+        Dim regk As Microsoft.Win32.RegistryKey = Program.GetApplication.Settings.Key
         If Me.CbBMethod.SelectedIndex < 0 Then
-            Me.CbBMethod.SelectedIndex = Global.c.d.a.a.a(regk, SettingNames.HashAlgorithmKey, 0, 0, 5)
+            Me.CbBMethod.SelectedIndex = RegistryHelper.GetValue(regk, SettingNames.HashAlgorithmKey, 0, 0, 5)
         End If
-        Me.CBAutoHash.Checked = Global.c.d.a.a.a(Of Boolean)(regk, "AutoHash", False)
-        Me.CBAutoCopy.Checked = Global.c.d.a.a.a(Of Boolean)(regk, "AutoCopy", False)
-        Me.CBLower.Checked = Global.c.d.a.a.a(Of Boolean)(regk, "LowerCase", False)
+        Me.CBAutoHash.Checked = RegistryHelper.GetValue(Of Boolean)(regk, "AutoHash", False)
+        Me.CBAutoCopy.Checked = RegistryHelper.GetValue(Of Boolean)(regk, "AutoCopy", False)
+        Me.CBLower.Checked = RegistryHelper.GetValue(Of Boolean)(regk, "LowerCase", False)
         regk = Nothing
         ' Only /HA is counted here, so the file must be the argument right after it. For example,
         ' "/HA=name C:\a.bin" gives index 1.
-        If CType(Program.GetApplication, c.ca).a().Length > index Then Me.filePath = IO.Path.GetFullPath(CType(Program.GetApplication, c.ca).a()(index))
+        If CType(Program.GetApplication, c.IApplicationHost).CommandLine.Length > index Then Me.filePath = IO.Path.GetFullPath(CType(Program.GetApplication, c.IApplicationHost).CommandLine(index))
         If Me.filePath IsNot Nothing Then
             Refresh()
             Start()
@@ -81,8 +81,8 @@ Partial Friend NotInheritable Class HashForm
         Me.filePath = CType(e.Data.GetData(DataFormats.FileDrop), String())(0)
         If IO.File.Exists(Me.filePath) Then
             If Me.filePath.EndsWith(".lnk", StringComparison.CurrentCultureIgnoreCase) Then
-                Dim shortcut As c.cn = New c.cn(Me.filePath)
-                Me.filePath = shortcut.f()
+                Dim shortcut As c.ShellLink = New c.ShellLink(Me.filePath)
+                Me.filePath = shortcut.TargetPath
             End If
             Me.Refresh()
             ' Without AutoHash, the path is only shown until Start is pressed.
@@ -92,7 +92,7 @@ Partial Friend NotInheritable Class HashForm
 
     Protected Overrides Sub OnFormClosed(ByVal e As FormClosedEventArgs)
         'Lưu Regs
-        Dim regk As Microsoft.Win32.RegistryKey = Program.GetApplication.a().b()
+        Dim regk As Microsoft.Win32.RegistryKey = Program.GetApplication.Settings.Key
         ' The index is stored as is and read back on the next start.
         regk.SetValue("HashAlgorithm", Me.CbBMethod.SelectedIndex)
         regk.SetValue("AutoHash", Me.CBAutoHash.Checked)
@@ -107,7 +107,7 @@ Partial Friend NotInheritable Class HashForm
     ''' </summary>
     Private Sub Refresh()
         Me.HPath.Text = Me.filePath
-        Using ic As Icon = New c.ar(Me.filePath).a(False)
+        Using ic As Icon = New ShellFileInfo(Me.filePath).Icon(False)
             If ic IsNot Nothing Then Me.HPath.Values.Image = ic.ToBitmap
         End Using
     End Sub
@@ -141,7 +141,7 @@ Partial Friend NotInheritable Class HashForm
     ''' </summary>
     Private Sub Start()
         If String.IsNullOrEmpty(Me.filePath) OrElse Not IO.File.Exists(Me.filePath) Then
-            errorReporter.a(Me.HPath, CType(1, c.bf))
+            errorReporter.ShowError(Me.HPath, c.ErrorKind.NotFound)
             ' The negative padding pulls the icon inside the header's right edge. For example, a
             ' 16-pixel icon gives -19.
             errorReporter.SetIconPadding(Me.HPath, -3 - errorReporter.Icon.Width)
@@ -164,7 +164,7 @@ Partial Friend NotInheritable Class HashForm
         Try
             ' An exception message becomes the result. It then goes through the same lower-casing
             ' and auto copy as a hash.
-            Me.result = Global.c.co.a(Me.filePath, Me.algorithm)
+            Me.result = Global.c.FileHash.Compute(Me.filePath, Me.algorithm)
         Catch ex As Exception
             Me.result = ex.Message
         End Try
@@ -173,7 +173,7 @@ Partial Friend NotInheritable Class HashForm
         Do Until Me.IsHandleCreated
             Threading.Thread.Sleep(200)
         Loop
-        Me.Invoke(New c.a9(AddressOf Me.FinishCalculation)) 'Cập nhật giao diện
+        Me.Invoke(New MethodInvoker(AddressOf Me.FinishCalculation)) 'Cập nhật giao diện
     End Sub
 
     ''' <summary>
@@ -203,15 +203,15 @@ Partial Friend NotInheritable Class HashForm
         End If
     End Sub
 
-    Private Sub IAboutCB(ByVal arg As c.bb) Implements c.aq.b
+    Private Sub IAboutCB(ByVal arg As ConfigNode) Implements IMenuVisitor.Leave
 
     End Sub
 
-    Private Sub IShutdown(ByVal arg As c.bb) Implements c.aq.a
+    Private Sub IShutdown(ByVal arg As ConfigNode) Implements IMenuVisitor.Visit
 
     End Sub
 
-    Private Function IHelpId() As String Implements c.aq.a
+    Private Function IHelpId() As String Implements IMenuVisitor.GetName
         Return "Checksum.MainForm"
     End Function
 End Class

@@ -2,12 +2,12 @@ Friend NotInheritable Class Program
     ''' <summary>
     ''' Thông tin phần mềm
     ''' </summary>
-    Private Shared app As c.f.g
+    Private Shared app As c.f.ApplicationHost
 
     Private Sub New()
     End Sub
 
-    Public Shared ReadOnly Property GetApplication() As c.f.g
+    Public Shared ReadOnly Property GetApplication() As c.f.ApplicationHost
         Get
             Return app
         End Get
@@ -15,17 +15,17 @@ Friend NotInheritable Class Program
 
     <STAThread()> _
     Public Shared Sub Main(ByVal args As String())
-        app = New c.f.g(args, GetType(HashForm), CType(0, MineLor.WellaLor.ApplicationName))
-        CType(app, c.ca).a(New c.ca.b(AddressOf OnStartup))
-        CType(app, c.ca).c()
+        app = New c.f.ApplicationHost(args, GetType(HashForm), CType(0, MineLor.WellaLor.ApplicationName))
+        CType(app, c.IApplicationHost).AddStartupHandler(New c.IApplicationHost.StartupHandler(AddressOf OnStartup))
+        CType(app, c.IApplicationHost).Run()
     End Sub
 
-    Private Shared Sub OnStartup(ByVal sender As Object, ByVal e As c.p)
+    Private Shared Sub OnStartup(ByVal sender As Object, ByVal e As c.StartupEventArgs)
         Dim index As Integer
         ' index counts the recognised switches, so the file name must come after all of them. For
         ' example, "/NoUI /HA=name file" gives index 2 and reads the name at position 2.
-        If e.a().Length > 0 Then
-            Dim args As CommandLineArgs = New CommandLineArgs(e.a())
+        If e.CommandLine.Length > 0 Then
+            Dim args As CommandLineArgs = New CommandLineArgs(e.CommandLine)
             If args.HasName(SettingNames.NoUiArgument) Then
                 index += 1
                 Dim algorithm As MineLor.HashAlgorithm
@@ -37,30 +37,30 @@ Friend NotInheritable Class Program
                         ' value with 0 as default.
                         algorithm = [Enum].Parse(GetType(MineLor.HashAlgorithm), args.GetValue(SettingNames.HashArgument), True)
                     Catch
-                        algorithm = c.d.a.a.a(Of MineLor.HashAlgorithm)(app.a().b(), SettingNames.HashAlgorithmKey, CType(0, MineLor.HashAlgorithm))
+                        algorithm = RegistryHelper.GetValue(Of MineLor.HashAlgorithm)(app.Settings.Key, SettingNames.HashAlgorithmKey, CType(0, MineLor.HashAlgorithm))
                     End Try
                 Else
-                    algorithm = c.d.a.a.a(Of MineLor.HashAlgorithm)(app.a().b(), SettingNames.HashAlgorithmKey, CType(0, MineLor.HashAlgorithm))
+                    algorithm = RegistryHelper.GetValue(Of MineLor.HashAlgorithm)(app.Settings.Key, SettingNames.HashAlgorithmKey, CType(0, MineLor.HashAlgorithm))
                 End If
                 Dim lower As Boolean
                 If args.HasName(SettingNames.LowerArgument) Then
                     index += 1
                     lower = True
                 Else
-                    lower = c.d.a.a.a(Of Boolean)(app.a().b(), SettingNames.LowerCaseKey, False)
+                    lower = RegistryHelper.GetValue(Of Boolean)(app.Settings.Key, SettingNames.LowerCaseKey, False)
                 End If
                 Dim fileName As String = Nothing
                 ' A path containing "=" loses everything from the first "=" on, because only the
                 ' name part is read.
-                If e.a().Length > index Then fileName = args.GetNameAt(index)
+                If e.CommandLine.Length > index Then fileName = args.GetNameAt(index)
                 ' With no file argument, fileName stays Nothing, File.Exists returns False and
                 ' nothing is copied.
                 If IO.File.Exists(fileName) Then
                     Try
                         If lower Then
-                            Clipboard.SetText(c.co.a(fileName, algorithm).ToLower)
+                            Clipboard.SetText(c.FileHash.Compute(fileName, algorithm).ToLower)
                         Else
-                            Clipboard.SetText(c.co.a(fileName, algorithm))
+                            Clipboard.SetText(c.FileHash.Compute(fileName, algorithm))
                         End If
                     Catch
                     End Try

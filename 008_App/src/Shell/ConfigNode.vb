@@ -68,6 +68,24 @@ Public NotInheritable Class ConfigNode
     Public Function GetChildByPath(ByVal ParamArray Path As String()) As ConfigNode
         Return _Childs.FindPath(Path)
     End Function
+    ''' <summary>
+    ''' The root of the tree that holds this node.
+    ''' </summary>
+    Public ReadOnly Property Document As ConfigNode
+        Get
+            Dim root = Me
+            While root._Parent IsNot Nothing
+                root = root._Parent
+            End While
+            Return root
+        End Get
+    End Property
+    ''' <summary>
+    ''' The child node of that name, added when missing.
+    ''' </summary>
+    Public Function GetSection(ByVal Name As String) As ConfigNode
+        Return _Childs.GetOrAddNode(Name)
+    End Function
     Public Function GetValue(ByVal Name As String) As Object
         Return GetValueOrDefault(Name, Nothing)
     End Function

@@ -56,11 +56,11 @@ Partial Public NotInheritable Class DisplayMonitor
     End Function
 
     ''' <summary>
-    ''' Shifts a point by the virtual screen's origin. With VirtualBounds at (-1920, 0), point (100,
+    ''' Shifts a point by the virtual screen's origin. With Bounds at (-1920, 0), point (100,
     ''' 50) becomes (-1820, 50).
     ''' </summary>
     Public Shared Function ToDesktopPoint(ByVal point As Point) As Point
-        Return New Point(point.X + ScreenLayout.Instance.VirtualBounds.X, point.Y + ScreenLayout.Instance.VirtualBounds.Y)
+        Return New Point(point.X + ScreenLayout.Instance.Bounds.X, point.Y + ScreenLayout.Instance.Bounds.Y)
     End Function
 
     ''' <summary>
@@ -111,13 +111,13 @@ Partial Public NotInheritable Class DisplayMonitor
 
     ''' <summary>
     ''' Bounds moved so the virtual screen's top-left is (0, 0), the reverse of ToDesktopPoint.
-    ''' Bounds at (0, 0) with VirtualBounds at (-1920, 0) give X = 1920.
+    ''' Bounds at (0, 0) with the layout's Bounds at (-1920, 0) give X = 1920.
     ''' </summary>
     Public ReadOnly Property RelativeBounds As Rectangle
         Get
             Dim rcWork = Me._bounds
-            rcWork.X -= ScreenLayout.Instance.VirtualBounds.X
-            rcWork.Y -= ScreenLayout.Instance.VirtualBounds.Y
+            rcWork.X -= ScreenLayout.Instance.Bounds.X
+            rcWork.Y -= ScreenLayout.Instance.Bounds.Y
             Return rcWork
         End Get
     End Property

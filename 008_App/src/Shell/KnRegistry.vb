@@ -176,24 +176,21 @@ Public NotInheritable Class RegistryHelper
     End Function
 
     Public Shared Sub CopyKey(ByVal sourceKeyName As String, ByVal destinationKeyName As String)
-        ' The destination must exist first, because OpenKeyHandleWithAccess only opens keys and
-        ' never creates them.
-        If Not KeyExists(destinationKeyName) Then
-            CreateKey(destinationKeyName)
-        End If
-        Dim destinationKey, sourceKey As IntPtr
-        Dim subKeyName As String = Nothing
-        ' The source is passed as its hive handle plus the relative subKeyName. SHCopyKey copies
-        ' that subtree's values and subkeys into the open destination.
-        sourceKey = GetHiveHandle(sourceKeyName, subKeyName)
-        destinationKey = OpenKeyHandleWithAccess(destinationKeyName, RegistryRights.WriteKey)
-        Using sourceHandle As New RegistryKeyHandle(sourceKey)
-            Using destinationHandle As New RegistryKeyHandle(destinationKey)
-                Dim err As Integer = NativeIconApi.SHCopyKey(sourceKey, subKeyName, destinationKey, 0)
-                ' A nonzero Integer converts to True, so every nonzero error code throws.
-                If err Then Throw New Win32Exception(err)
-            End Using
-        End Using
+        ' The source's values and subkeys are copied into the destination, which is created when
+        ' missing. A missing source throws ERROR_FILE_NOT_FOUND.
+        Dim sourceKey As Microsoft.Win32.RegistryKey = OpenKeyWithAccess(sourceKeyName, False)
+        If sourceKey Is Nothing Then Throw New Win32Exception(2)
+        CopyKeyTree(sourceKey, CreateKey(destinationKeyName))
+    End Sub
+
+    Private Shared Sub CopyKeyTree(ByVal source As Microsoft.Win32.RegistryKey, ByVal destination As Microsoft.Win32.RegistryKey)
+        ' Values keep their kind, and expandable text is copied unexpanded.
+        For Each name As String In source.GetValueNames()
+            destination.SetValue(name, source.GetValue(name, Nothing, Microsoft.Win32.RegistryValueOptions.DoNotExpandEnvironmentNames), source.GetValueKind(name))
+        Next
+        For Each name As String In source.GetSubKeyNames()
+            CopyKeyTree(source.OpenSubKey(name), destination.CreateSubKey(name))
+        Next
     End Sub
 
     Public Shared Sub MoveKey(ByVal sourceKeyName As String, ByVal destinationKeyName As String)
@@ -227,16 +224,16 @@ Public NotInheritable Class RegistryHelper
     Public Shared Sub LoadHive(ByVal hive As Microsoft.Win32.RegistryHive, ByVal subKeyName As String, ByVal file As String)
         ' RegLoadKey and RegUnLoadKey need the restore and backup privileges held by the caller,
         ' so both are requested by name before the call.
-        ListViewHelper.aqz("SeRestorePrivilege")
-        ListViewHelper.aqz("SeBackupPrivilege")
+        ListViewHelper.EnablePrivilege("SeRestorePrivilege")
+        ListViewHelper.EnablePrivilege("SeBackupPrivilege")
         ' The hive must be HKEY_USERS or HKEY_LOCAL_MACHINE, and subKeyName becomes the new key
         ' under it.
         NativeRegistry.RegLoadKey(CType(hive, IntPtr), subKeyName, file)
     End Sub
 
     Public Shared Sub UnloadHive(ByVal hive As Microsoft.Win32.RegistryHive, ByVal subKeyName As String)
-        ListViewHelper.aqz("SeRestorePrivilege")
-        ListViewHelper.aqz("SeBackupPrivilege")
+        ListViewHelper.EnablePrivilege("SeRestorePrivilege")
+        ListViewHelper.EnablePrivilege("SeBackupPrivilege")
         NativeRegistry.RegUnLoadKey(CType(hive, IntPtr), subKeyName)
     End Sub
 
@@ -279,7 +276,7 @@ Public NotInheritable Class RegistryHelper
 
         ' Below LogLevel.Info the rename is done by copy then delete. Otherwise the key is renamed
         ' in place through NtRenameKey.
-        Select Case RenameOptions.aba
+        Select Case AppPaths.Version
             Case Is < LogLevel.Info
                 CopyKey(parentKeyName & "\" & oldName, parentKeyName & "\" & newName)
                 DeleteKey(parentKeyName & "\" & oldName)
@@ -359,19 +356,17 @@ Public NotInheritable Class RegistryHelper
         RenameValueOverwrite(keyName, oldValueName, newValueName, False)
     End Sub
     Public Shared Sub RenameValueOverwrite(ByVal keyName As String, ByVal oldValueName As String, ByVal newValueName As String, ByVal overwrite As Boolean)
-        Dim key As IntPtr = OpenKeyHandle(keyName)
-        If key = IntPtr.Zero Then Throw New IOException("KeyName doesn't exist")
+        Dim key As Microsoft.Win32.RegistryKey = OpenKeyWithAccess(keyName, True)
+        If key Is Nothing Then Throw New IOException("KeyName doesn't exist")
         If Not ValueExists(keyName, oldValueName) Then Throw New IOException("ValueName doesn't exist")
         ' With overwrite set, the write below replaces any existing value named newValueName.
         If Not overwrite AndAlso ValueExists(keyName, newValueName) Then Throw New IOException("NewName has existed")
-        Dim value As [Byte](), valueType As Microsoft.Win32.RegistryValueKind
-        ' The bytes and kind are read before the old value is deleted, so the new value is written
+        ' The data and kind are read before the old value is deleted, so the new value is written
         ' with the same type and data.
-        Using lock As New RegistryKeyHandle(key)
-            value = QueryBinaryValue(keyName, oldValueName, valueType)
-            NativeRegistry.RegDeleteValue(key, oldValueName)
-            SetRawValueByHandle(key, newValueName, value, valueType)
-        End Using
+        Dim value As Object = key.GetValue(oldValueName, Nothing, Microsoft.Win32.RegistryValueOptions.DoNotExpandEnvironmentNames)
+        Dim valueType As Microsoft.Win32.RegistryValueKind = key.GetValueKind(oldValueName)
+        key.DeleteValue(oldValueName)
+        key.SetValue(newValueName, value, valueType)
     End Sub
 
     Public Shared Sub CopyValue(ByVal sourceKeyName As String, ByVal destinationKeyName As String, ByVal valueName As String)
@@ -450,23 +445,22 @@ Public NotInheritable Class RegistryHelper
     End Function
 
     Public Shared Function QueryBinaryValue(ByVal keyName As String, ByVal valueName As String, Optional ByRef valueKind As Microsoft.Win32.RegistryValueKind = Nothing) As [Byte]()
-        Dim dataLength As Integer, result As Integer, key As IntPtr : key = OpenKeyHandleWithAccess(keyName, RegistryRights.QueryValues)
-        If key = IntPtr.Zero Then Return Nothing
-        ' The first call passes no buffer and a length of 0 so the API only reports the size it
-        ' needs in dataLength; the second call fills a buffer of exactly that size.
-        dataLength = 0 : result = NativeRegistry.RegQueryValueEx(key, valueName, IntPtr.Zero, valueKind, Nothing, dataLength)
-        Select Case result
-            Case 0, 234   '0 = success, 234 = ERROR_MORE_DATA
-                ' VB array bounds are inclusive, so a stored length of 8 gives indexes 0 to 7, and
-                ' a zero-length value gives an empty array rather than Nothing.
-                Dim val(dataLength - 1) As [Byte]
-                result = NativeRegistry.RegQueryValueEx(key, valueName, IntPtr.Zero, valueKind, val, dataLength)
-                ' Any nonzero status counts as True here, so a failed second read returns Nothing
-                ' instead of a partly filled buffer.
-                If result Then Return Nothing
-                Return val
+        Dim key As Microsoft.Win32.RegistryKey = OpenKeyWithAccess(keyName, False)
+        If key Is Nothing Then Return Nothing
+        Dim value As Object = key.GetValue(valueName, Nothing, Microsoft.Win32.RegistryValueOptions.DoNotExpandEnvironmentNames)
+        If value Is Nothing Then Return Nothing
+        ' The bytes are those the registry stores: text as UTF-16 with its terminating null, a
+        ' multi-string as null-separated texts ending in two nulls, numbers little-endian.
+        valueKind = key.GetValueKind(valueName)
+        Select Case valueKind
+            Case Microsoft.Win32.RegistryValueKind.String, Microsoft.Win32.RegistryValueKind.ExpandString
+                Return System.Text.Encoding.Unicode.GetBytes(CStr(value) & vbNullChar)
+            Case Microsoft.Win32.RegistryValueKind.MultiString
+                Return System.Text.Encoding.Unicode.GetBytes(String.Join(vbNullChar, DirectCast(value, String())) & vbNullChar & vbNullChar)
+            Case Microsoft.Win32.RegistryValueKind.DWord : Return BitConverter.GetBytes(CInt(value))
+            Case Microsoft.Win32.RegistryValueKind.QWord : Return BitConverter.GetBytes(CLng(value))
+            Case Else : Return DirectCast(value, [Byte]())
         End Select
-        Return Nothing
     End Function
 
     ''' <summary>
@@ -477,13 +471,23 @@ Public NotInheritable Class RegistryHelper
     ''' <param name="data">Data to store.</param>
     ''' <param name="valueKind">Type of value.</param>
     Public Shared Sub SetRawValue(ByVal keyName As String, ByVal valueName As String, ByVal data As [Byte](), ByVal valueKind As Microsoft.Win32.RegistryValueKind)
-        Dim key As IntPtr : key = OpenKeyHandle(keyName)
-        If key = IntPtr.Zero Then key = CreateKeyHandle(keyName)
-        ' An exception is raised only when neither opening nor creating the key gave a handle.
-        If key = IntPtr.Zero Then Throw New ArgumentException("KeyName doesn't exist and can not be created", keyName)
-        Using New RegistryKeyHandle(key)
-            SetRawValueByHandle(key, valueName, data, valueKind)
-        End Using
+        Dim key As Microsoft.Win32.RegistryKey = OpenKeyWithAccess(keyName, True)
+        If key Is Nothing Then key = CreateKey(keyName)
+        ' An exception is raised only when neither opening nor creating the key gave a key.
+        If key Is Nothing Then Throw New ArgumentException("KeyName doesn't exist and can not be created", keyName)
+        ' The bytes are read as the registry stores each kind, the reverse of QueryBinaryValue.
+        Dim value As Object
+        Select Case valueKind
+            Case Microsoft.Win32.RegistryValueKind.String, Microsoft.Win32.RegistryValueKind.ExpandString
+                value = System.Text.Encoding.Unicode.GetString(data).Split(ChrW(0))(0)
+            Case Microsoft.Win32.RegistryValueKind.MultiString
+                Dim text As String = System.Text.Encoding.Unicode.GetString(data).TrimEnd(ChrW(0))
+                value = If(text.Length = 0, New String() {}, text.Split(ChrW(0)))
+            Case Microsoft.Win32.RegistryValueKind.DWord : value = BitConverter.ToInt32(data, 0)
+            Case Microsoft.Win32.RegistryValueKind.QWord : value = BitConverter.ToInt64(data, 0)
+            Case Else : value = data
+        End Select
+        key.SetValue(valueName, value, valueKind)
     End Sub
 
     ''' <param name="keyHandle">opened registry key generated by RegOpenKeyEx function</param>
@@ -622,6 +626,37 @@ Public NotInheritable Class RegistryHelper
             Case Else : Return Microsoft.Win32.RegistryValueKind.Unknown
         End Select
     End Function
+
+    ''' <summary>
+    ''' Reads a value of an open key as T: DWORDs, text and enum names are converted, so True
+    ''' stored as text or 1 stored as DWORD both read back as a Boolean. A missing key or value, or
+    ''' one that does not convert, gives defaultValue.
+    ''' </summary>
+    Public Shared Function GetValue(Of T)(ByVal key As Microsoft.Win32.RegistryKey, ByVal valueName As String, ByVal defaultValue As T) As T
+        If key Is Nothing Then Return defaultValue
+        Dim raw As Object = key.GetValue(valueName, Nothing)
+        If raw Is Nothing Then Return defaultValue
+        If TypeOf raw Is T Then Return DirectCast(raw, T)
+        Try
+            If GetType(T).IsEnum Then
+                If TypeOf raw Is String Then Return DirectCast([Enum].Parse(GetType(T), DirectCast(raw, String), True), T)
+                Return DirectCast([Enum].ToObject(GetType(T), raw), T)
+            End If
+            If GetType(T) Is GetType(Boolean) AndAlso TypeOf raw Is String AndAlso IsNumeric(raw) Then Return CType(CObj(CInt(raw) <> 0), T)
+            Return CType(Convert.ChangeType(raw, GetType(T), Globalization.CultureInfo.InvariantCulture), T)
+        Catch ex As Exception When TypeOf ex Is FormatException OrElse TypeOf ex Is InvalidCastException OrElse TypeOf ex Is ArgumentException OrElse TypeOf ex Is OverflowException
+            Return defaultValue
+        End Try
+    End Function
+
+    ''' <summary>
+    ''' An Integer value of an open key; a value outside minValue to maxValue gives defaultValue.
+    ''' </summary>
+    Public Shared Function GetValue(ByVal key As Microsoft.Win32.RegistryKey, ByVal valueName As String, ByVal defaultValue As Integer, ByVal minValue As Integer, ByVal maxValue As Integer) As Integer
+        Dim num As Integer = GetValue(Of Integer)(key, valueName, defaultValue)
+        If (num < minValue) OrElse (num > maxValue) Then Return defaultValue
+        Return num
+    End Function
 End Class
 End Namespace
 
@@ -648,7 +683,7 @@ Public NotInheritable Class LoadedHive
             hk._hiveName = valuename
             hk._keyPath = ToStandardKeyPath(valuename)
             hk._devicePath = valuedata
-            hk._filePath = DevicePathConverter.apr(valuedata)
+            hk._filePath = DevicePathConverter.ConvertFromNtPath(valuedata)
             Dim fi As New IO.FileInfo(hk._filePath)
             hk._fileExists = fi.Exists
             hk._fileSize = fi.Length
@@ -738,7 +773,7 @@ Public NotInheritable Class RegistryKeyHandle
         MyBase.SetHandle(keyHandle)
     End Sub
     Protected Overrides Function ReleaseHandle() As Boolean
-        NativeRegistry.RegCloseKey(handle)
+        Return NativeRegistry.RegCloseKey(handle) = 0
     End Function
 End Class
 End Namespace

@@ -17,7 +17,7 @@ Public Class RegistrySettings
     End Function
 
     Public Overrides Overloads Function Read(Of T)(ByVal name As String, ByVal defaultValue As T) As T
-        Return RegistryKeyChecker.ReadValue(Of T)(Me._registryKey, name, defaultValue)
+        Return RegistryHelper.GetValue(Of T)(Me._registryKey, name, defaultValue)
     End Function
 
     Public Overrides Overloads Sub Read(ByVal name As String, ByVal value As Object)

@@ -195,7 +195,7 @@ Namespace Shell
         End Sub
 
         Public Shared Function GetProcessPath(Pid As Integer) As Object
-            Dim Version As LogLevel = RenameOptions.Version
+            Dim Version As LogLevel = AppPaths.Version
             ' Checks run from the highest level down. Error and above use
             ' QueryFullProcessImageName, Info and above use the NT image name, and anything lower
             ' uses the main module path.

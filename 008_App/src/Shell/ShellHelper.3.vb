@@ -48,7 +48,7 @@ Namespace Shell
             If AllowReadCache Then
                 Result = RegistryHelper.GetValueAs(Of String)("HKEY_CURRENT_USER\Software\ExampleSoft\WellaLor\MUICache", MuiResourcePath)
                 If Not String.IsNullOrEmpty(Result) Then Return Result
-                Select Case RenameOptions.Version
+                Select Case AppPaths.Version
                     Case LogLevel.Debug, LogLevel.Info, LogLevel.Warn
                         Result = RegistryHelper.GetValueAs(Of String)("HKEY_CURRENT_USER\Software\Microsoft\Windows\ShellNoRoam\MUICache", MuiResourcePath)
                     Case LogLevel.Error
@@ -183,7 +183,7 @@ Namespace Shell
                 If IconKey IsNot Nothing Then
                     ' Returns an empty string when DefaultIcon has no default value; callers treat
                     ' that like Nothing.
-                    Return RegistryKeyChecker.GetValue(Of String)(IconKey, String.Empty, String.Empty)
+                    Return RegistryHelper.GetValue(Of String)(IconKey, String.Empty, String.Empty)
                 End If
             End If
             Return Nothing

@@ -25,14 +25,13 @@ Public Shared Function EvaluateCommandTemplate(ByVal cmd As String, ByRef app As
     ' The return value is the call's status code; the three outputs are filled whether or not it
     ' succeeded.
     EvaluateCommandTemplate = Interop.NativeShell.SHEvaluateSystemCommandTemplate(cmd, lpApp, lpParam, lpDir)
-    ' Each string is copied into a managed string before its pointer is passed to CloseHandle
-    ' below.
+    ' Each string is copied into a managed string before the shell's copy is freed below.
     app = Marshal.PtrToStringUni(lpApp)
     param = Marshal.PtrToStringUni(lpParam)
     dir = Marshal.PtrToStringUni(lpDir)
-    Interop.KernelNative.CloseHandle(lpApp)
-    Interop.KernelNative.CloseHandle(lpParam)
-    Interop.KernelNative.CloseHandle(lpDir)
+    Marshal.FreeCoTaskMem(lpApp)
+    Marshal.FreeCoTaskMem(lpParam)
+    Marshal.FreeCoTaskMem(lpDir)
 End Function
 
 Public Shared Sub ExplorePath(ByVal path As String)

@@ -46,6 +46,10 @@ Namespace Shell
 	Public Interface IMenuVisitor
 		Sub Visit(ByVal node As ConfigNode)
 		Sub Leave(ByVal node As ConfigNode)
+		''' <summary>
+		''' The name of the form's section in the language file, as "Checksum.MainForm".
+		''' </summary>
+		Function GetName() As String
 	End Interface
 	Public Delegate Function Converter(Of TInput, TOutput)(ByVal input As TInput) As TOutput
 	''' <summary>
@@ -71,7 +75,7 @@ Namespace Shell
 		[Stop]
 	End Enum
 	Public Interface IAcceptor(Of T)
-		WriteOnly Property Accept As T
+		Sub Accept(ByVal value As T)
 	End Interface
 	''' <summary>
 	''' Severity rises with the value, from Trace 0 to Fatal 5.
@@ -138,7 +142,8 @@ Namespace Shell
 		ShiftAlt = 9
 	End Enum
 	Public Interface IValueSetter
-		WriteOnly Property Accept As Object
+		Sub Accept(ByVal value As Object)
+		ReadOnly Property Value As Object
 	End Interface
 	Public Delegate Function Producer(Of T1, T2, T3, TResult)(ByVal arg1 As T1, ByVal arg2 As T2, ByVal arg3 As T3) As TResult
 	Public Delegate Sub PairHandler(Of T1, T2)(ByVal arg1 As T1, ByVal arg2 As T2)

@@ -19,7 +19,7 @@ Public Class BaseForm
 	''' change it. It shares ThemedForm's setting key.
 	''' </summary>
 	Shared Sub New()
-		ShowSpecialContextMenu = RegistryKeyChecker.GetValue(Of Boolean)(AppDataPaths.GetSettingsKey(), ThemedForm.SettingKeys.ShowSpecialContextMenu, True)
+		ShowSpecialContextMenu = RegistryHelper.GetValue(Of Boolean)(AppDataPaths.GetSettingsKey(), ThemedForm.SettingKeys.ShowSpecialContextMenu, True)
 	End Sub
 
 	Public Sub New()
@@ -81,7 +81,7 @@ Public Class BaseForm
 				If _hideOnMinimize Then Hide() Else MyBase.WndProc(m)
 			ElseIf cmd = SystemCommand.SC_CLOSE Then
 				If _confirmOnClose Then
-					If MessageBox.Show(ArrayMath.GetString(Shell.Weekday.Thursday), Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.Yes Then
+					If MessageBox.Show(ArrayMath.GetString(Global.Shell.Weekday.Thursday), Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.Yes Then
 						MyBase.WndProc(m)
 					End If
 				Else
@@ -104,7 +104,18 @@ Public Class BaseForm
 
 	Protected Overrides Sub OnLoad(ByVal e As EventArgs)
 		If Not DesignMode Then FormChrome.Apply(Me)
+		If Not DesignMode Then FormSettings.Restore(Me)
 		MyBase.OnLoad(e)
+	End Sub
+
+	''' <summary>
+	''' Which parts of the layout are kept across starts.
+	''' </summary>
+	Public ReadOnly Property FormSettings As New FormSettings
+
+	Protected Overrides Sub OnFormClosed(ByVal e As FormClosedEventArgs)
+		If Not DesignMode Then FormSettings.Save(Me)
+		MyBase.OnFormClosed(e)
 	End Sub
 End Class
 End Namespace

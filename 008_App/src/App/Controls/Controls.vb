@@ -24,6 +24,9 @@ Namespace App.Controls
         Normal
         Loose
     End Enum
+    ' A repeat of App.Menus.PopupMenu whose item type is a wrong class (TreeNodeChangeEventArgs);
+    ' left out of the build, App.Menus.PopupMenu is the one built.
+#If False Then
     Partial Public Class PopupMenu
         Implements IDisposable, IEnumerable(Of TreeNodeChangeEventArgs)
 
@@ -189,6 +192,7 @@ Namespace App.Controls
         Private isRealized As Boolean
         Private isDisposed As Boolean = False
     End Class
+#End If
     <Flags()>
     Public Enum ExtendedFlags
         None = 0         'Chưa chỉ định
@@ -226,7 +230,7 @@ Namespace Shell
         ''' order. minLeft and minTop start at 0 and only decrease; a monitor at left -1920 sets
         ''' minLeft to -1920. Returning True continues the enumeration.
         ''' </summary>
-        Private Function MonitorEnumProc(ByVal hMonitor As IntPtr, ByVal hdc As IntPtr, ByRef rect As Global.c.a.b.MenuItem, ByVal data As IntPtr) As Boolean
+        Private Function MonitorEnumProc(ByVal hMonitor As IntPtr, ByVal hdc As IntPtr, ByRef rect As Global.Shell.a.b.MenuItem, ByVal data As IntPtr) As Boolean
             Dim monitor As New DisplayMonitor(hMonitor, monitors.Count)
             If monitor.IsPrimary Then primary = monitor
             monitors.Add(monitor)

@@ -12,6 +12,12 @@ Public NotInheritable Class HotKeySelector : Implements Global.Shell.IValueSette
         Accept(CInt(value))
     End Sub
 
+    Private ReadOnly Property IValueSetter_Value As Object Implements Global.Shell.IValueSetter.Value
+        Get
+            Return Value
+        End Get
+    End Property
+
     ''' <summary>
     ''' This is built fresh from the boxes and key on every read.
     ''' </summary>

@@ -1,5 +1,5 @@
 Imports Shell
-Imports Shell.b.a
+Imports My.Resources
 
 Namespace App.Controls
 ''' <summary>

@@ -7,6 +7,7 @@ Friend NotInheritable Class RenderedToolStrip
 #Region "Constructors"
 
     Public Sub New()
+        MyBase.New()
         Renderer = New ThemeRenderer
     End Sub
 

@@ -36,7 +36,7 @@ Public NotInheritable Class RendererExtender
             Case MenuSide.Center
                 strip.Renderer = ThemeRenderer.Instance
             Case MenuSide.Right
-                If CInt(OsVersionInfo.Current) < 4 Then
+                If CInt(AppPaths.Version) < 4 Then
                     strip.Renderer = Nothing
                 Else
                     strip.Renderer = ThemeRenderer.Instance

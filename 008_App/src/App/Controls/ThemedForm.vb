@@ -36,9 +36,9 @@ Partial Public Class ThemedForm
 
 	Public Shared Sub LoadSettings()
 		Dim key = AppDataPaths.GetSettingsKey()
-		KryptonManager.AllowFormChrome = RegistryKeyChecker.GetValue(Of Boolean)(key, SettingKeys.AllowFormChrome, True)
-		_paletteManager.GlobalPaletteMode = RegistryKeyChecker.GetValue(Of PaletteModeManager)(key, SettingKeys.Palette, PaletteModeManager.Office2007Blue)
-		ShowSpecialContextMenu = RegistryKeyChecker.GetValue(Of Boolean)(key, SettingKeys.ShowSpecialContextMenu, True)
+		KryptonManager.AllowFormChrome = RegistryHelper.GetValue(Of Boolean)(key, SettingKeys.AllowFormChrome, True)
+		_paletteManager.GlobalPaletteMode = RegistryHelper.GetValue(Of PaletteModeManager)(key, SettingKeys.Palette, PaletteModeManager.Office2007Blue)
+		ShowSpecialContextMenu = RegistryHelper.GetValue(Of Boolean)(key, SettingKeys.ShowSpecialContextMenu, True)
 		key = Nothing
 	End Sub
 
@@ -144,7 +144,7 @@ Partial Public Class ThemedForm
 				If _hideOnMinimize Then Hide() Else MyBase.WndProc(m)
 			ElseIf cmd = SystemCommand.SC_CLOSE Then
 				If _confirmOnClose Then
-					If MessageBox.Show(ArrayMath.GetString(Shell.Weekday.Thursday),
+					If MessageBox.Show(ArrayMath.GetString(Global.Shell.Weekday.Thursday),
 					   Text, MessageBoxButtons.YesNo, MessageBoxIcon.Question,
 					   MessageBoxDefaultButton.Button2) = DialogResult.Yes Then
 						MyBase.WndProc(m)
@@ -178,7 +178,18 @@ Partial Public Class ThemedForm
 
 	Protected Overrides Sub OnLoad(e As EventArgs)
 		If Not DesignMode Then FormChrome.Apply(Me)
+		If Not DesignMode Then FormSettings.Restore(Me)
 		MyBase.OnLoad(e)
+	End Sub
+
+	''' <summary>
+	''' Which parts of the layout are kept across starts.
+	''' </summary>
+	Public ReadOnly Property FormSettings As New FormSettings
+
+	Protected Overrides Sub OnFormClosed(ByVal e As FormClosedEventArgs)
+		If Not DesignMode Then FormSettings.Save(Me)
+		MyBase.OnFormClosed(e)
 	End Sub
 End Class
 End Namespace

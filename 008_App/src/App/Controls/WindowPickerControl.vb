@@ -1,6 +1,6 @@
 Imports System.ComponentModel
 Imports Shell
-Imports Shell.Resources.Images
+Imports My.Resources
 
 Namespace App.Controls
 ''' <summary>
@@ -22,8 +22,8 @@ Public NotInheritable Class WindowPickerControl
     Private ownWindow As IconLoader
     Private pickCursor As Cursor
     Shared Sub New()
-        screenDc = TripleHandler.NativeMethods.GetDC(IntPtr.Zero)
-        pickerImage = ImageResources.GetPickerImage()
+        screenDc = NativeMethods.GetDC(IntPtr.Zero)
+        pickerImage = ImageResources.PickerImage
     End Sub
     Public Sub New()
         SetStyle(ControlStyles.SupportsTransparentBackColor, True)
@@ -38,7 +38,7 @@ Public NotInheritable Class WindowPickerControl
             Me.isPicking = True
             ' The cursor is loaded on the first left press and reused for later drags.
             If Me.pickCursor Is Nothing Then
-                Dim cursorHandle As IntPtr = TripleHandler.NativeMethods.LoadCursorFromFile(RenameOptions.AppPath & "\Resource\Wizard.cur")
+                Dim cursorHandle As IntPtr = NativeMethods.LoadCursorFromFile(AppPaths.ApplicationFolder & "\Resource\Wizard.cur")
                 Me.pickCursor = New Cursor(cursorHandle)
             End If
             Cursor.Current = Me.pickCursor
@@ -76,7 +76,7 @@ Public NotInheritable Class WindowPickerControl
         Dim window As IconLoader = IconLoader.FromPoint(Control.MousePosition)
         ' A window of this process is ignored, and any earlier highlight and hoveredWindow stay as
         ' they were.
-        If Me.IgnoreOwnWindow AndAlso window.ProcessId = RenameOptions.CurrentProcessId Then Return
+        If Me.IgnoreOwnWindow AndAlso window.ProcessId = AppPaths.CurrentProcessId Then Return
         If Me.SelectTopLevel Then window = window.TopLevelWindow
         If window Is Nothing Then
             ' Only the highlight is removed, so hoveredWindow is still reported on release.

@@ -56,7 +56,7 @@ Friend NotInheritable Class ThreadExceptionForm
 	Public Sub Visit(ByVal node As ConfigNode) Implements IMenuVisitor.Visit
 	End Sub
 	
-	Public Function IntegrationComponenType() As String
+	Public Function IntegrationComponenType() As String Implements IMenuVisitor.GetName
 		Return "MineLor.ThreadUnhandledExceptionForm"
 	End Function
 End Class

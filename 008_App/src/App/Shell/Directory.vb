@@ -92,7 +92,7 @@ Namespace App.Shell
     End Class
 
     Partial Public NotInheritable Class DesktopWindowList
-        Implements IEnumerable(Of WindowInfo)
+        Implements IEnumerable(Of DisplayMonitor)
 
         Shared Sub New()
             ' Built once in the shared constructor; its window list and sizes are filled at that
@@ -106,11 +106,11 @@ Namespace App.Shell
             Me.LoadScreens()
         End Sub
 
-        Private Function EnumCallback(ByVal handle As IntPtr, ByVal hdc As IntPtr, ByRef area As MenuItemHandle, ByVal data As IntPtr) As Boolean
+        Private Function EnumCallback(ByVal handle As IntPtr, ByVal hdc As IntPtr, ByRef area As Global.Shell.a.b.MenuItem, ByVal data As IntPtr) As Boolean
             ' Each entry's index is its position in windows.
-            Dim info As New WindowInfo(handle, Me.windows.Count)
+            Dim info As New DisplayMonitor(handle, Me.windows.Count)
             ' If several entries report active, the last one wins.
-            If info.IsActive Then
+            If info.IsPrimary Then
                 Me.activeWindow = info
             End If
             Me.windows.Add(info)
@@ -132,7 +132,7 @@ Namespace App.Shell
             End Get
         End Property
 
-        Public ReadOnly Property GetWindow(ByVal index As Integer) As WindowInfo
+        Public ReadOnly Property GetWindow(ByVal index As Integer) As DisplayMonitor
             Get
                 Return Me.windows(index)
             End Get
@@ -142,7 +142,7 @@ Namespace App.Shell
             Return Me.windows.GetEnumerator()
         End Function
 
-        Private Function GetGenericEnumerator() As IEnumerator(Of WindowInfo) Implements IEnumerable(Of WindowInfo).GetEnumerator
+        Private Function GetGenericEnumerator() As IEnumerator(Of DisplayMonitor) Implements IEnumerable(Of DisplayMonitor).GetEnumerator
             Return Me.windows.GetEnumerator()
         End Function
 
@@ -159,7 +159,7 @@ Namespace App.Shell
             End Get
         End Property
 
-        Public ReadOnly Property ActiveItem As WindowInfo
+        Public ReadOnly Property ActiveItem As DisplayMonitor
             Get
                 Return Me.activeWindow
             End Get
@@ -205,11 +205,11 @@ Namespace App.Shell
             Return scaled
         End Function
 
-        Friend windows As List(Of WindowInfo) = New List(Of WindowInfo)()
+        Friend windows As List(Of DisplayMonitor) = New List(Of DisplayMonitor)()
         Friend totalSize As Size
         Friend left As Integer
         Friend top As Integer
-        Friend activeWindow As WindowInfo
+        Friend activeWindow As DisplayMonitor
     End Class
 
     Partial Public NotInheritable Class ConfigNode

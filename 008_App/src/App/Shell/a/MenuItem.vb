@@ -1,0 +1,41 @@
+Imports App.Menus
+Imports App.Shell.a.a
+
+Namespace App.Shell.a
+    ''' <summary>
+    ''' One item of a PopupMenu: a command with its Id, or, when its SubMenu has items, a submenu.
+    ''' </summary>
+    Public Class MenuItem
+        Implements IDisposable
+
+        Public Property Text As String
+        Public Property Id As Integer
+        Public Property Parent As PopupMenu
+        Public ReadOnly Property SubMenu As New PopupMenu
+
+        ''' <summary>
+        ''' The item's position in its menu, which is also its native position.
+        ''' </summary>
+        Public ReadOnly Property Index As Integer
+            Get
+                Return Parent.Items.IndexOf(Me)
+            End Get
+        End Property
+
+        ''' <summary>
+        ''' Adds the native item at the end of the parent's native menu.
+        ''' </summary>
+        Public Sub Create()
+            If SubMenu.Items.Count > 0 Then
+                SubMenu.Expand()
+                NativeMenuApi.AppendMenu(Parent.Handle, MenuFlags.Popup, SubMenu.Handle, Text)
+            Else
+                NativeMenuApi.AppendMenu(Parent.Handle, MenuFlags.String, New IntPtr(Id), Text)
+            End If
+        End Sub
+
+        Public Sub Dispose() Implements IDisposable.Dispose
+            SubMenu.Dispose()
+        End Sub
+    End Class
+End Namespace

@@ -1,0 +1,12 @@
+Namespace App.Shell.a.a
+    ''' <summary>
+    ''' MF_* flags of the menu functions.
+    ''' </summary>
+    <Flags()>
+    Public Enum MenuFlags
+        [String] = 0
+        Popup = &H10
+        Separator = &H800
+        ByPosition = &H400
+    End Enum
+End Namespace

@@ -1,0 +1,32 @@
+Namespace Shell
+    ''' <summary>
+    ''' The forms of the program that take their texts from the language file. The suite ships no
+    ''' language file, so a form's section is empty and its own texts stay.
+    ''' </summary>
+    Public NotInheritable Class FormRegistry
+        Private Shared ReadOnly _visitors As New List(Of IMenuVisitor)
+
+        Private Sub New()
+        End Sub
+
+        ''' <summary>
+        ''' Keeps the form until it closes.
+        ''' </summary>
+        Public Shared Sub RegisterVisitor(ByVal visitor As IMenuVisitor)
+            _visitors.Add(visitor)
+            Dim form As Form = TryCast(visitor, Form)
+            If form IsNot Nothing Then AddHandler form.FormClosed, Sub() _visitors.Remove(visitor)
+        End Sub
+
+        ''' <summary>
+        ''' Hands the form its section of the language file.
+        ''' </summary>
+        Public Shared Sub FormProcessing(ByVal form As Form)
+            Dim visitor As IMenuVisitor = TryCast(form, IMenuVisitor)
+            If visitor Is Nothing Then Return
+            Dim node As New ConfigNode With {.Name = visitor.GetName()}
+            visitor.Visit(node)
+            visitor.Leave(node)
+        End Sub
+    End Class
+End Namespace

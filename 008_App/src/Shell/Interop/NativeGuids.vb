@@ -1,0 +1,12 @@
+Namespace Shell.Interop
+    ''' <summary>
+    ''' Interface ids of the shell's COM objects.
+    ''' </summary>
+    Public NotInheritable Class NativeGuids
+        Private Sub New()
+        End Sub
+
+        Public Shared ReadOnly IID_IExtractIcon As New Guid("000214FA-0000-0000-C000-000000000046")
+        Public Shared ReadOnly IID_IShellFolder As New Guid("000214E6-0000-0000-C000-000000000046")
+    End Class
+End Namespace

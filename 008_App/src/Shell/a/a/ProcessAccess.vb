@@ -1,0 +1,11 @@
+Namespace Shell.a.a
+    ''' <summary>
+    ''' OpenProcess access rights.
+    ''' </summary>
+    <Flags()>
+    Public Enum ProcessAccess
+        VMRead = &H10
+        QueryInformation = &H400
+        QueryLimitedInformation = &H1000
+    End Enum
+End Namespace

@@ -1,0 +1,8 @@
+Namespace Shell.a.a
+    ''' <summary>
+    ''' SHChangeNotify item kinds.
+    ''' </summary>
+    Public Enum ShellChangeFlags
+        SHCNF_IDLIST = 0
+    End Enum
+End Namespace

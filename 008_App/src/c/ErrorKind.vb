@@ -1,0 +1,11 @@
+Namespace c
+    ''' <summary>
+    ''' What is wrong with an input, shown by ErrorNotifier as its text.
+    ''' </summary>
+    Public Enum ErrorKind
+        None
+        NotFound
+        Empty
+        Invalid
+    End Enum
+End Namespace

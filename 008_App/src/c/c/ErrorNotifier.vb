@@ -1,0 +1,14 @@
+Imports MineLor
+
+Namespace c.c
+    ''' <summary>
+    ''' The error icon beside an input, with the kind of error as its tip.
+    ''' </summary>
+    Public Class ErrorNotifier
+        Inherits ErrorProvider
+
+        Public Sub ShowError(ByVal control As Control, ByVal kind As ErrorKind)
+            SetError(control, CommonTextProvider.GetText(kind))
+        End Sub
+    End Class
+End Namespace

@@ -1,0 +1,38 @@
+Imports Microsoft.Win32
+Imports MineLor.WellaLor
+
+Namespace c.f
+    ''' <summary>
+    ''' Where a program of the suite keeps its settings: its own registry key and the suite's data
+    ''' folder.
+    ''' </summary>
+    Public Class ApplicationSettings
+        Public Const RootKeyPath As String = "Software\SampleVendor\WellaLor"
+
+        Private ReadOnly _name As ApplicationName
+        Private _key As RegistryKey
+
+        Public Sub New(ByVal name As ApplicationName)
+            _name = name
+        End Sub
+
+        ''' <summary>
+        ''' HKCU\Software\SampleVendor\WellaLor\(ApplicationName), writable, created on first use.
+        ''' </summary>
+        Public ReadOnly Property Key As RegistryKey
+            Get
+                If _key Is Nothing Then _key = Registry.CurrentUser.CreateSubKey(RootKeyPath & "\" & _name.ToString())
+                Return _key
+            End Get
+        End Property
+
+        ''' <summary>
+        ''' The suite's folder under the user's application data; not created here.
+        ''' </summary>
+        Public Shared ReadOnly Property DataFolder As String
+            Get
+                Return IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "SampleVendor", "WellaLor")
+            End Get
+        End Property
+    End Class
+End Namespace
