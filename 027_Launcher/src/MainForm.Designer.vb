@@ -4,11 +4,11 @@ Partial Friend NotInheritable Class MainForm
 
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
-    Protected Overrides Sub Dispose2(ByVal disposing As Boolean)
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         If disposing AndAlso components IsNot Nothing Then
             components.Dispose()
         End If
-        MyBase.Dispose2(disposing)
+        MyBase.Dispose(disposing)
     End Sub
 
     'Required by the Windows Form Designer
@@ -38,7 +38,7 @@ Partial Friend NotInheritable Class MainForm
         Me.LProgress = New ComponentFactory.Krypton.Toolkit.KryptonLabel()
         Me.PBfile = New System.Windows.Forms.ProgressBar()
         Me.Butstop = New ComponentFactory.Krypton.Toolkit.KryptonButton()
-        Me.InfoBar1 = New InfoBar()
+        Me.InfoBar1 = New MineLor.CommonTextProvider()
         Me.TSMIAddFile = New System.Windows.Forms.ToolStripMenuItem()
         Me.TSMIAddFolder = New System.Windows.Forms.ToolStripMenuItem()
         Me.GBMethod = New ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup()
@@ -398,7 +398,7 @@ Partial Friend NotInheritable Class MainForm
     Private WithEvents Butstop As ComponentFactory.Krypton.Toolkit.KryptonButton
     Private WithEvents RBUSDoD As ComponentFactory.Krypton.Toolkit.KryptonRadioButton
     Private WithEvents RBRandom As ComponentFactory.Krypton.Toolkit.KryptonRadioButton
-    Private WithEvents InfoBar1 As InfoBar
+    Private WithEvents InfoBar1 As MineLor.CommonTextProvider
     Private WithEvents ToolbarStrip1 As ToolbarStrip
     Private WithEvents CMS As System.Windows.Forms.ContextMenuStrip
     Private WithEvents TSMIAddFile As System.Windows.Forms.ToolStripMenuItem

@@ -1,7 +1,7 @@
 Imports System.IO
 
 Partial Friend Class MainForm
-    Implements IWipeHost
+    Implements IMenuVisitor
 
     Private Enum Setting
         Method
@@ -38,21 +38,21 @@ Partial Friend Class MainForm
     End Sub
 
     Protected Overrides Sub OnLoad(e As EventArgs)
-        InfoBar1.Initialize()
+        InfoBar1.LoadTexts()
         ToolbarStrip1.ApplyTexts()
-        HostRegistry.Register(Me)
-        HostRegistry.Attach(Me)
+        FormRegistry.RegisterVisitor(Me)
+        FormRegistry.FormProcessing(Me)
         LoadSettings()
-        LoadFiles()
+        LoadFiles(Program.GetHost().CommandLine)
         MyBase.OnLoad(e)
     End Sub
 
     Private Sub LoadSettings()
-        NUD.Value = SettingsStore.ReadInteger(Program.GetHost().Settings.Key, Setting.Repeat.ToString, 1, 1, 100, 1)
-        CBRename.Checked = SettingsStore.Read(Of Boolean)(Program.GetHost().Settings.Key, Setting.Rename.ToString, False)
+        NUD.Value = RegistryHelper.GetValue(Program.GetHost().Settings.Key, Setting.Repeat.ToString, 1, 1, 100)
+        CBRename.Checked = RegistryHelper.GetValue(Of Boolean)(Program.GetHost().Settings.Key, Setting.Rename.ToString, False)
         ' With no stored setting, zero overwrite is selected. A value outside these four cases
         ' leaves every button unchecked and Method unchanged.
-        Select Case SettingsStore.Read(Of Level)(Program.GetHost().Settings.Key, Setting.Method.ToString, Level.Second)
+        Select Case RegistryHelper.GetValue(Of Level)(Program.GetHost().Settings.Key, Setting.Method.ToString, Level.Second)
             Case Level.First : RBQuick.Checked = True
             Case Level.Second : RBZero.Checked = True
             Case Level.Third : RBRandom.Checked = True
@@ -60,9 +60,13 @@ Partial Friend Class MainForm
         End Select
     End Sub
 
-    Public Sub LoadFiles()
-        For Each CU As String In CType(Program.GetHost(), HostControl).Files
-            If IO.Directory.Exists(CU) = True Then AddFolder(CU) Else AddFile(CU)
+    ''' <summary>
+    ''' Lists the files given at start or handed on by a later instance; a path that is neither
+    ''' a folder nor a file is skipped.
+    ''' </summary>
+    Public Sub LoadFiles(ByVal files As String())
+        For Each CU As String In files
+            If IO.Directory.Exists(CU) = True Then AddFolder(CU) Else If IO.File.Exists(CU) Then AddFile(CU)
         Next
     End Sub
 
@@ -111,7 +115,9 @@ Partial Friend Class MainForm
         ' Both options are read once, so changing them mid-run has no effect on this run.
         MaxPass = CBRename.Checked
         NUDPas = CInt(NUD.Value)
-        For Each LVI As ListViewItem In LV.Items
+        ' A copy of the rows: wiped rows leave the list during the loop, and Mono's item collection
+        ' does not hand out a copy of its own.
+        For Each LVI As ListViewItem In LV.Items.Cast(Of ListViewItem).ToArray()
             PBfile.Value = 0
             FP = LVI.Text
             If IO.File.Exists(FP) Then
@@ -259,15 +265,15 @@ Partial Friend Class MainForm
         NUD.Enabled = Not RBQuick.Checked
     End Sub
 
-    Public Sub DestroyForm(e As WipeEventArgs) Implements IWipeHost.DestroyForm
+    Public Sub DestroyForm(e As ConfigNode) Implements IMenuVisitor.Leave
 
     End Sub
 
-    Public Sub InitForm(e As WipeEventArgs) Implements IWipeHost.InitForm
+    Public Sub InitForm(e As ConfigNode) Implements IMenuVisitor.Visit
 
     End Sub
 
-    Public Function IDForm() As String Implements IWipeHost.IDForm
+    Public Function IDForm() As String Implements IMenuVisitor.GetName
         Return "SecureDelete.MainForm"
     End Function
 End Class

@@ -11,16 +11,14 @@ Friend NotInheritable Class Program
     <STAThread>
     Public Shared Sub Main(ByVal args() As String)
         host = New ApplicationHost(args, GetType(MainForm), MineLor.WellaLor.ApplicationName.SecureDelete)
-        host.AutoRun = True
-        ' Registered before Run so that state changes raised while the host runs reach this
-        ' handler.
-        host.AddStateChangedHandler(New HostControl.StateChangedHandler(AddressOf OnStateChanged))
+        host.SingleInstance = True
+        ' Registered before Run so that the files of a later instance reach this handler.
+        host.AddStartupHandler(New IApplicationHost.StartupHandler(AddressOf OnStateChanged))
         host.Run()
     End Sub
 
-    Private Shared Sub OnStateChanged(ByVal sender As Object, ByVal e As HostEventArgs)
-        ' Reloads the file list on every state change, whatever state the event arguments
-        ' report.
-        DirectCast(CObj(host.GetMainForm()), MainForm).LoadFiles()
+    Private Shared Sub OnStateChanged(ByVal sender As Object, ByVal e As StartupEventArgs)
+        ' Adds the files that the later instance was started with.
+        DirectCast(CObj(host.MainForm), MainForm).LoadFiles(e.CommandLine)
     End Sub
 End Class

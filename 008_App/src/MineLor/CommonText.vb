@@ -84,5 +84,13 @@ Namespace MineLor
 		View
 		Wizard
 		Warning
+		FileName
+		FileSize
+		Accept
+		Create
+		DeleteAll
+		CopyTextToClipboard
+		Remember
+		FolderName
 	End Enum
 End Namespace

@@ -28,5 +28,24 @@ Namespace Shell
             visitor.Visit(node)
             visitor.Leave(node)
         End Sub
+
+        ''' <summary>
+        ''' Gives a form's own list of strings their texts from the language file's section: the
+        ''' value named by a string's index, or the string itself when the section has none.
+        ''' </summary>
+        Public Shared Sub RegisterStrings(ByVal strings As String(), ByVal section As String)
+            Dim node As New ConfigNode With {.Name = section}
+            For i As Integer = 0 To strings.Length - 1
+                strings(i) = node.GetValueAs(Of String)(CStr(i), strings(i))
+            Next
+        End Sub
+
+        ''' <summary>
+        ''' Gives a control the texts of several values joined by the separator, e.g. Folder and
+        ''' File with two line breaks between them.
+        ''' </summary>
+        Public Shared Sub SetCommonText(ByVal control As Control, ByVal separator As String, ByVal texts As MineLor.CommonText())
+            control.Text = String.Join(separator, texts.Select(Function(t) MineLor.CommonTextProvider.GetText(t)))
+        End Sub
     End Class
 End Namespace

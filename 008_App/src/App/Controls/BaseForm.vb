@@ -113,6 +113,16 @@ Public Class BaseForm
 	''' </summary>
 	Public ReadOnly Property FormSettings As New FormSettings
 
+	''' <summary>
+	''' The window's caption bar: PanelVisible shows its buttons (the control box).
+	''' </summary>
+	Public ReadOnly Property Caption As New FormCaption(Me)
+
+	''' <summary>
+	''' The program's colour theme, handed on by its host.
+	''' </summary>
+	Public Property Theme As ColorTheme
+
 	Protected Overrides Sub OnFormClosed(ByVal e As FormClosedEventArgs)
 		If Not DesignMode Then FormSettings.Save(Me)
 		MyBase.OnFormClosed(e)

@@ -154,6 +154,15 @@ Public Class GroupArranger
 		Return result.ToArray()
 	End Function
 
+	''' <summary>
+	''' Lines up every group at once, as a size change of each of its controls does.
+	''' </summary>
+	Public Sub Arrange()
+		For Each pair As KeyValuePair(Of Control, ArrangeInfo) In Me.ControlProperties.Where(Function(p) p.Value.Group <> 0).OrderBy(Function(p) p.Value.Index).ToList()
+			Me.Group_SizeChanged(pair.Key, EventArgs.Empty)
+		Next
+	End Sub
+
 	Public Property Horizontal() As Boolean
 	
 	Public ReadOnly Property Groups() As Integer

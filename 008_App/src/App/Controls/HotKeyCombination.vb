@@ -23,5 +23,29 @@ Namespace App.Controls
                 Return (CInt(Modifiers) << 16) Or (CInt(Key) And &HFFFF)
             End Get
         End Property
+
+        ''' <summary>
+        ''' No key and no modifiers: what a free hot key id holds.
+        ''' </summary>
+        Public Shared ReadOnly None As New HotKeyCombination(0)
+
+        Public Shared Function FromInt32(ByVal value As Integer) As HotKeyCombination
+            Return New HotKeyCombination(value)
+        End Function
+
+        Public Shared Function AreEqual(ByVal a As HotKeyCombination, ByVal b As HotKeyCombination) As Boolean
+            Return a.Value = b.Value
+        End Function
+
+        Public Shared Function AreDifferent(ByVal a As HotKeyCombination, ByVal b As HotKeyCombination) As Boolean
+            Return a.Value <> b.Value
+        End Function
+
+        ''' <summary>
+        ''' A global hot key needs a key and at least one modifier, so plain typing is not taken.
+        ''' </summary>
+        Public Function IsValid() As Boolean
+            Return Key <> Keys.None AndAlso Modifiers <> 0
+        End Function
     End Class
 End Namespace

@@ -14,6 +14,7 @@ Namespace Shell.Interop
         Public Declare Function CloseHandle Lib "kernel32" (ByVal handle As IntPtr) As Boolean
         Public Declare Function OpenProcess Lib "kernel32" (ByVal access As ProcessAccess, ByVal inherit As Boolean, ByVal processId As Integer) As IntPtr
         Public Declare Function GetCurrentProcess Lib "kernel32" () As IntPtr
+        Public Declare Function SetProcessWorkingSetSize Lib "kernel32" (ByVal process As IntPtr, ByVal minimumSize As IntPtr, ByVal maximumSize As IntPtr) As Boolean
         Public Declare Unicode Function QueryFullProcessImageName Lib "kernel32" Alias "QueryFullProcessImageNameW" (ByVal process As IntPtr, ByVal flags As Integer, ByVal buffer As String, ByRef size As Integer) As Boolean
         Public Declare Function SetSystemPowerState Lib "kernel32" (ByVal suspend As Boolean, ByVal force As Boolean) As Boolean
 

@@ -53,6 +53,15 @@ Namespace c.f
         End Property
 
         ''' <summary>
+        ''' The colours the suite's tool strips and menus draw with.
+        ''' </summary>
+        Public ReadOnly Property Theme As App.Controls.ColorTheme
+            Get
+                Return App.Controls.ThemeRenderer.Instance.Theme
+            End Get
+        End Property
+
+        ''' <summary>
         ''' Nothing until Run has created it.
         ''' </summary>
         Public ReadOnly Property MainForm As Form
