@@ -1,3 +1,5 @@
+Imports System.Runtime.InteropServices
+
 ''' <summary>
 ''' shlwapi: path tests.
 ''' </summary>
@@ -8,5 +10,7 @@ Public NotInheritable Class PathNative
     ''' <summary>
     ''' Whether the path names an existing folder.
     ''' </summary>
-    Public Declare Unicode Function PathIsDirectory Lib "shlwapi" Alias "PathIsDirectoryW" (ByVal path As String) As Boolean
+    <DllImport("shlwapi", CharSet:=CharSet.Unicode, EntryPoint:="PathIsDirectoryW")> _
+    Public Shared Function PathIsDirectory(ByVal path As String) As Boolean
+    End Function
 End Class

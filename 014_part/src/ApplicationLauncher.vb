@@ -18,7 +18,7 @@ Friend NotInheritable Class ApplicationLauncher
     <Global.System.STAThreadAttribute()> _
     Public Shared Sub Main(ByVal A_0() As String)
         myapp = New ApplicationHost(A_0, GetType(MainForm), MineLor.WellaLor.ApplicationName.MemoryCleaner)
-        DirectCast(myapp, IApplicationRuntime).isrun = True
-        DirectCast(myapp, IApplicationRuntime).Run()
+        DirectCast(myapp, IApplicationHost).SingleInstance = True
+        DirectCast(myapp, IApplicationHost).Run()
     End Sub
 End Class

@@ -134,6 +134,9 @@ Public Class GraphControl
         Dim G As Graphics = e.Graphics
         Dim I, J, XMax As Integer
         Dim X, RangeDelta, YBase As Single
+        ' Opaque leaves the background unpainted, so each frame starts from the black of the scale
+        ' behind the graph; the moving grid would otherwise leave trails.
+        G.Clear(Color.Black)
         ' Stepping from the right edge keeps the grid aligned with the newest reading.
         For I = Me.Width To 0 Step -GridXSpacing
             G.DrawLine(GridPen, I - CurrentOffset, 0, I - CurrentOffset, Me.Height)

@@ -5,11 +5,11 @@ Partial Class MainForm
     Private components As System.ComponentModel.IContainer
 
     <System.Diagnostics.DebuggerNonUserCode()> _
-    Protected Overrides Sub Dispose2(ByVal disposing As Boolean)
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         If disposing AndAlso components IsNot Nothing Then
             components.Dispose()
         End If
-        MyBase.Dispose2(disposing)
+        MyBase.Dispose(disposing)
     End Sub
 
     <System.Diagnostics.DebuggerStepThrough()> _
@@ -48,7 +48,7 @@ Partial Class MainForm
         Me.LPassNumber = New ComponentFactory.Krypton.Toolkit.KryptonLabel()
         Me.CBClearCache = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox()
         Me.CBClearNomally = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox()
-        Me.TC = New ThemedTabControl()
+        Me.TC = New RibbonTabControl()
         Me.TPGeneral = New System.Windows.Forms.TabPage()
         Me.GBPageFile = New ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup()
         Me.LPageFile2 = New ComponentFactory.Krypton.Toolkit.KryptonLabel()
@@ -58,11 +58,11 @@ Partial Class MainForm
         Me.TrackingControl = New GraphControl()
         Me.P1 = New System.Windows.Forms.Control()
         Me.TPOptions = New System.Windows.Forms.TabPage()
-        Me.TCOption = New ThemedTabControl()
+        Me.TCOption = New RibbonTabControl()
         Me.TPAutoClear = New System.Windows.Forms.TabPage()
         Me.GBAutoClearMode = New ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup()
         Me.TPOther = New System.Windows.Forms.TabPage()
-        Me.TBHotKey = New HotKeyTextBox()
+        Me.TBHotKey = New HotKeySelector()
         Me.CBHotKey = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox()
         Me.CBStartup = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox()
         Me.GBIcon = New ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup()
@@ -74,8 +74,8 @@ Partial Class MainForm
         Me.LbColor = New ComponentFactory.Krypton.Toolkit.KryptonLabel()
         Me.LRefreshInterval = New ComponentFactory.Krypton.Toolkit.KryptonLabel()
         Me.NUDRefreshInterval = New System.Windows.Forms.NumericUpDown()
-        Me.AuxiliaryPanel1 = New AuxiliaryPanel()
-        Me.SettingsPanel1 = New SettingsPanel()
+        Me.AuxiliaryPanel1 = New GroupArranger()
+        Me.SettingsPanel1 = New MineLor.CommonTextProvider()
         CType(Me.NUDCheckInterval, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.NUDIncreaseTo, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.NUDAutoClearAt, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -176,8 +176,8 @@ Partial Class MainForm
         '
         'NUDCheckInterval
         '
-        Me.AuxiliaryPanel1.SetGroup(Me.NUDCheckInterval, 3)
-        Me.AuxiliaryPanel1.SetDependent(Me.NUDCheckInterval, 1)
+        Me.AuxiliaryPanel1.SetArrangeGroup(Me.NUDCheckInterval, 3)
+        Me.AuxiliaryPanel1.SetArrangeGroupIndex(Me.NUDCheckInterval, 1)
         Me.NUDCheckInterval.Location = New System.Drawing.Point(180, 58)
         Me.NUDCheckInterval.Maximum = New Decimal(New Integer() {60, 0, 0, 0})
         Me.NUDCheckInterval.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
@@ -189,8 +189,8 @@ Partial Class MainForm
         '
         'NUDIncreaseTo
         '
-        Me.AuxiliaryPanel1.SetGroup(Me.NUDIncreaseTo, 4)
-        Me.AuxiliaryPanel1.SetDependent(Me.NUDIncreaseTo, 1)
+        Me.AuxiliaryPanel1.SetArrangeGroup(Me.NUDIncreaseTo, 4)
+        Me.AuxiliaryPanel1.SetArrangeGroupIndex(Me.NUDIncreaseTo, 1)
         Me.NUDIncreaseTo.Location = New System.Drawing.Point(238, 84)
         Me.NUDIncreaseTo.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
         Me.NUDIncreaseTo.Name = "NUDIncreaseTo"
@@ -201,7 +201,7 @@ Partial Class MainForm
         '
         'LCheckInterval
         '
-        Me.AuxiliaryPanel1.SetGroup(Me.LCheckInterval, 3)
+        Me.AuxiliaryPanel1.SetArrangeGroup(Me.LCheckInterval, 3)
         Me.LCheckInterval.Location = New System.Drawing.Point(6, 58)
         Me.LCheckInterval.Name = "LCheckInterval"
         Me.LCheckInterval.Size = New System.Drawing.Size(168, 20)
@@ -213,8 +213,8 @@ Partial Class MainForm
         '
         'NUDAutoClearAt
         '
-        Me.AuxiliaryPanel1.SetGroup(Me.NUDAutoClearAt, 2)
-        Me.AuxiliaryPanel1.SetDependent(Me.NUDAutoClearAt, 1)
+        Me.AuxiliaryPanel1.SetArrangeGroup(Me.NUDAutoClearAt, 2)
+        Me.AuxiliaryPanel1.SetArrangeGroupIndex(Me.NUDAutoClearAt, 1)
         Me.NUDAutoClearAt.Location = New System.Drawing.Point(318, 32)
         Me.NUDAutoClearAt.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
         Me.NUDAutoClearAt.Name = "NUDAutoClearAt"
@@ -225,8 +225,8 @@ Partial Class MainForm
         '
         'NUDAutoClearWhenCpuIs
         '
-        Me.AuxiliaryPanel1.SetGroup(Me.NUDAutoClearWhenCpuIs, 1)
-        Me.AuxiliaryPanel1.SetDependent(Me.NUDAutoClearWhenCpuIs, 1)
+        Me.AuxiliaryPanel1.SetArrangeGroup(Me.NUDAutoClearWhenCpuIs, 1)
+        Me.AuxiliaryPanel1.SetArrangeGroupIndex(Me.NUDAutoClearWhenCpuIs, 1)
         Me.NUDAutoClearWhenCpuIs.Location = New System.Drawing.Point(322, 6)
         Me.NUDAutoClearWhenCpuIs.Maximum = New Decimal(New Integer() {90, 0, 0, 0})
         Me.NUDAutoClearWhenCpuIs.Name = "NUDAutoClearWhenCpuIs"
@@ -236,7 +236,7 @@ Partial Class MainForm
         '
         'LIncreaseTo
         '
-        Me.AuxiliaryPanel1.SetGroup(Me.LIncreaseTo, 4)
+        Me.AuxiliaryPanel1.SetArrangeGroup(Me.LIncreaseTo, 4)
         Me.LIncreaseTo.Location = New System.Drawing.Point(6, 84)
         Me.LIncreaseTo.Name = "LIncreaseTo"
         Me.LIncreaseTo.Size = New System.Drawing.Size(226, 20)
@@ -293,7 +293,7 @@ Partial Class MainForm
         '
         'CBAutoClearAt
         '
-        Me.AuxiliaryPanel1.SetGroup(Me.CBAutoClearAt, 2)
+        Me.AuxiliaryPanel1.SetArrangeGroup(Me.CBAutoClearAt, 2)
         Me.CBAutoClearAt.Location = New System.Drawing.Point(6, 32)
         Me.CBAutoClearAt.Name = "CBAutoClearAt"
         Me.CBAutoClearAt.Size = New System.Drawing.Size(306, 20)
@@ -305,7 +305,7 @@ Partial Class MainForm
         '
         'CBAutoClearWhenCpuIs
         '
-        Me.AuxiliaryPanel1.SetGroup(Me.CBAutoClearWhenCpuIs, 1)
+        Me.AuxiliaryPanel1.SetArrangeGroup(Me.CBAutoClearWhenCpuIs, 1)
         Me.CBAutoClearWhenCpuIs.Location = New System.Drawing.Point(6, 6)
         Me.CBAutoClearWhenCpuIs.Name = "CBAutoClearWhenCpuIs"
         Me.CBAutoClearWhenCpuIs.Size = New System.Drawing.Size(310, 20)
@@ -389,8 +389,8 @@ Partial Class MainForm
         '
         'NUDpass
         '
-        Me.AuxiliaryPanel1.SetGroup(Me.NUDpass, 5)
-        Me.AuxiliaryPanel1.SetDependent(Me.NUDpass, 1)
+        Me.AuxiliaryPanel1.SetArrangeGroup(Me.NUDpass, 5)
+        Me.AuxiliaryPanel1.SetArrangeGroupIndex(Me.NUDpass, 1)
         Me.NUDpass.Location = New System.Drawing.Point(87, 110)
         Me.NUDpass.Maximum = New Decimal(New Integer() {5, 0, 0, 0})
         Me.NUDpass.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
@@ -402,7 +402,7 @@ Partial Class MainForm
         '
         'LPassNumber
         '
-        Me.AuxiliaryPanel1.SetGroup(Me.LPassNumber, 5)
+        Me.AuxiliaryPanel1.SetArrangeGroup(Me.LPassNumber, 5)
         Me.LPassNumber.Location = New System.Drawing.Point(9, 110)
         Me.LPassNumber.Name = "LPassNumber"
         Me.LPassNumber.Size = New System.Drawing.Size(72, 20)
@@ -632,7 +632,7 @@ Partial Class MainForm
         '
         'TPOther
         '
-        Me.SettingsPanel1.SetCommonText(Me.TPOther, MineLor.CommonText.Other)
+        Me.SettingsPanel1.SetCommonText(Me.TPOther, MineLor.CommonText.Others)
         Me.TPOther.Controls.Add(Me.TBHotKey)
         Me.TPOther.Controls.Add(Me.CBHotKey)
         Me.TPOther.Controls.Add(Me.NUDRefreshInterval)
@@ -656,7 +656,7 @@ Partial Class MainForm
         '
         'CBHotKey
         '
-        Me.AuxiliaryPanel1.SetGroup(Me.CBHotKey, 7)
+        Me.AuxiliaryPanel1.SetArrangeGroup(Me.CBHotKey, 7)
         Me.CBHotKey.Location = New System.Drawing.Point(6, 260)
         Me.CBHotKey.Name = "CBHotKey"
         Me.CBHotKey.Size = New System.Drawing.Size(229, 20)
@@ -787,7 +787,7 @@ Partial Class MainForm
         '
         'LRefreshInterval
         '
-        Me.AuxiliaryPanel1.SetGroup(Me.LRefreshInterval, 6)
+        Me.AuxiliaryPanel1.SetArrangeGroup(Me.LRefreshInterval, 6)
         Me.LRefreshInterval.Location = New System.Drawing.Point(4, 32)
         Me.LRefreshInterval.Name = "LRefreshInterval"
         Me.LRefreshInterval.Size = New System.Drawing.Size(269, 36)
@@ -801,8 +801,8 @@ Partial Class MainForm
         '
         'NUDRefreshInterval
         '
-        Me.AuxiliaryPanel1.SetGroup(Me.NUDRefreshInterval, 6)
-        Me.AuxiliaryPanel1.SetDependent(Me.NUDRefreshInterval, 1)
+        Me.AuxiliaryPanel1.SetArrangeGroup(Me.NUDRefreshInterval, 6)
+        Me.AuxiliaryPanel1.SetArrangeGroupIndex(Me.NUDRefreshInterval, 1)
         Me.NUDRefreshInterval.Location = New System.Drawing.Point(279, 32)
         Me.NUDRefreshInterval.Maximum = New Decimal(New Integer() {600, 0, 0, 0})
         Me.NUDRefreshInterval.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
@@ -881,7 +881,7 @@ Partial Class MainForm
     Private WithEvents NUDIncreaseTo As System.Windows.Forms.NumericUpDown
     Private WithEvents NUDpass As System.Windows.Forms.NumericUpDown
     Private WithEvents LPassNumber As ComponentFactory.Krypton.Toolkit.KryptonLabel
-    Private WithEvents TC As ThemedTabControl
+    Private WithEvents TC As RibbonTabControl
     Private WithEvents TPGeneral As System.Windows.Forms.TabPage
     Private WithEvents TPOptions As System.Windows.Forms.TabPage
     Private WithEvents ButClearCache As ComponentFactory.Krypton.Toolkit.KryptonButton
@@ -903,12 +903,12 @@ Partial Class MainForm
     Private WithEvents GBAutoClearMode As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
     Private WithEvents GBPageFile As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
     Private WithEvents GBRam As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
-    Private WithEvents AuxiliaryPanel1 As AuxiliaryPanel
-    Private WithEvents SettingsPanel1 As SettingsPanel
+    Private WithEvents AuxiliaryPanel1 As GroupArranger
+    Private WithEvents SettingsPanel1 As MineLor.CommonTextProvider
     Private WithEvents LPhysical2 As ComponentFactory.Krypton.Toolkit.KryptonLabel
     Private WithEvents LPageFile2 As ComponentFactory.Krypton.Toolkit.KryptonLabel
     Private WithEvents TrackingControl As GraphControl
-    Private WithEvents TCOption As ThemedTabControl
+    Private WithEvents TCOption As RibbonTabControl
     Private WithEvents CBStartup As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
     Private WithEvents GBIcon As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
     Private WithEvents KBResetColor As ComponentFactory.Krypton.Toolkit.KryptonButton
@@ -919,7 +919,7 @@ Partial Class MainForm
     Private WithEvents LbColor As ComponentFactory.Krypton.Toolkit.KryptonLabel
     Private WithEvents LRefreshInterval As ComponentFactory.Krypton.Toolkit.KryptonLabel
     Private WithEvents NUDRefreshInterval As System.Windows.Forms.NumericUpDown
-    Private WithEvents TBHotKey As HotKeyTextBox
+    Private WithEvents TBHotKey As HotKeySelector
     Private WithEvents CBHotKey As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
     Private WithEvents TPAutoClear As System.Windows.Forms.TabPage
     Private WithEvents TPOther As System.Windows.Forms.TabPage

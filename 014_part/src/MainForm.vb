@@ -2,7 +2,7 @@ Imports System.Threading
 Imports ComponentFactory.Krypton.Toolkit
 
 Partial Friend NotInheritable Class MainForm
-    Implements IMainView
+    Implements IMenuVisitor
 
     Const KB As Integer = 1024
     Const MB As Integer = KB * KB
@@ -14,14 +14,14 @@ Partial Friend NotInheritable Class MainForm
     Const RatioToHalt As Single = 1 / 2
     Const RatioToCheckAutoClearPass As Single = 1 / 4
     Const RatioTurnOffTimer As Single = 3 / 4
-    Shared ReadOnly Process1 As String = "{0} KB" & FormatSeparators.NewLine & _
-                                         FormatSeparators.NewLine & _
-                                         "{1} KB ({2}%)" & FormatSeparators.NewLine & _
-                                         FormatSeparators.NewLine & _
+    Shared ReadOnly Process1 As String = "{0} KB" & ControlChars.NewLine & _
+                                         ControlChars.NewLine & _
+                                         "{1} KB ({2}%)" & ControlChars.NewLine & _
+                                         ControlChars.NewLine & _
                                          "{3} KB"
 
-    Shared ReadOnly Process2 As String = "{0} KB" & FormatSeparators.NewLine & _
-                                         FormatSeparators.NewLine & _
+    Shared ReadOnly Process2 As String = "{0} KB" & ControlChars.NewLine & _
+                                         ControlChars.NewLine & _
                                          "{1} KB ({2}%)"
 
     Dim PhysicalTotal As Long
@@ -120,12 +120,12 @@ Partial Friend NotInheritable Class MainForm
 
         AppNotifyIcon.Icon = Me.Icon
         AppNotifyIcon.Text = Me.Text
-        AuxiliaryPanel1.Attach()
+        AuxiliaryPanel1.Arrange()
         SettingsPanel1.ApplyTexts()
         ' Chuyển đổi ngôn ngữ theo giá trị đã lưu
-        Localizer.RegisterStrings(Toolstriptext, "ClearMemory.MainForm.Strings")
-        Localizer.RegisterView(Me)
-        Localizer.Apply()
+        FormRegistry.RegisterStrings(Toolstriptext, "ClearMemory.MainForm.Strings")
+        FormRegistry.RegisterVisitor(Me)
+        FormRegistry.FormProcessing(Me)
 
         _AutoClearing.Update()
         ButClearCache.Enabled = _ToolStripLabelText.SetRAMEnable()
@@ -140,7 +140,7 @@ Partial Friend NotInheritable Class MainForm
         NUDAutoClearAt.Maximum = CDec(RAMInMB * RatioToHalt)
         NUDIncreaseTo.Maximum = CDec(RAMInMB * RatioTurnOffTimer)
         GetAutoClearParam()
-        Dim CheckRAM1 As Integer = RegistryStore.GetValue(Of Integer)(ApplicationLauncher.Application.Settings.Key, Setting.RAM.ToString(), 0)
+        Dim CheckRAM1 As Integer = RegistryHelper.GetValue(Of Integer)(ApplicationLauncher.Application.Settings.Key, Setting.RAM.ToString(), 0)
 
         ' The RAM size differs from the stored one on first run or after a hardware change. The
         ' levels are then reset to fractions of the new size; for example, 8192 MB gives 1024 and
@@ -162,30 +162,30 @@ Partial Friend NotInheritable Class MainForm
 
     Private Sub GetAutoClearParam()
         Dim reg As Microsoft.Win32.RegistryKey = ApplicationLauncher.Application.Settings.Key
-        AutoClear = RegistryStore.GetValue(Of Boolean)(reg, Setting.AutoClear.ToString(), False)
-        AutoClearAt = RegistryStore.GetValue(Of Integer)(reg, Setting.ClearAt.ToString(), _
+        AutoClear = RegistryHelper.GetValue(Of Boolean)(reg, Setting.AutoClear.ToString(), False)
+        AutoClearAt = RegistryHelper.GetValue(Of Integer)(reg, Setting.ClearAt.ToString(), _
            CInt(RAMInMB * RatioToIncreaseManually))
-        ClearTo = RegistryStore.GetValue(Of Integer)(reg, Setting.ClearTo.ToString(), _
+        ClearTo = RegistryHelper.GetValue(Of Integer)(reg, Setting.ClearTo.ToString(), _
            CInt(RAMInMB * RatioToCheckAutoClearPass))
-        ClearMod = CType(RegistryStore.GetValue(Of Integer)(reg, Setting.ClearMode.ToString(), _
+        ClearMod = CType(RegistryHelper.GetValue(Of Integer)(reg, Setting.ClearMode.ToString(), _
            1), ClearModes)
-        CheckCPU = RegistryStore.GetValue(Of Boolean)(reg, Setting.CheckCPU.ToString(), True)
-        CPU_Usage = RegistryStore.GetValue(Of Integer)(reg, Setting.CPUUsage.ToString(), _
+        CheckCPU = RegistryHelper.GetValue(Of Boolean)(reg, Setting.CheckCPU.ToString(), True)
+        CPU_Usage = RegistryHelper.GetValue(Of Integer)(reg, Setting.CPUUsage.ToString(), _
            50)
-        CheckInterval = RegistryStore.GetValue(Of Integer)(reg, Setting.CheckInterval.ToString(), _
+        CheckInterval = RegistryHelper.GetValue(Of Integer)(reg, Setting.CheckInterval.ToString(), _
            10)
         ClearPass = _
-            RegistryStore.GetValue(Of Integer)(reg, Setting.Pass.ToString(), 1)
-        RefreshInterval = RegistryStore.GetValue(Of Integer)(reg, Setting.RefreshInterval.ToString(), _
+            RegistryHelper.GetValue(Of Integer)(reg, Setting.Pass.ToString(), 1)
+        RefreshInterval = RegistryHelper.GetValue(Of Integer)(reg, Setting.RefreshInterval.ToString(), _
            10)
-        flag = RegistryStore.GetValue(Of TrayIconMode)(reg, Setting.NotifyIcon.ToString(), TrayIconMode.AppIcon)
-        hotkeyEnabled = RegistryStore.GetValue(Of Boolean)(reg, Setting.HotKeyEnable.ToString(), False)
-        hotkey = RegistryStore.GetValue(Of Integer)(reg, Setting.HotKey.ToString(), 0)
+        flag = RegistryHelper.GetValue(Of TrayIconMode)(reg, Setting.NotifyIcon.ToString(), TrayIconMode.AppIcon)
+        hotkeyEnabled = RegistryHelper.GetValue(Of Boolean)(reg, Setting.HotKeyEnable.ToString(), False)
+        hotkey = RegistryHelper.GetValue(Of Integer)(reg, Setting.HotKey.ToString(), 0)
 
         ' Colours are stored as ARGB integers. The defaults match ResetColors.
-        Color1 = Color.FromArgb(RegistryStore.GetValue(Of Integer)(reg, Setting.Color1.ToString(), Drawing.Color.Blue.ToArgb()))
-        Color2 = Color.FromArgb(RegistryStore.GetValue(Of Integer)(reg, Setting.Color2.ToString(), Drawing.Color.Orange.ToArgb()))
-        Color3 = Color.FromArgb(RegistryStore.GetValue(Of Integer)(reg, Setting.Color3.ToString(), Drawing.Color.Red.ToArgb()))
+        Color1 = Color.FromArgb(RegistryHelper.GetValue(Of Integer)(reg, Setting.Color1.ToString(), Drawing.Color.Blue.ToArgb()))
+        Color2 = Color.FromArgb(RegistryHelper.GetValue(Of Integer)(reg, Setting.Color2.ToString(), Drawing.Color.Orange.ToArgb()))
+        Color3 = Color.FromArgb(RegistryHelper.GetValue(Of Integer)(reg, Setting.Color3.ToString(), Drawing.Color.Red.ToArgb()))
         reg = Nothing
     End Sub
 
@@ -228,7 +228,7 @@ Partial Friend NotInheritable Class MainForm
         CBClearCache.Checked = (ClearMod And ClearModes.Cache) <> 0
 
         CBHotKey.Checked = hotkeyEnabled
-        TBHotKey.SetModifiers(HotKeyCode.FromInt32(hotkey))
+        TBHotKey.Accept(HotKeyCombination.FromInt32(hotkey))
 
         CBStartup.Checked = IsFormRunsWhenStartUp
 
@@ -258,9 +258,9 @@ Partial Friend NotInheritable Class MainForm
 
         ' An invalid modifier combination unticks the hotkey box, so an invalid hotkey is never
         ' enabled.
-        If CBHotKey.Checked Then CBHotKey.Checked = TBHotKey.GetModifiers().IsValid()
+        If CBHotKey.Checked Then CBHotKey.Checked = TBHotKey.HotKey.IsValid()
         hotkeyEnabled = CBHotKey.Checked
-        hotkey = TBHotKey.GetHotKeyValue()
+        hotkey = TBHotKey.Value
 
         RefreshInterval = CInt(NUDRefreshInterval.Value)
 
@@ -280,16 +280,16 @@ Partial Friend NotInheritable Class MainForm
             CheckRAM.Stop()
         End If
 
-        Dim registered As HotKeyCode
+        Dim registered As HotKeyCombination
         If hotkeyEnabled Then
             registered = _GetHotKeyModifiersReturn.GetHotKey(hotkeyID)
             ' If nothing is registered under hotkeyID, the hotkey is registered. If the registered
             ' combination differs from the saved one, it is re-registered.
-            If HotKeyCode.AreEqual(registered, CType(HotKeyCode.None, HotKeyCode)) Then
-                hotkeyID = _GetHotKeyModifiersReturn.Register(TBHotKey.GetModifiers())
-            ElseIf HotKeyCode.AreDifferent(registered, HotKeyCode.FromInt32(hotkey)) Then
+            If HotKeyCombination.AreEqual(registered, CType(HotKeyCombination.None, HotKeyCombination)) Then
+                hotkeyID = _GetHotKeyModifiersReturn.Register(TBHotKey.HotKey)
+            ElseIf HotKeyCombination.AreDifferent(registered, HotKeyCombination.FromInt32(hotkey)) Then
                 _GetHotKeyModifiersReturn.Unregister(hotkeyID)
-                hotkeyID = _GetHotKeyModifiersReturn.Register(TBHotKey.GetModifiers())
+                hotkeyID = _GetHotKeyModifiersReturn.Register(TBHotKey.HotKey)
             End If
         Else
             _GetHotKeyModifiersReturn.Unregister(hotkeyID)
@@ -315,7 +315,7 @@ Partial Friend NotInheritable Class MainForm
         Get
             ' The entry counts as enabled only if it equals the quoted executable path plus "
             ' /Startup", compared case-insensitively.
-            Return String.Compare(RunKeyRegistry.GetValue(Of String)("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Run", _
+            Return String.Compare(RegistryHelper.GetValueOrDefault(Of String)("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Run", _
               "WellaLor - Clear Memory", ""), _
              String.Concat("""", Environment.GetCommandLineArgs()(0), """ /Startup"), True) = 0
         End Get
@@ -325,7 +325,7 @@ Partial Friend NotInheritable Class MainForm
                                                   "WellaLor - Clear Memory", _
                                                   """" & Environment.GetCommandLineArgs()(0) & """ /Startup")
             Else
-                RunKeyRegistry.DeleteValues("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Run", New String() {"WellaLor - Clear Memory"})
+                RegistryHelper.DeleteValues("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Run", New String() {"WellaLor - Clear Memory"})
             End If
         End Set
     End Property
@@ -431,7 +431,7 @@ Partial Friend NotInheritable Class MainForm
         End If
     End Sub
 
-    Private Sub OnHotKeyPressed(ByVal sender As Object, ByVal e As HotKeyCode) Handles _GetHotKeyModifiersReturn.HotKeyPressed
+    Private Sub OnHotKeyPressed(ByVal sender As Object, ByVal e As HotKeyCombination) Handles _GetHotKeyModifiersReturn.HotKeyPressed
         If t Is Nothing OrElse Not t.IsAlive Then
             StartThread(AddressOf CheckRAMUsingProgress)
         End If
@@ -609,17 +609,51 @@ Partial Friend NotInheritable Class MainForm
         End If
     End Sub
 
+    ''' <summary>
+    ''' The tray, hotkey and auto-clear way: each pass runs the modes chosen in the options, then a
+    ''' balloon tells how much RAM is free.
+    ''' </summary>
+    Private Sub ClearMemoryCustom(ByVal ClearTo As Integer)
+        For pass As Integer = 1 To ClearPass
+            If (ClearMod And ClearModes.Normal) <> 0 Then ClearMemoryManually(ClearTo)
+            If (ClearMod And ClearModes.Cache) <> 0 Then _ToolStripLabelText.ClearCache()
+            If (ClearMod And ClearModes.TrimWorkingSet) <> 0 Then TrimProcessesWorkingSet()
+        Next
+        _AutoClearing.Update()
+        AppNotifyIcon.ShowBalloonTip(2000, Toolstriptext(3), String.Format("RAM = {0} MB", _AutoClearing.PhysicalAvailable \ MB), ToolTipIcon.Info)
+    End Sub
+
+    Private Sub CheckTimer_Tick(ByVal sender As Object, ByVal e As EventArgs)
+        _AutoClearing.Update()
+        PhysicalAvailable = _AutoClearing.PhysicalAvailable
+        Dim PagedAvailable As Long = _AutoClearing.PagedAvailable
+        Dim freePercent As Integer = CInt(PhysicalAvailable * 100 \ PhysicalTotal)
+        ' For example, 8 GB with 2 GB free shows 8388608 KB, then 2097152 KB (25%).
+        LPhysical2.Text = String.Format(Process1, PhysicalTotal \ KB, PhysicalAvailable \ KB, freePercent, _AutoClearing.SystemCache \ KB)
+        LPageFile2.Text = String.Format(Process2, PagedTotal \ KB, PagedAvailable \ KB, PagedAvailable * 100 \ PagedTotal)
+        ' The graph draws higher values lower, over P1's scale (total at the top, 0 at the bottom),
+        ' so the free share draws the memory in use.
+        TrackingControl.AddSample(freePercent)
+        ' icons is indexed by used percent in both number modes.
+        If flag <> TrayIconMode.AppIcon Then AppNotifyIcon.Icon = icons(100 - freePercent)
+    End Sub
+
+    Private Sub AppNotifyIcon_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs)
+        ' A tray tip holds at most 63 characters.
+        AppNotifyIcon.Text = Me.Text & ControlChars.NewLine & String.Format("RAM = {0} MB", PhysicalAvailable \ MB)
+    End Sub
+
     Private Shared Sub TrimProcessesWorkingSet()
         For Each p As Process In Process.GetProcesses()
             Try
                 ' -1, -1 asks Windows to trim the working set. Processes whose handle cannot be
                 ' opened throw and are skipped.
-                NativeMethods.SetProcessWorkingSetSize(p.Handle, -1, -1)
+                KernelNative.SetProcessWorkingSetSize(p.Handle, -1, -1)
             Catch ex As Exception
             End Try
         Next
         ' This unloads COM libraries that are no longer in use.
-        NativeLibraries.CoFreeUnusedLibraries()
+        OleNative.CoFreeUnusedLibraries()
     End Sub
 
 #Region "handle"
@@ -636,17 +670,17 @@ Partial Friend NotInheritable Class MainForm
 
 #End Region
 
-    Private Sub Localizing(ByVal e As LocalizeArgs) Implements IMainView.Localizing
+    Private Sub Localizing(ByVal e As ConfigNode) Implements IMenuVisitor.Visit
     End Sub
 
-    Private Sub Localized(ByVal e As LocalizeArgs) Implements IMainView.Localized
+    Private Sub Localized(ByVal e As ConfigNode) Implements IMenuVisitor.Leave
         ' The menu items copy the localized button captions so both stay in step.
         MIClear.Text = ButClearNow.Text
         MIClrCache.Text = ButClearCache.Text
         MITrimWS.Text = ButTrimWS.Text
     End Sub
 
-    Private Function LocalizationName() As String Implements IMainView.LocalizationName
+    Private Function LocalizationName() As String Implements IMenuVisitor.GetName
         Return "ClearMemory.MainForm"
     End Function
 

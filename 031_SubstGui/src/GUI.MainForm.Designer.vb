@@ -3,11 +3,11 @@ Partial Class MainForm
     Inherits ThemedForm
 
     <System.Diagnostics.DebuggerNonUserCode()> _
-    Protected Overrides Sub Dispose2(ByVal disposing As Boolean)
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         If disposing AndAlso components IsNot Nothing Then
             components.Dispose()
         End If
-        MyBase.Dispose2(disposing)
+        MyBase.Dispose(disposing)
     End Sub
 
     'Required by the Windows Form Designer
@@ -54,7 +54,7 @@ Partial Class MainForm
         'TSBSelect
         '
         Me.TSB1.SetCommonText(Me.TSBSelect, MineLor.CommonText.Browse)
-        Me.TSB1.SetUseCommonText(Me.TSBSelect, False)
+        Me.TSB1.SetShowText(Me.TSBSelect, False)
         Me.TSBSelect.Name = "TSBSelect"
         Me.TSBSelect.Size = New System.Drawing.Size(23, 4)
         '
@@ -68,7 +68,7 @@ Partial Class MainForm
         'TSBBrowseDrive
         '
         Me.TSB1.SetCommonText(Me.TSBBrowseDrive, MineLor.CommonText.Open)
-        Me.TSB1.SetUseCommonText(Me.TSBBrowseDrive, False)
+        Me.TSB1.SetShowText(Me.TSBBrowseDrive, False)
         Me.TSBBrowseDrive.Name = "TSBBrowseDrive"
         Me.TSBBrowseDrive.Size = New System.Drawing.Size(58, 22)
         Me.TSBBrowseDrive.Text = "Mở ỗ đĩa"
@@ -76,7 +76,7 @@ Partial Class MainForm
         'TSBGoToFolder
         '
         Me.TSB1.SetCommonText(Me.TSBGoToFolder, MineLor.CommonText.Open)
-        Me.TSB1.SetUseCommonText(Me.TSBGoToFolder, False)
+        Me.TSB1.SetShowText(Me.TSBGoToFolder, False)
         Me.TSBGoToFolder.Name = "TSBGoToFolder"
         Me.TSBGoToFolder.Size = New System.Drawing.Size(103, 22)
         Me.TSBGoToFolder.Text = "Đến chỗ thư mục"
@@ -84,7 +84,7 @@ Partial Class MainForm
         'TSBSave
         '
         Me.TSB1.SetCommonText(Me.TSBSave, MineLor.CommonText.Save)
-        Me.TSB1.SetUseCommonText(Me.TSBSave, False)
+        Me.TSB1.SetShowText(Me.TSBSave, False)
         Me.TSBSave.Name = "TSBSave"
         Me.TSBSave.Size = New System.Drawing.Size(78, 19)
         Me.TSBSave.Text = "Lưu các ổ ảo"
@@ -100,7 +100,7 @@ Partial Class MainForm
         '
         Me.TSB1.SetCommonText(Me.TSBLoad, MineLor.CommonText.Load)
         Me.TSBLoad.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.TSMIAutoChooseDrive, Me.TSMILoadAtLogon})
-        Me.TSB1.SetUseCommonText(Me.TSBLoad, False)
+        Me.TSB1.SetShowText(Me.TSBLoad, False)
         Me.TSBLoad.Name = "TSBLoad"
         Me.TSBLoad.Size = New System.Drawing.Size(143, 19)
         Me.TSBLoad.Text = "Nạp lại các ổ ảo đã lưu"
@@ -198,7 +198,7 @@ Partial Class MainForm
         '
         'MainForm
         '
-        Me.FormOptions.SetEnabled(True)
+        Me.FormSettings.Enabled = True
         Me.AllowDrop = True
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font

@@ -2,25 +2,21 @@
 ''' Main window: lists the current virtual drives and adds, removes, opens, saves and reloads them.
 ''' </summary>
 Friend NotInheritable Class MainForm
-    Implements IFormIdentity
+    Implements IMenuVisitor
 
 #Region "Init"
     Sub New()
         InitializeComponent()
 
-        ' init active drives
-        If CType(Program.GetContext, AppSettings).Arguments.Length > 0 Then
-            Me.TSCBDrive.Text = CType(Program.GetContext, AppSettings).Arguments(0)
-        End If
         Me.TSB1.ApplyImages()
         Me.TSB1.ApplyTexts()
 
-        ShellHooks.Register(Me)
-        ShellHooks.Hook(Me)
+        FormRegistry.RegisterVisitor(Me)
+        FormRegistry.FormProcessing(Me)
         Me.LV.ContextMenuStrip = New ContextMenuBuilder().Build(Me.TS2)
 
-        With Program.GetContext.Config 'initial option
-            TSMIAutoChooseDrive.Checked = RegistryReader.Read(.Key, "AutoChooseDrive", False)
+        With Program.GetContext.Settings 'initial option
+            TSMIAutoChooseDrive.Checked = RegistryHelper.GetValue(.Key, "AutoChooseDrive", False)
             ' Setting Checked raises CheckedChanged. While _OK is True, that handler does not
             ' write the value back to the config.
             _OK = True
@@ -28,11 +24,15 @@ Friend NotInheritable Class MainForm
             _OK = False
         End With
         Refresh_Drives()
+        ' init active drives: after the list is filled, which selects its first letter
+        If CType(Program.GetContext, IApplicationHost).CommandLine.Length > 0 Then
+            Me.TSCBDrive.Text = CType(Program.GetContext, IApplicationHost).CommandLine(0)
+        End If
     End Sub
     Private _OK As Boolean
     Protected Overrides Sub OnFormClosed(ByVal e As FormClosedEventArgs)
         ' Saved on close so the next start restores the auto-choose option.
-        Program.GetContext.Config.Key.SetValue("AutoChooseDrive", TSMIAutoChooseDrive.Checked)
+        Program.GetContext.Settings.Key.SetValue("AutoChooseDrive", TSMIAutoChooseDrive.Checked)
         MyBase.OnFormClosed(e)
     End Sub
 #End Region
@@ -146,7 +146,7 @@ Friend NotInheritable Class MainForm
         ' Column 1 holds the mapped folder, so each selected row passes its folder, not its
         ' letter.
         For Each drive As String In ListViewHelper.GetColumnValues(LV, ListViewScope.Selected, 1)
-            DriveRemover.Run(New String() {drive})
+            FileOpener.Open(New String() {drive})
         Next
 
     End Sub
@@ -158,11 +158,11 @@ Friend NotInheritable Class MainForm
         For i As Integer = 0 To s.Length - 1
             s(i) = CStr(LV.Items(i).Tag) & LV.Items(i).SubItems(1).Text
         Next
-        Program.GetContext.Config.Key.SetValue("VirtualDrives", s)
+        Program.GetContext.Settings.Key.SetValue("VirtualDrives", s)
     End Sub
 
     Private Sub TSBLoad_Click(ByVal sender As Object, ByVal e As EventArgs) Handles TSBLoad.ButtonClick
-        Dim s() As String = RegistryReader.Read(Program.GetContext.Config.Key, "VirtualDrives", New String() {})
+        Dim s() As String = RegistryHelper.GetValue(Program.GetContext.Settings.Key, "VirtualDrives", New String() {})
         If s.Length = 0 Then Exit Sub
         Dim auto As Boolean = TSMIAutoChooseDrive.Checked
         Dim availableIdx As List(Of String) = If(auto, New List(Of String), Nothing)
@@ -191,14 +191,14 @@ Friend NotInheritable Class MainForm
 
     Private Sub TSMILoadAtLogon_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles TSMILoadAtLogon.CheckedChanged
         ' Only user changes are persisted, not the initial load.
-        If Not _OK Then Program.GetContext.Config.LoadAtLogOn = Me.TSMILoadAtLogon.Checked
+        If Not _OK Then Program.GetContext.Settings.LoadAtLogOn = Me.TSMILoadAtLogon.Checked
     End Sub
 
-    Private Sub SaveSession(ByVal args As SessionArgs) Implements IFormIdentity.SaveSession
+    Private Sub SaveSession(ByVal args As ConfigNode) Implements IMenuVisitor.Leave
     End Sub
-    Private Sub LoadSession(ByVal args As SessionArgs) Implements IFormIdentity.LoadSession
+    Private Sub LoadSession(ByVal args As ConfigNode) Implements IMenuVisitor.Visit
     End Sub
-    Private Function GetIdentity() As String Implements IFormIdentity.GetIdentity
+    Private Function GetIdentity() As String Implements IMenuVisitor.GetName
         Return "SubstGUI.MainForm"
     End Function
 

@@ -1,8 +1,8 @@
 Friend NotInheritable Class Program
-    Private Shared _Context As AppLauncher
+    Private Shared _Context As ApplicationHost
     Private Sub New()
     End Sub
-    Public Shared ReadOnly Property GetContext() As AppLauncher
+    Public Shared ReadOnly Property GetContext() As ApplicationHost
         Get
             Return _Context
         End Get
@@ -10,11 +10,11 @@ Friend NotInheritable Class Program
     <STAThread()> _
     Public Shared Sub Main(ByVal se() As String)
         ' The context must exist before anything calls GetContext, including MainForm.
-        _Context = New AppLauncher(se, GetType(MainForm), MineLor.WellaLor.ApplicationName.SubstGUI)
-        If _Context.CanRun Then 'allow run
+        _Context = New ApplicationHost(se, GetType(MainForm), MineLor.WellaLor.ApplicationName.SubstGUI)
+        If _Context.StartedAtLogOn Then 'allow run
             ' This reads the AutoChooseDrive option that MainForm saves on close.
-            Dim LoadVirtualDriveAtLogon As Boolean = RegistryReader.Read(_Context.Config.Key, "AutoChooseDrive", False)
-            Dim s() As String = RegistryReader.Read(GetContext.Config.Key, "VirtualDrives", New String() {})
+            Dim LoadVirtualDriveAtLogon As Boolean = RegistryHelper.GetValue(_Context.Settings.Key, "AutoChooseDrive", False)
+            Dim s() As String = RegistryHelper.GetValue(GetContext.Settings.Key, "VirtualDrives", New String() {})
             ' On this path, Main only restores saved drives. With nothing saved it ends at once.
             If s.Length = 0 Then Exit Sub
             Dim availableIdx As List(Of String) = If(LoadVirtualDriveAtLogon, New List(Of String), Nothing)
@@ -32,12 +32,12 @@ Friend NotInheritable Class Program
             If LoadVirtualDriveAtLogon AndAlso availableIdx.Count > 0 Then
                 Dim letters As Char() = DriveLetters.GetAvailable
                 For i As Integer = 0 To availableIdx.Count - 1
-                    SubstCommand.Add(CStr(letters(i)), availableIdx(i), True)
+                    SubstCommand.Add(letters(i) & ":", availableIdx(i), True)
                 Next
             End If
         Else
-            CType(_Context, AppSettings).IOMode = True
-            CType(_Context, AppSettings).ShowExitDialog()
+            CType(_Context, IApplicationHost).SingleInstance = True
+            CType(_Context, IApplicationHost).Run()
         End If
     End Sub
 End Class

@@ -9,6 +9,9 @@ Public Class KryptonForm
     ''' <summary>Kept only; the form keeps the system's window frame.</summary>
     Public Property AllowFormChrome() As Boolean = True
 
+    ''' <summary>The caption's second text; the system's window frame shows only Text.</summary>
+    Public Property TextExtra() As String
+
     Public Property Palette() As IPalette
         Get
             Return _palette

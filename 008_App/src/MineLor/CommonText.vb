@@ -92,5 +92,6 @@ Namespace MineLor
 		CopyTextToClipboard
 		Remember
 		FolderName
+		ClearAll
 	End Enum
 End Namespace

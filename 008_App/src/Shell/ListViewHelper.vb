@@ -81,5 +81,19 @@ Namespace Shell
             Next
             Return texts
         End Function
+
+        ''' <summary>
+        ''' The texts of one column (0 is the item's own text) of the rows in scope.
+        ''' </summary>
+        Public Shared Function GetColumnValues(ByVal listView As ListView, ByVal scope As ListViewScope, ByVal column As Integer) As String()
+            Dim rows As IEnumerable = If(scope = ListViewScope.Selected, CType(listView.SelectedItems, IEnumerable), If(scope = ListViewScope.Checked, CType(listView.CheckedItems, IEnumerable), listView.Items))
+            Return (From row As ListViewItem In rows Select row.SubItems(column).Text).ToArray()
+        End Function
     End Class
+
+    Public Enum ListViewScope
+        All
+        Selected
+        Checked
+    End Enum
 End Namespace

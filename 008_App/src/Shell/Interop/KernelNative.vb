@@ -28,6 +28,13 @@ Namespace Shell.Interop
         Public Declare Unicode Function WritePrivateProfileString Lib "kernel32" Alias "WritePrivateProfileStringW" (ByVal section As String, ByVal key As String, ByVal value As String, ByVal fileName As String) As Boolean
 
         Public Declare Unicode Function QueryDosDevice Lib "kernel32" Alias "QueryDosDeviceW" (ByVal deviceName As String, ByVal buffer As String, ByVal size As Integer) As Integer
+        <DllImport("kernel32", CharSet:=CharSet.Unicode, EntryPoint:="QueryDosDeviceW")>
+        Public Shared Function QueryDosDevice(ByVal deviceName As String, ByVal buffer As Text.StringBuilder, ByVal size As Integer) As Integer
+        End Function
+        <DllImport("kernel32", CharSet:=CharSet.Unicode, EntryPoint:="DefineDosDeviceW")>
+        Public Shared Function DefineDosDevice(ByVal flags As Integer, ByVal deviceName As String, ByVal targetPath As String) As Boolean
+        End Function
+        Public Declare Function GetLogicalDrives Lib "kernel32" () As Integer
 
         Public Declare Unicode Function EnumDateFormatsEx Lib "kernel32" Alias "EnumDateFormatsExW" (ByVal callback As DateFormatCallback, ByVal locale As Integer, ByVal flags As DateFormatFlags) As Boolean
         Public Declare Unicode Function EnumTimeFormats Lib "kernel32" Alias "EnumTimeFormatsW" (ByVal callback As TimeFormatCallback, ByVal locale As Integer, ByVal flags As Integer) As Boolean

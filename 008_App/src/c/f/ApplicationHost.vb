@@ -62,6 +62,15 @@ Namespace c.f
         End Property
 
         ''' <summary>
+        ''' True when the program was started at logon (its Run value holds the logon switch).
+        ''' </summary>
+        Public ReadOnly Property StartedAtLogOn As Boolean
+            Get
+                Return Array.Exists(_commandLine, Function(arg) String.Equals(arg, ApplicationSettings.LogOnSwitch, StringComparison.OrdinalIgnoreCase))
+            End Get
+        End Property
+
+        ''' <summary>
         ''' Nothing until Run has created it.
         ''' </summary>
         Public ReadOnly Property MainForm As Form

@@ -27,6 +27,33 @@ Namespace c.f
         End Property
 
         ''' <summary>
+        ''' The switch the program is started with at logon.
+        ''' </summary>
+        Public Const LogOnSwitch As String = "/LogOn"
+        Private Const RunKeyPath As String = "Software\Microsoft\Windows\CurrentVersion\Run"
+
+        ''' <summary>
+        ''' Whether the program starts at logon: the Run value "WellaLor - (ApplicationName)" holds
+        ''' the program's path and the logon switch.
+        ''' </summary>
+        Public Property LoadAtLogOn As Boolean
+            Get
+                Using run As RegistryKey = Registry.CurrentUser.OpenSubKey(RunKeyPath)
+                    Return run IsNot Nothing AndAlso run.GetValue("WellaLor - " & _name.ToString()) IsNot Nothing
+                End Using
+            End Get
+            Set(ByVal value As Boolean)
+                Using run As RegistryKey = Registry.CurrentUser.CreateSubKey(RunKeyPath)
+                    If value Then
+                        run.SetValue("WellaLor - " & _name.ToString(), """" & Application.ExecutablePath & """ " & LogOnSwitch)
+                    Else
+                        run.DeleteValue("WellaLor - " & _name.ToString(), False)
+                    End If
+                End Using
+            End Set
+        End Property
+
+        ''' <summary>
         ''' The suite's folder under the user's application data; not created here.
         ''' </summary>
         Public Shared ReadOnly Property DataFolder As String

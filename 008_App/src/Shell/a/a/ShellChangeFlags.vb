@@ -4,5 +4,6 @@ Namespace Shell.a.a
     ''' </summary>
     Public Enum ShellChangeFlags
         SHCNF_IDLIST = 0
+        SHCNF_PATHW = 5
     End Enum
 End Namespace

@@ -1,0 +1,29 @@
+Namespace App.Controls
+    ''' <summary>
+    ''' A context menu that repeats a tool strip: one menu item per button (with its drop-down
+    ''' items), each click passed on to the button.
+    ''' </summary>
+    Public Class ContextMenuBuilder
+        Public Function Build(ByVal strip As ToolStrip) As ContextMenuStrip
+            Dim menu As New ContextMenuStrip()
+            AddItems(menu.Items, strip.Items)
+            Return menu
+        End Function
+
+        Private Shared Sub AddItems(ByVal target As ToolStripItemCollection, ByVal source As ToolStripItemCollection)
+            For Each item As ToolStripItem In source
+                If TypeOf item Is ToolStripSeparator Then
+                    target.Add(New ToolStripSeparator())
+                ElseIf TypeOf item Is ToolStripButton OrElse TypeOf item Is ToolStripDropDownItem Then
+                    Dim button As ToolStripItem = item
+                    Dim menuItem As New ToolStripMenuItem(button.Text, button.Image, Sub()
+                                                                                          If TypeOf button Is ToolStripSplitButton Then DirectCast(button, ToolStripSplitButton).PerformButtonClick() Else button.PerformClick()
+                                                                                      End Sub)
+                    If TypeOf item Is ToolStripMenuItem Then menuItem.Checked = DirectCast(item, ToolStripMenuItem).Checked
+                    If TypeOf item Is ToolStripDropDownItem Then AddItems(menuItem.DropDownItems, DirectCast(item, ToolStripDropDownItem).DropDownItems)
+                    target.Add(menuItem)
+                End If
+            Next
+        End Sub
+    End Class
+End Namespace
