@@ -6,11 +6,11 @@ Friend NotInheritable Class SaferLauncher
     End Sub
 
     <STAThread()> _
-    Public Shared Sub Run(ByVal args As String())
+    Public Shared Sub Main(ByVal args As String())
         Dim osVersion As OperatingSystem = Environment.OSVersion
         ' This check runs before any argument is read, so an unsupported system gets this message
         ' and never the usage text.
-        If WindowsVersion.Current < 2 Then
+        If AppPaths.Version < 2 Then
             Console.WriteLine("This program requires Windows XP, Windows Server 2003 , Windows Vista or higher.")
             Return
         End If

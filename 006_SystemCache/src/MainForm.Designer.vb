@@ -37,7 +37,7 @@ Partial Friend NotInheritable Class MainForm
         Me.Timer1 = New System.Windows.Forms.Timer(Me.components)
         Me.HGInformation = New ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
         Me.HGOptions = New ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
-        Me.BackgroundWorker1 = New MemoryMonitor
+        Me.BackgroundWorker1 = New MineLor.CommonTextProvider
         CType(Me.HGInformation, System.ComponentModel.ISupportInitialize).BeginInit
         CType(Me.HGInformation.Panel,System.ComponentModel.ISupportInitialize).BeginInit
         Me.HGInformation.Panel.SuspendLayout
@@ -105,7 +105,7 @@ Partial Friend NotInheritable Class MainForm
         Me.Label3.Values.ExtraText = ""
         Me.Label3.Values.Image = Nothing
         Me.Label3.Values.Text = "WorkingSet minimum"&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&Global.Microsoft.VisualBasic.ChrW(13)&Global.Microsoft.VisualBasic.ChrW(10)&"WorkingSet maximum"
-        Me.BackgroundWorker1.SetText(Me.ButOK, MineLor.CommonText.Apply)
+        Me.BackgroundWorker1.SetCommonText(Me.ButOK, MineLor.CommonText.Apply)
         '
         'ButOK
         '
@@ -142,7 +142,7 @@ Partial Friend NotInheritable Class MainForm
         '
         'HGInformation
         '
-        Me.BackgroundWorker1.SetText(Me.HGInformation, MineLor.CommonText.Information)
+        Me.BackgroundWorker1.SetCommonText(Me.HGInformation, MineLor.CommonText.Information)
         Me.HGInformation.HeaderStylePrimary = ComponentFactory.Krypton.Toolkit.HeaderStyle.Secondary
         Me.HGInformation.HeaderVisibleSecondary = false
         Me.HGInformation.Location = New System.Drawing.Point(12, 12)
@@ -164,7 +164,7 @@ Partial Friend NotInheritable Class MainForm
         '
         'HGOptions
         '
-        Me.BackgroundWorker1.SetText(Me.HGOptions, MineLor.CommonText.Options)
+        Me.BackgroundWorker1.SetCommonText(Me.HGOptions, MineLor.CommonText.Options)
         Me.HGOptions.HeaderStylePrimary = ComponentFactory.Krypton.Toolkit.HeaderStyle.Secondary
         Me.HGOptions.HeaderVisibleSecondary = false
         Me.HGOptions.Location = New System.Drawing.Point(12, 110)
@@ -196,8 +196,8 @@ Partial Friend NotInheritable Class MainForm
         Me.Controls.Add(Me.ButClear)
         Me.Controls.Add(Me.ButOK)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
-        Me.FormSettings.SetSaveLocation(true)
-        Me.FormSettings.SetSaveState(true)
+        Me.FormSettings.RememberLocation = true
+        Me.FormSettings.RememberState = true
         Me.MaximizeBox = false
         Me.Name = "MainForm"
         Me.Text = "System Cache"
@@ -223,7 +223,7 @@ End Sub
     Private WithEvents ButOK As ComponentFactory.Krypton.Toolkit.KryptonButton
     Private WithEvents ButClear As ComponentFactory.Krypton.Toolkit.KryptonButton
     Private WithEvents Timer1 As System.Windows.Forms.Timer
-    Private WithEvents BackgroundWorker1 As MemoryMonitor
+    Private WithEvents BackgroundWorker1 As MineLor.CommonTextProvider
     Private WithEvents HGInformation As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
     Private WithEvents HGOptions As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
 

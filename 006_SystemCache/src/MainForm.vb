@@ -3,8 +3,8 @@ Partial Friend Class MainForm
     Private hWnd As CacheController
     Public Sub New()
         InitializeComponent()
-        BackgroundWorker1.Initialize()
-        BackgroundWorker1.Start()
+        BackgroundWorker1.LoadTexts()
+        BackgroundWorker1.ApplyTexts()
         hWnd = New CacheController()
         TB2.Enabled = hWnd.Enabled
         TB1.Enabled = hWnd.Enabled
@@ -23,6 +23,8 @@ Partial Friend Class MainForm
             hWnd.SetCount(CInt(CDbl(TB1.Text) * 1024), CInt(CDbl(TB2.Text) * 1024))
             MessageBox.Show("Success")
         Catch ex As ArgumentException
+            MessageBox.Show(ex.Message)
+        Catch ex As InvalidCastException
             MessageBox.Show(ex.Message)
         End Try
     End Sub

@@ -13,6 +13,6 @@ Friend Class Program
     Public Shared Sub Main(ByVal args As [String]())
         Control.CheckForIllegalCrossThreadCalls = False
         _currentApplication = New ApplicationHost(args, GetType(MainForm), MineLor.WellaLor.ApplicationName.SystemCache)
-        CType(_currentApplication, IApplicationRunner).Run()
+        CType(_currentApplication, IApplicationHost).Run()
     End Sub
 End Class

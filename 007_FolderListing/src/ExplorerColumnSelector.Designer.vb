@@ -1,6 +1,6 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Friend NotInheritable Class ExplorerColumnSelector
-    Inherits c.c.BaseForm
+    Inherits App.Controls.BaseForm
 
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
@@ -23,13 +23,13 @@ Partial Friend NotInheritable Class ExplorerColumnSelector
         Me.ButCancel = New ComponentFactory.Krypton.Toolkit.KryptonButton
         Me.LExplorerDetail = New ComponentFactory.Krypton.Toolkit.KryptonLabel
         Me.TB = New ComponentFactory.Krypton.Toolkit.KryptonTextBox
-        Me.LV = New c.c.ColumnListView
-        Me.MyMenu = New c.c.ColumnMenu
+        Me.LV = New ColumnListView
+        Me.MyMenu = New MineLor.CommonTextProvider
         Me.SuspendLayout()
         '
         'ButOK
         '
-        Me.MyMenu.a(Me.ButOK, MineLor.CommonText.Accept)
+        Me.MyMenu.SetCommonText(Me.ButOK, MineLor.CommonText.Accept)
         Me.ButOK.DialogResult = System.Windows.Forms.DialogResult.OK
         Me.ButOK.Location = New System.Drawing.Point(176, 390)
         Me.ButOK.Name = "ButOK"
@@ -45,7 +45,7 @@ Partial Friend NotInheritable Class ExplorerColumnSelector
         '
         'ButCancel
         '
-        Me.MyMenu.a(Me.ButCancel, MineLor.CommonText.Cancel)
+        Me.MyMenu.SetCommonText(Me.ButCancel, MineLor.CommonText.Cancel)
         Me.ButCancel.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.ButCancel.Location = New System.Drawing.Point(282, 390)
         Me.ButCancel.Name = "ButCancel"
@@ -114,8 +114,8 @@ Partial Friend NotInheritable Class ExplorerColumnSelector
     End Sub
     Private WithEvents LExplorerDetail As ComponentFactory.Krypton.Toolkit.KryptonLabel
     Private WithEvents TB As ComponentFactory.Krypton.Toolkit.KryptonTextBox
-    Private WithEvents LV As c.c.ColumnListView
-    Private WithEvents MyMenu As c.c.ColumnMenu
+    Private WithEvents LV As ColumnListView
+    Private WithEvents MyMenu As MineLor.CommonTextProvider
     Private WithEvents ButOK As ComponentFactory.Krypton.Toolkit.KryptonButton
     Private WithEvents ButCancel As ComponentFactory.Krypton.Toolkit.KryptonButton
 End Class

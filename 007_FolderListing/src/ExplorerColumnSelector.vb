@@ -2,20 +2,20 @@ Imports c
 Imports MineLor.Interop.Enums
 
 Partial Class ExplorerColumnSelector
-    Implements IFormHost
+    Implements IMenuVisitor
 
     Public Sub New()
 
         InitializeComponent()
-        MyMenu.d()
-        LV.c()
-        FormServices.c(Me)
-        FormServices.b(Me)
+        MyMenu.LoadTexts()
+        LV.InitializeStyle()
+        FormRegistry.RegisterVisitor(Me)
+        FormRegistry.FormProcessing(Me)
 
         ' Each item's list index is the number written as <n>, so reordering or filtering this
         ' list changes what existing formats refer to.
-        Dim ListFolders As New FolderItem(CSIDL.WINDOWS)
-        For Each ListSFolder As String In ListFolders.a()
+        Dim ListFolders As New FolderItem(CSIDL.CSIDL_WINDOWS)
+        For Each ListSFolder As String In ListFolders.GetColumnNames()
             LV.Items.Add(ListSFolder)
         Next
 
@@ -52,15 +52,15 @@ Partial Class ExplorerColumnSelector
         End If
     End Sub
 
-    Private Sub IFormHost_FinalizeUIOnFormLoad(ByVal toeventraise As FormEventArgs) Implements IFormHost.b
+    Private Sub IFormHost_FinalizeUIOnFormLoad(ByVal toeventraise As ConfigNode) Implements IMenuVisitor.Leave
 
     End Sub
 
-    Private Sub IFormHost_SetUIOnFormLoad(ByVal toeventraise As FormEventArgs) Implements IFormHost.a
+    Private Sub IFormHost_SetUIOnFormLoad(ByVal toeventraise As ConfigNode) Implements IMenuVisitor.Visit
 
     End Sub
 
-    Private Function IFormHost_RetrieveClassUniqueName() As String Implements IFormHost.a
+    Private Function IFormHost_RetrieveClassUniqueName() As String Implements IMenuVisitor.GetName
         Return "FolderListing.ExplorerColumnSelector"
     End Function
 End Class

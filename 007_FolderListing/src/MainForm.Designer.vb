@@ -3,11 +3,11 @@ Partial Class MainForm
     Inherits BaseForm
 
     <System.Diagnostics.DebuggerNonUserCode()> _
-    Protected Overrides Sub Dispose3(ByVal disposing As Boolean)
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         If disposing AndAlso components IsNot Nothing Then
             components.Dispose()
         End If
-        MyBase.Dispose3(disposing)
+        MyBase.Dispose(disposing)
     End Sub
 
     Private components As System.ComponentModel.IContainer
@@ -57,8 +57,8 @@ Partial Class MainForm
         Me.BRefresh = New ComponentFactory.Krypton.Toolkit.KryptonButton
         Me.CbBTab = New ComponentFactory.Krypton.Toolkit.KryptonComboBox
         Me.TB = New ComponentFactory.Krypton.Toolkit.KryptonTextBox
-        Me.ToolkitTextManager1 = New ToolkitTextManager
-        Me.ColumnMenu1 = New ColumnMenu
+        Me.ToolkitTextManager1 = New MineLor.CommonTextProvider
+        Me.ColumnMenu1 = New GroupArranger
         Me.BCreateHTML = New ComponentFactory.Krypton.Toolkit.KryptonButton
         Me.BNext = New ComponentFactory.Krypton.Toolkit.KryptonButton
         Me.BBack = New ComponentFactory.Krypton.Toolkit.KryptonButton
@@ -99,8 +99,8 @@ Partial Class MainForm
         '
         'BApply
         '
-        Me.ToolkitTextManager1.SetText(Me.BApply, MineLor.CommonText.Apply)
-        Me.ToolkitTextManager1.SetTextVisible(Me.BApply, False)
+        Me.ToolkitTextManager1.SetCommonText(Me.BApply, MineLor.CommonText.Apply)
+        Me.ToolkitTextManager1.SetShowText(Me.BApply, False)
         Me.BApply.Location = New System.Drawing.Point(399, 4)
         Me.BApply.Name = "BApply"
         Me.BApply.Size = New System.Drawing.Size(25, 24)
@@ -114,8 +114,8 @@ Partial Class MainForm
         '
         'BSelect
         '
-        Me.ToolkitTextManager1.SetText(Me.BSelect, MineLor.CommonText.Browse)
-        Me.ToolkitTextManager1.SetTextVisible(Me.BSelect, False)
+        Me.ToolkitTextManager1.SetCommonText(Me.BSelect, MineLor.CommonText.Browse)
+        Me.ToolkitTextManager1.SetShowText(Me.BSelect, False)
         Me.BSelect.Location = New System.Drawing.Point(368, 4)
         Me.BSelect.Name = "BSelect"
         Me.BSelect.Size = New System.Drawing.Size(25, 24)
@@ -138,8 +138,8 @@ Partial Class MainForm
         '
         'CbBType
         '
-        Me.ColumnMenu1.SetGroup(Me.CbBType, 1)
-        Me.ColumnMenu1.SetIndent(Me.CbBType, 1)
+        Me.ColumnMenu1.SetArrangeGroup(Me.CbBType, 1)
+        Me.ColumnMenu1.SetArrangeGroupIndex(Me.CbBType, 1)
         Me.CbBType.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.CbBType.DropDownWidth = 175
         Me.CbBType.FormattingEnabled = False
@@ -170,8 +170,8 @@ Partial Class MainForm
         '
         'TBTitle
         '
-        Me.ColumnMenu1.SetGroup(Me.TBTitle, 4)
-        Me.ColumnMenu1.SetIndent(Me.TBTitle, 1)
+        Me.ColumnMenu1.SetArrangeGroup(Me.TBTitle, 4)
+        Me.ColumnMenu1.SetArrangeGroupIndex(Me.TBTitle, 1)
         Me.TBTitle.Location = New System.Drawing.Point(149, 98)
         Me.TBTitle.Name = "TBTitle"
         Me.TBTitle.Size = New System.Drawing.Size(200, 20)
@@ -192,7 +192,7 @@ Partial Class MainForm
         '
         'LbTitle
         '
-        Me.ColumnMenu1.SetGroup(Me.LbTitle, 4)
+        Me.ColumnMenu1.SetArrangeGroup(Me.LbTitle, 4)
         Me.LbTitle.Location = New System.Drawing.Point(9, 98)
         Me.LbTitle.Name = "LbTitle"
         Me.LbTitle.Size = New System.Drawing.Size(134, 20)
@@ -204,8 +204,8 @@ Partial Class MainForm
         '
         'ButFont
         '
-        Me.ToolkitTextManager1.SetText(Me.ButFont, MineLor.CommonText.Browse)
-        Me.ToolkitTextManager1.SetTextVisible(Me.ButFont, False)
+        Me.ToolkitTextManager1.SetCommonText(Me.ButFont, MineLor.CommonText.Browse)
+        Me.ToolkitTextManager1.SetShowText(Me.ButFont, False)
         Me.ButFont.Location = New System.Drawing.Point(302, 70)
         Me.ButFont.Name = "ButFont"
         Me.ButFont.Size = New System.Drawing.Size(25, 24)
@@ -279,7 +279,7 @@ Partial Class MainForm
         'ButHelp
         '
         Me.ButHelp.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.ToolkitTextManager1.SetText(Me.ButHelp, MineLor.CommonText.Help)
+        Me.ToolkitTextManager1.SetCommonText(Me.ButHelp, MineLor.CommonText.Help)
         Me.ButHelp.Location = New System.Drawing.Point(657, 4)
         Me.ButHelp.Name = "ButHelp"
         Me.ButHelp.Size = New System.Drawing.Size(75, 24)
@@ -311,8 +311,8 @@ Partial Class MainForm
         '
         'CbBFilter
         '
-        Me.ColumnMenu1.SetGroup(Me.CbBFilter, 3)
-        Me.ColumnMenu1.SetIndent(Me.CbBFilter, 1)
+        Me.ColumnMenu1.SetArrangeGroup(Me.CbBFilter, 3)
+        Me.ColumnMenu1.SetArrangeGroupIndex(Me.CbBFilter, 1)
         Me.CbBFilter.DropDownWidth = 100
         Me.CbBFilter.FormattingEnabled = False
         Me.CbBFilter.Items.AddRange(New Object() {"*.*", "*.mp3;*.wma"})
@@ -348,7 +348,7 @@ Partial Class MainForm
         '
         'CBFile
         '
-        Me.ColumnMenu1.SetGroup(Me.CBFile, 3)
+        Me.ColumnMenu1.SetArrangeGroup(Me.CBFile, 3)
         Me.CBFile.Location = New System.Drawing.Point(9, 28)
         Me.CBFile.Name = "CBFile"
         Me.CBFile.Size = New System.Drawing.Size(153, 20)
@@ -395,8 +395,8 @@ Partial Class MainForm
         '
         'NUDdepth
         '
-        Me.ColumnMenu1.SetGroup(Me.NUDdepth, 2)
-        Me.ColumnMenu1.SetIndent(Me.NUDdepth, 1)
+        Me.ColumnMenu1.SetArrangeGroup(Me.NUDdepth, 2)
+        Me.ColumnMenu1.SetArrangeGroupIndex(Me.NUDdepth, 1)
         Me.NUDdepth.Location = New System.Drawing.Point(160, 163)
         Me.NUDdepth.Name = "NUDdepth"
         Me.NUDdepth.Size = New System.Drawing.Size(50, 20)
@@ -428,8 +428,8 @@ Partial Class MainForm
         '
         'ButFolderDetail
         '
-        Me.ToolkitTextManager1.SetText(Me.ButFolderDetail, MineLor.CommonText.Browse)
-        Me.ToolkitTextManager1.SetTextVisible(Me.ButFolderDetail, False)
+        Me.ToolkitTextManager1.SetCommonText(Me.ButFolderDetail, MineLor.CommonText.Browse)
+        Me.ToolkitTextManager1.SetShowText(Me.ButFolderDetail, False)
         Me.ButFolderDetail.Location = New System.Drawing.Point(309, 212)
         Me.ButFolderDetail.Name = "ButFolderDetail"
         Me.ButFolderDetail.Size = New System.Drawing.Size(25, 24)
@@ -451,8 +451,8 @@ Partial Class MainForm
         '
         'ButFileDetail
         '
-        Me.ToolkitTextManager1.SetText(Me.ButFileDetail, MineLor.CommonText.Browse)
-        Me.ToolkitTextManager1.SetTextVisible(Me.ButFileDetail, False)
+        Me.ToolkitTextManager1.SetCommonText(Me.ButFileDetail, MineLor.CommonText.Browse)
+        Me.ToolkitTextManager1.SetShowText(Me.ButFileDetail, False)
         Me.ButFileDetail.Location = New System.Drawing.Point(309, 238)
         Me.ButFileDetail.Name = "ButFileDetail"
         Me.ButFileDetail.Size = New System.Drawing.Size(25, 24)
@@ -474,7 +474,7 @@ Partial Class MainForm
         '
         'CBLimit
         '
-        Me.ColumnMenu1.SetGroup(Me.CBLimit, 2)
+        Me.ColumnMenu1.SetArrangeGroup(Me.CBLimit, 2)
         Me.CBLimit.Checked = True
         Me.CBLimit.CheckState = System.Windows.Forms.CheckState.Checked
         Me.CBLimit.Location = New System.Drawing.Point(24, 163)
@@ -488,7 +488,7 @@ Partial Class MainForm
         '
         'BSave
         '
-        Me.ToolkitTextManager1.SetText(Me.BSave, MineLor.CommonText.Save)
+        Me.ToolkitTextManager1.SetCommonText(Me.BSave, MineLor.CommonText.Save)
         Me.BSave.Location = New System.Drawing.Point(224, 188)
         Me.BSave.Name = "BSave"
         Me.BSave.Size = New System.Drawing.Size(100, 25)
@@ -517,7 +517,7 @@ Partial Class MainForm
         '
         'BRefresh
         '
-        Me.ToolkitTextManager1.SetText(Me.BRefresh, MineLor.CommonText.Refresh)
+        Me.ToolkitTextManager1.SetCommonText(Me.BRefresh, MineLor.CommonText.Refresh)
         Me.BRefresh.Location = New System.Drawing.Point(8, 188)
         Me.BRefresh.Name = "BRefresh"
         Me.BRefresh.Size = New System.Drawing.Size(100, 25)
@@ -553,7 +553,7 @@ Partial Class MainForm
         '
         'BCreateHTML
         '
-        Me.ToolkitTextManager1.SetText(Me.BCreateHTML, MineLor.CommonText.OK)
+        Me.ToolkitTextManager1.SetCommonText(Me.BCreateHTML, MineLor.CommonText.OK)
         Me.BCreateHTML.Location = New System.Drawing.Point(152, 152)
         Me.BCreateHTML.Name = "BCreateHTML"
         Me.BCreateHTML.Size = New System.Drawing.Size(100, 25)
@@ -568,7 +568,7 @@ Partial Class MainForm
         '
         'BNext
         '
-        Me.ToolkitTextManager1.SetText(Me.BNext, MineLor.CommonText.Next)
+        Me.ToolkitTextManager1.SetCommonText(Me.BNext, MineLor.CommonText.Next)
         Me.BNext.Location = New System.Drawing.Point(115, 39)
         Me.BNext.Name = "BNext"
         Me.BNext.Size = New System.Drawing.Size(100, 25)
@@ -583,7 +583,7 @@ Partial Class MainForm
         '
         'BBack
         '
-        Me.ToolkitTextManager1.SetText(Me.BBack, MineLor.CommonText.Back)
+        Me.ToolkitTextManager1.SetCommonText(Me.BBack, MineLor.CommonText.Back)
         Me.BBack.Location = New System.Drawing.Point(9, 39)
         Me.BBack.Name = "BBack"
         Me.BBack.Size = New System.Drawing.Size(100, 25)
@@ -598,7 +598,7 @@ Partial Class MainForm
         '
         'BSaveHTMLData
         '
-        Me.ToolkitTextManager1.SetText(Me.BSaveHTMLData, MineLor.CommonText.Save)
+        Me.ToolkitTextManager1.SetCommonText(Me.BSaveHTMLData, MineLor.CommonText.Save)
         Me.BSaveHTMLData.Location = New System.Drawing.Point(202, 9)
         Me.BSaveHTMLData.Name = "BSaveHTMLData"
         Me.BSaveHTMLData.Size = New System.Drawing.Size(90, 25)
@@ -788,7 +788,7 @@ Partial Class MainForm
         '
         'MainForm
         '
-        Me.FormOptions.Enabled = True
+        Me.FormSettings.Enabled = True
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(744, 514)
@@ -871,13 +871,13 @@ Partial Class MainForm
     Private WithEvents CBDetail As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
     Private WithEvents LbFolderFile As ComponentFactory.Krypton.Toolkit.KryptonLabel
     Private WithEvents CBHideRoot As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
-    Private WithEvents ToolkitTextManager1 As ToolkitTextManager
+    Private WithEvents ToolkitTextManager1 As MineLor.CommonTextProvider
     Private WithEvents BSave As ComponentFactory.Krypton.Toolkit.KryptonButton
     Private WithEvents BCopy As ComponentFactory.Krypton.Toolkit.KryptonButton
     Private WithEvents BRefresh As ComponentFactory.Krypton.Toolkit.KryptonButton
     Private WithEvents TBURL As ComponentFactory.Krypton.Toolkit.KryptonTextBox
     Private WithEvents KryptonLabel1 As ComponentFactory.Krypton.Toolkit.KryptonLabel
-    Private WithEvents ColumnMenu1 As ColumnMenu
+    Private WithEvents ColumnMenu1 As GroupArranger
     Private WithEvents KHGCreateTree As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
     Private WithEvents KHGType As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
     Private WithEvents KHGSaveHTMLData As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup

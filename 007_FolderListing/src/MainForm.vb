@@ -6,10 +6,10 @@ Imports ComponentFactory.Krypton.Toolkit
 Imports MineLor
 Imports Microsoft.VisualStudio.WebHost
 
-Partial Friend NotInheritable Class MainForm
-    Implements IFormHost
+Partial Public NotInheritable Class MainForm
+    Implements IMenuVisitor
 #Region "Declare"
-    Private Shared ReadOnly SF As String = Program.Instance().AppInfo.DataFolder & "\WebApp"
+    Private Shared ReadOnly SF As String = AppDataPaths.DataFolder & "\WebApp"
     Private Shared ReadOnly SFImage As String = SF & "\TreeViewImage"
     Private Shared ReadOnly SFBin As String = SF & "\bin"
     Private Shared ReadOnly SFWebImage As String = SF & "\Image"
@@ -39,9 +39,9 @@ Partial Friend NotInheritable Class MainForm
     Public Sub New()
         InitializeComponent()
         Me.ToolkitTextManager1.ApplyTexts()
-        Me.ColumnMenu1.Initialize()
-        FormServices.Register(Me)
-        FormServices.SetLanguage(Me)
+        Me.ColumnMenu1.Arrange()
+        FormRegistry.RegisterVisitor(Me)
+        FormRegistry.FormProcessing(Me)
         CbBFolder.Items.AddRange(System.Enum.GetNames(GetType(FolderTreeView.StartDir)))
         CbBFolder.SelectedIndex = 0
         TBTitle.Text = CbBFolder.Text
@@ -201,7 +201,7 @@ Partial Friend NotInheritable Class MainForm
                             If Integer.TryParse(TempStr, ColumnIndex) Then
                                 ' Column text is fetched through Invoke so it runs on the
                                 ' form's thread, whatever thread the expander callback uses.
-                                TempStr = CStr(Me.Invoke(New ValueFactory(Of String)(Function() Item.GetColumnText(ColumnIndex))))
+                                TempStr = CStr(Me.Invoke(New Factory(Of String)(Function() Item.GetColumnText(ColumnIndex))))
                                 If Not String.IsNullOrEmpty(TempStr) Then str &= TempStr
                                 ' Moving the loop counter to the ">" makes the outer loop
                                 ' continue after the tag.
@@ -289,11 +289,11 @@ Partial Friend NotInheritable Class MainForm
     End Sub
     Private Sub ButFolderDetail_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButFolderDetail.Click
         If _ColumnSelector Is Nothing Then _ColumnSelector = New ExplorerColumnSelector
-        If _ColumnSelector.ShowDialog() = Windows.Forms.DialogResult.OK Then TBFolderDetail.Text = _ColumnSelector.Path
+        If _ColumnSelector.ShowDialog() = Windows.Forms.DialogResult.OK Then TBFolderDetail.Text = _ColumnSelector.ColumnFormat
     End Sub
     Private Sub ButFileDetail_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButFileDetail.Click
         If _ColumnSelector Is Nothing Then _ColumnSelector = New ExplorerColumnSelector
-        If _ColumnSelector.ShowDialog() = Windows.Forms.DialogResult.OK Then TBFileDetail.Text = _ColumnSelector.Path
+        If _ColumnSelector.ShowDialog() = Windows.Forms.DialogResult.OK Then TBFileDetail.Text = _ColumnSelector.ColumnFormat
     End Sub
 #End Region
 #Region "Create HTML"
@@ -314,7 +314,11 @@ Partial Friend NotInheritable Class MainForm
         _XMLWriter.Close()
         If _HasRealIcon Then
             For Each Index In _IconIndexs
-                IconRenderer.GetSmallIcon(Index, True).ToBitmap().Save(SFImage & "\" & Index & ".png", ImageFormat.Png)
+                ' Saved through a file stream: a path given to Save goes to the native image
+                ' library as it is, "\" and all.
+                Using png As Stream = File.Create(SFImage & "\" & Index & ".png")
+                    IconRenderer.GetSmallIcon(Index, True).ToBitmap().Save(png, Imaging.ImageFormat.Png)
+                End Using
             Next
         End If
     End Sub
@@ -475,12 +479,12 @@ Partial Friend NotInheritable Class MainForm
 #End Region
 #End Region
 #Region "Các sự kiện ngôn ngữ"
-    Private Sub LoadLanguage(ByVal e As FormEventArgs) Implements IFormHost.LoadLanguage
-        FormServices.SetCommonText(Me.LbFolderFile, Environment.NewLine & Environment.NewLine, New CommonText() {CommonText.Folder, CommonText.File})
+    Private Sub LoadLanguage(ByVal e As ConfigNode) Implements IMenuVisitor.Visit
+        FormRegistry.SetCommonText(Me.LbFolderFile, Environment.NewLine & Environment.NewLine, New CommonText() {CommonText.Folder, CommonText.File})
     End Sub
-    Private Sub unLoadLanguage(ByVal e As FormEventArgs) Implements IFormHost.unLoadLanguage
+    Private Sub unLoadLanguage(ByVal e As ConfigNode) Implements IMenuVisitor.Leave
     End Sub
-    Private Function GetName() As String Implements IFormHost.GetName
+    Private Function GetName() As String Implements IMenuVisitor.GetName
         Return "FolderListing.MainForm"
     End Function
 #End Region

@@ -4,11 +4,11 @@ Partial Class MainForm
 
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
-    Protected Overrides Sub Dispose2(ByVal disposing As Boolean)
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         If disposing AndAlso Not components Is Nothing Then
             components.Dispose()
         End If
-        MyBase.Dispose2(disposing)
+        MyBase.Dispose(disposing)
     End Sub
 
     'Required by the Windows Form Designer
@@ -20,14 +20,14 @@ Partial Class MainForm
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
-        Me.TC = New AppTabControl
+        Me.TC = New RibbonTabControl
         Me.TPSplit = New System.Windows.Forms.TabPage
         Me.TableLayoutPanel6 = New System.Windows.Forms.TableLayoutPanel
         Me.Butslfile = New ComponentFactory.Krypton.Toolkit.KryptonButton
         Me.LFileSize = New ComponentFactory.Krypton.Toolkit.KryptonLabel
         Me.TBfile = New ComponentFactory.Krypton.Toolkit.KryptonTextBox
         Me.LSplitInfo = New ComponentFactory.Krypton.Toolkit.KryptonLabel
-        Me.TCSplit = New AppTabControl
+        Me.TCSplit = New RibbonTabControl
         Me.TPSplitSplit = New System.Windows.Forms.TabPage
         Me.LSplitDestination = New ComponentFactory.Krypton.Toolkit.KryptonLabel
         Me.TBSplitDestination = New ComponentFactory.Krypton.Toolkit.KryptonTextBox
@@ -59,7 +59,7 @@ Partial Class MainForm
         Me.BJoinInto = New ComponentFactory.Krypton.Toolkit.KryptonButton
         Me.LJoinInto = New ComponentFactory.Krypton.Toolkit.KryptonLabel
         Me.TBJoinInto = New ComponentFactory.Krypton.Toolkit.KryptonTextBox
-        Me.LV = New FileListView
+        Me.LV = New System.Windows.Forms.ListView
         Me.ColumnHeader1 = New System.Windows.Forms.ColumnHeader
         Me.ColumnHeader2 = New System.Windows.Forms.ColumnHeader
         Me.ColumnHeader3 = New System.Windows.Forms.ColumnHeader
@@ -77,8 +77,8 @@ Partial Class MainForm
         Me.FBD = New System.Windows.Forms.FolderBrowserDialog
         Me.SFD = New System.Windows.Forms.SaveFileDialog
         Me.IL = New System.Windows.Forms.ImageList(Me.components)
-        Me.EP = New SettingsStore
-        Me.BGW = New StatusHelper
+        Me.EP = New GroupArranger
+        Me.BGW = New MineLor.CommonTextProvider
         Me.TC.SuspendLayout()
         Me.TPSplit.SuspendLayout()
         Me.TableLayoutPanel6.SuspendLayout()
@@ -144,8 +144,8 @@ Partial Class MainForm
         '
         'Butslfile
         '
-        Me.BGW.SetBackgroundEvents(Me.Butslfile, MineLor.CommonText.Browse)
-        Me.BGW.SetBlock(Me.Butslfile, False)
+        Me.BGW.SetCommonText(Me.Butslfile, MineLor.CommonText.Browse)
+        Me.BGW.SetShowText(Me.Butslfile, False)
         Me.Butslfile.Location = New System.Drawing.Point(402, 3)
         Me.Butslfile.Name = "Butslfile"
         Me.Butslfile.Size = New System.Drawing.Size(25, 24)
@@ -220,7 +220,7 @@ Partial Class MainForm
         '
         'LSplitDestination
         '
-        Me.EP.SetGroup(Me.LSplitDestination, 1)
+        Me.EP.SetArrangeGroup(Me.LSplitDestination, 1)
         Me.LSplitDestination.Location = New System.Drawing.Point(6, 71)
         Me.LSplitDestination.Name = "LSplitDestination"
         Me.LSplitDestination.Size = New System.Drawing.Size(84, 20)
@@ -232,8 +232,8 @@ Partial Class MainForm
         '
         'TBSplitDestination
         '
-        Me.EP.SetGroup(Me.TBSplitDestination, 1)
-        Me.EP.SetKind(Me.TBSplitDestination, 1)
+        Me.EP.SetArrangeGroup(Me.TBSplitDestination, 1)
+        Me.EP.SetArrangeGroupIndex(Me.TBSplitDestination, 1)
         Me.TBSplitDestination.BackColor = System.Drawing.Color.White
         Me.TBSplitDestination.Location = New System.Drawing.Point(96, 70)
         Me.TBSplitDestination.Name = "TBSplitDestination"
@@ -319,10 +319,10 @@ Partial Class MainForm
         '
         'BSplitDestination
         '
-        Me.EP.SetGroup(Me.BSplitDestination, 1)
-        Me.EP.SetKind(Me.BSplitDestination, 2)
-        Me.BGW.SetBackgroundEvents(Me.BSplitDestination, MineLor.CommonText.Browse)
-        Me.BGW.SetBlock(Me.BSplitDestination, False)
+        Me.EP.SetArrangeGroup(Me.BSplitDestination, 1)
+        Me.EP.SetArrangeGroupIndex(Me.BSplitDestination, 2)
+        Me.BGW.SetCommonText(Me.BSplitDestination, MineLor.CommonText.Browse)
+        Me.BGW.SetShowText(Me.BSplitDestination, False)
         Me.BSplitDestination.Location = New System.Drawing.Point(402, 69)
         Me.BSplitDestination.Name = "BSplitDestination"
         Me.BSplitDestination.Size = New System.Drawing.Size(25, 24)
@@ -376,7 +376,7 @@ Partial Class MainForm
         '
         'LCopyTo
         '
-        Me.EP.SetGroup(Me.LCopyTo, 2)
+        Me.EP.SetArrangeGroup(Me.LCopyTo, 2)
         Me.LCopyTo.Location = New System.Drawing.Point(12, 117)
         Me.LCopyTo.Name = "LCopyTo"
         Me.LCopyTo.Size = New System.Drawing.Size(63, 20)
@@ -388,8 +388,8 @@ Partial Class MainForm
         '
         'TBCopyTo
         '
-        Me.EP.SetGroup(Me.TBCopyTo, 2)
-        Me.EP.SetKind(Me.TBCopyTo, 1)
+        Me.EP.SetArrangeGroup(Me.TBCopyTo, 2)
+        Me.EP.SetArrangeGroupIndex(Me.TBCopyTo, 1)
         Me.TBCopyTo.BackColor = System.Drawing.Color.White
         Me.TBCopyTo.Location = New System.Drawing.Point(81, 116)
         Me.TBCopyTo.Name = "TBCopyTo"
@@ -497,10 +497,10 @@ Partial Class MainForm
         '
         'BCopyTo
         '
-        Me.EP.SetGroup(Me.BCopyTo, 2)
-        Me.EP.SetKind(Me.BCopyTo, 2)
-        Me.BGW.SetBackgroundEvents(Me.BCopyTo, MineLor.CommonText.Browse)
-        Me.BGW.SetBlock(Me.BCopyTo, False)
+        Me.EP.SetArrangeGroup(Me.BCopyTo, 2)
+        Me.EP.SetArrangeGroupIndex(Me.BCopyTo, 2)
+        Me.BGW.SetCommonText(Me.BCopyTo, MineLor.CommonText.Browse)
+        Me.BGW.SetShowText(Me.BCopyTo, False)
         Me.BCopyTo.Location = New System.Drawing.Point(387, 115)
         Me.BCopyTo.Name = "BCopyTo"
         Me.BCopyTo.Size = New System.Drawing.Size(25, 24)
@@ -526,7 +526,7 @@ Partial Class MainForm
         '
         'ButSplitStop
         '
-        Me.BGW.SetBackgroundEvents(Me.ButSplitStop, MineLor.CommonText.Stop)
+        Me.BGW.SetCommonText(Me.ButSplitStop, MineLor.CommonText.Stop)
         Me.ButSplitStop.Enabled = False
         Me.ButSplitStop.Location = New System.Drawing.Point(296, 267)
         Me.ButSplitStop.Name = "ButSplitStop"
@@ -542,7 +542,7 @@ Partial Class MainForm
         '
         'ButSplitStart
         '
-        Me.BGW.SetBackgroundEvents(Me.ButSplitStart, MineLor.CommonText.start)
+        Me.BGW.SetCommonText(Me.ButSplitStart, MineLor.CommonText.start)
         Me.ButSplitStart.Enabled = False
         Me.ButSplitStart.Location = New System.Drawing.Point(215, 267)
         Me.ButSplitStart.Name = "ButSplitStart"
@@ -575,10 +575,10 @@ Partial Class MainForm
         '
         'BJoinInto
         '
-        Me.EP.SetGroup(Me.BJoinInto, 3)
-        Me.EP.SetKind(Me.BJoinInto, 2)
-        Me.BGW.SetBackgroundEvents(Me.BJoinInto, MineLor.CommonText.Browse)
-        Me.BGW.SetBlock(Me.BJoinInto, False)
+        Me.EP.SetArrangeGroup(Me.BJoinInto, 3)
+        Me.EP.SetArrangeGroupIndex(Me.BJoinInto, 2)
+        Me.BGW.SetCommonText(Me.BJoinInto, MineLor.CommonText.Browse)
+        Me.BGW.SetShowText(Me.BJoinInto, False)
         Me.BJoinInto.Location = New System.Drawing.Point(381, 239)
         Me.BJoinInto.Name = "BJoinInto"
         Me.BJoinInto.Size = New System.Drawing.Size(25, 24)
@@ -592,7 +592,7 @@ Partial Class MainForm
         '
         'LJoinInto
         '
-        Me.EP.SetGroup(Me.LJoinInto, 3)
+        Me.EP.SetArrangeGroup(Me.LJoinInto, 3)
         Me.LJoinInto.Location = New System.Drawing.Point(6, 241)
         Me.LJoinInto.Name = "LJoinInto"
         Me.LJoinInto.Size = New System.Drawing.Size(63, 20)
@@ -604,8 +604,8 @@ Partial Class MainForm
         '
         'TBJoinInto
         '
-        Me.EP.SetGroup(Me.TBJoinInto, 3)
-        Me.EP.SetKind(Me.TBJoinInto, 1)
+        Me.EP.SetArrangeGroup(Me.TBJoinInto, 3)
+        Me.EP.SetArrangeGroupIndex(Me.TBJoinInto, 1)
         Me.TBJoinInto.BackColor = System.Drawing.Color.White
         Me.TBJoinInto.Location = New System.Drawing.Point(75, 240)
         Me.TBJoinInto.Name = "TBJoinInto"
@@ -632,13 +632,13 @@ Partial Class MainForm
         '
         'ColumnHeader2
         '
-        Me.BGW.SetBackgroundEvents(Me.ColumnHeader2, MineLor.CommonText.FileName)
+        Me.BGW.SetCommonText(Me.ColumnHeader2, MineLor.CommonText.FileName)
         Me.ColumnHeader2.Text = "Tập tin"
         Me.ColumnHeader2.Width = 400
         '
         'ColumnHeader3
         '
-        Me.BGW.SetBackgroundEvents(Me.ColumnHeader3, MineLor.CommonText.FileSize)
+        Me.BGW.SetCommonText(Me.ColumnHeader3, MineLor.CommonText.FileSize)
         Me.ColumnHeader3.Text = "Kích thước ( byte )"
         Me.ColumnHeader3.Width = 100
         '
@@ -655,14 +655,14 @@ Partial Class MainForm
         '
         'Butjoinstart
         '
-        Me.BGW.SetBackgroundEvents(Me.Butjoinstart, MineLor.CommonText.start)
+        Me.BGW.SetCommonText(Me.Butjoinstart, MineLor.CommonText.start)
         Me.Butjoinstart.Name = "Butjoinstart"
         Me.Butjoinstart.Size = New System.Drawing.Size(51, 22)
         Me.Butjoinstart.Text = "Bắt đầu"
         '
         'Butjoinstop
         '
-        Me.BGW.SetBackgroundEvents(Me.Butjoinstop, MineLor.CommonText.Stop)
+        Me.BGW.SetCommonText(Me.Butjoinstop, MineLor.CommonText.Stop)
         Me.Butjoinstop.Enabled = False
         Me.Butjoinstop.Name = "Butjoinstop"
         Me.Butjoinstop.Size = New System.Drawing.Size(55, 22)
@@ -670,28 +670,28 @@ Partial Class MainForm
         '
         'Butadd
         '
-        Me.BGW.SetBackgroundEvents(Me.Butadd, MineLor.CommonText.Add)
+        Me.BGW.SetCommonText(Me.Butadd, MineLor.CommonText.Add)
         Me.Butadd.Name = "Butadd"
         Me.Butadd.Size = New System.Drawing.Size(42, 22)
         Me.Butadd.Text = "Thêm"
         '
         'Butdel
         '
-        Me.BGW.SetBackgroundEvents(Me.Butdel, MineLor.CommonText.Remove)
+        Me.BGW.SetCommonText(Me.Butdel, MineLor.CommonText.Remove)
         Me.Butdel.Name = "Butdel"
         Me.Butdel.Size = New System.Drawing.Size(31, 22)
         Me.Butdel.Text = "Xóa"
         '
         'Butup
         '
-        Me.BGW.SetBackgroundEvents(Me.Butup, MineLor.CommonText.Up)
+        Me.BGW.SetCommonText(Me.Butup, MineLor.CommonText.Up)
         Me.Butup.Name = "Butup"
         Me.Butup.Size = New System.Drawing.Size(30, 22)
         Me.Butup.Text = "Lên"
         '
         'Butdown
         '
-        Me.BGW.SetBackgroundEvents(Me.Butdown, MineLor.CommonText.Down)
+        Me.BGW.SetCommonText(Me.Butdown, MineLor.CommonText.Down)
         Me.Butdown.Name = "Butdown"
         Me.Butdown.Size = New System.Drawing.Size(46, 22)
         Me.Butdown.Text = "Xuống"
@@ -773,7 +773,7 @@ Partial Class MainForm
 
     End Sub
 
-    Private WithEvents TC As AppTabControl
+    Private WithEvents TC As RibbonTabControl
     Private WithEvents TPSplit As System.Windows.Forms.TabPage
     Private WithEvents BSplitDestination As ComponentFactory.Krypton.Toolkit.KryptonButton
     Private WithEvents TBSplitDestination As ComponentFactory.Krypton.Toolkit.KryptonTextBox
@@ -810,7 +810,7 @@ Partial Class MainForm
     Private WithEvents Butdel As System.Windows.Forms.ToolStripButton
     Private WithEvents Butup As System.Windows.Forms.ToolStripButton
     Private WithEvents Butdown As System.Windows.Forms.ToolStripButton
-    Private WithEvents LV As FileListView
+    Private WithEvents LV As System.Windows.Forms.ListView
     Private WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
     Private WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
     Private WithEvents Butjoinstart As System.Windows.Forms.ToolStripButton
@@ -820,7 +820,7 @@ Partial Class MainForm
     Private WithEvents BJoinInto As ComponentFactory.Krypton.Toolkit.KryptonButton
     Private WithEvents TBJoinInto As ComponentFactory.Krypton.Toolkit.KryptonTextBox
     Private WithEvents IL As System.Windows.Forms.ImageList
-    Private WithEvents TCSplit As AppTabControl
+    Private WithEvents TCSplit As RibbonTabControl
     Private WithEvents TPSplitSplit As System.Windows.Forms.TabPage
     Private WithEvents TPCopy As System.Windows.Forms.TabPage
     Private WithEvents LFileSize As ComponentFactory.Krypton.Toolkit.KryptonLabel
@@ -830,7 +830,7 @@ Partial Class MainForm
     Friend WithEvents TableLayoutPanel4 As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents TableLayoutPanel5 As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents TableLayoutPanel6 As System.Windows.Forms.TableLayoutPanel
-    Private WithEvents EP As SettingsStore
-    Private WithEvents BGW As StatusHelper
+    Private WithEvents EP As GroupArranger
+    Private WithEvents BGW As MineLor.CommonTextProvider
 
 End Class

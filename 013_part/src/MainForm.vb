@@ -3,7 +3,7 @@ Imports System.Text.RegularExpressions
 Imports System.Threading
 
 Friend NotInheritable Class MainForm
-    Implements ILocalizedForm
+    Implements IMenuVisitor
     Private filesize As Integer
     Private Const sizeformat As String = "Bytes = {1} KB = {2} MB"
     Private splthread As System.Threading.Thread = Nothing
@@ -16,13 +16,13 @@ Friend NotInheritable Class MainForm
     Private ListSorter As New ColumnSorter
     Private Provider As New ErrorNotifier
     Protected Overrides Sub OnLoad(ByVal e As System.EventArgs)
-        BGW.InitializeText()
-        EP.LoadSettings()
-        AppBootstrap.ReadCurrentLanguage(Me)
-        AppBootstrap.ApplyTheme(Me)
+        BGW.ApplyTexts()
+        EP.Arrange()
+        FormRegistry.FormProcessing(Me)
+        FormChrome.Apply(Me)
         ' The command line is applied after settings, language and theme, and before the base Load
         ' runs.
-        ApplyCommandLine(CType(Program.GetHost(), AppHost2).GetCommandLineArgs())
+        ApplyCommandLine(CType(Program.GetHost(), IApplicationHost).CommandLine)
         MyBase.OnLoad(e)
     End Sub
     Public Sub ApplyCommandLine(ByVal Parts() As String)
@@ -76,8 +76,9 @@ Friend NotInheritable Class MainForm
                 RBJoinAnyFiles.Checked = True
             End If
 
-            AddFilesIntoList(FileList.ToArray, JoinMode)
+            ' The tab is shown first: the list sorts only once its window exists.
             TC.SelectedIndex = 1
+            AddFilesIntoList(FileList.ToArray, JoinMode)
 
         End If
 
@@ -135,7 +136,7 @@ Friend NotInheritable Class MainForm
             'Write ra file phan
             sourcestream.Read(buff, 0, onemib)
             deststream.Write(buff, 0, onemib)
-            PB.PerformStep()
+            Invoke(New MethodInvoker(AddressOf PB.PerformStep))
         Next
         ' After the For loop DaGhi is one past its last value, so i is the remainder. For Scount =
         ' 2,500,000 the loop writes two 1,048,576-byte chunks and i = 402,848. When Scount is an
@@ -145,7 +146,7 @@ Friend NotInheritable Class MainForm
         sourcestream.Read(buff, 0, i)
         deststream.Write(buff, 0, i)
         If closedeststream Then deststream.Close()
-        PB.PerformStep()
+        Invoke(New MethodInvoker(AddressOf PB.PerformStep))
     End Sub
     Private Sub RefreshMaxPartCount()
         Try
@@ -181,7 +182,7 @@ Friend NotInheritable Class MainForm
         NUDsize.Enabled = RBSplitBySize.Checked
         NUDcount.Enabled = Not RBSplitBySize.Checked
     End Sub
-    Private Sub RBSplitCount_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub RBSplitCount_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RBSplitByCount.CheckedChanged
         If sender.Checked Then RefreshMaxPartCount()
     End Sub
     Private Sub RefreshPartInfo()
@@ -195,9 +196,11 @@ Friend NotInheritable Class MainForm
         Try
             source = IO.File.OpenRead(TBfile.Text)
         Catch ex As Exception
-            MessageBox.Show(ex.Message)
-            ButSplitStart.Enabled = True
-            ButSplitStop.Enabled = False
+            Invoke(New MethodInvoker(Sub()
+                                         MessageBox.Show(ex.Message)
+                                         ButSplitStart.Enabled = True
+                                         ButSplitStop.Enabled = False
+                                     End Sub))
             splthread.Abort()
             Exit Sub
         End Try
@@ -208,7 +211,7 @@ Friend NotInheritable Class MainForm
         DiaChiCu = CLng(NUDsize.Value)
 
         'Dat progress bar 
-        PB.Value = 0
+        Invoke(New MethodInvoker(Sub() PB.Value = 0))
         ' Part count times part size can pass the file length, so the last part gets what is left.
         ' For example, 10,000,000 bytes at 3,000,000 per part gives 4 parts and a last part of
         ' 1,000,000.
@@ -218,7 +221,7 @@ Friend NotInheritable Class MainForm
         'Bat dau tach file.
         'Copy  cac file byte nho hon 1MB
         If DiaChiCu < onemib Then
-            PB.Maximum = PartCount
+            Invoke(New MethodInvoker(Sub() PB.Maximum = PartCount))
             Dim buffer(CInt(DiaChiCu - 1)) As Byte
             For i = 1 To PartCount - 1
                 'Write ra file phan
@@ -229,17 +232,17 @@ Friend NotInheritable Class MainForm
                 ' WriteAllBytes writes the whole array, so the buffer length must equal the part
                 ' size; that is why it is resized before the last part.
                 File.WriteAllBytes(FilePath, buffer)
-                PB.PerformStep()
+                Invoke(New MethodInvoker(AddressOf PB.PerformStep))
             Next
             'Copy file part cuoi cung
             ReDim buffer(LastFilePartCount - 1)
             source.Read(buffer, 0, LastFilePartCount)
             FilePath = par & "\" & fname & ".RT" & PartCount & ext
             File.WriteAllBytes(FilePath, buffer)
-            PB.PerformStep()
+            Invoke(New MethodInvoker(AddressOf PB.PerformStep))
         Else
             'Copy  cac file lon , nhieu segment
-            PB.Maximum = CInt((PartCount - 1) * (DiaChiCu \ onemib + 1) + LastFilePartCount \ onemib + 1)
+            Invoke(New MethodInvoker(Sub() PB.Maximum = CInt((PartCount - 1) * (DiaChiCu \ onemib + 1) + LastFilePartCount \ onemib + 1)))
             Dim dest As IO.FileStream
 
             'Binh thuong
@@ -267,9 +270,11 @@ Friend NotInheritable Class MainForm
             IO.File.WriteAllText(par & "\MergeFiles.bat", content)
         End If
 
-        ButSplitStart.Enabled = True
-        ButSplitStop.Enabled = False
-        TCSplit.Enabled = True
+        Invoke(New MethodInvoker(Sub()
+                                     ButSplitStart.Enabled = True
+                                     ButSplitStop.Enabled = False
+                                     TCSplit.Enabled = True
+                                 End Sub))
     End Sub
     Private Sub RefreshMaxCopyCount()
         NUDcopysize.Minimum = 1
@@ -324,9 +329,11 @@ Friend NotInheritable Class MainForm
         Try
             source = File.OpenRead(TBfile.Text)
         Catch ex As Exception
-            MessageBox.Show(ex.Message)
-            ButSplitStart.Enabled = True
-            ButSplitStop.Enabled = False
+            Invoke(New MethodInvoker(Sub()
+                                         MessageBox.Show(ex.Message)
+                                         ButSplitStart.Enabled = True
+                                         ButSplitStop.Enabled = False
+                                     End Sub))
             thdcopy.Abort()
             Exit Sub
         End Try
@@ -334,14 +341,16 @@ Friend NotInheritable Class MainForm
         dest = New FileStream(TBCopyTo.Text, FileMode.Create)
         ' Converts the 1-based start position to a 0-based stream offset.
         source.Position = CLng(NUDcopystart.Value - 1)
-        PB.Value = 0
+        Invoke(New MethodInvoker(Sub() PB.Value = 0))
         ' One step per full MiB plus the remainder step that CopyBytes always takes.
-        PB.Maximum = CInt(part \ onemib + 1)
+        Invoke(New MethodInvoker(Sub() PB.Maximum = CInt(part \ onemib + 1)))
         CopyBytes(source, dest, part)
         source.Close()
-        ButSplitStart.Enabled = True
-        ButSplitStop.Enabled = False
-        TCSplit.Enabled = True
+        Invoke(New MethodInvoker(Sub()
+                                     ButSplitStart.Enabled = True
+                                     ButSplitStop.Enabled = False
+                                     TCSplit.Enabled = True
+                                 End Sub))
     End Sub
 
 
@@ -349,7 +358,7 @@ Friend NotInheritable Class MainForm
         If IO.File.Exists(TBfile.Text) Then
             Provider.Clear()
         Else
-            Provider.SetError(TBfile, ErrorKind.NotFound)
+            Provider.ShowError(TBfile, ErrorKind.NotFound)
             Exit Sub
         End If
         TCSplit.Enabled = False
@@ -364,7 +373,8 @@ Friend NotInheritable Class MainForm
             If IO.Directory.Exists(TBSplitDestination.Text) Then
                 Provider.Clear()
             Else
-                Provider.SetError(TBSplitDestination, ErrorKind.NotFound)
+                Provider.ShowError(TBSplitDestination, ErrorKind.NotFound)
+                TCSplit.Enabled = True
                 Exit Sub
             End If
             ButSplitStart.Enabled = False
@@ -428,7 +438,7 @@ Friend NotInheritable Class MainForm
         End If
     End Sub
     Private Sub SortListByColumn(ByVal col As Integer)
-        ListSorter.ColumNeedSort = col
+        ListSorter.SortColumn = col
         ' The sorter is attached only for this sort and removed afterwards, so later drag-drop
         ' items are appended at the end rather than sorted in.
         LV.ListViewItemSorter = ListSorter
@@ -462,8 +472,8 @@ Friend NotInheritable Class MainForm
                 'theo segment 1MB
                 sum += New FileInfo(item.SubItems(1).Text).Length \ onemib + 1
             Next
-            PB.Value = 0
-            PB.Maximum = CInt(sum)
+            Invoke(New MethodInvoker(Sub() PB.Value = 0))
+            Invoke(New MethodInvoker(Sub() PB.Maximum = CInt(sum)))
             dest = IO.File.Create(filejoin)
             For Each item As ListViewItem In LV.Items
                 Dim sor As New IO.FileStream(item.SubItems(1).Text, IO.FileMode.Open)
@@ -474,11 +484,13 @@ Friend NotInheritable Class MainForm
         Catch ex As Exception
             ' Stopping aborts this thread, and the ThreadAbortException is caught here too, so a
             ' message is shown and Finally still closes the output.
-            MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+            Invoke(New MethodInvoker(Sub() MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)))
         Finally
             If dest IsNot Nothing Then dest.Close()
-            Butjoinstart.Enabled = True
-            Butjoinstop.Enabled = False
+            Invoke(New MethodInvoker(Sub()
+                                         Butjoinstart.Enabled = True
+                                         Butjoinstop.Enabled = False
+                                     End Sub))
         End Try
     End Sub
     Private Sub BJoinInto_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BJoinInto.Click
@@ -518,15 +530,15 @@ Friend NotInheritable Class MainForm
         End If
     End Sub
 
-    Private Sub MainForm_PropertyChanged(ByVal e As ApplyArgs) Implements ILocalizedForm.CommonTextChanged
+    Private Sub MainForm_PropertyChanged(ByVal e As ConfigNode) Implements IMenuVisitor.Leave
         ' The join label shares the copy label's localized text, so it is refreshed after each
         ' language change.
         LJoinInto.Text = LCopyTo.Text
     End Sub
-    Private Sub MainForm_PropertyChanging(ByVal e As ApplyArgs) Implements ILocalizedForm.CommonTextChanging
+    Private Sub MainForm_PropertyChanging(ByVal e As ConfigNode) Implements IMenuVisitor.Visit
 
     End Sub
-    Private Function BackGroundID() As String Implements ILocalizedForm.BackGroundID
+    Private Function BackGroundID() As String Implements IMenuVisitor.GetName
         Return "FileSplitter.MainForm"
     End Function
 

@@ -1,7 +1,7 @@
 Friend NotInheritable Class Program
-    Private Shared host As AppHost
+    Private Shared host As ApplicationHost
 
-    Public Shared ReadOnly Property GetHost() As AppHost
+    Public Shared ReadOnly Property GetHost() As ApplicationHost
         Get
             Return host
         End Get
@@ -9,15 +9,15 @@ Friend NotInheritable Class Program
 
     <STAThread()> _
     Public Shared Sub Main(ByVal args() As String)
-        host = New AppHost(args, GetType(MainForm), MineLor.WellaLor.ApplicationName.FileSplitter)
-        DirectCast(host, AppHost2).ShowSplashScreen = True
+        host = New ApplicationHost(args, GetType(MainForm), MineLor.WellaLor.ApplicationName.FileSplitter)
+        DirectCast(host, IApplicationHost).SingleInstance = True
         ' Registered before Run so the handler is in place when the application starts.
-        DirectCast(host, AppHost2).AddStartupHandler(New AppHost2.StartupHandler(AddressOf OnStartup))
-        DirectCast(host, AppHost2).Run()
+        DirectCast(host, IApplicationHost).AddStartupHandler(New IApplicationHost.StartupHandler(AddressOf OnStartup))
+        DirectCast(host, IApplicationHost).Run()
     End Sub
 
     Private Shared Sub OnStartup(ByVal sender As Object, ByVal e As StartupEventArgs)
         ' This cast relies on Main creating the host with GetType(MainForm).
-        DirectCast(DirectCast(host, AppHost2).GetMainForm(), MainForm).ApplyCommandLine(e.GetCommandLine())
+        DirectCast(host.MainForm, MainForm).ApplyCommandLine(e.CommandLine)
     End Sub
 End Class

@@ -1,14 +1,14 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class MainForm
-    Inherits Global.c.c.BaseForm
+    Inherits App.Controls.BaseForm
 
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
-    Protected Overrides Sub Dispose2(ByVal disposing As Boolean)
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         If disposing AndAlso components IsNot Nothing Then
             components.Dispose()
         End If
-        MyBase.Dispose2(disposing)
+        MyBase.Dispose(disposing)
     End Sub
 
     'Required by the Windows Form Designer
@@ -19,7 +19,7 @@ Partial Class MainForm
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.TC = New Global.c.c.MainTabControl
+        Me.TC = New App.Controls.RibbonTabControl
         Me.TP1 = New System.Windows.Forms.TabPage
         Me.TSbackup = New System.Windows.Forms.ToolStrip
         Me.SLbbackup = New System.Windows.Forms.ToolStripLabel
@@ -30,7 +30,7 @@ Partial Class MainForm
         Me.TBdesc = New ComponentFactory.Krypton.Toolkit.KryptonTextBox
         Me.Lbdesc = New ComponentFactory.Krypton.Toolkit.KryptonLabel
         Me.Butbackup = New ComponentFactory.Krypton.Toolkit.KryptonButton
-        Me.LV = New Global.c.c.ItemListView
+        Me.LV = New App.Controls.ColumnListView
         Me.CH = New System.Windows.Forms.ColumnHeader
         Me.CH2 = New System.Windows.Forms.ColumnHeader
         Me.ColumnHeader3 = New System.Windows.Forms.ColumnHeader
@@ -38,11 +38,11 @@ Partial Class MainForm
         Me.Butrefresh = New ComponentFactory.Krypton.Toolkit.KryptonButton
         Me.Butdel = New ComponentFactory.Krypton.Toolkit.KryptonButton
         Me.Butrestore = New ComponentFactory.Krypton.Toolkit.KryptonButton
-        Me.LVfile = New Global.c.c.ItemListView
+        Me.LVfile = New App.Controls.ColumnListView
         Me.ColumnHeader1 = New System.Windows.Forms.ColumnHeader
         Me.ColumnHeader2 = New System.Windows.Forms.ColumnHeader
         Me.ColumnHeader9 = New System.Windows.Forms.ColumnHeader
-        Me.LVrestore = New Global.c.c.ItemListView
+        Me.LVrestore = New App.Controls.ColumnListView
         Me.ColumnHeader4 = New System.Windows.Forms.ColumnHeader
         Me.ColumnHeader5 = New System.Windows.Forms.ColumnHeader
         Me.ColumnHeader6 = New System.Windows.Forms.ColumnHeader
@@ -62,7 +62,7 @@ Partial Class MainForm
         Me.TSCustom = New System.Windows.Forms.ToolStrip
         Me.SlbCustom = New System.Windows.Forms.ToolStripLabel
         Me.Butcustom = New ComponentFactory.Krypton.Toolkit.KryptonButton
-        Me.LVcustom = New Global.c.c.ItemListView
+        Me.LVcustom = New App.Controls.ColumnListView
         Me.ColumnHeader8 = New System.Windows.Forms.ColumnHeader
         Me.ColumnHeader10 = New System.Windows.Forms.ColumnHeader
         Me.ColumnHeader11 = New System.Windows.Forms.ColumnHeader
@@ -74,7 +74,7 @@ Partial Class MainForm
         Me.SD = New System.Windows.Forms.SaveFileDialog
         Me.OD = New System.Windows.Forms.OpenFileDialog
         Me.Lb1 = New ComponentFactory.Krypton.Toolkit.KryptonHeader
-        Me.PPGB = New Global.c.c.ThemeProvider
+        Me.PPGB = New MineLor.CommonTextProvider
         Me.LFolder = New ComponentFactory.Krypton.Toolkit.KryptonLabel
         Me.TC.SuspendLayout()
         Me.TP1.SuspendLayout()
@@ -189,7 +189,7 @@ Partial Class MainForm
         'Lbdesc
         '
         Me.Lbdesc.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.PPGB.a(Me.Lbdesc, MineLor.CommonText.Description)
+        Me.PPGB.SetCommonText(Me.Lbdesc, MineLor.CommonText.Description)
         Me.Lbdesc.Location = New System.Drawing.Point(8, 272)
         Me.Lbdesc.Name = "Lbdesc"
         Me.Lbdesc.Size = New System.Drawing.Size(62, 20)
@@ -202,8 +202,8 @@ Partial Class MainForm
         'Butbackup
         '
         Me.Butbackup.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.PPGB.a(Me.Butbackup, MineLor.CommonText.Backup)
-        Me.PPGB.b(Me.Butbackup, False)
+        Me.PPGB.SetCommonText(Me.Butbackup, MineLor.CommonText.Backup)
+        Me.PPGB.SetShowText(Me.Butbackup, False)
         Me.Butbackup.Location = New System.Drawing.Point(181, 330)
         Me.Butbackup.Name = "Butbackup"
         Me.Butbackup.Size = New System.Drawing.Size(300, 24)
@@ -236,13 +236,13 @@ Partial Class MainForm
         '
         'CH
         '
-        Me.PPGB.a(Me.CH, MineLor.CommonText.Name)
+        Me.PPGB.SetCommonText(Me.CH, MineLor.CommonText.Name)
         Me.CH.Text = "Tên"
         Me.CH.Width = 150
         '
         'CH2
         '
-        Me.PPGB.a(Me.CH2, MineLor.CommonText.Path)
+        Me.PPGB.SetCommonText(Me.CH2, MineLor.CommonText.Path)
         Me.CH2.Text = "Đường dẫn"
         Me.CH2.Width = 301
         '
@@ -253,7 +253,7 @@ Partial Class MainForm
         '
         'TP2
         '
-        Me.PPGB.a(Me.TP2, MineLor.CommonText.Restore)
+        Me.PPGB.SetCommonText(Me.TP2, MineLor.CommonText.Restore)
         Me.TP2.Controls.Add(Me.Butrefresh)
         Me.TP2.Controls.Add(Me.Butdel)
         Me.TP2.Controls.Add(Me.Butrestore)
@@ -269,7 +269,7 @@ Partial Class MainForm
         'Butrefresh
         '
         Me.Butrefresh.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.PPGB.a(Me.Butrefresh, MineLor.CommonText.Refresh)
+        Me.PPGB.SetCommonText(Me.Butrefresh, MineLor.CommonText.Refresh)
         Me.Butrefresh.Location = New System.Drawing.Point(571, 3)
         Me.Butrefresh.Name = "Butrefresh"
         Me.Butrefresh.Size = New System.Drawing.Size(100, 24)
@@ -285,7 +285,7 @@ Partial Class MainForm
         'Butdel
         '
         Me.Butdel.Anchor = CType((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
-        Me.PPGB.a(Me.Butdel, MineLor.CommonText.Delete)
+        Me.PPGB.SetCommonText(Me.Butdel, MineLor.CommonText.Delete)
         Me.Butdel.Location = New System.Drawing.Point(571, 33)
         Me.Butdel.Name = "Butdel"
         Me.Butdel.Size = New System.Drawing.Size(100, 24)
@@ -300,8 +300,8 @@ Partial Class MainForm
         '
         'Butrestore
         '
-        Me.PPGB.a(Me.Butrestore, MineLor.CommonText.Restore)
-        Me.PPGB.b(Me.Butrestore, False)
+        Me.PPGB.SetCommonText(Me.Butrestore, MineLor.CommonText.Restore)
+        Me.PPGB.SetShowText(Me.Butrestore, False)
         Me.Butrestore.Location = New System.Drawing.Point(188, 332)
         Me.Butrestore.Name = "Butrestore"
         Me.Butrestore.Size = New System.Drawing.Size(300, 24)
@@ -332,13 +332,13 @@ Partial Class MainForm
         '
         'ColumnHeader1
         '
-        Me.PPGB.a(Me.ColumnHeader1, MineLor.CommonText.Name)
+        Me.PPGB.SetCommonText(Me.ColumnHeader1, MineLor.CommonText.Name)
         Me.ColumnHeader1.Text = "Tên"
         Me.ColumnHeader1.Width = 100
         '
         'ColumnHeader2
         '
-        Me.PPGB.a(Me.ColumnHeader2, MineLor.CommonText.Path)
+        Me.PPGB.SetCommonText(Me.ColumnHeader2, MineLor.CommonText.Path)
         Me.ColumnHeader2.Text = "Đường dẫn"
         Me.ColumnHeader2.Width = 220
         '
@@ -364,7 +364,7 @@ Partial Class MainForm
         '
         'ColumnHeader4
         '
-        Me.PPGB.a(Me.ColumnHeader4, MineLor.CommonText.Name)
+        Me.PPGB.SetCommonText(Me.ColumnHeader4, MineLor.CommonText.Name)
         Me.ColumnHeader4.Text = "Tên"
         Me.ColumnHeader4.Width = 97
         '
@@ -375,7 +375,7 @@ Partial Class MainForm
         '
         'ColumnHeader6
         '
-        Me.PPGB.a(Me.ColumnHeader6, MineLor.CommonText.Description)
+        Me.PPGB.SetCommonText(Me.ColumnHeader6, MineLor.CommonText.Description)
         Me.ColumnHeader6.Text = "Chú thích"
         Me.ColumnHeader6.Width = 231
         '
@@ -412,7 +412,7 @@ Partial Class MainForm
         '
         'TP3
         '
-        Me.PPGB.a(Me.TP3, MineLor.CommonText.Options)
+        Me.PPGB.SetCommonText(Me.TP3, MineLor.CommonText.Options)
         Me.TP3.Controls.Add(Me.CustomLayout)
         Me.TP3.Controls.Add(Me.TSCustom)
         Me.TP3.Controls.Add(Me.Butcustom)
@@ -452,7 +452,7 @@ Partial Class MainForm
         'Lb3
         '
         Me.Lb3.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.PPGB.a(Me.Lb3, MineLor.CommonText.Path)
+        Me.PPGB.SetCommonText(Me.Lb3, MineLor.CommonText.Path)
         Me.Lb3.Location = New System.Drawing.Point(3, 3)
         Me.Lb3.Name = "Lb3"
         Me.Lb3.Size = New System.Drawing.Size(72, 20)
@@ -488,7 +488,7 @@ Partial Class MainForm
         'Butcustomsl
         '
         Me.Butcustomsl.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.PPGB.a(Me.Butcustomsl, MineLor.CommonText.Browse)
+        Me.PPGB.SetCommonText(Me.Butcustomsl, MineLor.CommonText.Browse)
         Me.Butcustomsl.Location = New System.Drawing.Point(452, 29)
         Me.Butcustomsl.Name = "Butcustomsl"
         Me.CustomLayout.SetRowSpan(Me.Butcustomsl, 2)
@@ -556,7 +556,7 @@ Partial Class MainForm
         'Butcustom
         '
         Me.Butcustom.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.PPGB.a(Me.Butcustom, MineLor.CommonText.Execute)
+        Me.PPGB.SetCommonText(Me.Butcustom, MineLor.CommonText.Execute)
         Me.Butcustom.Location = New System.Drawing.Point(238, 333)
         Me.Butcustom.Name = "Butcustom"
         Me.Butcustom.Size = New System.Drawing.Size(200, 24)
@@ -588,13 +588,13 @@ Partial Class MainForm
         '
         'ColumnHeader8
         '
-        Me.PPGB.a(Me.ColumnHeader8, MineLor.CommonText.Name)
+        Me.PPGB.SetCommonText(Me.ColumnHeader8, MineLor.CommonText.Name)
         Me.ColumnHeader8.Text = "Tên"
         Me.ColumnHeader8.Width = 150
         '
         'ColumnHeader10
         '
-        Me.PPGB.a(Me.ColumnHeader10, MineLor.CommonText.Path)
+        Me.PPGB.SetCommonText(Me.ColumnHeader10, MineLor.CommonText.Path)
         Me.ColumnHeader10.Text = "Đường dẫn"
         Me.ColumnHeader10.Width = 301
         '
@@ -618,7 +618,7 @@ Partial Class MainForm
         '
         'Butdirok
         '
-        Me.PPGB.a(Me.Butdirok, MineLor.CommonText.Accept)
+        Me.PPGB.SetCommonText(Me.Butdirok, MineLor.CommonText.Accept)
         Me.Butdirok.Location = New System.Drawing.Point(449, 80)
         Me.Butdirok.Name = "Butdirok"
         Me.Butdirok.Size = New System.Drawing.Size(100, 24)
@@ -633,8 +633,8 @@ Partial Class MainForm
         '
         'BSelectFolder
         '
-        Me.PPGB.a(Me.BSelectFolder, MineLor.CommonText.Browse)
-        Me.PPGB.b(Me.BSelectFolder, False)
+        Me.PPGB.SetCommonText(Me.BSelectFolder, MineLor.CommonText.Browse)
+        Me.PPGB.SetShowText(Me.BSelectFolder, False)
         Me.BSelectFolder.Location = New System.Drawing.Point(418, 80)
         Me.BSelectFolder.Name = "BSelectFolder"
         Me.BSelectFolder.Size = New System.Drawing.Size(25, 24)
@@ -684,7 +684,7 @@ Partial Class MainForm
         '
         'MainForm
         '
-        Me.a().b(True)
+        Me.FormSettings.Enabled = True
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(684, 534)
@@ -715,7 +715,7 @@ Partial Class MainForm
         Me.PerformLayout()
 
     End Sub
-    Private WithEvents TC As Global.c.c.MainTabControl
+    Private WithEvents TC As App.Controls.RibbonTabControl
     Private WithEvents TP1 As System.Windows.Forms.TabPage
     Private WithEvents TP2 As System.Windows.Forms.TabPage
     Private WithEvents RBcustom As ComponentFactory.Krypton.Toolkit.KryptonRadioButton
@@ -724,7 +724,7 @@ Partial Class MainForm
     Private WithEvents BSelectFolder As ComponentFactory.Krypton.Toolkit.KryptonButton
     Private WithEvents TBdir As ComponentFactory.Krypton.Toolkit.KryptonTextBox
     Private WithEvents FoDB As System.Windows.Forms.FolderBrowserDialog
-    Private WithEvents LV As Global.c.c.ItemListView
+    Private WithEvents LV As App.Controls.ColumnListView
     Private WithEvents CH As System.Windows.Forms.ColumnHeader
     Private WithEvents CH2 As System.Windows.Forms.ColumnHeader
     Private WithEvents ColumnHeader3 As System.Windows.Forms.ColumnHeader
@@ -732,12 +732,12 @@ Partial Class MainForm
     Private WithEvents Lbdesc As ComponentFactory.Krypton.Toolkit.KryptonLabel
     Private WithEvents Butbackup As ComponentFactory.Krypton.Toolkit.KryptonButton
     Private WithEvents CBcab As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
-    Private WithEvents LVrestore As Global.c.c.ItemListView
+    Private WithEvents LVrestore As App.Controls.ColumnListView
     Private WithEvents ColumnHeader4 As System.Windows.Forms.ColumnHeader
     Private WithEvents ColumnHeader5 As System.Windows.Forms.ColumnHeader
     Private WithEvents ColumnHeader6 As System.Windows.Forms.ColumnHeader
     Private WithEvents ColumnHeader7 As System.Windows.Forms.ColumnHeader
-    Private WithEvents LVfile As Global.c.c.ItemListView
+    Private WithEvents LVfile As App.Controls.ColumnListView
     Private WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
     Private WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
     Private WithEvents Butrestore As ComponentFactory.Krypton.Toolkit.KryptonButton
@@ -745,7 +745,7 @@ Partial Class MainForm
     Private WithEvents Butdel As ComponentFactory.Krypton.Toolkit.KryptonButton
     Private WithEvents Butrefresh As ComponentFactory.Krypton.Toolkit.KryptonButton
     Private WithEvents TP3 As System.Windows.Forms.TabPage
-    Private WithEvents LVcustom As Global.c.c.ItemListView
+    Private WithEvents LVcustom As App.Controls.ColumnListView
     Private WithEvents ColumnHeader8 As System.Windows.Forms.ColumnHeader
     Private WithEvents ColumnHeader10 As System.Windows.Forms.ColumnHeader
     Private WithEvents ColumnHeader11 As System.Windows.Forms.ColumnHeader
@@ -770,7 +770,7 @@ Partial Class MainForm
     Private WithEvents PBrestore As System.Windows.Forms.ToolStripProgressBar
     Private WithEvents Lb1 As ComponentFactory.Krypton.Toolkit.KryptonHeader
     Friend WithEvents CustomLayout As System.Windows.Forms.TableLayoutPanel
-    Private WithEvents PPGB As Global.c.c.ThemeProvider
+    Private WithEvents PPGB As MineLor.CommonTextProvider
     Private WithEvents LFolder As ComponentFactory.Krypton.Toolkit.KryptonLabel
 
 End Class

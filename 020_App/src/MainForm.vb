@@ -1,6 +1,6 @@
 Imports Microsoft.Win32
 Friend NotInheritable Class MainForm
-    Implements Global.c.IBackupView
+    Implements IMenuVisitor
 #Region "Public Functions"
     Sub New()
 
@@ -8,22 +8,22 @@ Friend NotInheritable Class MainForm
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
-        PPGB.d()
-        Global.c.Localizer.a(re, "RegistryBackup.Strings")
-        Global.c.Localizer.c(Me)
-        Global.c.Localizer.a()
+        PPGB.LoadTexts()
+        FormRegistry.RegisterStrings(re, "RegistryBackup.Strings")
+        FormRegistry.RegisterVisitor(Me)
+        FormRegistry.FormProcessing(Me)
         TBdir.Text = BMdirectory
         Try
             ' If either privilege can't be taken, only a message is shown and the form still
             ' opens.
-            Global.c.PrivilegeUtil.c("SeRestorePrivilege")
-            Global.c.PrivilegeUtil.c("SeBackupPrivilege")
+            ListViewHelper.EnablePrivilege("SeRestorePrivilege")
+            ListViewHelper.EnablePrivilege("SeBackupPrivilege")
         Catch ex As Exception
             MessageBox.Show("You don't have required privilege to use this program , make sure that you run this program as a member of administrator group", "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
         End Try
         ' Entries must be loaded before LoadList, and LoadList must run before LoadTool, which
         ' copies LV's items.
-        Entries = Global.c.BackupEntry.GetList()
+        Entries = LoadedHive.GetLoadedHives()
         LoadList()
         ' This fires RBf_CheckedChanged, which checks every LV item, so a full backup is the
         ' default.
@@ -34,13 +34,13 @@ Friend NotInheritable Class MainForm
 #End Region
 #Region "MainForm"
     ''' <summary>
-    ''' Read from the registry on every access. When no value is stored, it falls back to AppPaths.c
-    ''' + "\RegistryBackup".
+    ''' Read from the registry on every access. When no value is stored, it falls back to the
+    ''' suite's data folder + "\RegistryBackup".
     ''' </summary>
     Property BMdirectory() As String
         Get
             Dim bm As String
-            bm = Global.c.RegistryIO.a(Of String)("HKEY_CURRENT_USER\Software\VELDEDEX\WellaLor", "RegistryBackup", Global.c.AppPaths.c + "\RegistryBackup")
+            bm = RegistryHelper.GetValueOrDefault(Of String)("HKEY_CURRENT_USER\Software\VELDEDEX\WellaLor", "RegistryBackup", AppDataPaths.DataFolder + "\RegistryBackup")
             Return bm
         End Get
         Set(ByVal value As String)
@@ -57,19 +57,19 @@ Friend NotInheritable Class MainForm
                           "Xong rồi , bạn cần khởi động lại", "Thư mục hiện tại có chứa tập tin sao lưu" + vbNewLine + "Bạn có muốn chuyển nó đến thư mục mới không ?", _
                           "Xong rồi"}
     Private WithEvents BG As New System.ComponentModel.BackgroundWorker
-    Dim Entries As Global.c.BackupEntry()
+    Dim Entries As LoadedHive()
     Sub LoadList()
         ' While tp is set, LVf_ItemCheck does not switch to custom mode, so checks made by code
         ' keep the current radio choice.
         tp = True
-        For Each r As Global.c.BackupEntry In Entries
-            Dim lvi As ListViewItem = LV.Items.Add(r.Name)
-            lvi.SubItems.Add(r.Description)
-            lvi.Checked = r.VF
+        For Each r As LoadedHive In Entries
+            Dim lvi As ListViewItem = LV.Items.Add(r.HiveName)
+            lvi.SubItems.Add(r.FilePath)
+            lvi.Checked = r.FileExists
             ' Integer division, so sizes are whole KB rounded down. For example, 262,144 bytes
             ' shows as 256.
             lvi.SubItems.Add(r.FileSize \ 1024)
-            If r.VF = False Then lvi.ForeColor = Color.Red
+            If r.FileExists = False Then lvi.ForeColor = Color.Red
             lvi.SubItems.Add("")
             lvi.SubItems.Add("")
             lvi.Tag = r
@@ -79,7 +79,7 @@ Friend NotInheritable Class MainForm
     Sub LoadBmList()
         LVrestore.Items.Clear()
         If IO.Directory.Exists(BMdirectory) Then
-            For Each dir As String In IO.Directory.GetFiles(BMdirectory, "*.rtbak", IO.SearchOption.TopDirectoryOnly)
+            For Each dir As String In IO.Directory.GetFiles(BMdirectory, "*.RTbak", IO.SearchOption.TopDirectoryOnly)
                 Dim reader As IO.StreamReader = IO.File.OpenText(dir)
                 Dim lvi As ListViewItem
                 ' The list name is the lower-cased file name without ".rtbak". It must match the
@@ -110,7 +110,7 @@ Friend NotInheritable Class MainForm
 
     Private Sub RBf_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles RBfull.CheckedChanged
         tp = True
-        If RBfull.Checked Then Global.c.PrivilegeUtil.a(LV, Global.c.PrivilegeUtil.ListViewMode.CheckAll)
+        If RBfull.Checked Then ListViewHelper.CheckAll(LV)
         tp = False
     End Sub
 
@@ -126,9 +126,9 @@ Friend NotInheritable Class MainForm
                         FO = IO.Path.GetFileName(rsbkO)
                         ' Each backup is a .RTbak file plus a folder with the same base name, and
                         ' both are moved together.
-                        Global.c.FileMover.c(rsbkO, L + "\" + FO)
+                        IO.File.Move(rsbkO, L + "\" + FO)
                         FO = IO.Path.GetFileNameWithoutExtension(rsbkO)
-                        Global.c.DirectoryCopier.a(Me.BMdirectory + "\" + FO, L + "\" + FO, True, False)
+                        FileIO.FileSystem.MoveDirectory(Me.BMdirectory + "\" + FO, L + "\" + FO, True)
                     Next
                 End If
             End If
@@ -160,7 +160,7 @@ Friend NotInheritable Class MainForm
     Private Sub LVr_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LVrestore.SelectedIndexChanged
         LVfile.Items.Clear()
         If LVrestore.SelectedItems.Count > 0 Then
-            Dim reader As IO.StreamReader = IO.File.OpenText(BMdirectory + "\" + LVrestore.SelectedItems(0).Text + ".rtbak")
+            Dim reader As IO.StreamReader = IO.File.OpenText(BMdirectory + "\" + LVrestore.SelectedItems(0).Text + ".RTbak")
             reader.ReadLine()
             reader.ReadLine()
             reader.ReadLine()
@@ -203,7 +203,7 @@ Friend NotInheritable Class MainForm
     Private Sub ButtonDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Butdel.Click
         For Each i As ListViewItem In Me.LVrestore.SelectedItems
             Try
-                IO.File.Delete(BMdirectory + "\" + i.Text + ".rtbak")
+                IO.File.Delete(BMdirectory + "\" + i.Text + ".RTbak")
                 ' The list item is removed only when both the file and the folder were deleted.
                 IO.Directory.Delete(BMdirectory + "\" + i.Text, True)
                 i.Remove()
@@ -289,6 +289,8 @@ Friend NotInheritable Class MainForm
     End Sub
 #Region "Work"
     Sub DoBackup()
+        ' The jobs run on BG's thread, so each change of a control is made on the window's thread.
+        Invoke(New MethodInvoker(Sub()
         Me.TopMost = True
         PBbackup.Value = 0
         If CBcab.Checked Then
@@ -298,6 +300,7 @@ Friend NotInheritable Class MainForm
         Else
             PBbackup.ProgressBar.Maximum = Me.LV.CheckedItems.Count
         End If
+                                 End Sub))
         If IO.Directory.Exists(BMdirectory) = False Then IO.Directory.CreateDirectory(BMdirectory)
         Dim FolD As String
         Dim i As Integer
@@ -321,23 +324,23 @@ Friend NotInheritable Class MainForm
             key = item.SubItems(1).Text
             ' The "i_" prefix keeps file names distinct when two keys end in the same file name.
             DesP = FolD + "\" + i.ToString + "_" + IO.Path.GetFileName(key)
-            SLbbackup.Text = re(1).Replace("{0}", key)
-            Dim RP As String = Global.c.BackupEntry.getDir(item.Text)
+            Invoke(New MethodInvoker(Sub() SLbbackup.Text = re(1).Replace("{0}", key)))
+            Dim RP As String = LoadedHive.ToStandardKeyPath(item.Text)
             ' If the save fails, no file exists, and the Exists check below leaves that entry out
             ' of the manifest.
             Try
-                Global.c.RegistryIO.b(RP, DesP)
+                RegistryHelper.SaveKey(RP, DesP)
             Catch
             End Try
-            PBbackup.PerformStep()
+            Invoke(New MethodInvoker(AddressOf PBbackup.PerformStep))
             If IO.File.Exists(DesP) Then
                 If CBcab.Checked Then
-                    SLbbackup.Text = re(2).Replace("{0}", DesP)
+                    Invoke(New MethodInvoker(Sub() SLbbackup.Text = re(2).Replace("{0}", DesP)))
                     ' Shell waits for makecab to finish before the uncompressed file is deleted.
-                    Shell("makecab.exe """ + DesP + """ """ + DesP + ".cab""", AppWinStyle.Hide, True)
+                    Interaction.Shell("makecab.exe """ + DesP + """ """ + DesP + ".cab""", AppWinStyle.Hide, True)
                     IO.File.Delete(DesP)
                     DesP += ".cab"
-                    PBbackup.PerformStep()
+                    Invoke(New MethodInvoker(AddressOf PBbackup.PerformStep))
                 End If
                 Dim ip As String = "\" + FoD + "\" + IO.Path.GetFileName(DesP)
                 ' Manifest line format is name=key=relative path. LVr_SelectedIndexChanged parses
@@ -345,7 +348,7 @@ Friend NotInheritable Class MainForm
                 rwr.WriteLine(item.Text + "=" + key + "=" + ip)
             Else
                 If CBcab.Checked Then
-                    PBbackup.PerformStep()
+                    Invoke(New MethodInvoker(AddressOf PBbackup.PerformStep))
                 End If
             End If
         Next
@@ -355,14 +358,18 @@ Friend NotInheritable Class MainForm
             sizeB += sf.Length
         Next
         ' The total is shown in KB. For example, 35,840,000 bytes shows as 35000.
+        Invoke(New MethodInvoker(Sub()
         SLbbackup.Text = re(3).Replace("{0}", (sizeB \ 1024).ToString)
         LoadBmList()
         Me.TopMost = False
+                                 End Sub))
     End Sub
 
     Sub DoRestore()
+        Invoke(New MethodInvoker(Sub()
         PBrestore.Value = 0
         PBrestore.ProgressBar.Maximum = Me.LVfile.CheckedItems.Count
+                                 End Sub))
         For Each i As ListViewItem In Me.LVfile.CheckedItems
             ' The .tmp and .bak files are placed next to the hive path in column 1.
             Dim rFRFD As String = i.SubItems(1).Text + ".bak"
@@ -370,33 +377,33 @@ Friend NotInheritable Class MainForm
             Dim Sp As String = i.SubItems(2).Text
             ' Only names ending in ".cab" are expanded, which matches the suffix DoBackup appends.
             If Sp.EndsWith(".cab", StringComparison.CurrentCultureIgnoreCase) Then
-                Slbrestore.Text = re(4).Replace("{0}", Sp)
-                Shell("expand.exe """ + Sp + """ """ + RFD + """", AppWinStyle.Hide, True)
+                Invoke(New MethodInvoker(Sub() Slbrestore.Text = re(4).Replace("{0}", Sp)))
+                Interaction.Shell("expand.exe """ + Sp + """ """ + RFD + """", AppWinStyle.Hide, True)
             Else
-                Slbrestore.Text = re(5).Replace("{0}", Sp)
+                Invoke(New MethodInvoker(Sub() Slbrestore.Text = re(5).Replace("{0}", Sp)))
                 IO.File.Copy(Sp, RFD, True)
             End If
-            ' Any .bak left by an earlier restore is removed before RegistryIO.d runs.
+            ' Any .bak left by an earlier restore is removed before ReplaceKey runs.
             If IO.File.Exists(rFRFD) Then IO.File.Delete(rFRFD)
-            Global.c.RegistryIO.d(Global.c.BackupEntry.getDir(i.Text), RFD, rFRFD)
-            PBrestore.PerformStep()
+            RegistryHelper.ReplaceKey(LoadedHive.ToStandardKeyPath(i.Text), RFD, rFRFD)
+            Invoke(New MethodInvoker(AddressOf PBrestore.PerformStep))
         Next
-        Slbrestore.Text = re(6)
+        Invoke(New MethodInvoker(Sub() Slbrestore.Text = re(6)))
     End Sub
     Sub DoCustom1()
-        SlbCustom.Text = re(1).Replace("{0}", Me.TB1.Text)
+        Invoke(New MethodInvoker(Sub() SlbCustom.Text = re(1).Replace("{0}", Me.TB1.Text)))
         ' An existing target file is deleted first. If that fails, the error is shown and the
         ' export stops.
         If IO.File.Exists(TB2.Text) Then
             Try
                 IO.File.Delete(Me.TB2.Text)
             Catch ex As Exception
-                SlbCustom.Text = ex.ToString
+                Invoke(New MethodInvoker(Sub() SlbCustom.Text = ex.ToString))
                 Exit Sub
             End Try
         End If
-        Global.c.RegistryIO.b(Global.c.BackupEntry.getDir(Me.LVcustom.SelectedItems(0).Text), Me.TB2.Text)
-        SlbCustom.Text = re(8)
+        RegistryHelper.SaveKey(LoadedHive.ToStandardKeyPath(Me.LVcustom.SelectedItems(0).Text), Me.TB2.Text)
+        Invoke(New MethodInvoker(Sub() SlbCustom.Text = re(8)))
     End Sub
     Sub DoCustom2()
         Dim rFRFD As String = Me.TB1.Text + ".bak"
@@ -405,25 +412,25 @@ Friend NotInheritable Class MainForm
         Sp = Me.TB3.Text
         ' File.Copy without overwrite throws if the .tmp file already exists.
         IO.File.Copy(Sp, RFD)
-        Global.c.RegistryIO.d(Global.c.BackupEntry.getDir(Me.LVcustom.SelectedItems(0).Text), RFD, rFRFD)
-        SlbCustom.Text = re(6)
+        RegistryHelper.ReplaceKey(LoadedHive.ToStandardKeyPath(Me.LVcustom.SelectedItems(0).Text), RFD, rFRFD)
+        Invoke(New MethodInvoker(Sub() SlbCustom.Text = re(6)))
     End Sub
 #End Region
 #End Region
 
 #Region "Interface Implementations"
 
-    Private Sub RefreshTexts(ByVal a As Global.c.ThemeChangedArgs) Implements Global.c.IBackupView.b
-        Global.c.PrivilegeUtil.a(SLbbackup, New ToolStripItem() {Slbrestore, SlbCustom})
-        LV.Columns(2).Text = Global.c.Localizer.a(MineLor.CommonText.SizeKB, LV.Columns(2).Text) + " (KB)"
+    Private Sub RefreshTexts(ByVal a As ConfigNode) Implements IMenuVisitor.Leave
+        ListViewHelper.CopyText(SLbbackup, New ToolStripItem() {Slbrestore, SlbCustom})
+        LV.Columns(2).Text = MineLor.CommonTextProvider.GetText(MineLor.CommonText.SizeKB) + " (KB)"
         LVcustom.Columns(2).Text = LV.Columns(2).Text
     End Sub
 
-    Private Sub ThemeChanged(ByVal a As Global.c.ThemeChangedArgs) Implements Global.c.IBackupView.a
+    Private Sub ThemeChanged(ByVal a As ConfigNode) Implements IMenuVisitor.Visit
 
     End Sub
 
-    Private Function ResourceName() As String Implements Global.c.IBackupView.a
+    Private Function ResourceName() As String Implements IMenuVisitor.GetName
         Return "RegistryBackup.MainForm"
     End Function
 

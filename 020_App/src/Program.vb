@@ -1,7 +1,7 @@
 Imports MineLor.WellaLor
 
 Friend NotInheritable Class Program
-	Private Shared host As AppHost
+	Private Shared host As ApplicationHost
 
 	''' <summary>
 	''' Private so Program is never instantiated; it has only shared members.
@@ -12,7 +12,7 @@ Friend NotInheritable Class Program
 	''' <summary>
 	''' Returns Nothing until Main has created the host.
 	''' </summary>
-	Public Shared ReadOnly Property GetHost() As AppHost
+	Public Shared ReadOnly Property GetHost() As ApplicationHost
 		Get
 			Return host
 		End Get
@@ -21,8 +21,7 @@ Friend NotInheritable Class Program
 	' The main entry point for the application.
 	<STAThread()> _
 	Public Shared Sub Main(ByVal args() As String)
-		host = New AppHost(args, GetType(MainForm), ApplicationName.RegistryBackup)
-		DirectCast(host, IApplicationHost).NoBasicPlus = True
+		host = New ApplicationHost(args, GetType(MainForm), ApplicationName.RegistryBackup)
 		''Run the application
 		DirectCast(host, IApplicationHost).Run()
 	End Sub

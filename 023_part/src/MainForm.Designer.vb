@@ -4,11 +4,11 @@ Partial Class MainForm
 
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
-    Protected Overloads Overrides Sub Dispose2(ByVal disposing As Boolean)
+    Protected Overloads Overrides Sub Dispose(ByVal disposing As Boolean)
         If disposing AndAlso components IsNot Nothing Then
             components.Dispose()
         End If
-        MyBase.Dispose2(disposing)
+        MyBase.Dispose(disposing)
     End Sub
 
     'Required by the Windows Form Designer
@@ -20,7 +20,7 @@ Partial Class MainForm
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(MainForm))
-        Me.LV = New ResultListView()
+        Me.LV = New ColumnListView()
         Me.HName = New System.Windows.Forms.ColumnHeader()
         Me.HFile = New System.Windows.Forms.ColumnHeader()
         Me.HOldSize = New System.Windows.Forms.ColumnHeader()
@@ -34,7 +34,7 @@ Partial Class MainForm
         Me.PB = New System.Windows.Forms.ToolStripProgressBar()
         Me.Lb = New System.Windows.Forms.Label()
         Me.P = New ComponentFactory.Krypton.Toolkit.KryptonPanel()
-        Me.LH = New LayoutHelper()
+        Me.LH = New MineLor.CommonTextProvider()
         Me.TS.SuspendLayout()
         CType(Me.P, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.P.SuspendLayout()
@@ -85,7 +85,7 @@ Partial Class MainForm
         'ButBuild
         '
         Me.LH.SetCommonText(Me.ButBuild, MineLor.CommonText.Create)
-        Me.LH.SetAutoSize(Me.ButBuild, False)
+        Me.LH.SetShowText(Me.ButBuild, False)
         Me.ButBuild.Location = New System.Drawing.Point(116, 403)
         Me.ButBuild.Name = "Butbuild"
         Me.ButBuild.Size = New System.Drawing.Size(200, 24)
@@ -102,7 +102,7 @@ Partial Class MainForm
         '
         Me.LH.SetCommonText(Me.ButOK, MineLor.CommonText.Enable)
         Me.ButOK.Enabled = False
-        Me.LH.SetAutoSize(Me.ButOK, False)
+        Me.LH.SetShowText(Me.ButOK, False)
         Me.ButOK.Location = New System.Drawing.Point(322, 403)
         Me.ButOK.Name = "Butok"
         Me.ButOK.Size = New System.Drawing.Size(200, 24)
@@ -183,7 +183,7 @@ Partial Class MainForm
         Me.ResumeLayout(False)
 
     End Sub
-    Private WithEvents LV As ResultListView
+    Private WithEvents LV As ColumnListView
     Private WithEvents HName As System.Windows.Forms.ColumnHeader
     Private WithEvents HFile As System.Windows.Forms.ColumnHeader
     Private WithEvents HOldSize As System.Windows.Forms.ColumnHeader
@@ -197,5 +197,5 @@ Partial Class MainForm
     Private WithEvents PB As System.Windows.Forms.ToolStripProgressBar
     Private WithEvents Lb As System.Windows.Forms.Label
     Private WithEvents P As ComponentFactory.Krypton.Toolkit.KryptonPanel
-    Private WithEvents LH As LayoutHelper
+    Private WithEvents LH As MineLor.CommonTextProvider
 End Class

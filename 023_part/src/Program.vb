@@ -14,8 +14,7 @@ Friend NotInheritable Class Program
     <STAThread()> _
     Public Shared Sub Main(ByVal args() As String)
         AppInfo = New ApplicationHost(args, GetType(MainForm), MineLor.WellaLor.ApplicationName.RenewRegistry)
-        DirectCast(AppInfo, IApplicationHost).UseWinXPTheme = True
-        DirectCast(AppInfo, IApplicationHost).Start()
+        DirectCast(AppInfo, IApplicationHost).Run()
     End Sub
 
 End Class

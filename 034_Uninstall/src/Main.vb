@@ -160,9 +160,12 @@ Friend Class Main
             Next
         End If
 
+        ' Without a System folder (not Windows) there are no native images to remove.
+        Dim systemFolder As String = Environment.GetFolderPath(Environment.SpecialFolder.System)
+        If systemFolder.Length = 0 Then Return
         ' The parent of the System folder is the Windows folder, so C:\Windows\System32 becomes
         ' C:\Windows\assembly\NativeImages_v2.0.50727_32.
-        Dim dir As String = System.IO.Path.GetDirectoryName(Environment.GetFolderPath(Environment.SpecialFolder.System)) _
+        Dim dir As String = System.IO.Path.GetDirectoryName(systemFolder) _
                             & "\assembly\NativeImages_v2.0.50727_32"
 
         For Each item In Lngen
@@ -307,7 +310,7 @@ Friend Class Main
     Private Sub DelSetting()
 
         Try
-            Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("SOFTWARE\VELDEDEX\WellaLor")
+            Microsoft.Win32.Registry.CurrentUser.DeleteSubKeyTree("SOFTWARE\SampleVendor\WellaLor")
         Catch
         End Try
 

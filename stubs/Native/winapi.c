@@ -48,10 +48,9 @@ int RegisterHotKey(HANDLE hWnd, int id, unsigned modifiers, unsigned key) { (voi
 int UnregisterHotKey(HANDLE hWnd, int id) { (void)hWnd; (void)id; return 1; }
 /* user32 MapVirtualKeyW (the hotkey box's key text): no character, so the key's name shows. */
 unsigned MapVirtualKeyW(unsigned code, unsigned mapType) { (void)code; (void)mapType; return 0; }
-/* kernel32 SetProcessWorkingSetSize, SetSystemFileCacheSize and ole32 CoFreeUnusedLibraries (the
-   auto-clear modes): done, with nothing to trim or unload here. */
+/* kernel32 SetProcessWorkingSetSize and ole32 CoFreeUnusedLibraries (the auto-clear modes): done,
+   with nothing to trim or unload here (SetSystemFileCacheSize: with 006's figures below). */
 int SetProcessWorkingSetSize(HANDLE process, size_t minimum, size_t maximum) { (void)process; (void)minimum; (void)maximum; return 1; }
-int SetSystemFileCacheSize(size_t minimum, size_t maximum, uint32_t flags) { (void)minimum; (void)maximum; (void)flags; return 1; }
 void CoFreeUnusedLibraries(void) { }
 
 /* The shell-extension tools (024): which listed paths are folders, and a file type's program. */
@@ -161,3 +160,58 @@ unsigned GetLogicalDrives(void) {
 
 /* shell32 SHChangeNotify (tells Explorer what changed): there is no Explorer to tell. */
 void SHChangeNotify(long eventId, unsigned flags, const void *item1, const void *item2) { (void)eventId; (void)flags; (void)item1; (void)item2; }
+
+/* The system file cache (006's figures, 014's auto-clear). ntdll NtQuerySystemInformation answers
+   SystemFileCacheInformation (21) only: this machine's page cache ("Cached" of /proc/meminfo) in
+   bytes, the highest seen by this process as the peak, and the working-set limits in pages of
+   4 KB, as SetSystemFileCacheSize last set them (none set: 0 and all of RAM). Other classes:
+   STATUS_INVALID_INFO_CLASS. kernel32 SetSystemFileCacheSize keeps the limits it is given and
+   refuses a minimum above the maximum (ERROR_INVALID_PARAMETER); -1, -1 is a flush, which the
+   page cache here does not take from a user, so nothing changes. */
+#include <errno.h>
+typedef struct { size_t CurrentSize, PeakSize; uint32_t PageFaultCount; size_t MinimumWorkingSet, MaximumWorkingSet,
+                 CurrentSizeIncludingTransitionInPages, PeakSizeIncludingTransitionInPages; uint32_t TransitionRePurposeCount, Flags; } SYSTEM_FILECACHE_INFORMATION;
+static size_t cachePeak, cacheMinimum, cacheMaximum;
+static int cacheLimitsSet;
+int SetSystemFileCacheSize(size_t minimum, size_t maximum, uint32_t flags) {
+    (void)flags;
+    if (minimum == (size_t)-1 && maximum == (size_t)-1) return 1;
+    if (minimum > maximum) { errno = 87; return 0; }
+    cacheMinimum = minimum; cacheMaximum = maximum; cacheLimitsSet = 1;
+    return 1;
+}
+int32_t NtQuerySystemInformation(int32_t infoClass, SYSTEM_FILECACHE_INFORMATION *info, uint32_t length, uint32_t *returnLength) {
+    unsigned long long kb, total = 0, cached = 0;
+    char line[256], name[64];
+    FILE *f;
+    if (infoClass != 21) return (int32_t)0xC0000003;
+    if (length < sizeof *info) return (int32_t)0xC0000004;
+    if ((f = fopen("/proc/meminfo", "r")) == NULL) return (int32_t)0xC0000001;
+    while (fgets(line, sizeof line, f)) {
+        if (sscanf(line, "%63[^:]: %llu", name, &kb) != 2) continue;
+        if (!strcmp(name, "MemTotal")) total = kb; else if (!strcmp(name, "Cached")) cached = kb;
+    }
+    fclose(f);
+    memset(info, 0, sizeof *info);
+    info->CurrentSize = cached * 1024;
+    if (info->CurrentSize > cachePeak) cachePeak = info->CurrentSize;
+    info->PeakSize = cachePeak;
+    info->MinimumWorkingSet = cacheLimitsSet ? cacheMinimum / 4096 : 0;
+    info->MaximumWorkingSet = cacheLimitsSet ? cacheMaximum / 4096 : total / 4;
+    if (returnLength) *returnLength = sizeof *info;
+    return 0;
+}
+
+/* shell32 ExtractIconExW (a program's icon from its file, when a window opens): the file has no
+   Windows icons, so none is extracted. */
+unsigned ExtractIconExW(const void *file, int index, void *large, void *small, unsigned count) { (void)file; (void)index; (void)large; (void)small; (void)count; return 0; }
+
+/* shlwapi PathParseIconLocationW ("file,index" into the file and the index). Mono hands a VB
+   Declare's ByVal String over as UTF-8 text and copies the text back, so this takes char*. */
+#include <string.h>
+int PathParseIconLocationW(char *location) {
+    char *comma = location ? strrchr(location, ',') : NULL;
+    if (!comma) return 0;
+    *comma = 0;
+    return atoi(comma + 1);
+}

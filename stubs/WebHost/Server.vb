@@ -31,7 +31,12 @@ Public Class Server
         _listener = New HttpListener()
         _listener.Prefixes.Add("http://localhost:" & _port & "/")
         _listener.Prefixes.Add("http://127.0.0.1:" & _port & "/")
-        _listener.Start()
+        Try
+            _listener.Start()
+        Catch ex As HttpListenerException
+            ' A server of this process has the port: taken, as for any other program.
+            Throw New Sockets.SocketException(Sockets.SocketError.AddressAlreadyInUse)
+        End Try
         ' The application's domain loads the host type from the application's bin folder.
         Dim bin As String = Path.Combine(_physicalPath, "bin")
         Directory.CreateDirectory(bin)

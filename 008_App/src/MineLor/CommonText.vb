@@ -93,5 +93,17 @@ Namespace MineLor
 		Remember
 		FolderName
 		ClearAll
+		Backup
+		Execute
+		SizeKB
+		Enable
+		BackupFile
+		Macro
+		RunAll
+		ButCheckMark
+		ButFileDirectory
+		ButDelete
+		ButSaveInformation
+		ProgramName
 	End Enum
 End Namespace

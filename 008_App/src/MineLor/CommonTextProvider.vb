@@ -29,6 +29,13 @@ Namespace MineLor
             Return Regex.Replace(value.ToString().Replace("_", " "), "(?<=[a-z])(?=[A-Z])", " ")
         End Function
 
+        ''' <summary>
+        ''' Gives one control, column header or menu item the text of a value at once.
+        ''' </summary>
+        Public Shared Sub SetText(ByVal target As Object, ByVal text As CommonText)
+            target.Text = GetText(text)
+        End Sub
+
         Public Function CanExtend(ByVal extendee As Object) As Boolean Implements IExtenderProvider.CanExtend
             Return TypeOf extendee Is Control OrElse TypeOf extendee Is ColumnHeader OrElse TypeOf extendee Is ToolStripItem
         End Function

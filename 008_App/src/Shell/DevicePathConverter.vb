@@ -12,6 +12,8 @@ Namespace Shell
         ''' </summary>
         Public Shared Function ConvertFromNtPath(ByVal path As String) As String
             For Each drive As String In Environment.GetLogicalDrives()
+                ' Only lettered drives map devices; Mono lists mount points such as "/".
+                If Not drive.EndsWith(":\") Then Continue For
                 Dim letter As String = drive.Substring(0, 2)
                 Dim buffer As String = New String(ChrW(0), 1024)
                 If KernelNative.QueryDosDevice(letter, buffer, buffer.Length) = 0 Then Continue For

@@ -47,5 +47,18 @@ Namespace Shell
         Public Shared Sub SetCommonText(ByVal control As Control, ByVal separator As String, ByVal texts As MineLor.CommonText())
             control.Text = String.Join(separator, texts.Select(Function(t) MineLor.CommonTextProvider.GetText(t)))
         End Sub
+
+        ''' <summary>
+        ''' Gives the items of a form's lists their texts from its section: the value named by
+        ''' the list's name and the item's index, as "CbB.2", or the item itself when the section
+        ''' has none.
+        ''' </summary>
+        Public Shared Sub ApplyTexts(ByVal node As ConfigNode, ByVal controls As Control())
+            For Each list As ComboBox In controls.OfType(Of ComboBox)()
+                For i As Integer = 0 To list.Items.Count - 1
+                    list.Items(i) = node.GetValueAs(Of String)(list.Name & "." & i, list.Items(i).ToString())
+                Next
+            Next
+        End Sub
     End Class
 End Namespace

@@ -686,7 +686,8 @@ Public NotInheritable Class LoadedHive
             hk._filePath = DevicePathConverter.ConvertFromNtPath(valuedata)
             Dim fi As New IO.FileInfo(hk._filePath)
             hk._fileExists = fi.Exists
-            hk._fileSize = fi.Length
+            ' A missing file has no length to read, so its size stays 0.
+            If fi.Exists Then hk._fileSize = fi.Length
             hivelists.Add(hk)
         Next
         Return hivelists.ToArray

@@ -89,6 +89,32 @@ Namespace Shell
             Dim rows As IEnumerable = If(scope = ListViewScope.Selected, CType(listView.SelectedItems, IEnumerable), If(scope = ListViewScope.Checked, CType(listView.CheckedItems, IEnumerable), listView.Items))
             Return (From row As ListViewItem In rows Select row.SubItems(column).Text).ToArray()
         End Function
+
+        Public Enum SelectAction
+            SelectAll
+            DeselectAll
+        End Enum
+
+        Public Shared Sub SelectItems(ByVal listView As ListView, ByVal action As SelectAction)
+            For Each item As ListViewItem In listView.Items
+                item.Selected = action = SelectAction.SelectAll
+            Next
+        End Sub
+
+        Public Shared Sub CheckAll(ByVal listView As ListView)
+            For Each item As ListViewItem In listView.Items
+                item.Checked = True
+            Next
+        End Sub
+
+        ''' <summary>
+        ''' Gives the items the source's text, e.g. the status labels of a form's other pages.
+        ''' </summary>
+        Public Shared Sub CopyText(ByVal source As ToolStripItem, ByVal targets As ToolStripItem())
+            For Each target As ToolStripItem In targets
+                target.Text = source.Text
+            Next
+        End Sub
     End Class
 
     Public Enum ListViewScope

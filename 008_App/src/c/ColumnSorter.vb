@@ -22,7 +22,28 @@ Namespace c
             [Boolean]
             YesNo
             DateTime
+            ''' <summary>
+            ''' Compares as text does: runs of digits by their number.
+            ''' </summary>
+            Number
+            ''' <summary>
+            ''' Unticked rows first.
+            ''' </summary>
+            Checked
         End Enum
+
+        ''' <summary>
+        ''' The kind of the sorted column, for a sorter given no kinds by Attach.
+        ''' </summary>
+        Public Property ValueType As ColumnKind
+
+        ''' <summary>
+        ''' Sorts by the column next, in the reverse order when it is already the sorted one.
+        ''' </summary>
+        Public Sub SetColumn(ByVal column As Integer)
+            _descending = column = SortColumn AndAlso Not _descending
+            SortColumn = column
+        End Sub
 
         Public Class SortChangedEventArgs
             Inherits EventArgs
@@ -58,7 +79,14 @@ Namespace c
         Public Function Compare(ByVal x As Object, ByVal y As Object) As Integer Implements IComparer.Compare
             Dim a As String = DirectCast(x, ListViewItem).SubItems(SortColumn).Text, b As String = DirectCast(y, ListViewItem).SubItems(SortColumn).Text
             Dim result As Integer
-            If SortColumn < _kinds.Length AndAlso _kinds(SortColumn) = ColumnKind.DateTime Then result = Date.Compare(CDate(a), CDate(b)) Else result = CompareText(a, b)
+            Dim kind As ColumnKind = If(SortColumn < _kinds.Length, _kinds(SortColumn), ValueType)
+            If kind = ColumnKind.DateTime Then
+                result = Date.Compare(CDate(a), CDate(b))
+            ElseIf kind = ColumnKind.Checked Then
+                result = DirectCast(x, ListViewItem).Checked.CompareTo(DirectCast(y, ListViewItem).Checked)
+            Else
+                result = CompareText(a, b)
+            End If
             Return If(_descending, -result, result)
         End Function
 

@@ -8,7 +8,7 @@ Partial Friend NotInheritable Class UninstallForm
 	#Region "Component Forms"
 	Private components As System.ComponentModel.IContainer
 	
-	Private WithEvents LV1 As ProgramListView
+	Private WithEvents LV1 As App.Controls.ColumnListView
 	Private WithEvents ButDel As KryptonButton
 	Private WithEvents c1 As System.Windows.Forms.ColumnHeader
 	Private WithEvents c2 As System.Windows.Forms.ColumnHeader
@@ -18,28 +18,28 @@ Partial Friend NotInheritable Class UninstallForm
 	Private WithEvents ButOK As KryptonButton
 	Private WithEvents TBcmd As System.Windows.Forms.TextBox
 	Private WithEvents TBname As System.Windows.Forms.TextBox
-	Private WithEvents TC As MainTabControl
+	Private WithEvents TC As App.Controls.RibbonTabControl
 	Private WithEvents TP1 As System.Windows.Forms.TabPage
 	Private WithEvents TP2 As System.Windows.Forms.TabPage
-	Private WithEvents LV2 As ProgramListView
+	Private WithEvents LV2 As App.Controls.ColumnListView
 	Private WithEvents c3 As System.Windows.Forms.ColumnHeader
-	Private WithEvents nr As ActionToolbar
+	Private WithEvents nr As MineLor.CommonTextProvider
 	#End Region
 	
 	<System.Diagnostics.DebuggerNonUserCode()> _
-	Protected Overrides Sub Dispose2(ByVal disposing As Boolean)
+	Protected Overrides Sub Dispose(ByVal disposing As Boolean)
 		If disposing Then
 			If components IsNot Nothing Then
 				components.Dispose()
 			End If
 		End If
-		MyBase.Dispose2(disposing)
+		MyBase.Dispose(disposing)
 	End Sub
 	
 	<System.Diagnostics.DebuggerStepThrough()> _
 	Private Sub InitializeComponent()
 		Me.components = New System.ComponentModel.Container
-		Me.LV1 = New ProgramListView
+		Me.LV1 = New App.Controls.ColumnListView
 		Me.c1 = New System.Windows.Forms.ColumnHeader
 		Me.c2 = New System.Windows.Forms.ColumnHeader
 		Me.LML = New System.Windows.Forms.ImageList(Me.components)
@@ -49,12 +49,12 @@ Partial Friend NotInheritable Class UninstallForm
 		Me.ButOK = New KryptonButton
 		Me.TBcmd = New System.Windows.Forms.TextBox
 		Me.TBname = New System.Windows.Forms.TextBox
-		Me.TC = New MainTabControl
+		Me.TC = New App.Controls.RibbonTabControl
 		Me.TP1 = New System.Windows.Forms.TabPage
 		Me.TP2 = New System.Windows.Forms.TabPage
-		Me.LV2 = New ProgramListView
+		Me.LV2 = New App.Controls.ColumnListView
 		Me.c3 = New System.Windows.Forms.ColumnHeader
-		Me.nr = New ActionToolbar
+		Me.nr = New MineLor.CommonTextProvider
 		Me.LV1.SuspendLayout
 		Me.TP1.SuspendLayout
 		Me.TP2.SuspendLayout
@@ -221,7 +221,7 @@ Partial Friend NotInheritable Class UninstallForm
 		'
 		'UninstallForm
 		'
-		Me.ACA.Enabled = true
+		Me.FormSettings.Enabled = true
 		Me.AutoScaleDimensions = New System.Drawing.SizeF(6!, 13!)
 		Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
 		Me.ClientSize = New System.Drawing.Size(534, 464)

@@ -2,7 +2,7 @@ Imports Microsoft.Win32
 
 Namespace UninstallManager
 Partial Friend NotInheritable Class UninstallForm
-	Implements ILocalizable
+	Implements IMenuVisitor
 	
 	#Region "Varibles"
 	Private Const RegUninstallStringKeyName = "UninstallString"
@@ -19,10 +19,10 @@ Partial Friend NotInheritable Class UninstallForm
 		' The Me.InitializeComponent call is required for Windows Forms designer support.
 		Me.InitializeComponent()
 		
-		Me.Icon = ShellHelper.ExtractIcon(AppResources.AppIcon)
-		LV1.Initialize()
-		Localizer.Register(Me)
-		Localizer.Apply()
+		Me.Icon = ShellHelper.GetFileIcon(AppResources.AppIcon)
+		LV1.InitializeStyle()
+		FormRegistry.RegisterVisitor(Me)
+		FormRegistry.FormProcessing(Me)
 		
 		' Items without a DisplayIcon or ProductIcon use the image key "Default", so it must be
 		' added before OnLoad fills the lists.
@@ -48,12 +48,12 @@ Partial Friend NotInheritable Class UninstallForm
 		
 		Dim HKLM, HKCU As RegistryKey
 		
-		HKLM = RegistryHelper.OpenKey(RegDataPath1, False)
+		HKLM = RegistryHelper.OpenKeyWithAccess(RegDataPath1, False)
 		If HKLM IsNot Nothing Then
 			LoadProgramsFromPath(HKLM)
 		End If
 		
-		HKCU = RegistryHelper.OpenKey(RegDataPath2, False)
+		HKCU = RegistryHelper.OpenKeyWithAccess(RegDataPath2, False)
 		If HKCU IsNot Nothing Then
 			LoadProgramsFromPath(HKCU)
 		End If
@@ -68,15 +68,15 @@ Partial Friend NotInheritable Class UninstallForm
 				
 				Dim lvi As ListViewItem = LV1.Items.Add(subkey.GetValue(RegDisplayNameKeyName, ""))
 				lvi.SubItems.Add(subkey.GetValue(RegUninstallStringKeyName, ""))
-				' Column 2 holds the subkey name. Edit and Delete read it back from this index, so
-				' the column order must not change.
-				lvi.SubItems.Add(keyName)
+				' Column 2 holds the subkey's full path. Edit and Delete read it back from this index,
+				' so the column order must not change.
+				lvi.SubItems.Add(RegPath.Name & "\" & keyName)
 				
 				' The icon path doubles as the image key. If extraction returns Nothing, the item
 				' keeps this key with no image behind it.
 				Dim IKey As String = CStr(subkey.GetValue("DisplayIcon", "Default"))
 				If IKey <> "Default" Then
-					Dim ico As Icon = ShellHelper.ExtractIcon(IKey, True)
+					Dim ico As Icon = ShellHelper.GetFileIcon(IKey, True)
 					If ico IsNot Nothing Then
 						LML.Images.Add(IKey, ico.ToBitmap)
 					End If
@@ -92,12 +92,12 @@ Partial Friend NotInheritable Class UninstallForm
 		
 		Dim HKLM, HKCU As RegistryKey
 		
-		HKLM = RegistryHelper.OpenKey(RegDataPath3, False)
+		HKLM = RegistryHelper.OpenKeyWithAccess(RegDataPath3, False)
 		If HKLM IsNot Nothing Then
 			LoadProgramsFromPath2(HKLM)
 		End If
 		
-		HKCU = RegistryHelper.OpenKey(RegDataPath4, False)
+		HKCU = RegistryHelper.OpenKeyWithAccess(RegDataPath4, False)
 		If HKCU IsNot Nothing Then
 			LoadProgramsFromPath2(HKCU)
 		End If
@@ -108,10 +108,10 @@ Partial Friend NotInheritable Class UninstallForm
 			Dim subkey As RegistryKey = RegPath.OpenSubKey(keyName)
 			' Unlike the uninstall tab, every subkey is listed, even one with no ProductName.
 			Dim lvi As ListViewItem = LV2.Items.Add(subkey.GetValue("ProductName", ""))
-			lvi.SubItems.Add(keyName)
+			lvi.SubItems.Add(RegPath.Name & "\" & keyName)
 			Dim IKey As String = CStr(subkey.GetValue("ProductIcon", "Default"))
 			If IKey <> "Default" Then
-				Dim ico As Icon = ShellHelper.ExtractIcon(IKey, True)
+				Dim ico As Icon = ShellHelper.GetFileIcon(IKey, True)
 				If ico IsNot Nothing Then
 					LML.Images.Add(IKey, ico.ToBitmap)
 				End If
@@ -129,8 +129,8 @@ Partial Friend NotInheritable Class UninstallForm
 			If LV1.SelectedItems.Count > 0 Then
 				Dim lvi As ListViewItem = LV1.SelectedItems(0)
 				Dim Index As Integer = lvi.Index
-				RegistryHelper.OpenKey(lvi.SubItems.Item(2).Text, True).SetValue("DisplayName", TBname.Text)
-				RegistryHelper.OpenKey(lvi.SubItems.Item(2).Text, True).SetValue("UninstallString", TBcmd.Text)
+				RegistryHelper.OpenKeyWithAccess(lvi.SubItems.Item(2).Text, True).SetValue("DisplayName", TBname.Text)
+				RegistryHelper.OpenKeyWithAccess(lvi.SubItems.Item(2).Text, True).SetValue("UninstallString", TBcmd.Text)
 				
 				lvi.Text = TBname.Text
 				lvi.SubItems.Item(1).Text = TBcmd.Text
@@ -139,7 +139,7 @@ Partial Friend NotInheritable Class UninstallForm
 			If LV2.SelectedItems.Count > 0 Then
 				Dim lvi As ListViewItem = LV2.SelectedItems(0)
 				Dim Index As Integer = lvi.Index
-				RegistryHelper.OpenKey(lvi.SubItems.Item(1).Text, True).SetValue("ProductName", TBname.Text)
+				RegistryHelper.OpenKeyWithAccess(lvi.SubItems.Item(1).Text, True).SetValue("ProductName", TBname.Text)
 				
 				lvi.Text = TBname.Text
 			End If
@@ -155,7 +155,7 @@ Partial Friend NotInheritable Class UninstallForm
 			Dim PID As Integer
 			
 			Try
-				PID = ShellHelper.RunCommand(LV1.SelectedItems(0).SubItems(1).Text).ProcessId
+				PID = ProcessLauncher.Command(LV1.SelectedItems(0).SubItems(1).Text, Anchor.Bottom, Phase.Pause)
 			Catch ex As Exception
 				MessageBox.Show(ex.Message, Me.Text, MessageBoxButtons.OK, MessageBoxIcon.Error)
 				Exit Sub
@@ -252,20 +252,20 @@ Partial Friend NotInheritable Class UninstallForm
 	#End Region
 	
 	#Region "Set Language"
-	Private Sub ApplyLanguage(ByVal context As LocalizationContext) Implements ILocalizable.ApplyLanguage
-		Localizer.SetText(ButOK, MineLor.CommonText.Save)
+	Private Sub ApplyLanguage(ByVal context As ConfigNode) Implements IMenuVisitor.Visit
+		MineLor.CommonTextProvider.SetText(ButOK, MineLor.CommonText.Save)
 		
-		Localizer.SetText(ButRefresh, MineLor.CommonText.Refresh)
-		Localizer.SetText(ButDel, MineLor.CommonText.Delete)
+		MineLor.CommonTextProvider.SetText(ButRefresh, MineLor.CommonText.Refresh)
+		MineLor.CommonTextProvider.SetText(ButDel, MineLor.CommonText.Delete)
 		
-		Localizer.SetText(LV1.Columns(0), MineLor.CommonText.ProgramName)
-		Localizer.SetText(LV2.Columns(0), MineLor.CommonText.ProgramName)
+		MineLor.CommonTextProvider.SetText(LV1.Columns(0), MineLor.CommonText.ProgramName)
+		MineLor.CommonTextProvider.SetText(LV2.Columns(0), MineLor.CommonText.ProgramName)
 	End Sub
 	
-	Private Sub SaveLanguage(ByVal context As LocalizationContext) Implements ILocalizable.SaveLanguage
+	Private Sub SaveLanguage(ByVal context As ConfigNode) Implements IMenuVisitor.Leave
 	End Sub
 	
-	Private Function GetLanguageKey() As String Implements ILocalizable.GetLanguageKey
+	Private Function GetLanguageKey() As String Implements IMenuVisitor.GetName
 		Return Nothing
 	End Function
 	#End Region

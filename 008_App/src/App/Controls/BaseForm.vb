@@ -123,6 +123,19 @@ Public Class BaseForm
 	''' </summary>
 	Public Property Theme As ColorTheme
 
+	''' <summary>
+	''' Escape closes the window.
+	''' </summary>
+	Public Property CloseOnEscape As Boolean
+
+	Protected Overrides Function ProcessDialogKey(ByVal keyData As Keys) As Boolean
+		If CloseOnEscape AndAlso keyData = Keys.Escape Then
+			Close()
+			Return True
+		End If
+		Return MyBase.ProcessDialogKey(keyData)
+	End Function
+
 	Protected Overrides Sub OnFormClosed(ByVal e As FormClosedEventArgs)
 		If Not DesignMode Then FormSettings.Save(Me)
 		MyBase.OnFormClosed(e)

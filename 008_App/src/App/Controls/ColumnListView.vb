@@ -12,5 +12,12 @@ Namespace App.Controls
             DoubleBuffered = True
             FullRowSelect = True
         End Sub
+
+        ''' <summary>
+        ''' Headers that can be clicked, for lists sorted by their columns.
+        ''' </summary>
+        Public Sub InitializeHeader()
+            HeaderStyle = ColumnHeaderStyle.Clickable
+        End Sub
     End Class
 End Namespace

@@ -13,7 +13,13 @@ Namespace Shell.Interop
         ''' Cuts ",index" off the path in the buffer and returns the index.
         ''' </summary>
         Public Declare Unicode Function PathParseIconLocation Lib "shlwapi" Alias "PathParseIconLocationW" (ByVal iconFile As String) As Integer
-        Public Declare Unicode Function AssocQueryString Lib "shlwapi" Alias "AssocQueryStringW" (ByVal flags As NativeEnums.AssocFlags, ByVal kind As NativeEnums.AssocStr, ByVal association As String, ByVal extra As String, ByVal buffer As String, ByRef size As Integer) As Integer
+        ''' <summary>
+        ''' A DllImport, not a Declare: Mono cannot pass a Nothing string through a Declare, and
+        ''' the first call passes Nothing for extra and buffer to learn the size.
+        ''' </summary>
+        <DllImport("shlwapi", CharSet:=CharSet.Unicode, EntryPoint:="AssocQueryStringW")> _
+        Public Shared Function AssocQueryString(ByVal flags As NativeEnums.AssocFlags, ByVal kind As NativeEnums.AssocStr, ByVal association As String, ByVal extra As String, ByVal buffer As String, ByRef size As Integer) As Integer
+        End Function
 
         ''' <summary>
         ''' The shell's IExtractIconW.

@@ -58,7 +58,7 @@ Namespace c.f
         ''' </summary>
         Public Shared ReadOnly Property DataFolder As String
             Get
-                Return IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.ApplicationData), "SampleVendor", "WellaLor")
+                Return IO.Path.Combine(Environment.GetFolderPath(Environment.SpecialFolder.LocalApplicationData), "WellaLor")
             End Get
         End Property
     End Class
