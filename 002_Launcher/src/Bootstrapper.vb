@@ -18,7 +18,7 @@ Friend NotInheritable Class Bootstrapper
     ''' Windows Forms needs a single-threaded apartment on the UI thread.
     ''' </summary>
     <STAThread()> Public Shared Sub Main(ByVal args As String())
-        host = New c.f.ApplicationHost(args, GetType(MainForm), MineLor.WellaLor.ApplicationName.DeleteOnReboot)
-        Call DirectCast(host, c.IRunnable).Start()
+        host = New c.f.ApplicationHost(args, GetType(DeleteOnRebootForm), MineLor.WellaLor.ApplicationName.DeleteOnReboot)
+        Call DirectCast(host, c.IApplicationHost).Run()
     End Sub
 End Class

@@ -1,20 +1,33 @@
 Friend Class CommandLineLauncher
-    Private Shared _context As AppState
+    Private Shared _context As c.f.ApplicationHost
 
-    Public Shared ReadOnly Property Context As AppState
+    ''' <summary>
+    ''' The host of this process: the one Main makes, or the one of a launcher (002) that opens one
+    ''' of these forms as its own window.
+    ''' </summary>
+    Public Shared ReadOnly Property Context As c.f.ApplicationHost
         Get
-            Return _context
+            Return c.f.ApplicationHost.Current
         End Get
     End Property
 
-    Private Shared Sub Tasking_AddTask(ByVal sender As Object, ByVal e As CommandLineArgs)
-        Dim FormType As Type = GetFormType(e.a())
+    ''' <summary>
+    ''' The first argument picks the window, as GetFormType maps it; the rest are its files.
+    ''' </summary>
+    <STAThread()> _
+    Public Shared Sub Main(ByVal args As String())
+        _context = New c.f.ApplicationHost(args, GetFormType(args), MineLor.WellaLor.ApplicationName.ShellExtension)
+        _context.Run()
+    End Sub
+
+    Private Shared Sub Tasking_AddTask(ByVal sender As Object, ByVal e As c.StartupEventArgs)
+        Dim FormType As Type = GetFormType(e.CommandLine)
 
         ' GetFormType falls back to MainForm, so an empty or unrecognised switch shows no window
         ' from this handler.
         If FormType IsNot GetType(MainForm) Then
-            e.a()
-            ClipboardHelper.a(Of Form)(FormType).Show()
+            e.Cancel = True
+            CType(Activator.CreateInstance(FormType), Form).Show()
         End If
     End Sub
 
@@ -35,8 +48,11 @@ Friend Class CommandLineLauncher
                     Return GetType(FastCleanupForm)
                 Case "/FreeMemory"
                     Return GetType(FreeMemoryForm)
+#If MiscTools Then
+                ' MiscForm is 015_part's Misc tools window, which is not in the build yet.
                 Case "/Misc"
                     Return GetType(MiscForm)
+#End If
                 Case "/DeleteOnReboot"
                     Return GetType(DeleteOnRebootForm)
                 Case "/RunEx"

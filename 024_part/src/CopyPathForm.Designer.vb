@@ -4,11 +4,11 @@ Partial Class CopyPathForm
 
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
-    Protected Overrides Sub Dispose5(ByVal disposing As Boolean)
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         If disposing AndAlso components IsNot Nothing Then
             components.Dispose()
         End If
-        MyBase.Dispose5(disposing)
+        MyBase.Dispose(disposing)
     End Sub
 
     'Required by the Windows Form Designer
@@ -36,9 +36,9 @@ Partial Class CopyPathForm
         Me.TBpre = New ComponentFactory.Krypton.Toolkit.KryptonTextBox()
         Me.TBsub = New ComponentFactory.Krypton.Toolkit.KryptonTextBox()
         Me.Buthelp = New ComponentFactory.Krypton.Toolkit.KryptonButton()
-        Me.ContextHelper1 = New ContextHelper()
+        Me.ContextHelper1 = New MineLor.CommonTextProvider()
         Me.DefaultLinkLabel = New ComponentFactory.Krypton.Toolkit.KryptonLinkLabel()
-        Me.FormLayout1 = New FormLayout()
+        Me.FormLayout1 = New GroupArranger()
         Me.CMS.SuspendLayout()
         CType(Me.LV, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
@@ -66,7 +66,7 @@ Partial Class CopyPathForm
         '
         'CIsDirectory
         '
-        Me.ContextHelper1.SetCommonText(Me.CIsDirectory, ResourceKeys.CommonText.IsFolder)
+        Me.ContextHelper1.SetCommonText(Me.CIsDirectory, ResourceKeys.CommonText.IsDirectory)
         Me.CIsDirectory.Text = "Là thư mục"
         Me.CIsDirectory.Width = 100
         '
@@ -162,7 +162,7 @@ Partial Class CopyPathForm
         '
         'Lb2
         '
-        Me.FormLayout1.SetRow(Me.Lb2, 1)
+        Me.FormLayout1.SetArrangeGroup(Me.Lb2, 1)
         Me.Lb2.Location = New System.Drawing.Point(12, 325)
         Me.Lb2.Name = "Lb2"
         Me.Lb2.Size = New System.Drawing.Size(124, 20)
@@ -174,8 +174,8 @@ Partial Class CopyPathForm
         '
         'TBpre
         '
-        Me.FormLayout1.SetRow(Me.TBpre, 1)
-        Me.FormLayout1.SetColumn(Me.TBpre, 1)
+        Me.FormLayout1.SetArrangeGroup(Me.TBpre, 1)
+        Me.FormLayout1.SetArrangeGroupIndex(Me.TBpre, 1)
         Me.TBpre.Location = New System.Drawing.Point(142, 325)
         Me.TBpre.Name = "TBpre"
         Me.TBpre.Size = New System.Drawing.Size(100, 22)
@@ -183,8 +183,8 @@ Partial Class CopyPathForm
         '
         'TBsub
         '
-        Me.FormLayout1.SetRow(Me.TBsub, 1)
-        Me.FormLayout1.SetColumn(Me.TBsub, 2)
+        Me.FormLayout1.SetArrangeGroup(Me.TBsub, 1)
+        Me.FormLayout1.SetArrangeGroupIndex(Me.TBsub, 2)
         Me.TBsub.Location = New System.Drawing.Point(248, 325)
         Me.TBsub.Name = "TBsub"
         Me.TBsub.Size = New System.Drawing.Size(100, 22)
@@ -260,8 +260,8 @@ Partial Class CopyPathForm
     Private WithEvents TBpre As ComponentFactory.Krypton.Toolkit.KryptonTextBox
     Private WithEvents TBsub As ComponentFactory.Krypton.Toolkit.KryptonTextBox
     Private WithEvents Buthelp As ComponentFactory.Krypton.Toolkit.KryptonButton
-    Private WithEvents ContextHelper1 As ContextHelper
-    Private WithEvents FormLayout1 As FormLayout
+    Private WithEvents ContextHelper1 As MineLor.CommonTextProvider
+    Private WithEvents FormLayout1 As GroupArranger
     Friend WithEvents DefaultLinkLabel As ComponentFactory.Krypton.Toolkit.KryptonLinkLabel
 
 End Class

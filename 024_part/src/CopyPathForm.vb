@@ -6,13 +6,13 @@ Imports System.IO
 
 Friend NotInheritable Class CopyPathForm
     Inherits BaseForm
-    Implements IExtensionForm
+    Implements IMenuVisitor
 #Region "Thread Less Object"
     ''' <summary>
     ''' The key is opened once per form instance. SetDefault writes to it only when _isoldsubkey is
     ''' True.
     ''' </summary>
-    Private MainKey As RegistryKey = RegistryHelper.OpenKey("HKEY_CURRENT_USER\Software\ExampleSoft\WellaLor\ContextMenu\Settings\CopyPath", _isoldsubkey, True)
+    Private MainKey As RegistryKey = RegistryHelper.TryOpenOrCreateKey(ContextMenuRegistryPaths.SettingsKey & "\CopyPath", _isoldsubkey, True)
     Dim _isoldsubkey As Boolean
     Private _Changing As Boolean
     Private WithEvents Sorter As ColumnSorter
@@ -21,16 +21,16 @@ Friend NotInheritable Class CopyPathForm
 #Region "Onload"
     Protected Overrides Sub OnLoad(ByVal e As System.EventArgs)
         Me.Icon = ShellUiResources.AppIcon
-        FormLayout1.ApplyLayout()
-        ContextHelper1.ApplyLanguage()
+        FormLayout1.Arrange()
+        ContextHelper1.ApplyTexts()
         Dim args As String()
         Dim index As Integer
         Dim isDirectory As Boolean
         Dim item As ListViewItem
-        Me.Sorter = ColumnSorter.Create(LV, New ColumnSorter.ColumnKind() {ColumnSorter.ColumnKind.Text, ColumnSorter.ColumnKind.Boolean})
-        ShellExtensionHost.RegisterForm(Me)
-        ShellExtensionHost.ApplyLanguage()
-        args = DirectCast(CommandLineLauncher.Context, CommandLineArgs2).GetArguments()
+        Me.Sorter = ColumnSorter.Attach(LV, New ColumnSorter.ColumnKind() {ColumnSorter.ColumnKind.Text, ColumnSorter.ColumnKind.Boolean})
+        FormRegistry.RegisterVisitor(Me)
+        FormRegistry.FormProcessing(Me)
+        args = DirectCast(CommandLineLauncher.Context, c.IApplicationHost).CommandLine
         If args.Length > 1 Then
             ' Index 0 is skipped. Every later argument becomes one row, whether or not the path
             ' exists.
@@ -87,7 +87,7 @@ Friend NotInheritable Class CopyPathForm
         TB.Clear()
         Dim strB As New StringBuilder
         ' TBchar may be empty, in which case items are joined with nothing between them.
-        Dim newsubkey As String = If(Rb1.Checked, AppEnvironment.NewLine, TBchar.Text)
+        Dim newsubkey As String = If(Rb1.Checked, Environment.NewLine, TBchar.Text)
         Dim item As ListViewItem
         For Each item In LV.Items
             Dim txt As String = item.Text
@@ -122,7 +122,7 @@ Friend NotInheritable Class CopyPathForm
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub Help(ByVal sender As Object, ByVal e As EventArgs) Handles Buthelp.Click
-        ClipboardHelper.ShowHelp("MenuItems")
+        HelpLauncher.ShowHelp("MenuItems")
     End Sub
 
     Private Sub SetDefault(ByVal sender As Object, ByVal e As EventArgs) Handles DefaultLinkLabel.LinkClicked
@@ -143,13 +143,13 @@ Friend NotInheritable Class CopyPathForm
 #End Region
 
 #Region "IExtensionForm"
-    Private Sub IExtensionForm_CloseAll(ByVal e As FormEventArgs) Implements IExtensionForm.CloseAll
+    Private Sub IExtensionForm_CloseAll(ByVal e As ConfigNode) Implements IMenuVisitor.Visit
     End Sub
 
-    Private Sub IExtensionForm_OpenApp(ByVal e As FormEventArgs) Implements IExtensionForm.OpenApp
+    Private Sub IExtensionForm_OpenApp(ByVal e As ConfigNode) Implements IMenuVisitor.Leave
     End Sub
 
-    Private Function IExtensionForm_FormKey() As String Implements IExtensionForm.FormKey
+    Private Function IExtensionForm_FormKey() As String Implements IMenuVisitor.GetName
         Return "RTShellExt.CopyPathForm"
     End Function
 

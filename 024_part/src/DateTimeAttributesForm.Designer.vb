@@ -4,11 +4,11 @@ Partial Class DateTimeAttributesForm
 
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
-    Protected Overrides Sub Dispose4(ByVal disposing As Boolean)
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         If disposing AndAlso components IsNot Nothing Then
             components.Dispose()
         End If
-        MyBase.Dispose4(disposing)
+        MyBase.Dispose(disposing)
     End Sub
 
     'Required by the Windows Form Designer
@@ -30,17 +30,9 @@ Partial Class DateTimeAttributesForm
         Me.MIdel = New System.Windows.Forms.ToolStripMenuItem
         Me.Images = New System.Windows.Forms.ImageList(Me.components)
         Me.GB1 = New System.Windows.Forms.GroupBox
-        Me.LLb13 = New System.Windows.Forms.LinkLabel
-        Me.LLb12 = New System.Windows.Forms.LinkLabel
-        Me.LLb11 = New System.Windows.Forms.LinkLabel
-        Me.Butok1 = New ComponentFactory.Krypton.Toolkit.KryptonButton
-        Me.DTP1 = New System.Windows.Forms.DateTimePicker
+        Me.CreatedTime = New App.Controls.FileSystemTimeControl
         Me.GB2 = New System.Windows.Forms.GroupBox
-        Me.LLb23 = New System.Windows.Forms.LinkLabel
-        Me.LLb22 = New System.Windows.Forms.LinkLabel
-        Me.LLb21 = New System.Windows.Forms.LinkLabel
-        Me.Butok2 = New ComponentFactory.Krypton.Toolkit.KryptonButton
-        Me.DTP2 = New System.Windows.Forms.DateTimePicker
+        Me.ModifiedTime = New App.Controls.FileSystemTimeControl
         Me.GB3 = New System.Windows.Forms.GroupBox
         Me.RB3 = New ComponentFactory.Krypton.Toolkit.KryptonRadioButton
         Me.RB2 = New ComponentFactory.Krypton.Toolkit.KryptonRadioButton
@@ -50,7 +42,7 @@ Partial Class DateTimeAttributesForm
         Me.CB3 = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox
         Me.CB2 = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox
         Me.CB1 = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox
-        Me.ContextHelper1 = New ContextHelper
+        Me.ContextHelper1 = New MineLor.CommonTextProvider
         Me.CMS.SuspendLayout()
         Me.GB1.SuspendLayout()
         Me.GB2.SuspendLayout()
@@ -68,7 +60,7 @@ Partial Class DateTimeAttributesForm
         Me.LV.HideSelection = False
         Me.LV.Location = New System.Drawing.Point(12, 12)
         Me.LV.Name = "LV"
-        Me.LV.Size = New System.Drawing.Size(560, 262)
+        Me.LV.Size = New System.Drawing.Size(560, 182)
         Me.LV.SmallImageList = Me.Images
         Me.LV.TabIndex = 0
         Me.LV.UseCompatibleStateImageBehavior = False
@@ -119,146 +111,36 @@ Partial Class DateTimeAttributesForm
         'GB1
         '
         Me.GB1.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.GB1.Controls.Add(Me.LLb13)
-        Me.GB1.Controls.Add(Me.LLb12)
-        Me.GB1.Controls.Add(Me.LLb11)
-        Me.GB1.Controls.Add(Me.Butok1)
-        Me.GB1.Controls.Add(Me.DTP1)
-        Me.GB1.Location = New System.Drawing.Point(12, 280)
+        Me.GB1.Controls.Add(Me.CreatedTime)
+        Me.GB1.Location = New System.Drawing.Point(12, 200)
         Me.GB1.Name = "GB1"
-        Me.GB1.Size = New System.Drawing.Size(568, 40)
+        Me.GB1.Size = New System.Drawing.Size(568, 80)
         Me.GB1.TabIndex = 1
         Me.GB1.TabStop = False
         Me.GB1.Text = "Tạo lúc"
         '
-        'LLb13
+        'CreatedTime
         '
-        Me.LLb13.AutoSize = True
-        Me.LLb13.LinkColor = System.Drawing.Color.RoyalBlue
-        Me.LLb13.Location = New System.Drawing.Point(176, 18)
-        Me.LLb13.Name = "LLb13"
-        Me.LLb13.Size = New System.Drawing.Size(42, 13)
-        Me.LLb13.TabIndex = 6
-        Me.LLb13.TabStop = True
-        Me.LLb13.Text = "Bây giờ"
-        '
-        'LLb12
-        '
-        Me.LLb12.AutoSize = True
-        Me.LLb12.LinkColor = System.Drawing.Color.RoyalBlue
-        Me.LLb12.Location = New System.Drawing.Point(90, 18)
-        Me.LLb12.Name = "LLb12"
-        Me.LLb12.Size = New System.Drawing.Size(58, 13)
-        Me.LLb12.TabIndex = 5
-        Me.LLb12.TabStop = True
-        Me.LLb12.Text = "Muộn nhất"
-        '
-        'LLb11
-        '
-        Me.LLb11.AutoSize = True
-        Me.LLb11.LinkColor = System.Drawing.Color.RoyalBlue
-        Me.LLb11.Location = New System.Drawing.Point(6, 18)
-        Me.LLb11.Name = "LLb11"
-        Me.LLb11.Size = New System.Drawing.Size(52, 13)
-        Me.LLb11.TabIndex = 4
-        Me.LLb11.TabStop = True
-        Me.LLb11.Text = "Sớm nhất"
-        '
-        'Butok1
-        '
-        Me.ContextHelper1.SetTextKey(Me.Butok1, ResourceKeys.CommonText.OK)
-        Me.ContextHelper1.SetShowImage(Me.Butok1, False)
-        Me.Butok1.Location = New System.Drawing.Point(530, 12)
-        Me.Butok1.Name = "Butok1"
-        Me.Butok1.Size = New System.Drawing.Size(25, 24)
-        Me.Butok1.TabIndex = 3
-        Me.Butok1.Values.ExtraText = ""
-        Me.Butok1.Values.Image = Nothing
-        Me.Butok1.Values.ImageStates.ImageCheckedNormal = Nothing
-        Me.Butok1.Values.ImageStates.ImageCheckedPressed = Nothing
-        Me.Butok1.Values.ImageStates.ImageCheckedTracking = Nothing
-        Me.Butok1.Values.Text = ""
-        '
-        'DTP1
-        '
-        Me.DTP1.CustomFormat = "dddd,MMMMdd,yyyy,h:mm:ss tt"
-        Me.DTP1.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.DTP1.Location = New System.Drawing.Point(256, 14)
-        Me.DTP1.Name = "DTP1"
-        Me.DTP1.Size = New System.Drawing.Size(250, 20)
-        Me.DTP1.TabIndex = 2
+        Me.CreatedTime.Location = New System.Drawing.Point(6, 16)
+        Me.CreatedTime.Name = "CreatedTime"
+        Me.CreatedTime.TabIndex = 2
         '
         'GB2
         '
         Me.GB2.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.GB2.Controls.Add(Me.LLb23)
-        Me.GB2.Controls.Add(Me.LLb22)
-        Me.GB2.Controls.Add(Me.LLb21)
-        Me.GB2.Controls.Add(Me.Butok2)
-        Me.GB2.Controls.Add(Me.DTP2)
-        Me.GB2.Location = New System.Drawing.Point(12, 326)
+        Me.GB2.Controls.Add(Me.ModifiedTime)
+        Me.GB2.Location = New System.Drawing.Point(12, 286)
         Me.GB2.Name = "GB2"
-        Me.GB2.Size = New System.Drawing.Size(568, 40)
+        Me.GB2.Size = New System.Drawing.Size(568, 80)
         Me.GB2.TabIndex = 2
         Me.GB2.TabStop = False
         Me.GB2.Text = "Thay đổi lúc"
         '
-        'LLb23
+        'ModifiedTime
         '
-        Me.LLb23.AutoSize = True
-        Me.LLb23.LinkColor = System.Drawing.Color.RoyalBlue
-        Me.LLb23.Location = New System.Drawing.Point(176, 19)
-        Me.LLb23.Name = "LLb23"
-        Me.LLb23.Size = New System.Drawing.Size(42, 13)
-        Me.LLb23.TabIndex = 7
-        Me.LLb23.TabStop = True
-        Me.LLb23.Text = "Bây giờ"
-        '
-        'LLb22
-        '
-        Me.LLb22.AutoSize = True
-        Me.LLb22.LinkColor = System.Drawing.Color.RoyalBlue
-        Me.LLb22.Location = New System.Drawing.Point(90, 19)
-        Me.LLb22.Name = "LLb22"
-        Me.LLb22.Size = New System.Drawing.Size(58, 13)
-        Me.LLb22.TabIndex = 5
-        Me.LLb22.TabStop = True
-        Me.LLb22.Text = "Muộn nhất"
-        '
-        'LLb21
-        '
-        Me.LLb21.AutoSize = True
-        Me.LLb21.LinkColor = System.Drawing.Color.RoyalBlue
-        Me.LLb21.Location = New System.Drawing.Point(6, 19)
-        Me.LLb21.Name = "LLb21"
-        Me.LLb21.Size = New System.Drawing.Size(52, 13)
-        Me.LLb21.TabIndex = 4
-        Me.LLb21.TabStop = True
-        Me.LLb21.Text = "Sớm nhất"
-        '
-        'Butok2
-        '
-        Me.ContextHelper1.SetTextKey(Me.Butok2, ResourceKeys.CommonText.OK)
-        Me.ContextHelper1.SetShowImage(Me.Butok2, False)
-        Me.Butok2.Location = New System.Drawing.Point(530, 13)
-        Me.Butok2.Name = "Butok2"
-        Me.Butok2.Size = New System.Drawing.Size(25, 24)
-        Me.Butok2.TabIndex = 3
-        Me.Butok2.Values.ExtraText = ""
-        Me.Butok2.Values.Image = Nothing
-        Me.Butok2.Values.ImageStates.ImageCheckedNormal = Nothing
-        Me.Butok2.Values.ImageStates.ImageCheckedPressed = Nothing
-        Me.Butok2.Values.ImageStates.ImageCheckedTracking = Nothing
-        Me.Butok2.Values.Text = ""
-        '
-        'DTP2
-        '
-        Me.DTP2.CustomFormat = "dddd,MMMMdd,yyyy,h:mm:ss tt"
-        Me.DTP2.Format = System.Windows.Forms.DateTimePickerFormat.Custom
-        Me.DTP2.Location = New System.Drawing.Point(256, 15)
-        Me.DTP2.Name = "DTP2"
-        Me.DTP2.Size = New System.Drawing.Size(250, 20)
-        Me.DTP2.TabIndex = 2
+        Me.ModifiedTime.Location = New System.Drawing.Point(6, 16)
+        Me.ModifiedTime.Name = "ModifiedTime"
+        Me.ModifiedTime.TabIndex = 2
         '
         'GB3
         '
@@ -314,8 +196,7 @@ Partial Class DateTimeAttributesForm
         '
         'Butok3
         '
-        Me.ContextHelper1.SetTextKey(Me.Butok3, ResourceKeys.CommonText.OK)
-        Me.ContextHelper1.SetShowImage(Me.Butok3, False)
+        Me.ContextHelper1.SetCommonText(Me.Butok3, ResourceKeys.CommonText.OK)
         Me.Butok3.Location = New System.Drawing.Point(530, 29)
         Me.Butok3.Name = "Butok3"
         Me.Butok3.Size = New System.Drawing.Size(25, 24)
@@ -407,23 +288,15 @@ Partial Class DateTimeAttributesForm
     Private WithEvents TimeModified As System.Windows.Forms.ColumnHeader
     Private WithEvents Attribute As System.Windows.Forms.ColumnHeader
     Private WithEvents GB1 As System.Windows.Forms.GroupBox
-    Private WithEvents Butok1 As ComponentFactory.Krypton.Toolkit.KryptonButton
-    Private WithEvents DTP1 As System.Windows.Forms.DateTimePicker
-    Private WithEvents LLb12 As System.Windows.Forms.LinkLabel
-    Private WithEvents LLb11 As System.Windows.Forms.LinkLabel
     Private WithEvents GB2 As System.Windows.Forms.GroupBox
-    Private WithEvents LLb22 As System.Windows.Forms.LinkLabel
-    Private WithEvents LLb21 As System.Windows.Forms.LinkLabel
-    Private WithEvents Butok2 As ComponentFactory.Krypton.Toolkit.KryptonButton
-    Private WithEvents DTP2 As System.Windows.Forms.DateTimePicker
     Private WithEvents GB3 As System.Windows.Forms.GroupBox
     Private WithEvents Butok3 As ComponentFactory.Krypton.Toolkit.KryptonButton
     Private WithEvents CB4 As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
     Private WithEvents CB3 As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
     Private WithEvents CB2 As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
     Private WithEvents CB1 As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
-    Private WithEvents LLb13 As System.Windows.Forms.LinkLabel
-    Private WithEvents LLb23 As System.Windows.Forms.LinkLabel
+    Private WithEvents CreatedTime As App.Controls.FileSystemTimeControl
+    Private WithEvents ModifiedTime As App.Controls.FileSystemTimeControl
     Private WithEvents Dir As System.Windows.Forms.ColumnHeader
     Private WithEvents RB3 As ComponentFactory.Krypton.Toolkit.KryptonRadioButton
     Private WithEvents RB2 As ComponentFactory.Krypton.Toolkit.KryptonRadioButton
@@ -431,6 +304,6 @@ Partial Class DateTimeAttributesForm
     Private WithEvents CMS As System.Windows.Forms.ContextMenuStrip
     Private WithEvents MIdel As System.Windows.Forms.ToolStripMenuItem
     Private WithEvents Images As System.Windows.Forms.ImageList
-    Private WithEvents ContextHelper1 As ContextHelper
+    Private WithEvents ContextHelper1 As MineLor.CommonTextProvider
 
 End Class

@@ -2,7 +2,7 @@ Imports System.IO
 
 Friend NotInheritable Class DateTimeAttributesForm
     Inherits BaseForm
-    Implements IExtensionForm
+    Implements IMenuVisitor
 
     Private Enum ApplyMode
         Add
@@ -12,10 +12,10 @@ Friend NotInheritable Class DateTimeAttributesForm
 
     Protected Overrides Sub OnLoad(ByVal e As System.EventArgs)
         Me.Icon = ShellUiResources.AppIcon
+        ContextHelper1.LoadTexts()
         ContextHelper1.ApplyTexts()
-        ContextHelper1.ApplyImages()
-        ShellExtensionHost.RegisterForm(Me)
-        ShellExtensionHost.CreateListener()
+        FormRegistry.RegisterVisitor(Me)
+        FormRegistry.FormProcessing(Me)
         ' The five kinds must match the column order Path, created, modified, attributes, folder.
         ColumnSorter.Attach(LV, New ColumnSorter.ColumnKind() {ColumnSorter.ColumnKind.Text, ColumnSorter.ColumnKind.DateTime, _
                             ColumnSorter.ColumnKind.DateTime, ColumnSorter.ColumnKind.Text, ColumnSorter.ColumnKind.Boolean})
@@ -24,26 +24,23 @@ Friend NotInheritable Class DateTimeAttributesForm
         MyBase.OnLoad(e)
     End Sub
 
-    Public Sub SaveLanguage(ByVal e As FormEventArgs) Implements IExtensionForm.SaveLanguage
-        ClipboardHelper.CopyText(LLb11, New Control() {LLb21})
-        ClipboardHelper.CopyText(LLb12, New Control() {LLb22})
-        ClipboardHelper.CopyText(LLb13, New Control() {LLb23})
+    Public Sub SaveLanguage(ByVal e As ConfigNode) Implements IMenuVisitor.Visit
         ' The group titles copy the column headers, so the column order must stay as is.
         GB1.Text = LV.Columns.Item(1).Text
         GB2.Text = LV.Columns.Item(2).Text
         GB3.Text = LV.Columns.Item(3).Text
     End Sub
 
-    Public Sub RestoreLanguage(ByVal e As FormEventArgs) Implements IExtensionForm.RestoreLanguage
+    Public Sub RestoreLanguage(ByVal e As ConfigNode) Implements IMenuVisitor.Leave
 
     End Sub
 
-    Public Function GetFormName() As String Implements IExtensionForm.GetFormName
+    Public Function GetFormName() As String Implements IMenuVisitor.GetName
         Return "RTShellExt.DateTimeAttributesForm"
     End Function
 
     Private Sub DisplayFiles()
-        Dim Args() As String = CType(CommandLineLauncher.Context, CommandLineArgs2).GetArguments()
+        Dim Args() As String = CType(CommandLineLauncher.Context, c.IApplicationHost).CommandLine
         ' Args(0) is skipped. Args(1) may be "/S", which also lists everything inside each folder,
         ' and at least one more argument is needed.
         If Args.Length <= 1 Then
@@ -136,10 +133,12 @@ Friend NotInheritable Class DateTimeAttributesForm
             ' This "True"/"False" text is read back to choose FileInfo or DirectoryInfo.
             item.SubItems(4).Text = CType((attr And FileAttributes.Directory), Boolean)
         Next
+        CreatedTime.MinimumDate = DMin1 : CreatedTime.MaximumDate = DMax1
+        ModifiedTime.MinimumDate = DMin2 : ModifiedTime.MaximumDate = DMax2
     End Sub
     ''' <summary>
     ''' DMin1/DMax1 span the creation times and DMin2/DMax2 the modification times. ShowTimes
-    ''' refreshes them, and the link labels read them.
+    ''' refreshes them and hands them on to the pickers' Earliest and Latest links.
     ''' </summary>
     Private DMin1, DMax1, DMin2, DMax2 As Date
     Private Function GetString(ByVal e As IO.FileAttributes) As String
@@ -151,41 +150,17 @@ Friend NotInheritable Class DateTimeAttributesForm
         Return r
     End Function
 
-    Private Sub LLb11_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LLb11.LinkClicked
-        DTP1.Value = DMin1
-    End Sub
-
-    Private Sub LLb12_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LLb12.LinkClicked
-        DTP1.Value = DMax1
-    End Sub
-
-    Private Sub LLb13_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LLb13.LinkClicked
-        DTP1.Value = Date.Now
-    End Sub
-
-    Private Sub LLb21_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LLb21.LinkClicked
-        DTP2.Value = DMin2
-    End Sub
-
-    Private Sub LLb22_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LLb22.LinkClicked
-        DTP2.Value = DMax2
-    End Sub
-
-    Private Sub LLb23_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LLb23.LinkClicked
-        DTP2.Value = Date.Now
-    End Sub
-
-    Private Sub Butok1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Butok1.Click
+    Private Sub Butok1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CreatedTime.ValueChanged
         For Each lsi As ListViewItem In LV.Items
             Try
                 ' The column 4 text is converted to Boolean here, and it relies on ShowTimes
                 ' having filled it with the Directory flag.
                 If lsi.SubItems.Item(4).Text Then
                     Dim dirInfo As New DirectoryInfo(lsi.Text)
-                    dirInfo.CreationTime = DTP1.Value
+                    dirInfo.CreationTime = CreatedTime.Value
                 Else
                     Dim Root As New FileInfo(lsi.Text)
-                    Root.CreationTime = DTP1.Value
+                    Root.CreationTime = CreatedTime.Value
                 End If
                 lsi.ImageIndex = 1
             Catch
@@ -196,15 +171,15 @@ Friend NotInheritable Class DateTimeAttributesForm
         ShowTimes()
     End Sub
 
-    Private Sub Butok2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Butok2.Click
+    Private Sub Butok2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ModifiedTime.ValueChanged
         For Each lsi As ListViewItem In LV.Items
             Try
                 If lsi.SubItems.Item(4).Text Then
                     Dim dirInfo As New DirectoryInfo(lsi.Text)
-                    dirInfo.LastWriteTime = DTP2.Value
+                    dirInfo.LastWriteTime = ModifiedTime.Value
                 Else
                     Dim Root As New FileInfo(lsi.Text)
-                    Root.LastWriteTime = DTP2.Value
+                    Root.LastWriteTime = ModifiedTime.Value
                 End If
                 lsi.ImageIndex = 1
             Catch

@@ -4,11 +4,11 @@ Partial Class DeleteOnRebootForm
 
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
-    Protected Overrides Sub Dispose2(ByVal disposing As Boolean)
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         If disposing AndAlso components IsNot Nothing Then
             components.Dispose()
         End If
-        MyBase.Dispose2(disposing)
+        MyBase.Dispose(disposing)
     End Sub
 
     'Required by the Windows Form Designer
@@ -27,7 +27,7 @@ Partial Class DeleteOnRebootForm
         Me.OkButton = New ComponentFactory.Krypton.Toolkit.KryptonButton
         Me.CancelButton = New ComponentFactory.Krypton.Toolkit.KryptonButton
         Me.AttributeCheckBox = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox
-        Me.Tabs = New ConfigTabControl
+        Me.Tabs = New RibbonTabControl
         Me.TabPageOne = New System.Windows.Forms.TabPage
         Me.TabPageTwo = New System.Windows.Forms.TabPage
         Me.OkButtonTwo = New ComponentFactory.Krypton.Toolkit.KryptonButton
@@ -37,7 +37,7 @@ Partial Class DeleteOnRebootForm
         Me.PathColumnTwo = New System.Windows.Forms.ColumnHeader
         Me.NewNameColumn = New System.Windows.Forms.ColumnHeader
         Me.HeaderLabel = New ComponentFactory.Krypton.Toolkit.KryptonLabel
-        Me.LanguageHelper = New ContextHelper
+        Me.LanguageHelper = New MineLor.CommonTextProvider
         Me.Tabs.SuspendLayout()
         Me.TabPageOne.SuspendLayout()
         Me.TabPageTwo.SuspendLayout()
@@ -130,7 +130,6 @@ Partial Class DeleteOnRebootForm
         Me.Tabs.Controls.Add(Me.TabPageOne)
         Me.Tabs.Controls.Add(Me.TabPageTwo)
         Me.Tabs.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.Tabs.Draggable = False
         Me.Tabs.Location = New System.Drawing.Point(0, 0)
         Me.Tabs.Name = "TC"
         Me.Tabs.SelectedIndex = 0
@@ -273,7 +272,7 @@ Partial Class DeleteOnRebootForm
     Friend Shadows WithEvents CancelButton As ComponentFactory.Krypton.Toolkit.KryptonButton
     Friend WithEvents PathColumnOne As System.Windows.Forms.ColumnHeader
     Friend WithEvents AttributeCheckBox As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
-    Friend WithEvents Tabs As ConfigTabControl
+    Friend WithEvents Tabs As RibbonTabControl
     Friend WithEvents TabPageOne As System.Windows.Forms.TabPage
     Friend WithEvents TabPageTwo As System.Windows.Forms.TabPage
     Friend WithEvents ResetButton As ComponentFactory.Krypton.Toolkit.KryptonButton
@@ -284,5 +283,5 @@ Partial Class DeleteOnRebootForm
     Friend WithEvents HeaderLabel As ComponentFactory.Krypton.Toolkit.KryptonLabel
     Friend WithEvents OkButtonTwo As ComponentFactory.Krypton.Toolkit.KryptonButton
     Friend WithEvents Icons As System.Windows.Forms.ImageList
-    Private WithEvents LanguageHelper As ContextHelper
+    Private WithEvents LanguageHelper As MineLor.CommonTextProvider
 End Class

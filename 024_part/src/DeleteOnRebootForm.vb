@@ -4,8 +4,8 @@ Imports System.Windows.Forms
 Imports Microsoft.Win32
 Imports ResourceKeys
 
-Friend Class DeleteOnRebootForm
-    Implements IExtensionForm
+Public Class DeleteOnRebootForm
+    Implements IMenuVisitor
 
     Dim CoTheDung As Boolean
     'Chìa khóa
@@ -18,17 +18,17 @@ Friend Class DeleteOnRebootForm
 
     Public Sub New()
         InitializeComponent()
-        LanguageHelper.AttachToLanguagePack()
-        LanguageHelper.UpdateText()
-        ShellExtensionHost.AttachToLanguagePack(Me)
-        ShellExtensionHost.UpdateText()
+        LanguageHelper.LoadTexts()
+        LanguageHelper.ApplyTexts()
+        FormRegistry.RegisterVisitor(Me)
+        FormRegistry.FormProcessing(Me)
 
         LoadPendingFileRenameOperations()
         Khaibao()
     End Sub
 
     Private Sub LoadPendingFileRenameOperations()
-        Key = RegistryHelper.OpenKeyAndCheckItEnable("HKEY_LOCAL_MACHINE\SYSTEM\CurrentControlSet\Control\Session Manager", CoTheDung)
+        Key = RegistryHelper.TryOpenOrCreateKey("HKEY_LOCAL_MACHINE\SYSTEM\CurrentControlSet\Control\Session Manager", CoTheDung, True)
         DeleteTwoButton.Enabled = CoTheDung
         OkButtonTwo.Enabled = CoTheDung
         ResetButton.Enabled = CoTheDung
@@ -54,7 +54,7 @@ Friend Class DeleteOnRebootForm
     End Sub
 
     Private Sub Khaibao()
-        Dim A() As String = CType(CommandLineLauncher.Context(), CommandLineArgs2).GetShellArg_RemoveAfterReboots()
+        Dim A() As String = CType(CommandLineLauncher.Context(), c.IApplicationHost).CommandLine
         ' Element 0 is not a path, so a length of 1 means no items were passed.
         If A.Length = 1 Then Exit Sub
 
@@ -190,15 +190,15 @@ Friend Class DeleteOnRebootForm
         Key.SetValue("PendingFileRenameOperations", A.ToArray, RegistryValueKind.MultiString)
     End Sub
 
-    Private Sub HandleBuilder(ByVal e As FormEventArgs) Implements IExtensionForm.HandleBuilder
+    Private Sub HandleBuilder(ByVal e As ConfigNode) Implements IMenuVisitor.Visit
 
     End Sub
 
-    Private Sub HandleStrings(ByVal e As FormEventArgs) Implements IExtensionForm.HandleStrings
+    Private Sub HandleStrings(ByVal e As ConfigNode) Implements IMenuVisitor.Leave
 
     End Sub
 
-    Private Function GetCommonCode() As String Implements IExtensionForm.GetCommonCode
+    Private Function GetCommonCode() As String Implements IMenuVisitor.GetName
         Return "RTShellExt.DeleteOnRebootForm"
     End Function
 End Class

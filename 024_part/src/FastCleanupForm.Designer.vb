@@ -18,7 +18,7 @@ Partial Class FastCleanupForm
     Private WithEvents ColN As ColumnHeader
     Private WithEvents ColS As ColumnHeader
     Private WithEvents BOK As ComponentFactory.Krypton.Toolkit.KryptonButton
-    Private WithEvents BW As ContextHelper
+    Private WithEvents BW As MineLor.CommonTextProvider
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
@@ -35,7 +35,7 @@ Partial Class FastCleanupForm
         ColN = New ColumnHeader
         ColS = New ColumnHeader
         BOK = New ComponentFactory.Krypton.Toolkit.KryptonButton
-        BW = New ContextHelper
+        BW = New MineLor.CommonTextProvider
         SuspendLayout()
         '
         'LV
@@ -79,7 +79,7 @@ Partial Class FastCleanupForm
         'BOK
         '
         BOK.Anchor = System.Windows.Forms.AnchorStyles.Bottom
-        BW.a(BOK, ResourceKeys.CommonText.OK)
+        BW.SetCommonText(BOK, ResourceKeys.CommonText.OK)
         BOK.Location = New Point(123, 228)
         BOK.Name = "BOK"
         BOK.Size = New Size(100, 24)

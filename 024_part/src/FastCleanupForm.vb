@@ -5,8 +5,8 @@ Imports System.IO, System.Environment
 ''' Row indexes in LV are tied to actions in SS and BOK_Clicked, and each row's Tag names its saved
 ''' checkbox value, so reordering designer rows means updating both methods.
 ''' </summary>
-Friend NotInheritable Class FastCleanupForm
-    Implements IExtensionForm
+Public NotInheritable Class FastCleanupForm
+    Implements IMenuVisitor
 
 #Region "Fields"
     Private Settings As Boolean
@@ -18,11 +18,11 @@ Friend NotInheritable Class FastCleanupForm
     Public Sub New()
         Me.InitializeComponent()
 
-        Me.BW.c()
-        Me.BW.b()
+        Me.BW.LoadTexts()
+        Me.BW.ApplyTexts()
 
-        ShellExtensionHost.c(Me)
-        ShellExtensionHost.b(Me)
+        FormRegistry.RegisterVisitor(Me)
+        FormRegistry.FormProcessing(Me)
     End Sub
 #End Region
 
@@ -32,7 +32,7 @@ Friend NotInheritable Class FastCleanupForm
             lsv.SubItems.Add(String.Empty)
         Next
 
-        key = RegistryHelper.a("HKEY_CURRENT_USER\Software\KN\WellaLor\ContextMenu\Settings\FastCleanup", Settings, True)
+        key = RegistryHelper.TryOpenOrCreateKey(ContextMenuRegistryPaths.SettingsKey & "\FastCleanup", Settings, True)
         If key IsNot Nothing Then
             For Each item As ListViewItem In LV.Items
                 ' A missing value defaults to "True", so rows start checked until a state has been
@@ -44,7 +44,9 @@ Friend NotInheritable Class FastCleanupForm
         MyBase.OnLoad(e)
         Me.Show()
 
-        ThreadHelper.a(AddressOf SS, True)
+        Dim worker As New Threading.Thread(AddressOf SS)
+        worker.IsBackground = True
+        worker.Start()
     End Sub
     Protected Overrides Sub OnClosed(ByVal e As System.EventArgs)
         If Settings Then
@@ -62,7 +64,7 @@ Friend NotInheritable Class FastCleanupForm
         LV.Items.Item(0).SubItems(1).Text = Me._size(System.IO.Path.GetTempPath, "*")
         ' Mode 0 is TopDirectoryOnly, so only *.log files directly in that folder count, plus the
         ' whole wbem\Logs tree; BOK_Clicked deletes the same set.
-        LV.Items.Item(1).SubItems(1).Text = Me._size(AppEnvironment.e, "*.log", 0) + Me._size(AppEnvironment.d & "\wbem\Logs")
+        LV.Items.Item(1).SubItems(1).Text = Me._size(GetFolderPath(SpecialFolder.Windows), "*.log", 0) + Me._size(SystemDirectory & "\wbem\Logs")
         LV.Items.Item(2).SubItems(1).Text = Me._size(GetFolderPath(SpecialFolder.Recent), "*")
         LV.Items.Item(3).SubItems(1).Text = Me._size(GetFolderPath(SpecialFolder.History), "*")
         LV.Items.Item(4).SubItems(1).Text = Me._size(GetFolderPath(SpecialFolder.InternetCache), "*")
@@ -94,42 +96,42 @@ Friend NotInheritable Class FastCleanupForm
         If LV.Items(0).Checked Then Me._clean(System.IO.Path.GetTempPath)
         If LV.Items(1).Checked Then
             ' Each delete failure is ignored, so locked logs are skipped and the rest still go.
-            For Each File As String In System.IO.Directory.GetFiles(AppEnvironment.e, "*.log")
+            For Each File As String In System.IO.Directory.GetFiles(GetFolderPath(SpecialFolder.Windows), "*.log")
                 Try
                     System.IO.File.Delete(File)
                 Catch
                 End Try
             Next File
-            Me._clean(AppEnvironment.d & "\wbem\Logs")
+            Me._clean(SystemDirectory & "\wbem\Logs")
         End If
         If LV.Items(2).Checked Then Me._clean(GetFolderPath(SpecialFolder.Recent))
         If LV.Items(3).Checked Then Me._clean(GetFolderPath(SpecialFolder.History))
         If LV.Items(4).Checked Then Me._clean(GetFolderPath(SpecialFolder.InternetCache))
         If LV.Items(5).Checked Then Me._clean(GetFolderPath(SpecialFolder.Cookies))
         If LV.Items(6).Checked Then
-            RegistryHelper.a("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\RunMRU")
-            RegistryHelper.a("HKEY_CURRENT_USER\Software\Microsoft\Search Assistant\ACMru")
-            RegistryHelper.a("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\RecentDocs")
-            RegistryHelper.a("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\TrayNotify", "IconStreams")
-            RegistryHelper.a("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\TrayNotify", "PastIconsStream")
-            RegistryHelper.a("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\ComDlg32\LastVisitedMRU")
-            RegistryHelper.a("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\ComDlg32\OpenSaveMRU")
-            RegistryHelper.a("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\CopyMoveTo", "LastFolder")
-            RegistryHelper.a("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Applets\Regedit", "LastKey")
-            RegistryHelper.a("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\StreamMRU")
-            RegistryHelper.a("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\Wallpaper\MRU")
-            RegistryHelper.a("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\UserAssist\{75048700-EF1F-11D0-9888-006097DEACF9}\Count")
-            RegistryHelper.a("HKEY_CURRENT_USER\Software\Microsoft\Office\8.0\Word\Data", "Settings")
-            RegistryHelper.a("HKEY_CURRENT_USER\Software\Microsoft\Office\9.0\Word\Data", "Settings")
-            RegistryHelper.a("HKEY_CURRENT_USER\Software\Microsoft\Office\10.0\Word\Data", "Settings")
-            RegistryHelper.a("HKEY_CURRENT_USER\Software\Microsoft\Office\11.0\Word\Data", "Settings")
-            RegistryHelper.a("HKEY_CURRENT_USER\Software\Microsoft\Office\12.0\Word\Data", "Settings")
-            RegistryHelper.a("HKEY_CURRENT_USER\Software\Microsoft\MediaPlayer\Player\RecentFileList")
-            RegistryHelper.a("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Applets\Paint\Recent File List")
-            RegistryHelper.a("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Applets\Wordpad\Recent File List")
-            RegistryHelper.a("HKEY_CURRENT_USER\Software\Microsoft\Internet Explorer\TypedURLs")
-            RegistryHelper.a("HKEY_CURRENT_USER\Software\Microsoft\Conferencing\UI\CallMRU")
-            RegistryHelper.a("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\Map Network Drive MRU")
+            RegistryHelper.DeleteKey("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\RunMRU")
+            RegistryHelper.DeleteKey("HKEY_CURRENT_USER\Software\Microsoft\Search Assistant\ACMru")
+            RegistryHelper.DeleteKey("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\RecentDocs")
+            RegistryHelper.DeleteValues("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\TrayNotify", "IconStreams")
+            RegistryHelper.DeleteValues("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\TrayNotify", "PastIconsStream")
+            RegistryHelper.DeleteKey("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\ComDlg32\LastVisitedMRU")
+            RegistryHelper.DeleteKey("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\ComDlg32\OpenSaveMRU")
+            RegistryHelper.DeleteValues("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\CopyMoveTo", "LastFolder")
+            RegistryHelper.DeleteValues("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Applets\Regedit", "LastKey")
+            RegistryHelper.DeleteKey("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\StreamMRU")
+            RegistryHelper.DeleteKey("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\Wallpaper\MRU")
+            RegistryHelper.DeleteKey("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\UserAssist\{75048700-EF1F-11D0-9888-006097DEACF9}\Count")
+            RegistryHelper.DeleteValues("HKEY_CURRENT_USER\Software\Microsoft\Office\8.0\Word\Data", "Settings")
+            RegistryHelper.DeleteValues("HKEY_CURRENT_USER\Software\Microsoft\Office\9.0\Word\Data", "Settings")
+            RegistryHelper.DeleteValues("HKEY_CURRENT_USER\Software\Microsoft\Office\10.0\Word\Data", "Settings")
+            RegistryHelper.DeleteValues("HKEY_CURRENT_USER\Software\Microsoft\Office\11.0\Word\Data", "Settings")
+            RegistryHelper.DeleteValues("HKEY_CURRENT_USER\Software\Microsoft\Office\12.0\Word\Data", "Settings")
+            RegistryHelper.DeleteKey("HKEY_CURRENT_USER\Software\Microsoft\MediaPlayer\Player\RecentFileList")
+            RegistryHelper.DeleteKey("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Applets\Paint\Recent File List")
+            RegistryHelper.DeleteKey("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Applets\Wordpad\Recent File List")
+            RegistryHelper.DeleteKey("HKEY_CURRENT_USER\Software\Microsoft\Internet Explorer\TypedURLs")
+            RegistryHelper.DeleteKey("HKEY_CURRENT_USER\Software\Microsoft\Conferencing\UI\CallMRU")
+            RegistryHelper.DeleteKey("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\Map Network Drive MRU")
         End If
         If LV.Items(7).Checked Then Me._clean(GetFolderPath(SpecialFolder.CommonApplicationData) & "\Microsoft\Windows\WER")
         If LV.Items(8).Checked Then Me._clean(GetFolderPath(SpecialFolder.LocalApplicationData) & "\Microsoft\Windows\WER")
@@ -182,15 +184,15 @@ Friend NotInheritable Class FastCleanupForm
 #End Region
 
 #Region "Interface"
-    Private Sub First_Event(ByVal e As FormEventArgs) Implements IExtensionForm.b
+    Private Sub First_Event(ByVal e As ConfigNode) Implements IMenuVisitor.Visit
 
     End Sub
 
-    Private Sub Latest_Event(ByVal e As FormEventArgs) Implements IExtensionForm.a
+    Private Sub Latest_Event(ByVal e As ConfigNode) Implements IMenuVisitor.Leave
 
     End Sub
 
-    Private Function FormName() As String Implements IExtensionForm.a
+    Private Function FormName() As String Implements IMenuVisitor.GetName
         Return "RTShellExt.FastCleanup"
     End Function
 #End Region

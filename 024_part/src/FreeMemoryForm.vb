@@ -7,7 +7,7 @@ Friend NotInheritable Class FreeMemoryForm
 
 #Region "Constuctor"
     Protected Overrides Sub OnLoad(ByVal e As System.EventArgs)
-        Me.StatusLabel.Text = MemoryInfo.a().b \ _MB & ""
+        Me.StatusLabel.Text = My.Computer.Info.AvailablePhysicalMemory \ _MB & ""
         Dim Thr As New Threading.Thread(AddressOf SS)
         Thr.IsBackground = True
         Thr.Start()
@@ -20,11 +20,12 @@ Friend NotInheritable Class FreeMemoryForm
     Private Sub SS()
         ' Default step count is that value over 2 MB, so about half of it is allocated;
         ' 4,294,967,296 gives 2048.
-        Dim _Size As Integer = RegistryHelper.a(Of Integer)("HKEY_CURRENT_USER\Software\KN\WellaLor\ContextMenu\Settings", "FreeMemoryClearTo", CType(MemoryInfo.a().a \ (_MB * 2), Integer))
+        Dim _Size As Integer = RegistryHelper.GetValueOrDefault(Of Integer)(ContextMenuRegistryPaths.SettingsKey, "FreeMemoryClearTo", CType(My.Computer.Info.TotalPhysicalMemory \ (_MB * 2), Integer))
 
         Dim RAM As Integer = _Size
 
-        Me.MemoryBar.Maximum = RAM
+        ' The bar and the label belong to the window's thread, so each change goes through Invoke.
+        Me.Invoke(Sub() Me.MemoryBar.Maximum = RAM)
 
         Dim haha As New System.Collections.Generic.List(Of String)
 
@@ -33,20 +34,20 @@ Friend NotInheritable Class FreeMemoryForm
             For i As Integer = 1 To RAM
                 ' 524,288 UTF-16 characters are about 1 MB, one step on the bar.
                 haha.Add(New String(Chr(0), _MB \ 2))
-                Me.MemoryBar.PerformStep()
-                Dim LongPhysical As Long = MemoryInfo.a().b
-                Me.StatusLabel.Text = String.Format("RAM = {0} MB", CType(LongPhysical / 1024 ^ 2, Integer))
+                Me.Invoke(Sub() Me.MemoryBar.PerformStep())
+                Dim LongPhysical As Long = My.Computer.Info.AvailablePhysicalMemory
+                Me.Invoke(Sub() Me.StatusLabel.Text = String.Format("RAM = {0} MB", CType(LongPhysical / 1024 ^ 2, Integer)))
             Next i
         Catch
         End Try
         haha.Clear()
         GC.Collect(GC.GetGeneration(haha))
 
-        Me.MemoryBar.Value = RAM
+        Me.Invoke(Sub() Me.MemoryBar.Value = RAM)
 
-        Me.StatusLabel.Text = String.Format("RAM = {0} MB", CType(MemoryInfo.a().b / 1024 ^ 2, Integer))
+        Me.Invoke(Sub() Me.StatusLabel.Text = String.Format("RAM = {0} MB", CType(My.Computer.Info.AvailablePhysicalMemory / 1024 ^ 2, Integer)))
 
-        Me.Close()
+        Me.Invoke(Sub() Me.Close())
     End Sub
 #End Region
 

@@ -5,11 +5,11 @@ Partial Class HardLinkForm
     Private components As System.ComponentModel.IContainer
 
     <System.Diagnostics.DebuggerNonUserCode()> _
-    Protected Overrides Sub Dispose8(ByVal disposing As Boolean)
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         If disposing AndAlso components IsNot Nothing Then
             components.Dispose()
         End If
-        MyBase.Dispose8(disposing)
+        MyBase.Dispose(disposing)
     End Sub
 
     Private WithEvents LV As CleanupListView
@@ -27,8 +27,8 @@ Partial Class HardLinkForm
     Private WithEvents CB1 As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
     Private WithEvents CB2 As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
     Private WithEvents Buthelp As ComponentFactory.Krypton.Toolkit.KryptonButton
-    Private WithEvents ContextHelper1 As ContextHelper
-    Private WithEvents FormLayout1 As FormLayout
+    Private WithEvents ContextHelper1 As MineLor.CommonTextProvider
+    Private WithEvents FormLayout1 As GroupArranger
 
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
@@ -49,8 +49,8 @@ Partial Class HardLinkForm
         Me.CB1 = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox()
         Me.CB2 = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox()
         Me.Buthelp = New ComponentFactory.Krypton.Toolkit.KryptonButton()
-        Me.ContextHelper1 = New ContextHelper()
-        Me.FormLayout1 = New FormLayout()
+        Me.ContextHelper1 = New MineLor.CommonTextProvider()
+        Me.FormLayout1 = New GroupArranger()
         Me.LV.SuspendLayout()
         CType(Me.ContextHelper1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
@@ -116,7 +116,7 @@ Partial Class HardLinkForm
         'Lbdest
         '
         Me.Lbdest.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.FormLayout1.SetVertical(Me.Lbdest, 1)
+        Me.FormLayout1.SetArrangeGroup(Me.Lbdest, 1)
         Me.Lbdest.Location = New System.Drawing.Point(12, 252)
         Me.Lbdest.Name = "Lbdest"
         Me.Lbdest.Size = New System.Drawing.Size(35, 20)
@@ -129,8 +129,8 @@ Partial Class HardLinkForm
         'TBdest
         '
         Me.TBdest.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.FormLayout1.SetVertical(Me.TBdest, 1)
-        Me.FormLayout1.SetHorizontal(Me.TBdest, 1)
+        Me.FormLayout1.SetArrangeGroup(Me.TBdest, 1)
+        Me.FormLayout1.SetArrangeGroupIndex(Me.TBdest, 1)
         Me.TBdest.Location = New System.Drawing.Point(53, 250)
         Me.TBdest.Name = "TBdest"
         Me.TBdest.Size = New System.Drawing.Size(350, 22)
@@ -139,9 +139,9 @@ Partial Class HardLinkForm
         'Butsl
         '
         Me.Butsl.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.FormLayout1.SetVertical(Me.Butsl, 1)
-        Me.FormLayout1.SetHorizontal(Me.Butsl, 2)
-        Me.ContextHelper1.SetTextKey(Me.Butsl, ResourceKeys.CommonText.Browse)
+        Me.FormLayout1.SetArrangeGroup(Me.Butsl, 1)
+        Me.FormLayout1.SetArrangeGroupIndex(Me.Butsl, 2)
+        Me.ContextHelper1.SetCommonText(Me.Butsl, ResourceKeys.CommonText.Browse)
         Me.ContextHelper1.SetShowText(Me.Butsl, False)
         Me.Butsl.Location = New System.Drawing.Point(409, 248)
         Me.Butsl.Name = "Butsl"
@@ -157,7 +157,7 @@ Partial Class HardLinkForm
         'Butstart
         '
         Me.Butstart.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.ContextHelper1.SetTextKey(Me.Butstart, ResourceKeys.CommonText.Start)
+        Me.ContextHelper1.SetCommonText(Me.Butstart, ResourceKeys.CommonText.Start)
         Me.Butstart.Location = New System.Drawing.Point(152, 331)
         Me.Butstart.Name = "Butstart"
         Me.Butstart.Size = New System.Drawing.Size(100, 24)
@@ -201,7 +201,7 @@ Partial Class HardLinkForm
         'Buthelp
         '
         Me.Buthelp.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.ContextHelper1.SetTextKey(Me.Buthelp, ResourceKeys.CommonText.Help)
+        Me.ContextHelper1.SetCommonText(Me.Buthelp, ResourceKeys.CommonText.Help)
         Me.Buthelp.Location = New System.Drawing.Point(258, 331)
         Me.Buthelp.Name = "Buthelp"
         Me.Buthelp.Size = New System.Drawing.Size(100, 24)

@@ -1,5 +1,5 @@
 Partial Friend NotInheritable Class HardLinkForm
-    Implements IExtensionForm
+    Implements IMenuVisitor
 
     Public Sub New()
 
@@ -8,20 +8,20 @@ Partial Friend NotInheritable Class HardLinkForm
 
         ' Add any initialization after the InitializeComponent() call.
         Me.Icon = ShellUiResources.HardLinkIcon
-        ContextHelper1.Init()
+        ContextHelper1.ApplyTexts()
         LV.Init()
 
         Dim xCp() As ColumnSorter.ColumnKind = New ColumnSorter.ColumnKind() {ColumnSorter.ColumnKind.Text, ColumnSorter.ColumnKind.YesNo}
-        ColumnSorter.Init(LV, xCp)
+        ColumnSorter.Attach(LV, xCp)
 
-        ShellExtensionHost.ApplyLanguage(Me)
-        ShellExtensionHost.ApplyCustom()
+        FormRegistry.RegisterVisitor(Me)
+        FormRegistry.FormProcessing(Me)
 
         ' The clipboard is read only when a destination argument is given. It is split on CRLF,
         ' one path per line.
-        If CType(CommandLineLauncher.Context, CommandLineArgs2).Args.Length = 2 Then
-            TBdest.Text = CType(CommandLineLauncher.Context, CommandLineArgs2).Args(1)
-            Dim xLines() As String = ClipboardHelper.SplitString(Clipboard.GetText, Convert.ToChar(13) & Convert.ToChar(10))
+        If CType(CommandLineLauncher.Context, c.IApplicationHost).CommandLine.Length = 2 Then
+            TBdest.Text = CType(CommandLineLauncher.Context, c.IApplicationHost).CommandLine(1)
+            Dim xLines() As String = ListViewHelper.SplitString(Clipboard.GetText, Convert.ToChar(13) & Convert.ToChar(10))
             For Each xLi As String In xLines
                 Dim xCon As String = xLi
                 Dim xLVI As ListViewItem = LV.Items.Add(xCon)
@@ -39,7 +39,7 @@ Partial Friend NotInheritable Class HardLinkForm
         ' is failed.
         ImageList1.Images.Add(ShellUiResources.HardLinkBitmap)
         ImageList1.Images.Add(ShellUiResources.GoodBitmap)
-        ImageList1.Images.Add(ContextHelper.GetImage(ResourceKeys.CommonText.Failed))
+        ImageList1.Images.Add(SystemIcons.Error)
 
         ' The designer leaves both boxes unchecked, so setting them here raises CheckedChanged,
         ' which gives every item icon 0. This must run after the images are added.
@@ -159,19 +159,19 @@ Partial Friend NotInheritable Class HardLinkForm
     End Sub
 
     Private Sub Buthelp_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Buthelp.Click
-        ClipboardHelper.ShowHelp("HLJT")
+        HelpLauncher.ShowHelp("HLJT")
     End Sub
 
 #Region "Language"
-    Private Sub Translate(ByVal e As FormEventArgs) Implements IExtensionForm.Translate
+    Private Sub Translate(ByVal e As ConfigNode) Implements IMenuVisitor.Visit
 
     End Sub
 
-    Private Sub TranslateComplete(ByVal e As FormEventArgs) Implements IExtensionForm.TranslateComplete
+    Private Sub TranslateComplete(ByVal e As ConfigNode) Implements IMenuVisitor.Leave
 
     End Sub
 
-    Private Function Settings() As String Implements IExtensionForm.Settings
+    Private Function Settings() As String Implements IMenuVisitor.GetName
         Return "RTShellExt.HardLinkForm"
     End Function
 #End Region

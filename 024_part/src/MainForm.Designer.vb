@@ -12,11 +12,11 @@ Partial Class MainForm
     ''' </summary>
     ''' <param name="disposing">true if managed resources should be disposed; otherwise, false.</param>
     <System.Diagnostics.DebuggerNonUserCode()> _
-    Protected Overrides Sub Dispose6(ByVal disposing As Boolean)
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         If disposing AndAlso components IsNot Nothing Then
             components.Dispose()
         End If
-        MyBase.Dispose6(disposing)
+        MyBase.Dispose(disposing)
     End Sub
 
     <System.Diagnostics.DebuggerStepThrough()> _
@@ -60,7 +60,7 @@ Partial Class MainForm
         Dim TreeNode37 As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode("Thêm")
         Dim TreeNode38 As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode("Thay đổi")
         Dim TreeNode39 As System.Windows.Forms.TreeNode = New System.Windows.Forms.TreeNode("Mở thư mục", New System.Windows.Forms.TreeNode() {TreeNode37, TreeNode38})
-        Me.TC = New ConfigTabControl()
+        Me.TC = New RibbonTabControl()
         Me.TPSE = New System.Windows.Forms.TabPage()
         Me.CBse = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox()
         Me.Butlang = New ComponentFactory.Krypton.Toolkit.KryptonButton()
@@ -122,8 +122,8 @@ Partial Class MainForm
         Me.LbCsSize = New ComponentFactory.Krypton.Toolkit.KryptonLabel()
         Me.OpenFileDialog1 = New System.Windows.Forms.OpenFileDialog()
         Me.FolderBrowserDialog1 = New System.Windows.Forms.FolderBrowserDialog()
-        Me.FormLayout1 = New FormLayout()
-        Me.ContextHelper1 = New ContextHelper()
+        Me.FormLayout1 = New GroupArranger()
+        Me.ContextHelper1 = New MineLor.CommonTextProvider()
         Me.TC.SuspendLayout()
         Me.TPSE.SuspendLayout()
         Me.TPCM.SuspendLayout()
@@ -182,9 +182,9 @@ Partial Class MainForm
         '
         'Butlang
         '
-        Me.FormLayout1.SetRow(Me.Butlang, 1)
-        Me.FormLayout1.SetColumn(Me.Butlang, 2)
-        Me.ContextHelper1.SetText(Me.Butlang, ResourceKeys.CommonText.Accept)
+        Me.FormLayout1.SetArrangeGroup(Me.Butlang, 1)
+        Me.FormLayout1.SetArrangeGroupIndex(Me.Butlang, 2)
+        Me.ContextHelper1.SetCommonText(Me.Butlang, ResourceKeys.CommonText.Accept)
         Me.Butlang.Location = New System.Drawing.Point(247, 45)
         Me.Butlang.Name = "Butlang"
         Me.Butlang.Size = New System.Drawing.Size(85, 25)
@@ -199,7 +199,7 @@ Partial Class MainForm
         '
         'Lblang
         '
-        Me.FormLayout1.SetRow(Me.Lblang, 1)
+        Me.FormLayout1.SetArrangeGroup(Me.Lblang, 1)
         Me.Lblang.Location = New System.Drawing.Point(8, 47)
         Me.Lblang.Name = "Lblang"
         Me.Lblang.Size = New System.Drawing.Size(106, 20)
@@ -211,8 +211,8 @@ Partial Class MainForm
         '
         'CbBlang
         '
-        Me.FormLayout1.SetRow(Me.CbBlang, 1)
-        Me.FormLayout1.SetColumn(Me.CbBlang, 1)
+        Me.FormLayout1.SetArrangeGroup(Me.CbBlang, 1)
+        Me.FormLayout1.SetArrangeGroupIndex(Me.CbBlang, 1)
         Me.CbBlang.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.CbBlang.DropDownWidth = 121
         Me.CbBlang.FormattingEnabled = False
@@ -320,9 +320,9 @@ Partial Class MainForm
         '
         'Butfm
         '
-        Me.FormLayout1.SetRow(Me.Butfm, 2)
-        Me.FormLayout1.SetColumn(Me.Butfm, 2)
-        Me.ContextHelper1.SetText(Me.Butfm, ResourceKeys.CommonText.Accept)
+        Me.FormLayout1.SetArrangeGroup(Me.Butfm, 2)
+        Me.FormLayout1.SetArrangeGroupIndex(Me.Butfm, 2)
+        Me.ContextHelper1.SetCommonText(Me.Butfm, ResourceKeys.CommonText.Accept)
         Me.Butfm.Location = New System.Drawing.Point(294, 19)
         Me.Butfm.Name = "Butfm"
         Me.Butfm.Size = New System.Drawing.Size(85, 24)
@@ -337,8 +337,8 @@ Partial Class MainForm
         '
         'NUDfm
         '
-        Me.FormLayout1.SetRow(Me.NUDfm, 2)
-        Me.FormLayout1.SetColumn(Me.NUDfm, 1)
+        Me.FormLayout1.SetArrangeGroup(Me.NUDfm, 2)
+        Me.FormLayout1.SetArrangeGroupIndex(Me.NUDfm, 1)
         Me.NUDfm.Location = New System.Drawing.Point(238, 21)
         Me.NUDfm.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
         Me.NUDfm.Name = "NUDfm"
@@ -349,7 +349,7 @@ Partial Class MainForm
         '
         'Lbfm
         '
-        Me.FormLayout1.SetRow(Me.Lbfm, 2)
+        Me.FormLayout1.SetArrangeGroup(Me.Lbfm, 2)
         Me.Lbfm.Location = New System.Drawing.Point(6, 21)
         Me.Lbfm.Name = "Lbfm"
         Me.Lbfm.Size = New System.Drawing.Size(226, 20)
@@ -510,8 +510,8 @@ Partial Class MainForm
         'ButWizard
         '
         Me.ButWizard.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.ContextHelper1.SetText(Me.ButWizard, ResourceKeys.CommonText.Wizard)
-        Me.ContextHelper1.SetApplyText(Me.ButWizard, False)
+        Me.ContextHelper1.SetCommonText(Me.ButWizard, ResourceKeys.CommonText.Wizard)
+        Me.ContextHelper1.SetShowText(Me.ButWizard, False)
         Me.ButWizard.Location = New System.Drawing.Point(355, 292)
         Me.ButWizard.Name = "ButWizard"
         Me.ButWizard.Size = New System.Drawing.Size(100, 24)
@@ -561,8 +561,8 @@ Partial Class MainForm
         '
         'Butadd1
         '
-        Me.ContextHelper1.SetText(Me.Butadd1, ResourceKeys.CommonText.Add)
-        Me.ContextHelper1.SetApplyText(Me.Butadd1, False)
+        Me.ContextHelper1.SetCommonText(Me.Butadd1, ResourceKeys.CommonText.Add)
+        Me.ContextHelper1.SetShowText(Me.Butadd1, False)
         Me.Butadd1.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.Butadd1.Name = "Butadd1"
         Me.Butadd1.Size = New System.Drawing.Size(70, 19)
@@ -570,8 +570,8 @@ Partial Class MainForm
         '
         'Butadd2
         '
-        Me.ContextHelper1.SetText(Me.Butadd2, ResourceKeys.CommonText.Add)
-        Me.ContextHelper1.SetApplyText(Me.Butadd2, False)
+        Me.ContextHelper1.SetCommonText(Me.Butadd2, ResourceKeys.CommonText.Add)
+        Me.ContextHelper1.SetShowText(Me.Butadd2, False)
         Me.Butadd2.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.Butadd2.Name = "Butadd2"
         Me.Butadd2.Size = New System.Drawing.Size(73, 19)
@@ -579,8 +579,8 @@ Partial Class MainForm
         '
         'ButAddTpl
         '
-        Me.ContextHelper1.SetText(Me.ButAddTpl, ResourceKeys.CommonText.Wizard)
-        Me.ContextHelper1.SetApplyText(Me.ButAddTpl, False)
+        Me.ContextHelper1.SetCommonText(Me.ButAddTpl, ResourceKeys.CommonText.Wizard)
+        Me.ContextHelper1.SetShowText(Me.ButAddTpl, False)
         Me.ButAddTpl.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.ButAddTpl.Name = "ButAddTpl"
         Me.ButAddTpl.Size = New System.Drawing.Size(103, 19)
@@ -593,7 +593,7 @@ Partial Class MainForm
         '
         'Butup
         '
-        Me.ContextHelper1.SetText(Me.Butup, ResourceKeys.CommonText.Up)
+        Me.ContextHelper1.SetCommonText(Me.Butup, ResourceKeys.CommonText.Up)
         Me.Butup.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.Butup.Name = "Butup"
         Me.Butup.Size = New System.Drawing.Size(30, 19)
@@ -601,7 +601,7 @@ Partial Class MainForm
         '
         'Butdown
         '
-        Me.ContextHelper1.SetText(Me.Butdown, ResourceKeys.CommonText.Down)
+        Me.ContextHelper1.SetCommonText(Me.Butdown, ResourceKeys.CommonText.Down)
         Me.Butdown.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.Butdown.Name = "Butdown"
         Me.Butdown.Size = New System.Drawing.Size(46, 19)
@@ -609,7 +609,7 @@ Partial Class MainForm
         '
         'Butdel
         '
-        Me.ContextHelper1.SetText(Me.Butdel, ResourceKeys.CommonText.Delete)
+        Me.ContextHelper1.SetCommonText(Me.Butdel, ResourceKeys.CommonText.Delete)
         Me.Butdel.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.Butdel.Name = "Butdel"
         Me.Butdel.Size = New System.Drawing.Size(31, 19)
@@ -622,7 +622,7 @@ Partial Class MainForm
         '
         'Butmenuok
         '
-        Me.ContextHelper1.SetText(Me.Butmenuok, ResourceKeys.CommonText.Accept)
+        Me.ContextHelper1.SetCommonText(Me.Butmenuok, ResourceKeys.CommonText.Accept)
         Me.Butmenuok.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.Butmenuok.Name = "Butmenuok"
         Me.Butmenuok.Size = New System.Drawing.Size(69, 19)
@@ -635,7 +635,7 @@ Partial Class MainForm
         '
         'Buthelp
         '
-        Me.ContextHelper1.SetText(Me.Buthelp, ResourceKeys.CommonText.Help)
+        Me.ContextHelper1.SetCommonText(Me.Buthelp, ResourceKeys.CommonText.Help)
         Me.Buthelp.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.Buthelp.Name = "Buthelp"
         Me.Buthelp.Size = New System.Drawing.Size(36, 19)
@@ -648,8 +648,8 @@ Partial Class MainForm
         '
         'Butcmok
         '
-        Me.ContextHelper1.SetText(Me.Butcmok, ResourceKeys.CommonText.Create)
-        Me.ContextHelper1.SetApplyText(Me.Butcmok, False)
+        Me.ContextHelper1.SetCommonText(Me.Butcmok, ResourceKeys.CommonText.Create)
+        Me.ContextHelper1.SetShowText(Me.Butcmok, False)
         Me.Butcmok.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
         Me.Butcmok.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.Butcmok.Name = "Butcmok"
@@ -668,8 +668,8 @@ Partial Class MainForm
         'Butstartin
         '
         Me.Butstartin.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.ContextHelper1.SetText(Me.Butstartin, ResourceKeys.CommonText.Browse)
-        Me.ContextHelper1.SetApplyText(Me.Butstartin, False)
+        Me.ContextHelper1.SetCommonText(Me.Butstartin, ResourceKeys.CommonText.Browse)
+        Me.ContextHelper1.SetShowText(Me.Butstartin, False)
         Me.Butstartin.Location = New System.Drawing.Point(355, 370)
         Me.Butstartin.Name = "Butstartin"
         Me.Butstartin.Size = New System.Drawing.Size(25, 24)
@@ -721,8 +721,8 @@ Partial Class MainForm
         'Buttarget
         '
         Me.Buttarget.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.ContextHelper1.SetText(Me.Buttarget, ResourceKeys.CommonText.Browse)
-        Me.ContextHelper1.SetApplyText(Me.Buttarget, False)
+        Me.ContextHelper1.SetCommonText(Me.Buttarget, ResourceKeys.CommonText.Browse)
+        Me.ContextHelper1.SetShowText(Me.Buttarget, False)
         Me.Buttarget.Location = New System.Drawing.Point(355, 320)
         Me.Buttarget.Name = "Buttarget"
         Me.Buttarget.Size = New System.Drawing.Size(25, 24)
@@ -784,7 +784,7 @@ Partial Class MainForm
         '
         'ButIOAsmFilter
         '
-        Me.ContextHelper1.SetText(Me.ButIOAsmFilter, ResourceKeys.CommonText.Accept)
+        Me.ContextHelper1.SetCommonText(Me.ButIOAsmFilter, ResourceKeys.CommonText.Accept)
         Me.ButIOAsmFilter.Location = New System.Drawing.Point(233, 95)
         Me.ButIOAsmFilter.Name = "ButIOAsmFilter"
         Me.ButIOAsmFilter.Size = New System.Drawing.Size(85, 25)
@@ -887,7 +887,7 @@ Partial Class MainForm
         '
         'LbChCs
         '
-        Me.FormLayout1.SetRow(Me.LbChCs, 3)
+        Me.FormLayout1.SetArrangeGroup(Me.LbChCs, 3)
         Me.LbChCs.Location = New System.Drawing.Point(6, 42)
         Me.LbChCs.Name = "LbChCs"
         Me.LbChCs.Size = New System.Drawing.Size(192, 20)
@@ -913,8 +913,8 @@ Partial Class MainForm
         '
         'CbBCs
         '
-        Me.FormLayout1.SetRow(Me.CbBCs, 3)
-        Me.FormLayout1.SetColumn(Me.CbBCs, 1)
+        Me.FormLayout1.SetArrangeGroup(Me.CbBCs, 3)
+        Me.FormLayout1.SetArrangeGroupIndex(Me.CbBCs, 1)
         Me.CbBCs.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.CbBCs.DropDownWidth = 75
         Me.CbBCs.FormattingEnabled = False
@@ -927,8 +927,8 @@ Partial Class MainForm
         '
         'NUDCSsize
         '
-        Me.FormLayout1.SetRow(Me.NUDCSsize, 4)
-        Me.FormLayout1.SetColumn(Me.NUDCSsize, 1)
+        Me.FormLayout1.SetArrangeGroup(Me.NUDCSsize, 4)
+        Me.FormLayout1.SetArrangeGroupIndex(Me.NUDCSsize, 1)
         Me.NUDCSsize.Location = New System.Drawing.Point(286, 68)
         Me.NUDCSsize.Maximum = New Decimal(New Integer() {1000, 0, 0, 0})
         Me.NUDCSsize.Name = "NUDCSsize"
@@ -938,7 +938,7 @@ Partial Class MainForm
         '
         'LbCsSize
         '
-        Me.FormLayout1.SetRow(Me.LbCsSize, 4)
+        Me.FormLayout1.SetArrangeGroup(Me.LbCsSize, 4)
         Me.LbCsSize.Location = New System.Drawing.Point(6, 68)
         Me.LbCsSize.Name = "LbCsSize"
         Me.LbCsSize.Size = New System.Drawing.Size(274, 20)
@@ -980,7 +980,7 @@ Partial Class MainForm
 
     Private WithEvents CBIOAsmFilter As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
     Private WithEvents TBIOAsmFilter As ComponentFactory.Krypton.Toolkit.KryptonTextBox
-    Private WithEvents TC As ConfigTabControl
+    Private WithEvents TC As RibbonTabControl
     Private WithEvents TPCM As System.Windows.Forms.TabPage
     Private WithEvents Butlang As ComponentFactory.Krypton.Toolkit.KryptonButton
     Private WithEvents CbBlang As ComponentFactory.Krypton.Toolkit.KryptonComboBox
@@ -1039,7 +1039,7 @@ Partial Class MainForm
     Private WithEvents CBOwnerDraw As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
     Private WithEvents ButWizard As ComponentFactory.Krypton.Toolkit.KryptonButton
     Private WithEvents CBShowIcon As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
-    Private WithEvents FormLayout1 As FormLayout
-    Private WithEvents ContextHelper1 As ContextHelper
+    Private WithEvents FormLayout1 As GroupArranger
+    Private WithEvents ContextHelper1 As MineLor.CommonTextProvider
     Private WithEvents LBct As System.Windows.Forms.Label
 End Class

@@ -3,15 +3,15 @@ Imports System.IO
 Imports System.Runtime.InteropServices
 
 Partial Friend NotInheritable Class MainForm
-    Implements IExtensionForm
+    Implements IMenuVisitor
 
     ''' <summary>
     ''' This is 1024 × 1024 bytes, used to turn byte counts into MB.
     ''' </summary>
     Const megaByte As Integer = 1048576
-    Dim WellaLor As RegistryKey = RegistryHelper.CraRegKey("HKEY_CURRENT_USER\Software\VELDEDEX\WellaLor\ContextMenu\Appearance")
-    Dim WellaLor_Settings As RegistryKey = RegistryHelper.CraRegKey("HKEY_CURRENT_USER\Software\VELDEDEX\WellaLor\ContextMenu\Settings")
-    Dim WellaLor_Custom As RegistryKey = RegistryHelper.CraRegKey("HKEY_CURRENT_USER\Software\VELDEDEX\WellaLor\ContextMenu\Custom")
+    Dim WellaLor As RegistryKey = RegistryHelper.CreateKey(ContextMenuRegistryPaths.AppearanceKey)
+    Dim WellaLor_Settings As RegistryKey = RegistryHelper.CreateKey(ContextMenuRegistryPaths.SettingsKey)
+    Dim WellaLor_Custom As RegistryKey = RegistryHelper.CreateKey(ContextMenuRegistryPaths.CustomKey)
 
     ''' <summary>
     ''' This is a snapshot of every node in TV, taken once in LoadGeneralSetting. The language
@@ -29,7 +29,7 @@ Partial Friend NotInheritable Class MainForm
     Dim FlagOnLoad As Boolean
 
     'Class lưu trữ registry
-    Dim RtLib As New RegistrySettings("HKEY_CURRENT_USER\Software\VELDEDEX\WellaLor\ContextMenu")
+    Dim RtLib As New RegistrySettings(RegistryHelper.CreateKey(ContextMenuRegistryPaths.ContextMenuKey))
 
     ''' <summary>
     ''' These are the five CLSIDs of the extension. The first is the context menu handler, .11 to
@@ -51,16 +51,16 @@ Partial Friend NotInheritable Class MainForm
 
 #Region "Sự kiện - OnLoad - Close"
     Protected Overrides Sub OnLoad(ByVal e As System.EventArgs)
-        ContextHelper1.ReloadLanguage()
-        FormLayout1.ApplyLayout()
+        ContextHelper1.ApplyTexts()
+        FormLayout1.Arrange()
 
-        ShellExtensionHost.SetLanguageAll(Me)
-        ShellExtensionHost.SetThemes(Me)
+        FormRegistry.RegisterVisitor(Me)
+        FormRegistry.FormProcessing(Me)
 
         'Khởi tạo giá trị
-        RtLib.SetRegistryManager(CBOwnerDraw, "OwnerDraw", True, True)
-        RtLib.SetRegistryManager(CBShowDesc, "ShowDescription", True, True)
-        RtLib.SetRegistryManager(CBShowIcon, "ShowIcon", True, True)
+        RtLib.BindCheckBox(CBOwnerDraw, "OwnerDraw", True, True)
+        RtLib.BindCheckBox(CBShowDesc, "ShowDescription", True, True)
+        RtLib.BindCheckBox(CBShowIcon, "ShowIcon", True, True)
 
         InitValues()
 
@@ -76,7 +76,7 @@ Partial Friend NotInheritable Class MainForm
     Private Sub InitValues()
         LoadLanguageList() 'Nạp danh sách ngôn ngữ
 
-        RtLib.LoadValue() 'Nạp giá trị
+        RtLib.LoadControls() 'Nạp giá trị
         LoadAppearance() 'Nạp giao diện
         LoadGeneralSetting() 'Nạp cấu hình chung
 
@@ -90,7 +90,7 @@ Partial Friend NotInheritable Class MainForm
 #Region "Hàm chung"
     'Hộp thoại giúp đỡ
     Private Sub Buthelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Buthelp.Click
-        ClipboardHelper.OpenHelpPage("ShellContextMenu")
+        HelpLauncher.ShowHelp("ShellContextMenu")
     End Sub
 
 #End Region
@@ -109,37 +109,37 @@ Partial Friend NotInheritable Class MainForm
                 WellaLor.DeleteValue(A.Name, False)
             Next
 
-            RegistryHelper.DeleteRegKey("HKEY_CURRENT_USER\Software\VELDEDEX\WellaLor\ColumnHandler", {"ChecksumLargerSize"})
+            RegistryHelper.DeleteValues("HKEY_CURRENT_USER\Software\SampleVendor\WellaLor\ColumnHandler", {"ChecksumLargerSize"})
 
         Else
 
-            Dim WLan As FormEventArgs = ShellExtensionHost.LoadLanguage(SNgonNgu, "RTShellExt.ContextMenu")
-            For Each A As FormEventArgs.MenuEntry In WLan.Elements
-                Dim Element As String = A.ElementName
+            Dim WLan As ConfigNode = ShellExtensionHost.LoadLanguage(SNgonNgu, "RTShellExt.ContextMenu")
+            For Each A As ConfigNode.Setting In WLan.Settings
+                Dim Element As String = A.Key
                 If Not String.IsNullOrEmpty(Element) Then
                     Dim Value As String = WellaLor.GetValue(Element) ' Lấy giá trị hiện thời
                     If String.IsNullOrEmpty(Value) Then
-                        WellaLor.SetValue(Element, "1|" & A.ElementDescription)
+                        WellaLor.SetValue(Element, "1|" & A.Value)
                     Else
                         ' Only the first character, the check flag, is kept from the current
                         ' value, and the description is replaced by the translation. An entry with
                         ' no stored value is marked shown ("1").
-                        WellaLor.SetValue(Element, Value(0) & "|" & A.ElementDescription)
+                        WellaLor.SetValue(Element, Value(0) & "|" & A.Value)
                     End If
                 End If
             Next
 
             'Viết lại giá trị cho column handler
-            Dim RegColumnHandler As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\VELDEDEX\WellaLor\ColumnHandler")
+            Dim RegColumnHandler As RegistryKey = Registry.CurrentUser.CreateSubKey("Software\SampleVendor\WellaLor\ColumnHandler")
 
-            Dim WlanHandler As FormEventArgs = ShellExtensionHost.LoadLanguage(SNgonNgu, "RTShellExt.ColumnHandler")
-            For Each A As FormEventArgs.MenuEntry In WlanHandler.Elements
+            Dim WlanHandler As ConfigNode = ShellExtensionHost.LoadLanguage(SNgonNgu, "RTShellExt.ColumnHandler")
+            For Each A As ConfigNode.Setting In WlanHandler.Settings
 
-                Dim Element As String = A.ElementName
+                Dim Element As String = A.Key
                 If Not String.IsNullOrEmpty(Element) Then
                     Dim Value As String = WellaLor.GetValue(Element) ' Lấy giá trị hiện thời
                     If Not String.IsNullOrEmpty(Value) Then
-                        RegColumnHandler.SetValue(Element, A.ElementDescription)
+                        RegColumnHandler.SetValue(Element, A.Value)
                     End If
                 End If
             Next
@@ -175,11 +175,11 @@ Partial Friend NotInheritable Class MainForm
 
         'Thiết lập ngưỡng
         Dim NguongCksize As Integer = GetChecksumLargerSize()
-        ' -1 means no threshold is stored. A default of 10 MB is written and then shown.
+        ' -1 means no threshold is stored. A default of 10 MB is written; the stored one is shown.
         If NguongCksize = -1 Then
             SetChecksumLargerSize(10)
-            NUDCSsize.Value = GetChecksumLargerSize()
         End If
+        NUDCSsize.Value = GetChecksumLargerSize()
 
         'Đổi phương pháp check sum
         CbBCs.SelectedIndex = GetChecksumMethod()
@@ -201,7 +201,7 @@ Partial Friend NotInheritable Class MainForm
         Dim reg As New RegistrationServices
         Dim asm As System.Reflection.Assembly
         ' The DLL is expected next to the application.
-        asm = System.Reflection.Assembly.LoadFile(AppEnvironment.AppDir & "\RTShellExt.dll")
+        asm = System.Reflection.Assembly.LoadFile(AppPaths.ApplicationFolder & "\RTShellExt.dll")
         If Register = True Then
 
             Try
@@ -366,22 +366,22 @@ Partial Friend NotInheritable Class MainForm
     Private Function GetNET_Assembly_Filter() As Boolean
         ' Registry.SetValue stores a Boolean as the string "True" or "False", which CBool reads
         ' back. A missing value counts as enabled.
-        Return CBool(Registry.GetValue("HKEY_CURRENT_USER\Software\VELDEDEX\WellaLor\IconOverlay", "Enable NET Assembly Filter", True))
+        Return CBool(Registry.GetValue("HKEY_CURRENT_USER\Software\SampleVendor\WellaLor\IconOverlay", "Enable NET Assembly Filter", True))
     End Function
     Private Sub SetNET_Assembly_Filter(ByVal Value As Boolean)
-        Registry.SetValue("HKEY_CURRENT_USER\Software\VELDEDEX\WellaLor\IconOverlay", "Enable NET Assembly Filter", Value)
+        Registry.SetValue("HKEY_CURRENT_USER\Software\SampleVendor\WellaLor\IconOverlay", "Enable NET Assembly Filter", Value)
     End Sub
 
     Private Property NetAsmFilter() As String
         Get
-            Return RegistryHelper.GetFromRegistry(Of String)("HKEY_CURRENT_USER\Software\VELDEDEX\WellaLor\IconOverlay", "NET Assembly Filter", "exe|dll|netmodule")
+            Return RegistryHelper.GetValueOrDefault(Of String)("HKEY_CURRENT_USER\Software\SampleVendor\WellaLor\IconOverlay", "NET Assembly Filter", "exe|dll|netmodule")
         End Get
         Set(ByVal Value As String)
             ' An empty filter is never stored. It becomes the default list.
             If Value.Length = 0 Then
                 Value = "exe|dll|netmodule"
             End If
-            Registry.SetValue("HKEY_CURRENT_USER\Software\VELDEDEX\WellaLor\IconOverlay", "NET Assembly Filter", Value)
+            Registry.SetValue("HKEY_CURRENT_USER\Software\SampleVendor\WellaLor\IconOverlay", "NET Assembly Filter", Value)
         End Set
     End Property
 #End Region
@@ -415,20 +415,20 @@ Partial Friend NotInheritable Class MainForm
     'Tùy biến phương pháp tính checksum
     Private Function GetChecksumLargerSize() As Integer
         ' The threshold is in MB, as labelled on the form. -1 marks a value that is not set.
-        Return RegistryHelper.GetFromRegistry(Of Integer)("HKEY_CURRENT_USER\Software\VELDEDEX\WellaLor\ColumnHandler", "ChecksumFileSize", -1)
+        Return RegistryHelper.GetValueOrDefault(Of Integer)("HKEY_CURRENT_USER\Software\SampleVendor\WellaLor\ColumnHandler", "ChecksumFileSize", -1)
     End Function
     Private Sub SetChecksumLargerSize(ByVal Value As Integer)
-        Registry.SetValue("HKEY_CURRENT_USER\Software\VELDEDEX\WellaLor\ColumnHandler", "ChecksumFileSize", Value, RegistryValueKind.DWord)
+        Registry.SetValue("HKEY_CURRENT_USER\Software\SampleVendor\WellaLor\ColumnHandler", "ChecksumFileSize", Value, RegistryValueKind.DWord)
     End Sub
 
     'Phương pháp check sum
     Private Function GetChecksumMethod() As Integer
-        Return RegistryHelper.GetFromRegistry("HKEY_CURRENT_USER\Software\VELDEDEX\WellaLor\ColumnHandler", "ChecksumMethod", 2, 0, 6)
+        Return RegistryHelper.GetIntInRange("HKEY_CURRENT_USER\Software\SampleVendor\WellaLor\ColumnHandler", "ChecksumMethod", 2, 0, 6)
     End Function
     Private Sub SetChecksumMethod(ByVal Value As Integer)
         ' The stored number is the CbBCs index, so the order Adler through SHA512 in that list is
         ' the meaning of each value.
-        Registry.SetValue("HKEY_CURRENT_USER\Software\VELDEDEX\WellaLor\ColumnHandler", "ChecksumMethod", Value)
+        Registry.SetValue("HKEY_CURRENT_USER\Software\SampleVendor\WellaLor\ColumnHandler", "ChecksumMethod", Value)
     End Sub
 #End Region
 
@@ -481,7 +481,7 @@ Partial Friend NotInheritable Class MainForm
     End Sub
 
     Private Sub ButRtExplr_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButRtExplr.Click
-        ExplorerHelper.RestartExplorer()
+        ShellHelper.RestartExplorer()
     End Sub
 
     Private Sub CBCH_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBCH.CheckedChanged
@@ -511,22 +511,22 @@ Partial Friend NotInheritable Class MainForm
         TreeView_Ori = ClipboardHelper.GetAllNodes(TV)
         Load_TreeView_FM()
 
-        Dim osVersion As OsMajorVersion = AppEnvironment.OsVersion
-        If osVersion < OsMajorVersion.Vista Then
+        Dim osVersion As LogLevel = AppPaths.Version
+        If osVersion < LogLevel.Error Then
             ' Total physical memory is converted to whole MB with integer division, minus a
             ' reserve. For example, 2 GB gives 2147483648 \ 1048576 = 2048, and 2048 − 64 = 1984.
             ' Later versions keep the control's existing Maximum.
-            NUDfm.Maximum = New Decimal(MemoryInfo.GetStatus().TotalPhysical \ megaByte - 64L)
-        ElseIf osVersion = OsMajorVersion.Vista Then
+            NUDfm.Maximum = New Decimal(My.Computer.Info.TotalPhysicalMemory \ megaByte - 64L)
+        ElseIf osVersion = LogLevel.Error Then
             ' Vista keeps a larger reserve of 128 MB.
-            NUDfm.Maximum = New Decimal(MemoryInfo.GetStatus().TotalPhysical \ megaByte - 128L)
+            NUDfm.Maximum = New Decimal(My.Computer.Info.TotalPhysicalMemory \ megaByte - 128L)
         End If
 
         Try
             ' The default is half the physical memory in MB, since 2097152 is 2 × 1048576. For
             ' example, 4 GB gives 2048. A stored value outside Minimum..Maximum, or one that is
             ' not numeric, throws, and the catch falls back to Maximum.
-            NUDfm.Value = CDec(WellaLor_Settings.GetValue("FreeMemoryClearTo", MemoryInfo.GetStatus().TotalPhysical \ 2097152L))
+            NUDfm.Value = CDec(WellaLor_Settings.GetValue("FreeMemoryClearTo", My.Computer.Info.TotalPhysicalMemory \ 2097152L))
         Catch ex As Exception
             NUDfm.Value = NUDfm.Maximum
         End Try
@@ -602,9 +602,10 @@ Partial Friend NotInheritable Class MainForm
         Dim RegSub As RegistryKey
         Dim myTreeNode As System.Windows.Forms.TreeNode
 
-        ' Each subkey is one top-level item. A missing Name falls back to the key name, and
-        ' missing fields default to RunProgram, Normal window and priority 3.
-        For Each A As String In WellaLor_Custom.GetSubKeyNames
+        ' Each subkey is one top-level item, taken in the order of their names (not every registry
+        ' lists them sorted). A missing Name falls back to the key name, and missing fields default
+        ' to RunProgram, Normal window and priority 3.
+        For Each A As String In WellaLor_Custom.GetSubKeyNames.OrderBy(Function(n) n)
             RegSub = WellaLor_Custom.OpenSubKey(A)
             myTreeNode = TVct.Nodes.Add(RegSub.GetValue("Name", A))
             myTreeNode.Tag = New ContextMenuItem( _
@@ -624,7 +625,7 @@ Partial Friend NotInheritable Class MainForm
     Private Sub Load_TreeView_fromRegistry(ByVal RegParentNode As RegistryKey, ByVal XmlParentNode As System.Windows.Forms.TreeNode)
         Dim RegSub As RegistryKey
         Dim myTreeNode As System.Windows.Forms.TreeNode
-        For Each A As String In RegParentNode.GetSubKeyNames
+        For Each A As String In RegParentNode.GetSubKeyNames.OrderBy(Function(n) n)
             RegSub = RegParentNode.OpenSubKey(A)
 
             myTreeNode = XmlParentNode.Nodes.Add(RegSub.GetValue("Name", A))
@@ -802,8 +803,8 @@ Partial Friend NotInheritable Class MainForm
         ' The whole Custom key is deleted and rebuilt from the tree, so any item removed in the
         ' tree is also removed from the registry. The handle is created again because the old one
         ' refers to the deleted key.
-        RegistryHelper.RegDeleteKey(WellaLor_Custom.Name)
-        WellaLor_Custom = RegistryHelper.CraRegKey("HKEY_CURRENT_USER\Software\VELDEDEX\WellaLor\ContextMenu\Custom")
+        RegistryHelper.DeleteKey(WellaLor_Custom.Name)
+        WellaLor_Custom = RegistryHelper.CreateKey(ContextMenuRegistryPaths.CustomKey)
 
         For Each N As System.Windows.Forms.TreeNode In TVct.Nodes
             Write_TreeView_toRegistry(N, WellaLor_Custom)
@@ -943,15 +944,15 @@ Partial Friend NotInheritable Class MainForm
 
 
 #Region "Hàm ghi chú ngôn ngữ"
-    Private Sub IExtensionForm_SaveLanguage(ByVal lan As FormEventArgs) Implements IExtensionForm.SaveLanguage
+    Private Sub IExtensionForm_SaveLanguage(ByVal lan As ConfigNode) Implements IMenuVisitor.Visit
 
     End Sub
 
-    Private Sub IExtensionForm_LoadLanguage(ByVal lan As FormEventArgs) Implements IExtensionForm.LoadLanguage
+    Private Sub IExtensionForm_LoadLanguage(ByVal lan As ConfigNode) Implements IMenuVisitor.Leave
 
     End Sub
 
-    Private Function IExtensionForm_GetSaveLanguageName() As String Implements IExtensionForm.GetSaveLanguageName
+    Private Function IExtensionForm_GetSaveLanguageName() As String Implements IMenuVisitor.GetName
         ' Language data for this form is saved under this name.
         Return "RTShellExt.MainForm"
     End Function

@@ -4,11 +4,11 @@ Partial Class ManageGoToForm
 
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
-    Protected Overrides Sub Dispose7(ByVal disposing As Boolean)
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         If disposing AndAlso components IsNot Nothing Then
             components.Dispose()
         End If
-        MyBase.Dispose7(disposing)
+        MyBase.Dispose(disposing)
     End Sub
 
     'Required by the Windows Form Designer
@@ -34,7 +34,7 @@ Partial Class ManageGoToForm
         Me.LV = New CleanupListView
         Me.ColTen = New System.Windows.Forms.ColumnHeader
         Me.ColDuongDan = New System.Windows.Forms.ColumnHeader
-        Me.ContextHelper1 = New ContextHelper
+        Me.ContextHelper1 = New MineLor.CommonTextProvider
         Me.TS.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -170,5 +170,5 @@ Partial Class ManageGoToForm
     Private WithEvents LV As CleanupListView
     Private WithEvents ColTen As System.Windows.Forms.ColumnHeader
     Private WithEvents ColDuongDan As System.Windows.Forms.ColumnHeader
-    Private WithEvents ContextHelper1 As ContextHelper
+    Private WithEvents ContextHelper1 As MineLor.CommonTextProvider
 End Class

@@ -2,9 +2,9 @@ Imports Microsoft.Win32
 
 Friend NotInheritable Class ManageGoToForm
     Inherits BaseForm
-    Implements IExtensionForm
+    Implements IMenuVisitor
 
-    Private _rkSettings As RegistryKey = RegistryHelper.OpenKey("HKEY_CURRENT_USER\Software\KN\WellaLor\ContextMenu\Settings")
+    Private _rkSettings As RegistryKey = RegistryHelper.CreateKey(ContextMenuRegistryPaths.SettingsKey)
     Dim _colSorter As New ColumnSorter
 
 #Region " Ctor, Form Methods "
@@ -13,20 +13,20 @@ Friend NotInheritable Class ManageGoToForm
         InitializeComponent()
         Me.Icon = ShellUiResources.AppIcon
 
-        ContextHelper1.SetSysCommonStrings()
-        ContextHelper1.SetSysCharset()
+        ContextHelper1.LoadTexts()
+        ContextHelper1.ApplyTexts()
 
         LoadData()
 
         '`-------------
-        ShellExtensionHost.RegisterForUpdate(Me)
-        ShellExtensionHost.UpdateTheme()
+        FormRegistry.RegisterVisitor(Me)
+        FormRegistry.FormProcessing(Me)
         '`-------
     End Sub
 
     Private Sub LoadData()
         '` Lấy data cho Listview.
-        If RegistryHelper.ValueExists(_rkSettings, "GoTo", RegistryValueKind.MultiString) Then
+        If RegistryHelper.ValueOfKindExists(_rkSettings.Name, "GoTo", RegistryValueKind.MultiString) Then
             ' If the value is absent or not a multi-string, the list starts empty.
             Dim GoTo_list = CType(_rkSettings.GetValue("GoTo"), String())
             For Each GoToString In GoTo_list
@@ -41,7 +41,7 @@ Friend NotInheritable Class ManageGoToForm
                 I.SubItems.Add(GoToPath)
 
                 '` Thêm icon cho các liên kết.
-                Dim ic = New FileIconLoader(GoToPath).GetIcon(False)
+                Dim ic = New ShellFileInfo(GoToPath).Icon(False)
                 If ic IsNot Nothing Then
                     Try
                         ' The image is keyed by the path so the item can find it by ImageKey; if
@@ -97,13 +97,13 @@ Friend NotInheritable Class ManageGoToForm
     Private Sub _
     ButUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
         Handles ButUp.Click
-        ClipboardHelper.MoveSelectedItems(LV, MoveDirection.Up)
+        ListItemMover.MoveFirstSelectedItemUpOrDownInAListView(LV, MoveDirection.Up)
     End Sub
 
     Private Sub _
     ButDown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) _
         Handles ButDown.Click
-        ClipboardHelper.MoveSelectedItems(LV, MoveDirection.Down)
+        ListItemMover.MoveFirstSelectedItemUpOrDownInAListView(LV, MoveDirection.Down)
     End Sub
 
     '`=========================
@@ -154,13 +154,13 @@ Friend NotInheritable Class ManageGoToForm
 
 #Region " IExtensionForm "
 
-    Private Sub OnThemeChanged(ByVal e As FormEventArgs) Implements IExtensionForm.OnThemeChanged
+    Private Sub OnThemeChanged(ByVal e As ConfigNode) Implements IMenuVisitor.Visit
     End Sub
 
-    Private Sub OnLanguageChanged(ByVal e As FormEventArgs) Implements IExtensionForm.OnLanguageChanged
+    Private Sub OnLanguageChanged(ByVal e As ConfigNode) Implements IMenuVisitor.Leave
     End Sub
 
-    Private Function GetFormId() As String Implements IExtensionForm.GetFormId
+    Private Function GetFormId() As String Implements IMenuVisitor.GetName
         Return "RTShellExt.ManageGoToForm"
     End Function
 

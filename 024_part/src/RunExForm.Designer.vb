@@ -43,18 +43,17 @@ Partial Class RunExForm
         Me.CBsavecmd = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox
         Me.CbBCommand = New ComponentFactory.Krypton.Toolkit.KryptonComboBox
         Me.Buthelp = New ComponentFactory.Krypton.Toolkit.KryptonButton
-        Me.TP = New TitlePanel
-        Me.ContextHelper1 = New ContextHelper
-        Me.FormLayout1 = New FormLayout
+        Me.TP = New ComponentFactory.Krypton.Toolkit.KryptonHeader
+        Me.ContextHelper1 = New MineLor.CommonTextProvider
+        Me.FormLayout1 = New GroupArranger
         Me.GBparam.SuspendLayout()
         Me.GBnonexe.SuspendLayout()
         Me.GBcmd.SuspendLayout()
-        CType(Me.TP, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
         'Butrun
         '
-        Me.ContextHelper1.SetCommonControlsTextHint(Me.Butrun, ResourceKeys.CommonText.Run)
+        Me.ContextHelper1.SetCommonText(Me.Butrun, ResourceKeys.CommonText.Run)
         Me.Butrun.Location = New System.Drawing.Point(157, 357)
         Me.Butrun.Name = "Butrun"
         Me.Butrun.Size = New System.Drawing.Size(75, 24)
@@ -69,7 +68,7 @@ Partial Class RunExForm
         '
         'Butcancel
         '
-        Me.ContextHelper1.SetCommonControlsTextHint(Me.Butcancel, ResourceKeys.CommonText.Cancel)
+        Me.ContextHelper1.SetCommonText(Me.Butcancel, ResourceKeys.CommonText.Cancel)
         Me.Butcancel.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.Butcancel.Location = New System.Drawing.Point(238, 357)
         Me.Butcancel.Name = "Butcancel"
@@ -110,8 +109,8 @@ Partial Class RunExForm
         'CBsaveparam
         '
         Me.CBsaveparam.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.ContextHelper1.SetCommonControlsTextHint(Me.CBsaveparam, ResourceKeys.CommonText.SaveToRegistryThisParameter)
-        Me.ContextHelper1.SetCommonControlsUseMnemonic(Me.CBsaveparam, False)
+        Me.ContextHelper1.SetCommonText(Me.CBsaveparam, ResourceKeys.CommonText.Remember)
+        Me.ContextHelper1.SetShowText(Me.CBsaveparam, False)
         Me.CBsaveparam.Location = New System.Drawing.Point(445, 27)
         Me.CBsaveparam.Name = "CBsaveparam"
         Me.CBsaveparam.Size = New System.Drawing.Size(19, 13)
@@ -122,8 +121,8 @@ Partial Class RunExForm
         '
         'BDeleteParam
         '
-        Me.ContextHelper1.SetCommonControlsTextHint(Me.BDeleteParam, ResourceKeys.CommonText.Delete)
-        Me.ContextHelper1.SetCommonControlsUseMnemonic(Me.BDeleteParam, False)
+        Me.ContextHelper1.SetCommonText(Me.BDeleteParam, ResourceKeys.CommonText.Delete)
+        Me.ContextHelper1.SetShowText(Me.BDeleteParam, False)
         Me.BDeleteParam.Location = New System.Drawing.Point(489, 21)
         Me.BDeleteParam.Name = "BDeleteParam"
         Me.BDeleteParam.Size = New System.Drawing.Size(25, 24)
@@ -137,7 +136,7 @@ Partial Class RunExForm
         '
         'Lbpri
         '
-        Me.FormLayout1.SetGroupingBox(Me.Lbpri, 1)
+        Me.FormLayout1.SetArrangeGroup(Me.Lbpri, 1)
         Me.Lbpri.Location = New System.Drawing.Point(18, 292)
         Me.Lbpri.Name = "Lbpri"
         Me.Lbpri.Size = New System.Drawing.Size(76, 20)
@@ -149,8 +148,8 @@ Partial Class RunExForm
         '
         'CbBpri
         '
-        Me.FormLayout1.SetGroupingBox(Me.CbBpri, 1)
-        Me.FormLayout1.SetGroupingIndex(Me.CbBpri, 1)
+        Me.FormLayout1.SetArrangeGroup(Me.CbBpri, 1)
+        Me.FormLayout1.SetArrangeGroupIndex(Me.CbBpri, 1)
         Me.CbBpri.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.CbBpri.DropDownWidth = 200
         Me.CbBpri.FormattingEnabled = False
@@ -163,7 +162,7 @@ Partial Class RunExForm
         '
         'Lbwinstyle
         '
-        Me.FormLayout1.SetGroupingBox(Me.Lbwinstyle, 2)
+        Me.FormLayout1.SetArrangeGroup(Me.Lbwinstyle, 2)
         Me.Lbwinstyle.Location = New System.Drawing.Point(18, 321)
         Me.Lbwinstyle.Name = "Lbwinstyle"
         Me.Lbwinstyle.Size = New System.Drawing.Size(169, 20)
@@ -175,8 +174,8 @@ Partial Class RunExForm
         '
         'CbBwinstyle
         '
-        Me.FormLayout1.SetGroupingBox(Me.CbBwinstyle, 2)
-        Me.FormLayout1.SetGroupingIndex(Me.CbBwinstyle, 1)
+        Me.FormLayout1.SetArrangeGroup(Me.CbBwinstyle, 2)
+        Me.FormLayout1.SetArrangeGroupIndex(Me.CbBwinstyle, 1)
         Me.CbBwinstyle.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.CbBwinstyle.DropDownWidth = 200
         Me.CbBwinstyle.FormattingEnabled = False
@@ -215,8 +214,8 @@ Partial Class RunExForm
         '
         'BDeleteProgram
         '
-        Me.ContextHelper1.SetCommonControlsTextHint(Me.BDeleteProgram, ResourceKeys.CommonText.Delete)
-        Me.ContextHelper1.SetCommonControlsUseMnemonic(Me.BDeleteProgram, False)
+        Me.ContextHelper1.SetCommonText(Me.BDeleteProgram, ResourceKeys.CommonText.Delete)
+        Me.ContextHelper1.SetShowText(Me.BDeleteProgram, False)
         Me.BDeleteProgram.Location = New System.Drawing.Point(489, 43)
         Me.BDeleteProgram.Name = "BDeleteProgram"
         Me.BDeleteProgram.Size = New System.Drawing.Size(25, 24)
@@ -231,8 +230,8 @@ Partial Class RunExForm
         'CBsaveprog
         '
         Me.CBsaveprog.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.ContextHelper1.SetCommonControlsTextHint(Me.CBsaveprog, ResourceKeys.CommonText.SaveToRegistryThisParameter)
-        Me.ContextHelper1.SetCommonControlsUseMnemonic(Me.CBsaveprog, False)
+        Me.ContextHelper1.SetCommonText(Me.CBsaveprog, ResourceKeys.CommonText.Remember)
+        Me.ContextHelper1.SetShowText(Me.CBsaveprog, False)
         Me.CBsaveprog.Location = New System.Drawing.Point(445, 48)
         Me.CBsaveprog.Name = "CBsaveprog"
         Me.CBsaveprog.Size = New System.Drawing.Size(19, 13)
@@ -243,8 +242,8 @@ Partial Class RunExForm
         '
         'Butprogsl
         '
-        Me.ContextHelper1.SetCommonControlsTextHint(Me.Butprogsl, ResourceKeys.CommonText.Browse)
-        Me.ContextHelper1.SetCommonControlsUseMnemonic(Me.Butprogsl, False)
+        Me.ContextHelper1.SetCommonText(Me.Butprogsl, ResourceKeys.CommonText.Browse)
+        Me.ContextHelper1.SetShowText(Me.Butprogsl, False)
         Me.Butprogsl.Location = New System.Drawing.Point(9, 40)
         Me.Butprogsl.Name = "Butprogsl"
         Me.Butprogsl.Size = New System.Drawing.Size(25, 24)
@@ -300,8 +299,8 @@ Partial Class RunExForm
         '
         'BDeleteCmd
         '
-        Me.ContextHelper1.SetCommonControlsTextHint(Me.BDeleteCmd, ResourceKeys.CommonText.Delete)
-        Me.ContextHelper1.SetCommonControlsUseMnemonic(Me.BDeleteCmd, False)
+        Me.ContextHelper1.SetCommonText(Me.BDeleteCmd, ResourceKeys.CommonText.Delete)
+        Me.ContextHelper1.SetShowText(Me.BDeleteCmd, False)
         Me.BDeleteCmd.Location = New System.Drawing.Point(489, 23)
         Me.BDeleteCmd.Name = "BDeleteCmd"
         Me.BDeleteCmd.Size = New System.Drawing.Size(25, 24)
@@ -329,8 +328,8 @@ Partial Class RunExForm
         'CBsavecmd
         '
         Me.CBsavecmd.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.ContextHelper1.SetCommonControlsTextHint(Me.CBsavecmd, ResourceKeys.CommonText.SaveToRegistryThisParameter)
-        Me.ContextHelper1.SetCommonControlsUseMnemonic(Me.CBsavecmd, False)
+        Me.ContextHelper1.SetCommonText(Me.CBsavecmd, ResourceKeys.CommonText.Remember)
+        Me.ContextHelper1.SetShowText(Me.CBsavecmd, False)
         Me.CBsavecmd.Location = New System.Drawing.Point(445, 28)
         Me.CBsavecmd.Name = "CBsavecmd"
         Me.CBsavecmd.Size = New System.Drawing.Size(19, 13)
@@ -353,7 +352,7 @@ Partial Class RunExForm
         '
         'Buthelp
         '
-        Me.ContextHelper1.SetCommonControlsTextHint(Me.Buthelp, ResourceKeys.CommonText.Help)
+        Me.ContextHelper1.SetCommonText(Me.Buthelp, ResourceKeys.CommonText.Help)
         Me.Buthelp.Location = New System.Drawing.Point(319, 357)
         Me.Buthelp.Name = "Buthelp"
         Me.Buthelp.Size = New System.Drawing.Size(75, 24)
@@ -371,8 +370,7 @@ Partial Class RunExForm
         Me.TP.Dock = System.Windows.Forms.DockStyle.Top
         Me.TP.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold, System.Drawing.GraphicsUnit.Point, CType(0, Byte))
         Me.TP.ForeColor = System.Drawing.Color.White
-        Me.TP.Image = Nothing
-        Me.TP.ImageAlign = System.Drawing.StringAlignment.Center
+        Me.TP.Values.Image = Nothing
         Me.TP.Location = New System.Drawing.Point(0, 0)
         Me.TP.Name = "TP"
         Me.TP.Size = New System.Drawing.Size(544, 40)
@@ -404,7 +402,6 @@ Partial Class RunExForm
         Me.GBnonexe.PerformLayout()
         Me.GBcmd.ResumeLayout(False)
         Me.GBcmd.PerformLayout()
-        CType(Me.TP, System.ComponentModel.ISupportInitialize).EndInit()
         Me.ResumeLayout(False)
         Me.PerformLayout()
 
@@ -433,7 +430,7 @@ Partial Class RunExForm
     Private WithEvents BDeleteCmd As ComponentFactory.Krypton.Toolkit.KryptonButton
     Private WithEvents BDeleteParam As ComponentFactory.Krypton.Toolkit.KryptonButton
     Private WithEvents BDeleteProgram As ComponentFactory.Krypton.Toolkit.KryptonButton
-    Private WithEvents TP As TitlePanel
-    Private WithEvents ContextHelper1 As ContextHelper
-    Private WithEvents FormLayout1 As FormLayout
+    Private WithEvents TP As ComponentFactory.Krypton.Toolkit.KryptonHeader
+    Private WithEvents ContextHelper1 As MineLor.CommonTextProvider
+    Private WithEvents FormLayout1 As GroupArranger
 End Class

@@ -4,7 +4,7 @@ Imports System.IO
 Imports Microsoft.Win32
 
 Friend NotInheritable Class RunExForm
-    Implements IExtensionForm
+    Implements IMenuVisitor
 
     Dim Curfilepath As String
 
@@ -66,7 +66,7 @@ Friend NotInheritable Class RunExForm
         ''' lands at index 2.
         ''' </summary>
         Private Shared Sub AppendTo(ByRef target As String(), ByVal x As String)
-            If Not ClipboardHelper.ArrayFind(target, x) Then
+            If Not target.Contains(x) Then
                 ReDim Preserve target(target.Length)
                 target(target.Length - 1) = x
             End If
@@ -91,17 +91,17 @@ Friend NotInheritable Class RunExForm
         ' Add any initialization after the InitializeComponent() call.
         Me.Icon = ShellUiResources.AppIcon
 
-        ContextHelper1.ApplyLanguage()
-        FormLayout1.PerformGrouping()
-        ShellExtensionHost.RegisterForm(Me)
-        ShellExtensionHost.ApplyStyle()
+        ContextHelper1.ApplyTexts()
+        FormLayout1.Arrange()
+        FormRegistry.RegisterVisitor(Me)
+        FormRegistry.FormProcessing(Me)
 
         Me.CbBpri.SelectedIndex = 3
         Me.CbBwinstyle.SelectedIndex = 1
 
-        Dim args = CType(CommandLineLauncher.Context, CommandLineArgs2).GetArgs()
+        Dim args = CType(CommandLineLauncher.Context, c.IApplicationHost).CommandLine
 
-        If args.Length >= 1 Then
+        If args.Length >= 2 Then
             Curfilepath = args(1)
             Call LoadPrivativeTarget()
             CbBCommand_TextChanged(Nothing, Nothing)
@@ -126,7 +126,7 @@ Friend NotInheritable Class RunExForm
         If Curfilepath.EndsWith(".lnk", StringComparison.CurrentCultureIgnoreCase) Then
             'this is shortcut file, so resolve it
             Dim lnk As New ShellLink(Curfilepath)
-            Curfilepath = lnk.ProgramUrl
+            Curfilepath = lnk.TargetPath
         End If
 
         Call LoadPrivativeTarget()
@@ -138,7 +138,7 @@ Friend NotInheritable Class RunExForm
     End Sub
 
     Private Sub Buthelp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Buthelp.Click
-        ClipboardHelper.Browse("MenuItems")
+        HelpLauncher.ShowHelp("MenuItems")
     End Sub
 
     Private Sub Butprogsl_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Butprogsl.Click
@@ -173,11 +173,11 @@ Friend NotInheritable Class RunExForm
         CbBProgram.Items.Clear()
         CbBCommand.Items.Clear()
 
-        Me.TP.SetImage(Me.Curfilepath)
+        Me.TP.Text = Me.Curfilepath
 
-        Dim i As Icon = (New FileIconLoader(Me.Curfilepath)).GetIcon(False)
+        Dim i As Icon = (New ShellFileInfo(Me.Curfilepath)).Icon(False)
         If i IsNot Nothing Then
-            Me.TP.Image = i.ToBitmap
+            Me.TP.Values.Image = i.ToBitmap
             i.Dispose()
         End If
 
@@ -189,7 +189,7 @@ Friend NotInheritable Class RunExForm
             ext = ""
         End Try
 
-        Dim PN = (New FileIconLoader(ext)).GetProgramName
+        Dim PN = (New ShellFileInfo(ext)).AssociatedExecutable
         If PN.Length > 0 Then
             ' The program associated with the extension is listed first, ahead of the saved
             ' programs.
@@ -199,7 +199,7 @@ Friend NotInheritable Class RunExForm
 
         Dim p As RegistryKey
         ' Nothing when this file name has no saved settings yet. Defaults are used then.
-        p = RegistryHelper.GetRegistryKey("HKEY_CURRENT_USER\Software\VELDEDEX\WellaLor\ContextMenu\Settings\RunEx\" & Path.GetFileName(Curfilepath), True)
+        p = RegistryHelper.OpenKeyWithAccess(ContextMenuRegistryPaths.SettingsKey & "\RunEx\" & Path.GetFileName(Curfilepath), True)
         If p Is Nothing Then
             RunExRMenu = New ContextMenuSettings
         Else
@@ -244,7 +244,7 @@ Friend NotInheritable Class RunExForm
         RunExRMenu.Priority = Me.CbBpri.SelectedIndex
         RunExRMenu.WindowStyle = Me.CbBwinstyle.SelectedIndex
 
-        Dim regp = RegistryHelper.GetRegistryKey("HKEY_CURRENT_USER\Software\VELDEDEX\WellaLor\ContextMenu\Settings\RunEx\" & Path.GetFileName(Me.Curfilepath))
+        Dim regp = RegistryHelper.CreateKey(ContextMenuRegistryPaths.SettingsKey & "\RunEx\" & Path.GetFileName(Me.Curfilepath))
         Call RunExRMenu.Save(regp)
     End Sub
 
@@ -289,7 +289,7 @@ Friend NotInheritable Class RunExForm
         Try
             ' The list order matches AppWinStyle: Hide, NormalFocus, MinimizedFocus,
             ' MaximizedFocus. Shell returns the process id.
-            Pro = Shell(CbBCommand.Text, CType(CbBwinstyle.SelectedIndex, AppWinStyle))
+            Pro = Interaction.Shell(CbBCommand.Text, CType(CbBwinstyle.SelectedIndex, AppWinStyle))
         Catch ex As Exception
             ' Pro stays 0 here, so the priority step below is skipped.
             MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -314,13 +314,13 @@ Friend NotInheritable Class RunExForm
         Me.Close()
     End Sub
 
-    Private Sub LoadState(ByVal e As FormEventArgs) Implements IExtensionForm.LoadState
+    Private Sub LoadState(ByVal e As ConfigNode) Implements IMenuVisitor.Visit
     End Sub
 
-    Private Sub SaveState(ByVal e As FormEventArgs) Implements IExtensionForm.SaveState
+    Private Sub SaveState(ByVal e As ConfigNode) Implements IMenuVisitor.Leave
     End Sub
 
-    Private Function GetFormName() As String Implements IExtensionForm.GetFormName
+    Private Function GetFormName() As String Implements IMenuVisitor.GetName
         Return "RTShellExt.RunExForm"
     End Function
 End Class

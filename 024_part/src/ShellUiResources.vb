@@ -76,4 +76,34 @@ Friend Module ShellUiResources
             Return CType(obj,System.Drawing.Bitmap)
         End Get
     End Property
+    
+    Friend ReadOnly Property AppIcon() As System.Drawing.Icon
+        Get
+            Return CType(ResourceManager.GetObject("AppIcon", resourceCulture),System.Drawing.Icon)
+        End Get
+    End Property
+    
+    Friend ReadOnly Property AppImage() As System.Drawing.Bitmap
+        Get
+            Return CType(ResourceManager.GetObject("AppImage", resourceCulture),System.Drawing.Bitmap)
+        End Get
+    End Property
+    
+    Friend ReadOnly Property HardLinkIcon() As System.Drawing.Icon
+        Get
+            Return CType(ResourceManager.GetObject("HardLinkIcon", resourceCulture),System.Drawing.Icon)
+        End Get
+    End Property
+    
+    Friend ReadOnly Property HardLinkBitmap() As System.Drawing.Bitmap
+        Get
+            Return CType(ResourceManager.GetObject("HardLinkBitmap", resourceCulture),System.Drawing.Bitmap)
+        End Get
+    End Property
+    
+    Friend ReadOnly Property DeleteOnReboot_Col() As System.Drawing.Bitmap
+        Get
+            Return CType(ResourceManager.GetObject("DeleteOnReboot_Col", resourceCulture),System.Drawing.Bitmap)
+        End Get
+    End Property
 End Module

@@ -1,17 +1,17 @@
 Friend NotInheritable Class AppBootstrap
-    Private Shared _host As ApplicationRunner
+    Private Shared _host As c.f.ApplicationHost
     Private Sub New()
     End Sub
-    Public Shared ReadOnly Property GetHost As ApplicationRunner
+    Public Shared ReadOnly Property GetHost As c.f.ApplicationHost
         Get
             Return _host
         End Get
     End Property
     <STAThread()> _
-    Public Shared Sub Start(ByVal Argument() As String)
+    Public Shared Sub Main(ByVal Argument() As String)
         ' Assigned before Start so code running during startup can already reach the host through
         ' GetHost.
-        _host = New ApplicationRunner(Argument, GetType(RunForm), MineLor.WellaLor.ApplicationName.RunEx)
-        CType(_host, IStartable).Start()
+        _host = New c.f.ApplicationHost(Argument, GetType(RunForm), MineLor.WellaLor.ApplicationName.RunEx)
+        CType(_host, c.IApplicationHost).Run()
     End Sub
 End Class

@@ -1,6 +1,6 @@
 <Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Friend NotInheritable Class RunForm
-    Inherits c.c.FormBase
+    Inherits App.Controls.BaseForm
 
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
@@ -38,8 +38,8 @@ Partial Friend NotInheritable Class RunForm
         Me.CBSetDefault = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox
         Me.CBsavecmd = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox
         Me.CbBCommand = New ComponentFactory.Krypton.Toolkit.KryptonComboBox
-        Me.ToolTipProvider1 = New c.c.ToolTipProvider
-        Me.StatusProvider1 = New c.c.StatusProvider
+        Me.ToolTipProvider1 = New MineLor.CommonTextProvider
+        Me.StatusProvider1 = New App.Controls.GroupArranger
         Me.KH = New ComponentFactory.Krypton.Toolkit.KryptonHeader
         Me.LParams = New ComponentFactory.Krypton.Toolkit.KryptonLabel
         Me.LCommand = New ComponentFactory.Krypton.Toolkit.KryptonLabel
@@ -54,7 +54,7 @@ Partial Friend NotInheritable Class RunForm
         '
         'BRun
         '
-        Me.ToolTipProvider1.SetToolTip(Me.BRun, MineLor.CommonText.Run)
+        Me.ToolTipProvider1.SetCommonText(Me.BRun, MineLor.CommonText.Run)
         Me.BRun.Location = New System.Drawing.Point(160, 397)
         Me.BRun.Name = "BRun"
         Me.BRun.Size = New System.Drawing.Size(100, 25)
@@ -82,8 +82,8 @@ Partial Friend NotInheritable Class RunForm
         '
         Me.CBsaveparam.Checked = True
         Me.CBsaveparam.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.ToolTipProvider1.SetToolTip(Me.CBsaveparam, MineLor.CommonText.Remember)
-        Me.ToolTipProvider1.SetShowDescription(Me.CBsaveparam, False)
+        Me.ToolTipProvider1.SetCommonText(Me.CBsaveparam, MineLor.CommonText.Remember)
+        Me.ToolTipProvider1.SetShowText(Me.CBsaveparam, False)
         Me.CBsaveparam.Location = New System.Drawing.Point(453, 77)
         Me.CBsaveparam.Name = "CBsaveparam"
         Me.CBsaveparam.Size = New System.Drawing.Size(19, 13)
@@ -94,8 +94,8 @@ Partial Friend NotInheritable Class RunForm
         '
         'BDeleteParam
         '
-        Me.ToolTipProvider1.SetToolTip(Me.BDeleteParam, MineLor.CommonText.Delete)
-        Me.ToolTipProvider1.SetShowDescription(Me.BDeleteParam, False)
+        Me.ToolTipProvider1.SetCommonText(Me.BDeleteParam, MineLor.CommonText.Delete)
+        Me.ToolTipProvider1.SetShowText(Me.BDeleteParam, False)
         Me.BDeleteParam.Location = New System.Drawing.Point(497, 71)
         Me.BDeleteParam.Name = "BDeleteParam"
         Me.BDeleteParam.Size = New System.Drawing.Size(25, 24)
@@ -109,7 +109,7 @@ Partial Friend NotInheritable Class RunForm
         '
         'LPriority
         '
-        Me.StatusProvider1.SetGroup(Me.LPriority, 1)
+        Me.StatusProvider1.SetArrangeGroup(Me.LPriority, 1)
         Me.LPriority.Location = New System.Drawing.Point(12, 311)
         Me.LPriority.Name = "LPriority"
         Me.LPriority.Size = New System.Drawing.Size(76, 22)
@@ -121,8 +121,8 @@ Partial Friend NotInheritable Class RunForm
         '
         'CbBPriority
         '
-        Me.StatusProvider1.SetGroup(Me.CbBPriority, 1)
-        Me.StatusProvider1.SetRole(Me.CbBPriority, 1)
+        Me.StatusProvider1.SetArrangeGroup(Me.CbBPriority, 1)
+        Me.StatusProvider1.SetArrangeGroupIndex(Me.CbBPriority, 1)
         Me.CbBPriority.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.CbBPriority.DropDownWidth = 200
         Me.CbBPriority.FormattingEnabled = False
@@ -134,7 +134,7 @@ Partial Friend NotInheritable Class RunForm
         '
         'LWinStyle
         '
-        Me.StatusProvider1.SetGroup(Me.LWinStyle, 2)
+        Me.StatusProvider1.SetArrangeGroup(Me.LWinStyle, 2)
         Me.LWinStyle.Location = New System.Drawing.Point(12, 338)
         Me.LWinStyle.Name = "LWinStyle"
         Me.LWinStyle.Size = New System.Drawing.Size(169, 22)
@@ -146,8 +146,8 @@ Partial Friend NotInheritable Class RunForm
         '
         'CbBWinStyle
         '
-        Me.StatusProvider1.SetGroup(Me.CbBWinStyle, 2)
-        Me.StatusProvider1.SetRole(Me.CbBWinStyle, 1)
+        Me.StatusProvider1.SetArrangeGroup(Me.CbBWinStyle, 2)
+        Me.StatusProvider1.SetArrangeGroupIndex(Me.CbBWinStyle, 1)
         Me.CbBWinStyle.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.CbBWinStyle.DropDownWidth = 200
         Me.CbBWinStyle.FormattingEnabled = False
@@ -172,8 +172,8 @@ Partial Friend NotInheritable Class RunForm
         '
         'BDeleteProgram
         '
-        Me.ToolTipProvider1.SetToolTip(Me.BDeleteProgram, MineLor.CommonText.Delete)
-        Me.ToolTipProvider1.SetShowDescription(Me.BDeleteProgram, False)
+        Me.ToolTipProvider1.SetCommonText(Me.BDeleteProgram, MineLor.CommonText.Delete)
+        Me.ToolTipProvider1.SetShowText(Me.BDeleteProgram, False)
         Me.BDeleteProgram.Location = New System.Drawing.Point(485, 41)
         Me.BDeleteProgram.Name = "BDeleteProgram"
         Me.BDeleteProgram.Size = New System.Drawing.Size(25, 24)
@@ -189,8 +189,8 @@ Partial Friend NotInheritable Class RunForm
         '
         Me.CBsaveprog.Checked = True
         Me.CBsaveprog.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.ToolTipProvider1.SetToolTip(Me.CBsaveprog, MineLor.CommonText.Remember)
-        Me.ToolTipProvider1.SetShowDescription(Me.CBsaveprog, False)
+        Me.ToolTipProvider1.SetCommonText(Me.CBsaveprog, MineLor.CommonText.Remember)
+        Me.ToolTipProvider1.SetShowText(Me.CBsaveprog, False)
         Me.CBsaveprog.Location = New System.Drawing.Point(441, 47)
         Me.CBsaveprog.Name = "CBsaveprog"
         Me.CBsaveprog.Size = New System.Drawing.Size(19, 13)
@@ -201,8 +201,8 @@ Partial Friend NotInheritable Class RunForm
         '
         'Butprogsl
         '
-        Me.ToolTipProvider1.SetToolTip(Me.Butprogsl, MineLor.CommonText.Browse)
-        Me.ToolTipProvider1.SetShowDescription(Me.Butprogsl, False)
+        Me.ToolTipProvider1.SetCommonText(Me.Butprogsl, MineLor.CommonText.Browse)
+        Me.ToolTipProvider1.SetShowText(Me.Butprogsl, False)
         Me.Butprogsl.Location = New System.Drawing.Point(5, 43)
         Me.Butprogsl.Name = "Butprogsl"
         Me.Butprogsl.Size = New System.Drawing.Size(25, 24)
@@ -242,8 +242,8 @@ Partial Friend NotInheritable Class RunForm
         '
         'BDeleteCmd
         '
-        Me.ToolTipProvider1.SetToolTip(Me.BDeleteCmd, MineLor.CommonText.Delete)
-        Me.ToolTipProvider1.SetShowDescription(Me.BDeleteCmd, False)
+        Me.ToolTipProvider1.SetCommonText(Me.BDeleteCmd, MineLor.CommonText.Delete)
+        Me.ToolTipProvider1.SetShowText(Me.BDeleteCmd, False)
         Me.BDeleteCmd.Location = New System.Drawing.Point(496, 43)
         Me.BDeleteCmd.Name = "BDeleteCmd"
         Me.BDeleteCmd.Size = New System.Drawing.Size(25, 24)
@@ -270,8 +270,8 @@ Partial Friend NotInheritable Class RunForm
         '
         Me.CBsavecmd.Checked = True
         Me.CBsavecmd.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.ToolTipProvider1.SetToolTip(Me.CBsavecmd, MineLor.CommonText.Remember)
-        Me.ToolTipProvider1.SetShowDescription(Me.CBsavecmd, False)
+        Me.ToolTipProvider1.SetCommonText(Me.CBsavecmd, MineLor.CommonText.Remember)
+        Me.ToolTipProvider1.SetShowText(Me.CBsavecmd, False)
         Me.CBsavecmd.Location = New System.Drawing.Point(452, 49)
         Me.CBsavecmd.Name = "CBsavecmd"
         Me.CBsavecmd.Size = New System.Drawing.Size(19, 13)
@@ -395,10 +395,8 @@ Partial Friend NotInheritable Class RunForm
         Me.Controls.Add(Me.CbBParameter)
         Me.Controls.Add(Me.BRun)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
-        Me.Behavior.SavePosition = True
-        Me.Behavior.CloseOnEscape = True
-        Me.Behavior.ApplyTheme = True
-        Me.Behavior.TranslateText = True
+        Me.FormSettings.Enabled = True
+        Me.CloseOnEscape = True
         Me.MaximizeBox = False
         Me.Name = "MainForm"
         Me.Text = "Run ..."
@@ -430,8 +428,8 @@ Partial Friend NotInheritable Class RunForm
     Private WithEvents CBsavecmd As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
     Private WithEvents CbBCommand As ComponentFactory.Krypton.Toolkit.KryptonComboBox
     Private WithEvents OpenFileDialog As System.Windows.Forms.OpenFileDialog
-    Private WithEvents ToolTipProvider1 As c.c.ToolTipProvider
-    Private WithEvents StatusProvider1 As c.c.StatusProvider
+    Private WithEvents ToolTipProvider1 As MineLor.CommonTextProvider
+    Private WithEvents StatusProvider1 As App.Controls.GroupArranger
     Private WithEvents KH As ComponentFactory.Krypton.Toolkit.KryptonHeader
     Private WithEvents LParams As ComponentFactory.Krypton.Toolkit.KryptonLabel
     Private WithEvents LCommand As ComponentFactory.Krypton.Toolkit.KryptonLabel

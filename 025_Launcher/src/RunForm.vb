@@ -2,7 +2,7 @@ Imports Microsoft.Win32
 
 
 Partial Friend NotInheritable Class RunForm
-    Implements c.IRunHost
+    Implements IMenuVisitor
 
     Private IPath As String
     Private Reg As RunSettings
@@ -10,21 +10,21 @@ Partial Friend NotInheritable Class RunForm
         ' Khởi tạo
         InitializeComponent()
         ToolTipProvider1.LoadTexts()
-        StatusProvider1.Start()
-        c.AppRegistrar.Register(Me)
-        c.AppRegistrar.ApplyStyle(Me)
+        StatusProvider1.Arrange()
+        FormRegistry.RegisterVisitor(Me)
+        FormRegistry.FormProcessing(Me)
 
         ' Index 3 and index 1 are the normal entries of their lists.
         CbBPriority.SelectedIndex = 3 ' Bình thường
         CbBWinStyle.SelectedIndex = 1 ' Bình thường
-        If CType(AppBootstrap.GetHost(), c.IStartable).GetArguments().Length > 0 Then
-            IPath = CType(AppBootstrap.GetHost(), c.IStartable).GetArguments()(0)
+        If CType(AppBootstrap.GetHost(), c.IApplicationHost).CommandLine.Length > 0 Then
+            IPath = CType(AppBootstrap.GetHost(), c.IApplicationHost).CommandLine(0)
             ' Load fills the lists and Reg first, since LRegCmd builds the command from them.
             Load()
             LRegCmd(Nothing, Nothing)
         End If
 
-        CBDontClose.Checked = c.d.a.ConfigReader.GetValue(Of Boolean)(AppBootstrap.GetHost().Settings.RegKey, "DontClose", False)
+        CBDontClose.Checked = RegistryHelper.GetValue(Of Boolean)(AppBootstrap.GetHost().Settings.Key, "DontClose", False)
     End Sub
 
     Private Sub MainForm_DragEnter(ByVal sender As Object, ByVal e As System.Windows.Forms.DragEventArgs) Handles Me.DragEnter
@@ -43,15 +43,15 @@ Partial Friend NotInheritable Class RunForm
         ' A shortcut is replaced by its target, so both settings and command refer to the real
         ' file.
         If IPath.EndsWith(".lnk", StringComparison.CurrentCultureIgnoreCase) Then
-            Dim Link As c.ShortcutResolver = New c.ShortcutResolver(IPath)
-            IPath = Link.Target
+            Dim Link As c.ShellLink = New c.ShellLink(IPath)
+            IPath = Link.TargetPath
         End If
         Load()
         LRegCmd(Nothing, Nothing)
     End Sub
     Protected Overrides Sub OnFormClosed(ByVal e As System.Windows.Forms.FormClosedEventArgs)
         ' Read back in the constructor.
-        AppBootstrap.GetHost().Settings.RegKey.SetValue("DontClose", CBDontClose.Checked)
+        AppBootstrap.GetHost().Settings.Key.SetValue("DontClose", CBDontClose.Checked)
         MyBase.OnFormClosed(e)
     End Sub
     Private Sub BExit_Click(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -59,7 +59,7 @@ Partial Friend NotInheritable Class RunForm
     End Sub
 
     Private Sub LSetReg(ByVal sender As Object, ByVal e As System.EventArgs)
-        c.HelpService.Regedit("MenuItems")
+        HelpLauncher.ShowHelp("MenuItems")
     End Sub
 
     Private Sub Butprogsl_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles Butprogsl.Click
@@ -91,7 +91,7 @@ Partial Friend NotInheritable Class RunForm
 
         Dim AppExt, Prog As String
         'Hiển thị icon nếu lấy được
-        Dim Ico As Drawing.Icon = New c.FileIconHelper(IPath).Get(False)
+        Dim Ico As Drawing.Icon = New ShellFileInfo(IPath).Icon(False)
         If Ico IsNot Nothing Then
             KH.Values.Image = Ico.ToBitmap
             Ico.Dispose()
@@ -105,7 +105,7 @@ Partial Friend NotInheritable Class RunForm
             AppExt = ""
         End Try
 
-        Prog = New c.FileIconHelper(AppExt).Get()
+        Prog = New ShellFileInfo(AppExt).AssociatedExecutable
 
         If Prog.Length > 0 Then
             CbBProgram.Items.Add(Prog)
@@ -115,7 +115,7 @@ Partial Friend NotInheritable Class RunForm
 
         ' The subkey is named by file name only, so files with the same name in different folders
         ' share one set of settings.
-        Dim Key As RegistryKey = AppBootstrap.GetHost().Settings.RegKey.OpenSubKey(IO.Path.GetFileName(IPath), True)
+        Dim Key As RegistryKey = AppBootstrap.GetHost().Settings.Key.OpenSubKey(IO.Path.GetFileName(IPath), True)
         If Key Is Nothing Then
             Reg = New RunSettings()
         Else
@@ -170,13 +170,13 @@ Partial Friend NotInheritable Class RunForm
         End If
         ' The list position is cast straight to the enum, so the item order in the designer must
         ' keep matching c.ProcessPriority and c.WindowStyle.
-        Reg.ProcessPriority = CType(CbBPriority.SelectedIndex, c.ProcessPriority)
-        Reg.ProcessStyle = CType(CbBWinStyle.SelectedIndex, c.WindowStyle)
+        Reg.ProcessPriority = CType(CbBPriority.SelectedIndex, Phase)
+        Reg.ProcessStyle = CType(CbBWinStyle.SelectedIndex, Anchor)
         Reg.IsConstrained = CBConstrain.Checked
 
 
         ' This is the same file-name subkey that Load reads.
-        Reg.SaveKey(AppBootstrap.GetHost().Settings.RegKey.CreateSubKey(IO.Path.GetFileName(IPath)))
+        Reg.SaveKey(AppBootstrap.GetHost().Settings.Key.CreateSubKey(IO.Path.GetFileName(IPath)))
 
     End Sub
     Private Sub LRegCmd(ByVal sender As Object, ByVal e As System.EventArgs) Handles CbBParameter.TextChanged, CBIsDocument.CheckedChanged, CbBProgram.TextChanged, CBPassPath.CheckedChanged
@@ -218,22 +218,22 @@ Partial Friend NotInheritable Class RunForm
         Save()
 
         If CBConstrain.Checked Then
-            c.ProcessLauncher.CommandSpecial(c.a.a.LaunchFlags.Constrained, CbBCommand.Text, CType(CbBWinStyle.SelectedIndex, c.WindowStyle), CType(CbBPriority.SelectedIndex, c.ProcessPriority))
+            c.ProcessLauncher.CommandSpecial(c.a.a.SaferLevel.SAFER_LEVELID_CONSTRAINED, CbBCommand.Text, CType(CbBWinStyle.SelectedIndex, Anchor), CType(CbBPriority.SelectedIndex, Phase))
         Else
-            c.ProcessLauncher.Command(CbBCommand.Text, CType(CbBWinStyle.SelectedIndex, c.WindowStyle), CType(CbBPriority.SelectedIndex, c.ProcessPriority))
+            c.ProcessLauncher.Command(CbBCommand.Text, CType(CbBWinStyle.SelectedIndex, Anchor), CType(CbBPriority.SelectedIndex, Phase))
         End If
 
 
         If Not CBDontClose.Checked Then Close()
     End Sub
 
-    Private Sub HostActivated(ByVal e As c.HostEventArgs) Implements c.IRunHost.HostActivated
+    Private Sub HostActivated(ByVal e As ConfigNode) Implements IMenuVisitor.Visit
     End Sub
 
-    Private Sub HostDeactivated(ByVal e As c.HostEventArgs) Implements c.IRunHost.HostDeactivated
+    Private Sub HostDeactivated(ByVal e As ConfigNode) Implements IMenuVisitor.Leave
     End Sub
 
-    Private Function GetHostId() As String Implements c.IRunHost.GetHostId
+    Private Function GetHostId() As String Implements IMenuVisitor.GetName
         Return "RunEx.MainForm"
     End Function
 

@@ -25,7 +25,7 @@ Namespace Controls
         Me.LLNow = New ComponentFactory.Krypton.Toolkit.KryptonLinkLabel
         Me.LLEarliest = New ComponentFactory.Krypton.Toolkit.KryptonLinkLabel
         Me.LLLatest = New ComponentFactory.Krypton.Toolkit.KryptonLinkLabel
-        Me.TextHelper = New c.c.OptionsPanel
+        Me.TextHelper = New MineLor.CommonTextProvider
         Me.BApply = New ComponentFactory.Krypton.Toolkit.KryptonButton
         Me.DTP = New System.Windows.Forms.DateTimePicker
         Me.SuspendLayout()
@@ -65,7 +65,7 @@ Namespace Controls
         '
         'BApply
         '
-        Me.TextHelper.setText(Me.BApply, MineLor.CommonText.Apply)
+        Me.TextHelper.SetCommonText(Me.BApply, MineLor.CommonText.Apply)
         Me.BApply.Location = New System.Drawing.Point(259, 1)
         Me.BApply.Name = "BApply"
         Me.BApply.Size = New System.Drawing.Size(100, 24)
@@ -106,7 +106,7 @@ Namespace Controls
     Private WithEvents LLNow As ComponentFactory.Krypton.Toolkit.KryptonLinkLabel
     Private WithEvents LLEarliest As ComponentFactory.Krypton.Toolkit.KryptonLinkLabel
     Private WithEvents LLLatest As ComponentFactory.Krypton.Toolkit.KryptonLinkLabel
-    Private WithEvents TextHelper As c.c.OptionsPanel
+    Private WithEvents TextHelper As MineLor.CommonTextProvider
     Private WithEvents BApply As ComponentFactory.Krypton.Toolkit.KryptonButton
     Private WithEvents DTP As System.Windows.Forms.DateTimePicker
 
