@@ -1,6 +1,6 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class OptionsForm
-    Inherits ViewBase
+    Inherits App.Controls.BaseForm
 
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
@@ -25,18 +25,18 @@ Partial Class OptionsForm
         Me.components = New System.ComponentModel.Container
         Me.KCBRunAtLogon = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox
         Me.IlistOptions = New System.Windows.Forms.ImageList(Me.components)
-        Me.Hints = New StartupHints
+        Me.Hints = New MineLor.CommonTextProvider
         Me.BUp = New ComponentFactory.Krypton.Toolkit.KryptonButton
         Me.BDown = New ComponentFactory.Krypton.Toolkit.KryptonButton
         Me.CBStartupHidden = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox
-        Me.LVStartup = New StartupListView
+        Me.LVStartup = New App.Controls.ColumnListView
         Me.ColumnHeader1 = New System.Windows.Forms.ColumnHeader
         Me.LRunAfterStartup = New ComponentFactory.Krypton.Toolkit.KryptonLabel
         Me.SuspendLayout()
         '
         'KCBRunAtLogon
         '
-        Me.Hints.SetKey(Me.KCBRunAtLogon, CType(59, MineLor.CommonText))
+        Me.Hints.SetCommonText(Me.KCBRunAtLogon, CType(59, MineLor.CommonText))
         Me.KCBRunAtLogon.LabelStyle = CType(2, ComponentFactory.Krypton.Toolkit.LabelStyle)
         Me.KCBRunAtLogon.Location = New System.Drawing.Point(12, 12)
         Me.KCBRunAtLogon.Name = "KCBRunAtLogon"
@@ -55,7 +55,7 @@ Partial Class OptionsForm
         '
         'BUp
         '
-        Me.Hints.SetKey(Me.BUp, CType(73, MineLor.CommonText))
+        Me.Hints.SetCommonText(Me.BUp, CType(73, MineLor.CommonText))
         Me.BUp.Location = New System.Drawing.Point(268, 118)
         Me.BUp.Name = "BUp"
         Me.BUp.Size = New System.Drawing.Size(25, 25)
@@ -69,7 +69,7 @@ Partial Class OptionsForm
         '
         'BDown
         '
-        Me.Hints.SetKey(Me.BDown, CType(20, MineLor.CommonText))
+        Me.Hints.SetCommonText(Me.BDown, CType(20, MineLor.CommonText))
         Me.BDown.Location = New System.Drawing.Point(268, 149)
         Me.BDown.Name = "BDown"
         Me.BDown.Size = New System.Drawing.Size(25, 25)
@@ -83,7 +83,7 @@ Partial Class OptionsForm
         '
         'CBStartupHidden
         '
-        Me.Hints.SetKey(Me.CBStartupHidden, CType(60, MineLor.CommonText))
+        Me.Hints.SetCommonText(Me.CBStartupHidden, CType(60, MineLor.CommonText))
         Me.CBStartupHidden.Location = New System.Drawing.Point(12, 40)
         Me.CBStartupHidden.Name = "CBStartupHidden"
         Me.CBStartupHidden.Size = New System.Drawing.Size(260, 22)
@@ -144,8 +144,8 @@ Partial Class OptionsForm
     End Sub
     Private WithEvents KCBRunAtLogon As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
     Private WithEvents IlistOptions As System.Windows.Forms.ImageList
-    Private WithEvents Hints As StartupHints
-    Private WithEvents LVStartup As StartupListView
+    Private WithEvents Hints As MineLor.CommonTextProvider
+    Private WithEvents LVStartup As App.Controls.ColumnListView
     Private WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
     Private WithEvents BUp As ComponentFactory.Krypton.Toolkit.KryptonButton
     Private WithEvents BDown As ComponentFactory.Krypton.Toolkit.KryptonButton

@@ -1,14 +1,14 @@
 Friend NotInheritable Class OptionsForm
-    Implements IOptionsView
+    Implements IMenuVisitor
 
     Public Sub New()
         Me.InitializeComponent()
 
-        Me.Hints.Initialize()
-        Me.LVStartup.Initialize()
+        Me.Hints.ApplyTexts()
+        Me.LVStartup.InitializeStyle()
 
-        ViewRegistry.Register(Me)
-        ViewRegistry.Translate(Me)
+        FormRegistry.RegisterVisitor(Me)
+        FormRegistry.FormProcessing(Me)
 
         ' Initial state is set before the handlers are attached, so loading does not write the
         ' same values back to the settings.
@@ -18,7 +18,7 @@ Friend NotInheritable Class OptionsForm
         Me.CBStartupHidden.Checked = AppSettings.Instance.Properties.StartupHidden
         AddHandler Me.CBStartupHidden.CheckedChanged, AddressOf Me.StartupHiddenCheckChangeRequest
 
-        Dim StartupApp() As String = RegistryValues.Read(Of String())(AppSettings.Instance.Properties.KeyStartup, "RunAtStartupUtilities", New String() {})
+        Dim StartupApp() As String = RegistryHelper.GetValue(Of String())(AppSettings.Instance.Properties.KeyStartup, "RunAtStartupUtilities", New String() {})
 
         ' With no saved list, every program item whose application is installed is shown,
         ' unchecked, in ProgramItems order.
@@ -26,6 +26,7 @@ Friend NotInheritable Class OptionsForm
             For Each Item As StartupEntry In AppSettings.ProgramItems
                 If Array.IndexOf(AppSettings.InstalledApplications, Item.ApplicationName) >= 0 Then
                     Dim MyListItem As ListViewItem = Me.LVStartup.Items.Add(Item.Name)
+                    MyListItem.Tag = Item.ApplicationName
                     If Not Item.ApplicationImage Is Nothing Then
                         Me.IlistOptions.Images.Add(Item.ApplicationImage)
                         ' The image was just appended, so its index is the last one; the third
@@ -50,6 +51,7 @@ Friend NotInheritable Class OptionsForm
                 For Each Item As StartupEntry In AppSettings.ProgramItems
                     If Item.ApplicationName = NAppKey Then
                         Dim MyListItem As ListViewItem = Me.LVStartup.Items.Add(Item.Name)
+                        MyListItem.Tag = Item.ApplicationName
                         If Not Item.ApplicationImage Is Nothing Then
                             Me.IlistOptions.Images.Add(Item.ApplicationImage)
                             MyListItem.ImageIndex = Me.IlistOptions.Images.Count - 1
@@ -74,7 +76,8 @@ Friend NotInheritable Class OptionsForm
         Dim StartupUtilities(Me.LVStartup.Items.Count - 1) As String
         For I As Integer = 0 To Me.LVStartup.Items.Count - 1
             Dim li As ListViewItem = Me.LVStartup.Items(I)
-            StartupUtilities(I) = li.Text & "=" & If(li.Checked, Boolean.TrueString, Boolean.FalseString)
+            ' Saved under the program's ApplicationName, which the start reads back.
+            StartupUtilities(I) = li.Tag.ToString() & "=" & If(li.Checked, Boolean.TrueString, Boolean.FalseString)
         Next
         ' Entries are written in list order, so moves made with the Up and Down buttons are kept.
         AppSettings.Instance.Properties.KeyStartup.SetValue("RunAtStartupUtilities", StartupUtilities, Microsoft.Win32.RegistryValueKind.MultiString)
@@ -82,24 +85,24 @@ Friend NotInheritable Class OptionsForm
     End Sub
 
     Private Sub BUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BUp.Click
-        ItemMover.MoveItemInListView(Me.LVStartup, MoveDirection.Up)
+        ListItemMover.MoveFirstSelectedItemUpOrDownInAListView(Me.LVStartup, MoveDirection.Up)
     End Sub
 
     Private Sub BDown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles BDown.Click
-        ItemMover.MoveItemInListView(Me.LVStartup, MoveDirection.Down)
+        ListItemMover.MoveFirstSelectedItemUpOrDownInAListView(Me.LVStartup, MoveDirection.Down)
     End Sub
 
-#Region " IOptionsView "
+#Region " IMenuVisitor "
 
-    Private Sub OnLanguageDictionaryCollectionChanged(ByVal args As ViewState) Implements IOptionsView.OnLanguageDictionaryCollectionChanged
-
-    End Sub
-
-    Private Sub OnLanguageDictionaryRemoved(ByVal args As ViewState) Implements IOptionsView.OnLanguageDictionaryRemoved
+    Private Sub OnLanguageDictionaryCollectionChanged(ByVal args As ConfigNode) Implements IMenuVisitor.Visit
 
     End Sub
 
-    Private Function GetLanguageKey() As String Implements IOptionsView.GetLanguageKey
+    Private Sub OnLanguageDictionaryRemoved(ByVal args As ConfigNode) Implements IMenuVisitor.Leave
+
+    End Sub
+
+    Private Function GetLanguageKey() As String Implements IMenuVisitor.GetName
         Return "StartCenter.OptionsForm"
     End Function
 

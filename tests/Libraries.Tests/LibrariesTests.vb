@@ -1,0 +1,65 @@
+Imports System.Drawing.Imaging
+Imports Microsoft.Win32
+Imports MineLor.WellaLor
+Imports TestKit
+
+''' <summary>
+''' The three libraries, called as their callers call them.
+''' </summary>
+Public Class LibrariesTests
+    Private Const StartCenterKey As String = "Software\SampleVendor\WellaLor\StartCenter"
+
+    Private Shared Function ShowOptions() As ProgramRun
+        Return New ProgramRun(Sub() Call New c.f.ApplicationHost(New String() {}, GetType(App.Forms.OptionsForm), ApplicationName.StartCenter).Run())
+    End Function
+
+    Private Shared Function Startup(ByVal run As ProgramRun) As String()
+        Return run.Get(Function(f) DirectCast(f.Controls("LVStartup"), ListView).Items.Cast(Of ListViewItem).Select(Function(i) i.Text & "=" & i.Checked).ToArray())
+    End Function
+
+    <Fact>
+    Public Sub OptionsKeepTheStartupListItsOrderAndChecks()
+        Registry.CurrentUser.DeleteSubKeyTree(StartCenterKey, False)
+        Dim expected As String()
+        Using run As ProgramRun = ShowOptions()
+            run.Do(Sub(f)
+                       Dim list As ListView = DirectCast(f.Controls("LVStartup"), ListView)
+                       list.Items(1).Selected = True
+                       DirectCast(f.Controls("BUp"), Button).PerformClick()
+                       list.Items(2).Checked = True
+                       DirectCast(f.Controls("CBStartupHidden"), CheckBox).Checked = True
+                   End Sub)
+            expected = Startup(run)
+            Assert.Equal({"Delete On Reboot=False", "Checksum=False", "Disk Cleaner=True"}, expected.Take(3).ToArray())
+        End Using
+        Assert.Equal("DeleteOnReboot=False", DirectCast(Registry.CurrentUser.OpenSubKey(StartCenterKey).GetValue("RunAtStartupUtilities"), String())(0))
+        Using run As ProgramRun = ShowOptions()
+            Assert.Equal(expected, Startup(run))
+            Assert.True(run.Get(Function(f) DirectCast(f.Controls("CBStartupHidden"), CheckBox).Checked))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub BitmapColoursAndCharactersConvert()
+        Using picture As New Bitmap(2, 1, PixelFormat.Format32bppArgb)
+            picture.SetPixel(0, 0, Color.Red)
+            picture.SetPixel(1, 0, Color.Lime)
+            App.Imaging.BitmapColor.ReplaceColor(picture, Color.Red, Color.Blue)
+            Assert.Equal(Color.Blue.ToArgb(), picture.GetPixel(0, 0).ToArgb())
+            App.Imaging.BitmapColor.ReplaceColorWithTransparent(picture, Color.Lime)
+            Assert.Equal(0, picture.GetPixel(1, 0).A)
+            Assert.Equal(Color.Blue.ToArgb(), picture.GetPixel(0, 0).ToArgb())
+        End Using
+        Assert.Equal(259, App.Conversion.CharConverter.ToCode(ChrW(259)))
+        Assert.Equal("ă"c, App.Conversion.CharConverter.ToChar(259))
+    End Sub
+
+    <Fact>
+    Public Sub TextUtilitiesReorderAndExpandADocument()
+        Dim document As Shell.ConfigNode = App.TextUtilities.DefaultOptions.ParseFile(String.Join(vbCrLf, "[A]", "Text=a", "[B]", "Text=one{ET}two", "[C]", "Text=c"), "Language")
+        App.TextUtilities.ReorderItems(document, {"C", "Missing", "A"})
+        Assert.Equal({"C", "A", "B"}, document.Childs.Select(Function(node) node.Name).ToArray())
+        Assert.Equal("one" & vbCrLf & "two", App.TextUtilities.ReadExpandedText(document.Childs(2).Settings.FindSetting("Text")))
+        Assert.Null(App.TextUtilities.ReadExpandedText(New Shell.ConfigNode.Setting()))
+    End Sub
+End Class
