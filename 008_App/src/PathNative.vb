@@ -15,6 +15,13 @@ Public NotInheritable Class PathNative
     End Function
 
     ''' <summary>
+    ''' Whether the path is a root: a drive ("C:\"), a share ("\\server\share") or "\" alone.
+    ''' </summary>
+    <DllImport("shlwapi", CharSet:=CharSet.Unicode, EntryPoint:="PathIsRootW")> _
+    Public Shared Function PathIsRoot(ByVal path As String) As Boolean
+    End Function
+
+    ''' <summary>
     ''' Whether a file or folder is at the path; the file system answers.
     ''' </summary>
     Public Shared Function PathFileExists(ByVal path As String) As Boolean

@@ -1,7 +1,7 @@
 Partial Friend Class CaseRenamingControl
-    Implements IRenameView, IRenameOptionControl
+    Implements IRenameView, IMenuVisitor
 
-    Public Event ValueChanged As EventHandler Implements IRenameView.ValueChanged
+    Public Event ValueChanged As EventHandler
 
     Public Sub New()
 
@@ -9,7 +9,7 @@ Partial Friend Class CaseRenamingControl
         Me.CbBCaseMode.SelectedIndex = 0
     End Sub
 
-    Public Property CaseModeValue As CaseMode Implements IRenameView.CaseModeValue
+    Public Property CaseModeValue As CaseMode
         Get
             ' The cast relies on the combo items' order matching the CaseMode values, so
             ' reordering the items changes which mode is reported.
@@ -20,7 +20,7 @@ Partial Friend Class CaseRenamingControl
         End Set
     End Property
 
-    Public Property SeparatorValue As SeparatorKind Implements IRenameView.SeparatorValue
+    Public Property SeparatorValue As SeparatorKind
         Get
             If RBSpace.Checked Then
                 Return SeparatorKind.Space
@@ -42,7 +42,7 @@ Partial Friend Class CaseRenamingControl
         End Set
     End Property
 
-    Public Property ActionText As String Implements IRenameView.ActionText
+    Public Property ActionText As String
         Get
             Return Me.TBCustomSeperator.Text
         End Get
@@ -71,13 +71,13 @@ Partial Friend Class CaseRenamingControl
         End If
     End Sub
 
-    Private Sub SetEnableGroup(ByVal context As ColumnContext) Implements IRenameOptionControl.DisableObjects
+    Private Sub SetEnableGroup(ByVal context As ConfigNode) Implements IMenuVisitor.Visit
     End Sub
 
-    Private Sub EnableGroup(ByVal context As ColumnContext) Implements IRenameOptionControl.EnableObjects
+    Private Sub EnableGroup(ByVal context As ConfigNode) Implements IMenuVisitor.Leave
     End Sub
 
-    Private Function GetName() As String Implements IRenameOptionControl.GetName
+    Private Function GetName() As String Implements IMenuVisitor.GetName
         Return "RenameFiles.CaseControl"
     End Function
 End Class

@@ -3,14 +3,14 @@ Imports TextKeys
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Friend NotInheritable Class ColumnSelectorForm
-    Inherits FormBase
+    Inherits BaseForm
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Protected Overrides Sub Dispose2(ByVal disposing As Boolean)
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         If disposing AndAlso components IsNot Nothing Then
             components.Dispose()
         End If
-        MyBase.Dispose2(disposing)
+        MyBase.Dispose(disposing)
     End Sub
 
     Private components As System.ComponentModel.IContainer
@@ -25,7 +25,7 @@ Partial Friend NotInheritable Class ColumnSelectorForm
         Me.ColumnHeader3 = New System.Windows.Forms.ColumnHeader()
         Me.ButOk = New ComponentFactory.Krypton.Toolkit.KryptonButton()
         Me.ButCancel = New ComponentFactory.Krypton.Toolkit.KryptonButton()
-        Me.Presenter = New ColumnPresenter()
+        Me.Presenter = New MineLor.CommonTextProvider()
         Me.SuspendLayout()
         '
         'Lb
@@ -125,7 +125,7 @@ Partial Friend NotInheritable Class ColumnSelectorForm
     Friend WithEvents LV As ColumnListView
     Friend WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
     Friend WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
-    Friend WithEvents Presenter As ColumnPresenter
+    Friend WithEvents Presenter As MineLor.CommonTextProvider
     Friend WithEvents ButOk As ComponentFactory.Krypton.Toolkit.KryptonButton
     Friend WithEvents ButCancel As ComponentFactory.Krypton.Toolkit.KryptonButton
 

@@ -2,17 +2,17 @@ Imports ComponentFactory.Krypton.Toolkit
 Imports TextKeys
 
 Partial Friend NotInheritable Class ColumnSelectorForm
-    Implements IColumnSelector
+    Implements IMenuVisitor
 
     Public Sub New()
         MyBase.New()
         Me.InitializeComponent()
         Me.LV.InitializeStyle()
         Me.LV.InitializeHeader()
-        ColumnSorter.Attach(Me.LV, New ColumnSorter.SortKind() {ColumnSorter.SortKind.Checked, ColumnSorter.SortKind.Number, ColumnSorter.SortKind.Text})
+        ColumnSorter.Attach(Me.LV, New ColumnSorter.ColumnKind() {ColumnSorter.ColumnKind.Checked, ColumnSorter.ColumnKind.Number, ColumnSorter.ColumnKind.Text})
 
-        Localizer.Add(Me)
-        Localizer.Translate(Me)
+        FormRegistry.RegisterVisitor(Me)
+        FormRegistry.FormProcessing(Me)
 
         For i As Integer = 0 To FileRenamerSettings.SpecialFoldersUnfiltered.Length - 1
             Dim item As ListViewItem = Me.LV.Items.Add(String.Empty)
@@ -34,15 +34,15 @@ Partial Friend NotInheritable Class ColumnSelectorForm
     End Sub
 
 
-    Private Sub OnColumnChanging(ByVal e As ColumnChangeArgs) Implements IColumnSelector.OnColumnChanging
+    Private Sub OnColumnChanging(ByVal e As ConfigNode) Implements IMenuVisitor.Visit
     End Sub
 
 
-    Private Sub OnColumnChanged(ByVal e As ColumnChangeArgs) Implements IColumnSelector.OnColumnChanged
+    Private Sub OnColumnChanged(ByVal e As ConfigNode) Implements IMenuVisitor.Leave
     End Sub
 
 
-    Private Function GetSelectorKey() As String Implements IColumnSelector.GetSelectorKey
+    Private Function GetSelectorKey() As String Implements IMenuVisitor.GetName
         Return "RenameFiles.ExplorerColumnSelector"
     End Function
 

@@ -41,12 +41,12 @@ Partial Class ExplorerColumnControl
         Me.CbBDateFormat = New ComponentFactory.Krypton.Toolkit.KryptonComboBox
         Me.GDateFormat = New ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
         Me.ButtonSpecHeaderGroup1 = New ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup
-        Me.GridLayout1 = New GridLayout
+        Me.GridLayout1 = New App.Controls.GroupArranger
         Me.SPS = New StartPositionSelector
         Me.RBNewNameOnly = New ComponentFactory.Krypton.Toolkit.KryptonRadioButton
         Me.RBNewNameInsert = New ComponentFactory.Krypton.Toolkit.KryptonRadioButton
-        Me.ExtraOptionsPanel1 = New ExtraOptionsPanel
-        Me.GridLayout2 = New GridLayout
+        Me.ExtraOptionsPanel1 = New MineLor.CommonTextProvider
+        Me.GridLayout2 = New App.Controls.GroupArranger
         CType(Me.GOrder, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.GOrder.Panel, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.GOrder.Panel.SuspendLayout()
@@ -63,7 +63,7 @@ Partial Class ExplorerColumnControl
         '
         'ButReset
         '
-        Me.ExtraOptionsPanel1.ApplyResouceToControl(Me.ButReset, Localization.CommonText.FileName_ExpformControl_BXoatt)
+        Me.ExtraOptionsPanel1.SetCommonText(Me.ButReset, MineLor.CommonText.ClearAll)
         Me.ButReset.Location = New System.Drawing.Point(182, 59)
         Me.ButReset.Name = "ButReset"
         Me.ButReset.Size = New System.Drawing.Size(85, 24)
@@ -78,7 +78,7 @@ Partial Class ExplorerColumnControl
         '
         'ButDelete
         '
-        Me.ExtraOptionsPanel1.ApplyResouceToControl(Me.ButDelete, Localization.CommonText.FileName_ExpformControl_BXoa)
+        Me.ExtraOptionsPanel1.SetCommonText(Me.ButDelete, MineLor.CommonText.Delete)
         Me.ButDelete.Location = New System.Drawing.Point(91, 59)
         Me.ButDelete.Name = "ButDelete"
         Me.ButDelete.Size = New System.Drawing.Size(85, 24)
@@ -93,7 +93,7 @@ Partial Class ExplorerColumnControl
         '
         'ButSave
         '
-        Me.ExtraOptionsPanel1.ApplyResouceToControl(Me.ButSave, Localization.CommonText.FileName_ExpformControl_LuuLai)
+        Me.ExtraOptionsPanel1.SetCommonText(Me.ButSave, MineLor.CommonText.Save)
         Me.ButSave.Location = New System.Drawing.Point(0, 59)
         Me.ButSave.Name = "ButSave"
         Me.ButSave.Size = New System.Drawing.Size(85, 24)
@@ -117,7 +117,7 @@ Partial Class ExplorerColumnControl
         '
         'BHelp
         '
-        Me.ExtraOptionsPanel1.ApplyResouceToControl(Me.BHelp, Localization.CommonText.FileName_ExpformControl_BayNe)
+        Me.ExtraOptionsPanel1.SetCommonText(Me.BHelp, MineLor.CommonText.Help)
         Me.BHelp.Location = New System.Drawing.Point(0, 0)
         Me.BHelp.Name = "BHelp"
         Me.BHelp.Size = New System.Drawing.Size(85, 24)
@@ -132,8 +132,8 @@ Partial Class ExplorerColumnControl
         '
         'GOrder
         '
-        Me.GridLayout1.SetColumn(Me.GOrder, 1)
-        Me.GridLayout1.SetRow(Me.GOrder, 1)
+        Me.GridLayout1.SetArrangeGroup(Me.GOrder, 1)
+        Me.GridLayout1.SetArrangeGroupIndex(Me.GOrder, 1)
         Me.GOrder.AutoSize = True
         Me.GOrder.ButtonSpecs.AddRange(New ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup() {Me.ButtonSpecHeaderGroup3})
         Me.GOrder.Collapsed = True
@@ -173,9 +173,9 @@ Partial Class ExplorerColumnControl
         '
         'BOrdinalStringNote
         '
-        Me.GridLayout2.SetColumn(Me.BOrdinalStringNote, 2)
-        Me.GridLayout2.SetRow(Me.BOrdinalStringNote, 3)
-        Me.ExtraOptionsPanel1.ApplyResouceToControl(Me.BOrdinalStringNote, Localization.CommonText.FileName_ExpformControl_BayNe)
+        Me.GridLayout2.SetArrangeGroup(Me.BOrdinalStringNote, 2)
+        Me.GridLayout2.SetArrangeGroupIndex(Me.BOrdinalStringNote, 3)
+        Me.ExtraOptionsPanel1.SetCommonText(Me.BOrdinalStringNote, MineLor.CommonText.Help)
         Me.ExtraOptionsPanel1.SetShowText(Me.BOrdinalStringNote, False)
         Me.BOrdinalStringNote.Location = New System.Drawing.Point(198, 30)
         Me.BOrdinalStringNote.Name = "BOrdinalStringNote"
@@ -190,8 +190,8 @@ Partial Class ExplorerColumnControl
         '
         'NUDOrdinalPadding
         '
-        Me.GridLayout2.SetColumn(Me.NUDOrdinalPadding, 3)
-        Me.GridLayout2.SetRow(Me.NUDOrdinalPadding, 1)
+        Me.GridLayout2.SetArrangeGroup(Me.NUDOrdinalPadding, 3)
+        Me.GridLayout2.SetArrangeGroupIndex(Me.NUDOrdinalPadding, 1)
         Me.NUDOrdinalPadding.Location = New System.Drawing.Point(102, 58)
         Me.NUDOrdinalPadding.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
         Me.NUDOrdinalPadding.Name = "NUDOrdinalPadding"
@@ -202,7 +202,7 @@ Partial Class ExplorerColumnControl
         '
         'RBOrdinalString
         '
-        Me.GridLayout2.SetColumn(Me.RBOrdinalString, 2)
+        Me.GridLayout2.SetArrangeGroup(Me.RBOrdinalString, 2)
         Me.RBOrdinalString.Location = New System.Drawing.Point(3, 32)
         Me.RBOrdinalString.Name = "RBOrdinalString"
         Me.RBOrdinalString.Size = New System.Drawing.Size(63, 20)
@@ -214,7 +214,7 @@ Partial Class ExplorerColumnControl
         '
         'LOrdinalPadding
         '
-        Me.GridLayout2.SetColumn(Me.LOrdinalPadding, 3)
+        Me.GridLayout2.SetArrangeGroup(Me.LOrdinalPadding, 3)
         Me.LOrdinalPadding.Location = New System.Drawing.Point(3, 58)
         Me.LOrdinalPadding.Name = "LOrdinalPadding"
         Me.LOrdinalPadding.Size = New System.Drawing.Size(93, 20)
@@ -226,7 +226,7 @@ Partial Class ExplorerColumnControl
         '
         'RBOrdinalNumber
         '
-        Me.GridLayout2.SetColumn(Me.RBOrdinalNumber, 1)
+        Me.GridLayout2.SetArrangeGroup(Me.RBOrdinalNumber, 1)
         Me.RBOrdinalNumber.Location = New System.Drawing.Point(3, 6)
         Me.RBOrdinalNumber.Name = "RBOrdinalNumber"
         Me.RBOrdinalNumber.Size = New System.Drawing.Size(60, 20)
@@ -238,8 +238,8 @@ Partial Class ExplorerColumnControl
         '
         'TBOrdinalString
         '
-        Me.GridLayout2.SetColumn(Me.TBOrdinalString, 2)
-        Me.GridLayout2.SetRow(Me.TBOrdinalString, 1)
+        Me.GridLayout2.SetArrangeGroup(Me.TBOrdinalString, 2)
+        Me.GridLayout2.SetArrangeGroupIndex(Me.TBOrdinalString, 1)
         Me.TBOrdinalString.Location = New System.Drawing.Point(67, 30)
         Me.TBOrdinalString.Name = "TBOrdinalString"
         Me.TBOrdinalString.Size = New System.Drawing.Size(50, 20)
@@ -248,8 +248,8 @@ Partial Class ExplorerColumnControl
         '
         'NUDOrdinalNumber
         '
-        Me.GridLayout2.SetColumn(Me.NUDOrdinalNumber, 1)
-        Me.GridLayout2.SetRow(Me.NUDOrdinalNumber, 1)
+        Me.GridLayout2.SetArrangeGroup(Me.NUDOrdinalNumber, 1)
+        Me.GridLayout2.SetArrangeGroupIndex(Me.NUDOrdinalNumber, 1)
         Me.NUDOrdinalNumber.Location = New System.Drawing.Point(67, 6)
         Me.NUDOrdinalNumber.Maximum = New Decimal(New Integer() {1000000, 0, 0, 0})
         Me.NUDOrdinalNumber.Name = "NUDOrdinalNumber"
@@ -260,8 +260,8 @@ Partial Class ExplorerColumnControl
         '
         'CBUpperOrdinalString
         '
-        Me.GridLayout2.SetColumn(Me.CBUpperOrdinalString, 2)
-        Me.GridLayout2.SetRow(Me.CBUpperOrdinalString, 2)
+        Me.GridLayout2.SetArrangeGroup(Me.CBUpperOrdinalString, 2)
+        Me.GridLayout2.SetArrangeGroupIndex(Me.CBUpperOrdinalString, 2)
         Me.CBUpperOrdinalString.Location = New System.Drawing.Point(123, 30)
         Me.CBUpperOrdinalString.Name = "CBUpperOrdinalString"
         Me.CBUpperOrdinalString.Size = New System.Drawing.Size(69, 20)
@@ -283,8 +283,8 @@ Partial Class ExplorerColumnControl
         '
         'GDateFormat
         '
-        Me.GridLayout1.SetColumn(Me.GDateFormat, 1)
-        Me.GridLayout1.SetRow(Me.GDateFormat, 2)
+        Me.GridLayout1.SetArrangeGroup(Me.GDateFormat, 1)
+        Me.GridLayout1.SetArrangeGroupIndex(Me.GDateFormat, 2)
         Me.GDateFormat.AutoSize = True
         Me.GDateFormat.ButtonSpecs.AddRange(New ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup() {Me.ButtonSpecHeaderGroup1})
         Me.GDateFormat.Collapsed = True
@@ -317,8 +317,8 @@ Partial Class ExplorerColumnControl
         '
         'SPS
         '
-        Me.SPS.SetFromEnd(True)
-        Me.GridLayout1.SetColumn(Me.SPS, 1)
+        Me.SPS.FromEnd = True
+        Me.GridLayout1.SetArrangeGroup(Me.SPS, 1)
         Me.SPS.AutoSize = True
         Me.SPS.AutoSizeMode = System.Windows.Forms.AutoSizeMode.GrowAndShrink
         Me.SPS.BackColor = System.Drawing.Color.Transparent
@@ -406,7 +406,7 @@ Partial Class ExplorerColumnControl
     Private WithEvents RBNewNameInsert As ComponentFactory.Krypton.Toolkit.KryptonRadioButton
     Private WithEvents ButtonSpecHeaderGroup3 As ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup
     Private WithEvents ButtonSpecHeaderGroup1 As ComponentFactory.Krypton.Toolkit.ButtonSpecHeaderGroup
-    Private WithEvents GridLayout1 As GridLayout
-    Private WithEvents ExtraOptionsPanel1 As ExtraOptionsPanel
-    Private WithEvents GridLayout2 As GridLayout
+    Private WithEvents GridLayout1 As App.Controls.GroupArranger
+    Private WithEvents ExtraOptionsPanel1 As MineLor.CommonTextProvider
+    Private WithEvents GridLayout2 As App.Controls.GroupArranger
 End Class

@@ -2,7 +2,7 @@ Imports ComponentFactory.Krypton.Toolkit
 Imports Microsoft.Win32
 Friend Partial Class ExplorerColumnControl
     Implements IRenameView
-    Implements IRenameOptionControl
+    Implements IMenuVisitor
 
 #Region "Constants, Fields & Enums"
     Public Enum Setting
@@ -46,7 +46,7 @@ Friend Partial Class ExplorerColumnControl
         ' This call is required by the Windows Form Designer.
         InitializeComponent()
 
-        Me.GridLayout1.Setup()
+        Me.GridLayout1.Horizontal = True
         Me.GridLayout1.Arrange()
         ' Add any initialization after the InitializeComponent() call.
         Me.GDateFormat.ValuesSecondary.Heading = Date.Now.ToString
@@ -246,7 +246,7 @@ Friend Partial Class ExplorerColumnControl
     ''' </summary>
     Private Sub CbBDateFormat_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles CbBDateFormat.KeyPress
         If Not Chr(8) = e.KeyChar Then
-            e.Handled = CharacterFilter.IsInvalidChar(e.KeyChar)
+            e.Handled = FileRenamerSettings.IsInvalidChar(e.KeyChar)
         End If
     End Sub
 
@@ -306,8 +306,8 @@ Friend Partial Class ExplorerColumnControl
     ''' Loaded patterns are appended to any existing items, in stored order. Nothing is loaded
     ''' unless the value exists as a multi-string.
     ''' </summary>
-    Public Sub LoadPatterns(ByVal iSubKey As RegistryKey) Implements IRenameOptionControl.GetSetting
-        If RegistryHelper.KeyExist(iSubKey, Setting.Patterns.ToString, RegistryValueKind.MultiString) Then
+    Public Sub LoadPatterns(ByVal iSubKey As RegistryKey)
+        If RegistryKeyChecker.amb(iSubKey, Setting.Patterns.ToString, RegistryValueKind.MultiString) Then
             Dim FPatternsString() As String
             FPatternsString = CType(iSubKey.GetValue(Setting.Patterns.ToString), String())
             For Each Str As String In FPatternsString
@@ -320,7 +320,7 @@ Friend Partial Class ExplorerColumnControl
     ''' list is still written. A String() value is stored as a multi-string, matching the kind
     ''' LoadPatterns checks for.
     ''' </summary>
-    Public Sub SavePatterns(ByVal iSubKey As RegistryKey) Implements IRenameOptionControl.SaveSetting
+    Public Sub SavePatterns(ByVal iSubKey As RegistryKey)
         Dim Fisize As Integer
         Fisize = Me.CbBPattern.Items.Count - 1
         Dim FPatternsString(Fisize) As String
@@ -356,18 +356,18 @@ Friend Partial Class ExplorerColumnControl
 #End Region
 
 #Region "Localization"
-    Private Sub System_ComponentBase_PerformLocalization(ByVal sender As ColumnContext) Implements IRenameOptionControl.Localize
-        HelpTextLoader.ApplyResouce(sender, FQuickHelpString, "OrdinalStringHelp")
+    Private Sub System_ComponentBase_PerformLocalization(ByVal sender As ConfigNode) Implements IMenuVisitor.Visit
+        FQuickHelpString = sender.GetValueAs(Of String)("OrdinalStringHelp", FQuickHelpString)
     End Sub
 
 #End Region
 
-    Private Sub PerformUpdateColor(ByVal sender As ColumnContext) Implements IRenameOptionControl.Recolor
+    Private Sub PerformUpdateColor(ByVal sender As ConfigNode) Implements IMenuVisitor.Leave
 
     End Sub
 
 #Region "Serialisation"
-    Private Function GetSerialisation() As String Implements IRenameOptionControl.GetSerialisation
+    Private Function GetSerialisation() As String Implements IMenuVisitor.GetName
         Return "RenameFiles.ExplorerColumnControl"
     End Function
 #End Region

@@ -1,5 +1,5 @@
 Partial Friend Class LengthSelector
-    Implements c.IRenameOptionControl
+    Implements IMenuVisitor
     Implements IRenameView
 #Region "Properties"
     Public Property Length() As Int32
@@ -26,16 +26,16 @@ Partial Friend Class LengthSelector
     End Sub
 
 #Region "IRenameOptionControl Members"
-    Public Sub SetConfig(ByVal config As c.ColumnContext) Implements c.IRenameOptionControl.SetConfig
+    Public Sub SetConfig(ByVal config As ConfigNode) Implements IMenuVisitor.Visit
 
     End Sub
 
-    Public Sub OnEdit(ByVal config As c.ColumnContext) Implements c.IRenameOptionControl.OnEdit
+    Public Sub OnEdit(ByVal config As ConfigNode) Implements IMenuVisitor.Leave
 
     End Sub
 
 
-    Public Function GetName() As String Implements c.IRenameOptionControl.GetName
+    Public Function GetName() As String Implements IMenuVisitor.GetName
         Return "RenameFiles.OtherControls"
     End Function
 #End Region

@@ -1,14 +1,14 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class MacroForm
-    Inherits FormBase
+    Inherits BaseForm
 
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
-    Protected Overrides Sub Dispose3(ByVal disposing As Boolean)
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         If disposing AndAlso components IsNot Nothing Then
             components.Dispose()
         End If
-        MyBase.Dispose3(disposing)
+        MyBase.Dispose(disposing)
     End Sub
 
     'Required by the Windows Form Designer
@@ -38,7 +38,7 @@ Partial Class MacroForm
         Me.TB = New System.Windows.Forms.ToolStripTextBox()
         Me.MacroList = New ColumnListView()
         Me.ColName = New System.Windows.Forms.ColumnHeader()
-        Me.ColumnPresenter1 = New ColumnPresenter()
+        Me.ColumnPresenter1 = New MineLor.CommonTextProvider()
         Me.TS1.SuspendLayout()
         Me.TS2.SuspendLayout()
         Me.SuspendLayout()
@@ -76,7 +76,7 @@ Partial Class MacroForm
         '
         Me.ColumnPresenter1.SetCommonText(Me.ButLoad, TextKeys.CommonText.Open)
         Me.ButLoad.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.MIAdd})
-        Me.ColumnPresenter1.SetEnableIcon(Me.ButLoad, False)
+        Me.ButLoad.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
         Me.ButLoad.Name = "ButLoad"
         Me.ButLoad.Size = New System.Drawing.Size(41, 22)
         Me.ButLoad.Text = "Mở"
@@ -103,7 +103,7 @@ Partial Class MacroForm
         'ButOk
         '
         Me.ColumnPresenter1.SetCommonText(Me.ButOk, TextKeys.CommonText.RunAll)
-        Me.ColumnPresenter1.SetEnableIcon(Me.ButOk, False)
+        Me.ButOk.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Text
         Me.ButOk.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
         Me.ButOk.Name = "ButOk"
         Me.ButOk.Size = New System.Drawing.Size(75, 22)
@@ -207,7 +207,7 @@ Partial Class MacroForm
         Me.PerformLayout()
 
     End Sub
-    Private WithEvents ColumnPresenter1 As ColumnPresenter
+    Private WithEvents ColumnPresenter1 As MineLor.CommonTextProvider
     Private WithEvents TS1 As System.Windows.Forms.ToolStrip
     Private WithEvents CbB As System.Windows.Forms.ToolStripComboBox
     Private WithEvents ButDel As System.Windows.Forms.ToolStripButton

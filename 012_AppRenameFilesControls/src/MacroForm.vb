@@ -1,14 +1,14 @@
 Partial Friend NotInheritable Class MacroForm
-    Implements IColumnSelector
-    Private cr_macroKey As Microsoft.Win32.RegistryKey = MainReg.CreateSubKey("Macro")
+    Implements IMenuVisitor
+    Private cr_macroKey As Microsoft.Win32.RegistryKey = Startup.GetApplication().Settings.Key.CreateSubKey("Macro")
 
     Public Sub New()
         InitializeComponent()
         CbB.CBInitialize()
         ButLoad.RBInitialize()
 
-        Localizer.AddLangEvent(Me)
-        Localizer.LangMenu(Me)
+        FormRegistry.RegisterVisitor(Me)
+        FormRegistry.FormProcessing(Me)
         MacroList.ContextMenuStrip = New ContextMenuFactory().InitMenu(TS2)
         ' Each value name under the Macro key is one saved macro.
         For Each proName As String In cr_macroKey.GetValueNames
@@ -33,10 +33,10 @@ Partial Friend NotInheritable Class MacroForm
     End Sub
 
     Private Sub AddIntoUp(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButUp.Click
-        ListViewHelper.AddIntoAtIndex(MacroList, SortDirection.Up)
+        ListItemMover.MoveFirstSelectedItemUpOrDownInAListView(MacroList, MoveDirection.Up)
     End Sub
     Private Sub AddIntoDown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButDown.Click
-        ListViewHelper.AddIntoAtIndex(MacroList, SortDirection.Down)
+        ListItemMover.MoveFirstSelectedItemUpOrDownInAListView(MacroList, MoveDirection.Down)
     End Sub
 
     Private Sub ButRemove_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButRemove.Click
@@ -48,8 +48,15 @@ Partial Friend NotInheritable Class MacroForm
     Private Sub ButSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButSave.Click
         ' An unnamed macro is saved under the current date and time text.
         If TB.TextLength = 0 Then TB.Text = Now.ToString
-        cr_macroKey.SetValue(TB.Text, ListViewHelper.SaveLV(MacroList))
+        cr_macroKey.SetValue(TB.Text, ListViewHelper.GetItemTexts(MacroList))
         CbB.Items.Add(TB.Text)
+    End Sub
+
+    ''' <summary>
+    ''' The chosen macro's name goes to the name box, which Open, Add and Delete read.
+    ''' </summary>
+    Private Sub CbB_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles CbB.SelectedIndexChanged
+        TB.Text = CStr(CbB.SelectedItem)
     End Sub
 
     Private Sub ButDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButDel.Click
@@ -62,7 +69,7 @@ Partial Friend NotInheritable Class MacroForm
     Private Sub ButOk_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButOk.Click
         ' Replays every step in its list order, not only the selected ones.
         For Each item As ListViewItem In MacroList.Items
-            DirectCast(DirectCast(Startup.GetApplication(), AppConfig).MainRF, MainForm).RF_function(NameSpec.Parse(item.Text))
+            DirectCast(Startup.GetApplication().MainForm, MainForm).ApplyMacroItem(NameSpec.Parse(item.Text))
         Next
     End Sub
 
@@ -71,14 +78,14 @@ Partial Friend NotInheritable Class MacroForm
         ' Open replaces the current steps, while the Add item below appends them.
         MacroList.Items.Clear()
 
-        Dim proVal As String() = RegistryReader.GetVal(Of String())(cr_macroKey, TB.Text)
+        Dim proVal As String() = RegistryReader.GetValue(Of String())(cr_macroKey, TB.Text, Nothing)
         ' A name with no stored value returns Nothing and leaves the list unchanged.
         If Not proVal Is Nothing Then Call VoChu(proVal)
     End Sub
 
     Private Sub MIAdd_Click(ByVal sender As Object, ByVal e As EventArgs) Handles MIAdd.Click
         If TB.Text.Length = 0 Then Exit Sub
-        Dim proVal As String() = RegistryReader.GetVal(Of String())(cr_macroKey, TB.Text)
+        Dim proVal As String() = RegistryReader.GetValue(Of String())(cr_macroKey, TB.Text, Nothing)
         If Not proVal Is Nothing Then Call VoChu(proVal)
     End Sub
 
@@ -90,18 +97,18 @@ Partial Friend NotInheritable Class MacroForm
 
     Private Sub ButRun_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButRun.Click
         For Each item As ListViewItem In MacroList.SelectedItems
-            DirectCast(DirectCast(Startup.GetApplication(), AppConfig).MainRF, MainForm).RF_function(NameSpec.Parse(item.Text))
+            DirectCast(Startup.GetApplication().MainForm, MainForm).ApplyMacroItem(NameSpec.Parse(item.Text))
         Next
     End Sub
 
 #Region "On Language Change"
-    Private Sub BeforeLoad(ByVal str As ColumnChangeArgs) Implements IColumnSelector.BeforeLoad
+    Private Sub BeforeLoad(ByVal str As ConfigNode) Implements IMenuVisitor.Visit
     End Sub
 
-    Private Sub AfterLoad(ByVal str As ColumnChangeArgs) Implements IColumnSelector.AfterLoad
+    Private Sub AfterLoad(ByVal str As ConfigNode) Implements IMenuVisitor.Leave
     End Sub
 
-    Private Function GetID() As String Implements IColumnSelector.GetID
+    Private Function GetID() As String Implements IMenuVisitor.GetName
         Return "RenameFiles.MacroForm"
     End Function
 

@@ -1,6 +1,6 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class MainForm
-    Inherits FormBase
+    Inherits BaseForm
 
     <System.Diagnostics.DebuggerNonUserCode()> _
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)
@@ -32,7 +32,7 @@ Partial Class MainForm
         Me.MIbrowse = New System.Windows.Forms.ToolStripMenuItem()
         Me.CbBAction = New ComponentFactory.Krypton.Toolkit.KryptonComboBox()
         Me.CbBNameArea = New ComponentFactory.Krypton.Toolkit.KryptonComboBox()
-        Me.ColumnPresenter1 = New ColumnPresenter()
+        Me.ColumnPresenter1 = New MineLor.CommonTextProvider()
         Me.ButRestore = New System.Windows.Forms.ToolStripButton()
         Me.ButCheck = New System.Windows.Forms.ToolStripButton()
         Me.ButApply = New System.Windows.Forms.ToolStripButton()
@@ -125,35 +125,35 @@ Partial Class MainForm
         '
         'MIAdd
         '
-        Me.ColumnPresenter1.SetTextKey(Me.MIAdd, TextKeys.CommonText.Add)
+        Me.ColumnPresenter1.SetCommonText(Me.MIAdd, TextKeys.CommonText.Add)
         Me.MIAdd.Name = "MIAdd"
         Me.MIAdd.Size = New System.Drawing.Size(161, 22)
         Me.MIAdd.Text = "Thêm"
         '
         'MIDel
         '
-        Me.ColumnPresenter1.SetTextKey(Me.MIDel, TextKeys.CommonText.Delete)
+        Me.ColumnPresenter1.SetCommonText(Me.MIDel, TextKeys.CommonText.Delete)
         Me.MIDel.Name = "MIDel"
         Me.MIDel.Size = New System.Drawing.Size(161, 22)
         Me.MIDel.Text = "Xóa"
         '
         'MIsla
         '
-        Me.ColumnPresenter1.SetTextKey(Me.MIsla, TextKeys.CommonText.SelectAll)
+        Me.ColumnPresenter1.SetCommonText(Me.MIsla, TextKeys.CommonText.SelectAll)
         Me.MIsla.Name = "MIsla"
         Me.MIsla.Size = New System.Drawing.Size(161, 22)
         Me.MIsla.Text = "Chọn hết"
         '
         'MIdsla
         '
-        Me.ColumnPresenter1.SetTextKey(Me.MIdsla, TextKeys.CommonText.DeselectAll)
+        Me.ColumnPresenter1.SetCommonText(Me.MIdsla, TextKeys.CommonText.DeselectAll)
         Me.MIdsla.Name = "MIdsla"
         Me.MIdsla.Size = New System.Drawing.Size(161, 22)
         Me.MIdsla.Text = "Bỏ hết"
         '
         'MIbrowse
         '
-        Me.ColumnPresenter1.SetTextKey(Me.MIbrowse, TextKeys.CommonText.OpenFolder)
+        Me.ColumnPresenter1.SetCommonText(Me.MIbrowse, TextKeys.CommonText.OpenFolder)
         Me.MIbrowse.Name = "MIbrowse"
         Me.MIbrowse.Size = New System.Drawing.Size(161, 22)
         Me.MIbrowse.Text = "Mở thư mục"
@@ -184,7 +184,7 @@ Partial Class MainForm
         '
         'ButRestore
         '
-        Me.ColumnPresenter1.SetTextKey(Me.ButRestore, TextKeys.CommonText.Restore)
+        Me.ColumnPresenter1.SetCommonText(Me.ButRestore, TextKeys.CommonText.Restore)
         Me.ButRestore.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
         Me.ButRestore.Name = "ButRestore"
         Me.ButRestore.Size = New System.Drawing.Size(58, 22)
@@ -192,28 +192,28 @@ Partial Class MainForm
         '
         'ButCheck
         '
-        Me.ColumnPresenter1.SetTextKey(Me.ButCheck, TextKeys.CommonText.Check)
+        Me.ColumnPresenter1.SetCommonText(Me.ButCheck, TextKeys.CommonText.Check)
         Me.ButCheck.Name = "ButCheck"
         Me.ButCheck.Size = New System.Drawing.Size(55, 22)
         Me.ButCheck.Text = "Kiểm tra"
         '
         'ButApply
         '
-        Me.ColumnPresenter1.SetTextKey(Me.ButApply, TextKeys.CommonText.Apply)
+        Me.ColumnPresenter1.SetCommonText(Me.ButApply, TextKeys.CommonText.Apply)
         Me.ButApply.Name = "ButApply"
         Me.ButApply.Size = New System.Drawing.Size(69, 22)
         Me.ButApply.Text = "Chấp nhận"
         '
         'ButReset
         '
-        Me.ColumnPresenter1.SetTextKey(Me.ButReset, TextKeys.CommonText.Reset)
+        Me.ColumnPresenter1.SetCommonText(Me.ButReset, TextKeys.CommonText.Reset)
         Me.ButReset.Name = "ButReset"
         Me.ButReset.Size = New System.Drawing.Size(39, 22)
         Me.ButReset.Text = "Reset"
         '
         'ButUndo
         '
-        Me.ColumnPresenter1.SetTextKey(Me.ButUndo, TextKeys.CommonText.Undo)
+        Me.ColumnPresenter1.SetCommonText(Me.ButUndo, TextKeys.CommonText.Undo)
         Me.ButUndo.Enabled = False
         Me.ButUndo.Name = "ButUndo"
         Me.ButUndo.Size = New System.Drawing.Size(83, 22)
@@ -221,7 +221,7 @@ Partial Class MainForm
         '
         'ButRefresh
         '
-        Me.ColumnPresenter1.SetTextKey(Me.ButRefresh, TextKeys.CommonText.Refresh)
+        Me.ColumnPresenter1.SetCommonText(Me.ButRefresh, TextKeys.CommonText.Refresh)
         Me.ButRefresh.Name = "ButRefresh"
         Me.ButRefresh.Size = New System.Drawing.Size(50, 22)
         Me.ButRefresh.Text = "Refresh"
@@ -229,7 +229,7 @@ Partial Class MainForm
         'ButAdd
         '
         Me.ButAdd.Alignment = System.Windows.Forms.ToolStripItemAlignment.Right
-        Me.ColumnPresenter1.SetTextKey(Me.ButAdd, TextKeys.CommonText.Add)
+        Me.ColumnPresenter1.SetCommonText(Me.ButAdd, TextKeys.CommonText.Add)
         Me.ButAdd.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
         Me.ButAdd.Name = "ButAdd"
         Me.ButAdd.Size = New System.Drawing.Size(43, 22)
@@ -237,15 +237,15 @@ Partial Class MainForm
         '
         'Butbkupsl
         '
-        Me.ColumnPresenter1.SetTextKey(Me.Butbkupsl, TextKeys.CommonText.BackupFile)
+        Me.ColumnPresenter1.SetCommonText(Me.Butbkupsl, TextKeys.CommonText.BackupFile)
         Me.Butbkupsl.DisplayStyle = System.Windows.Forms.ToolStripItemDisplayStyle.Image
-        Me.ColumnPresenter1.SetTranslateText(Me.Butbkupsl, False)
+        Me.ColumnPresenter1.SetShowText(Me.Butbkupsl, False)
         Me.Butbkupsl.Name = "Butbkupsl"
         Me.Butbkupsl.Size = New System.Drawing.Size(23, 22)
         '
         'TSBAutoCorrectOption
         '
-        Me.ColumnPresenter1.SetTextKey(Me.TSBAutoCorrectOption, TextKeys.CommonText.Options)
+        Me.ColumnPresenter1.SetCommonText(Me.TSBAutoCorrectOption, TextKeys.CommonText.Options)
         Me.TSBAutoCorrectOption.ImageTransparentColor = System.Drawing.Color.Magenta
         Me.TSBAutoCorrectOption.Name = "TSBAutoCorrectOption"
         Me.TSBAutoCorrectOption.Size = New System.Drawing.Size(60, 22)
@@ -253,7 +253,7 @@ Partial Class MainForm
         '
         'ButRename
         '
-        Me.ColumnPresenter1.SetTextKey(Me.ButRename, TextKeys.CommonText.Rename)
+        Me.ColumnPresenter1.SetCommonText(Me.ButRename, TextKeys.CommonText.Rename)
         Me.ButRename.Font = New System.Drawing.Font("Tahoma", 8.25!, System.Drawing.FontStyle.Bold)
         Me.ButRename.Name = "ButRename"
         Me.ButRename.Size = New System.Drawing.Size(52, 22)
@@ -366,8 +366,8 @@ Partial Class MainForm
         'ButMacro
         '
         Me.ButMacro.CheckOnClick = True
-        Me.ColumnPresenter1.SetTextKey(Me.ButMacro, TextKeys.CommonText.Macro)
-        Me.ColumnPresenter1.SetTranslateText(Me.ButMacro, False)
+        Me.ColumnPresenter1.SetCommonText(Me.ButMacro, TextKeys.CommonText.Macro)
+        Me.ColumnPresenter1.SetShowText(Me.ButMacro, False)
         Me.ButMacro.Name = "ButMacro"
         Me.ButMacro.Size = New System.Drawing.Size(45, 22)
         Me.ButMacro.Text = "Macro"
@@ -426,7 +426,7 @@ Partial Class MainForm
     Private WithEvents ColumnHeader3 As System.Windows.Forms.ColumnHeader
     Private WithEvents CbBAction As ComponentFactory.Krypton.Toolkit.KryptonComboBox
     Private WithEvents CbBNameArea As ComponentFactory.Krypton.Toolkit.KryptonComboBox
-    Private WithEvents ColumnPresenter1 As ColumnPresenter
+    Private WithEvents ColumnPresenter1 As MineLor.CommonTextProvider
     Private WithEvents CMS As System.Windows.Forms.ContextMenuStrip
     Private WithEvents TSMIManually As System.Windows.Forms.ToolStripMenuItem
     Private WithEvents ToolStripSeparator6 As System.Windows.Forms.ToolStripSeparator

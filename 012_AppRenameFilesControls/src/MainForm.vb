@@ -4,7 +4,7 @@ Imports System.IO
 ''' The main form for the application.
 ''' </summary>
 Friend NotInheritable Class MainForm
-    Implements IColumnSelector
+    Implements IMenuVisitor
 
     ''' <summary>
     ''' The part of the name that rules work on, cast from CbBNameArea.SelectedIndex.
@@ -69,13 +69,13 @@ Friend NotInheritable Class MainForm
         ' Must run before FillColumnsOption, which reads the column menu items by index.
         initExtendColumnHeader()
         AddHandler ButColumn.DropDown.Closing, AddressOf ButColumn_DropDownClosing
-        Localizer.LoadStrings(AOTofEF, "RenameFiles.CommonColumnsStrings")
-        Localizer.Register(Me)
-        Localizer.ApplyCurrentLanguage()
+        FormRegistry.RegisterStrings(AOTofEF, "RenameFiles.CommonColumnsStrings")
+        FormRegistry.RegisterVisitor(Me)
+        FormRegistry.FormProcessing(Me)
         FillColumnsOption()
         RenewTime()
         ' Command-line items are added last, once columns and settings are in place.
-        ProceedMergeFile(CType(Startup.GetApplication(), AppConfig).GetCommandArgs())
+        ProceedMergeFile(Startup.GetApplication().CommandLine)
     End Sub
 
     Private Sub FillColumnsOption()
@@ -104,7 +104,7 @@ Friend NotInheritable Class MainForm
             onClickTsmiExpandColumnHeader()
         End If
         For Each curObj As RenameRule In allActionObjects
-            curObj.LoadSettings(Startup.GetApplication().GetSettings().GetRegistryKey())
+            curObj.LoadSettings(Startup.GetApplication().Settings.Key)
         Next
     End Sub
 
@@ -190,7 +190,7 @@ Friend NotInheritable Class MainForm
         Next
 
         For Each curObj As RenameRule In allActionObjects
-            curObj.SaveSettings(Startup.GetApplication().GetSettings().GetRegistryKey())
+            curObj.SaveSettings(Startup.GetApplication().Settings.Key)
         Next
 
         FileRenamerSettings.SaveSettings()
@@ -305,7 +305,7 @@ Friend NotInheritable Class MainForm
         ' Gives names of the form "yy-MM-dd , HH-mm-ss.RFbak.txt" under the backup folder, so two
         ' renames within the same second share a name.
         Dim NgayHienTai As String = DateTime.Now.ToString("yy-MM-dd , HH-mm-ss")
-        TBbkup.Text = String.Format("{0}\{1}.RFbak.txt", Startup.GetApplication().GetSettings().GetBackupPath(), NgayHienTai)
+        TBbkup.Text = String.Format("{0}\{1}.RFbak.txt", AppDataPaths.DataFolder, NgayHienTai)
     End Sub
 
     Private Sub ButCheck_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButCheck.Click
@@ -347,7 +347,7 @@ Friend NotInheritable Class MainForm
         End If
         ' Sends the preview names of the selected rows. The returned names are written back by
         ' position in SelectedItems.
-        If manualRenameForm.ShowNames(ListViewHelper.GetColumnTexts(LV, ListViewHelper.ListScope.Selected, 2)) = DialogResult.OK Then
+        If manualRenameForm.ShowNames(ListViewHelper.GetColumnValues(LV, ListViewScope.Selected, 2)) = DialogResult.OK Then
             Dim newNames As String() = manualRenameForm.GetNewNames()
             For i As Integer = 0 To newNames.Length - 1
                 LV.SelectedItems(i).SubItems(2).Text = newNames(i)
@@ -624,7 +624,7 @@ Friend NotInheritable Class MainForm
         Next
 
         ' Take the 2 column into array.
-        Dim allObject As String() = ListViewHelper.GetColumnTexts(LV, 1)
+        Dim allObject As String() = ListViewHelper.GetColumnValues(LV, ListViewScope.All, 1)
         ' Check for duplicate column 2 items.
         Dim lastIdx As Integer = allObject.Length - 1
         ' Compares column 1 names only, ignoring parent folders and files already on disk, and
@@ -806,16 +806,16 @@ Friend NotInheritable Class MainForm
         AutoProcessNewName()
     End Sub
 
-    Private Sub ButAutoCorrect_CheckChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ButAutoCorrect_CheckChanged(ByVal sender As Object, ByVal e As EventArgs) Handles ButAutoCorrect.CheckedChanged
         FileRenamerSettings.AutoCorrect = ButAutoCorrect.Checked
         AutoProcessNewName()
     End Sub
 
     Private Sub Butbkupsl_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Butbkupsl.Click
-        Dim dikk As String = Startup.GetApplication().GetSettings().GetBackupPath()
+        Dim dikk As String = AppDataPaths.DataFolder
         ' The dialog starts in the backup folder only when that folder exists.
         If PathNative.PathIsDirectory(dikk) Then
-            SaveFileDialog.InitialDirectory = Startup.GetApplication().GetSettings().GetBackupPath()
+            SaveFileDialog.InitialDirectory = AppDataPaths.DataFolder
         End If
 
         If SaveFileDialog.ShowDialog() = DialogResult.OK Then
@@ -844,20 +844,20 @@ Friend NotInheritable Class MainForm
     Private Sub LV_ColumnClick(ByVal sender As Object, ByVal e As ColumnClickEventArgs) Handles LV.ColumnClick
         LVSorter.SetColumn(e.Column)
         If FileRenamerSettings.UseExplorerColumns Then
-            LVSorter.ValueType = ColumnSorter.SortKind.Text
+            LVSorter.ValueType = ColumnSorter.ColumnKind.Text
         Else
             ' Tag -1 marks the three name columns; other tags are AOTofEF positions, sorted by the
             ' kind of value SetTextByIndex writes. Tags not listed keep the previous sort kind.
             ' Explorer columns always sort as text.
             Select Case CInt(LV.Columns.Item(e.Column).Tag)
                 Case -1, 0, 5, 6, 7, 8, 11, 12, 13, 15
-                    LVSorter.ValueType = ColumnSorter.SortKind.Text
+                    LVSorter.ValueType = ColumnSorter.ColumnKind.Text
                 Case 1
-                    LVSorter.ValueType = ColumnSorter.SortKind.Bool
+                    LVSorter.ValueType = ColumnSorter.ColumnKind.Boolean
                 Case 2, 9
-                    LVSorter.ValueType = ColumnSorter.SortKind.Number
+                    LVSorter.ValueType = ColumnSorter.ColumnKind.Number
                 Case 3, 4
-                    LVSorter.ValueType = ColumnSorter.SortKind.DateTime
+                    LVSorter.ValueType = ColumnSorter.ColumnKind.DateTime
                 Case Else
             End Select
         End If
@@ -881,7 +881,7 @@ Friend NotInheritable Class MainForm
         If LV.SelectedItems.Count = 1 Then
             Dim csdMyobject As ShellItemInfo = CType(LV.SelectedItems(0).Tag, ShellItemInfo)
             Dim sarraystring As String() = New String(0) {csdMyobject.FullPath}
-            ShellOpener.OpenAndSelect(sarraystring)
+            ShellOperations.SelectItemsInFolder(sarraystring)
         End If
     End Sub
 
@@ -1107,11 +1107,11 @@ Friend NotInheritable Class MainForm
             Case 1
                 itm.Text = CStr(myo.IsDirectory)
             Case 2
-                itm.Text = CStr(myo.Kichthuoctheobyte)
+                itm.Text = CStr(myo.Size)
             Case 3
-                itm.Text = CStr(myo.NgayThayDoi)
+                itm.Text = CStr(myo.DateModified)
             Case 4
-                itm.Text = CStr(myo.Ngaytao)
+                itm.Text = CStr(myo.DateCreated)
             Case 5
                 itm.Text = myo.Name()
             Case 6
@@ -1127,7 +1127,7 @@ Friend NotInheritable Class MainForm
             Case 11
                 itm.Text = myo.Author()
             Case 12
-                itm.Text = CStr(myo.musicDuration)
+                itm.Text = CStr(myo.Duration)
             Case 13
                 itm.Text = CStr(myo.bitRate)
             Case 14
@@ -1145,7 +1145,7 @@ Friend NotInheritable Class MainForm
         End Select
     End Sub
 
-    Private Sub DoEvent3(ByVal args As ColumnChangeArgs) Implements IColumnSelector.DoEvent3
+    Private Sub DoEvent3(ByVal args As ConfigNode) Implements IMenuVisitor.Leave
 
         Dim i As Integer
         ' Rule descriptions, common column headers and their menu items are re-read after a
@@ -1161,14 +1161,14 @@ Friend NotInheritable Class MainForm
             ButColumn.DropDownItems(i).Text = AOTofEF(i)
         Next
 
-        Localizer.ApplyTexts(args, New Control() {CbBNameArea})
+        FormRegistry.ApplyTexts(args, New Control() {CbBNameArea})
 
     End Sub
 
-    Private Sub Do_When_Language_Change(ByVal args As ColumnChangeArgs) Implements IColumnSelector.Do_When_Language_Change
+    Private Sub Do_When_Language_Change(ByVal args As ConfigNode) Implements IMenuVisitor.Visit
     End Sub
 
-    Private Function GetResourceKey() As String Implements IColumnSelector.GetResourceKey
+    Private Function GetResourceKey() As String Implements IMenuVisitor.GetName
         Return "RenameFiles.MainForm"
     End Function
 

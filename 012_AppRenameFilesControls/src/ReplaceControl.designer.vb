@@ -22,7 +22,7 @@ Partial Class ReplaceControl
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.EB = New c.c.BrowseTextButton
+        Me.EB = New App.Controls.PatternInsertButton
         Me.TBFind = New ComponentFactory.Krypton.Toolkit.KryptonTextBox
         Me.CBUseRegEx = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox
         Me.TBReplace = New ComponentFactory.Krypton.Toolkit.KryptonTextBox
@@ -34,13 +34,13 @@ Partial Class ReplaceControl
         'EB
         '
         Me.EB.Enabled = False
-        Me.EB.BrowseType = c.c.BrowseTextButton.BrowseTypes.RegEx
+        Me.EB.SetMode(App.Controls.PatternInsertButton.PatternMode.Regex)
         Me.EB.Location = New System.Drawing.Point(222, 3)
         Me.EB.Name = "EB"
         Me.EB.Size = New System.Drawing.Size(24, 24)
         Me.EB.TabIndex = 10
         Me.EB.Text = "..."
-        Me.EB.EditBox = Me.TBFind.TextBox
+        Me.EB.TextObject = Me.TBFind.TextBox
         Me.EB.Values.ExtraText = ""
         Me.EB.Values.Image = Nothing
         Me.EB.Values.ImageStates.ImageCheckedNormal = Nothing
@@ -122,7 +122,7 @@ Partial Class ReplaceControl
         Me.PerformLayout()
 
     End Sub
-    Private WithEvents EB As c.c.BrowseTextButton
+    Private WithEvents EB As App.Controls.PatternInsertButton
     Private WithEvents TBFind As ComponentFactory.Krypton.Toolkit.KryptonTextBox
     Private WithEvents CBUseRegEx As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
     Private WithEvents TBReplace As ComponentFactory.Krypton.Toolkit.KryptonTextBox

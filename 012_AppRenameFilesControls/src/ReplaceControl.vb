@@ -4,7 +4,7 @@ Imports System.Text.RegularExpressions
 ''' Find-and-replace panel. It raises ContentChanged when either box changes, or when the regex
 ''' switch changes while find text is present.
 ''' </summary>
-Friend Class ReplaceControl : Implements IRenameView, c.IRenameOptionControl
+Friend Class ReplaceControl : Implements IRenameView, IMenuVisitor
 
     Public Sub New()
         MyBase.New()
@@ -15,9 +15,9 @@ Friend Class ReplaceControl : Implements IRenameView, c.IRenameOptionControl
         'Add any initialization after the InitializeComponent() call.
 
     End Sub
-    Public Event ContentChanged As EventHandler Implements IRenameView.ContentChanged
+    Public Event ContentChanged As EventHandler
 
-    Public Property UseRegEx As Boolean Implements IRenameView.UseRegEx
+    Public Property UseRegEx As Boolean
         Get
             Return CBUseRegEx.Checked
         End Get
@@ -26,7 +26,7 @@ Friend Class ReplaceControl : Implements IRenameView, c.IRenameOptionControl
         End Set
     End Property
 
-    Public Property FindText As String Implements IRenameView.FindText
+    Public Property FindText As String
         Get
             Return TBFind.Text
         End Get
@@ -35,7 +35,7 @@ Friend Class ReplaceControl : Implements IRenameView, c.IRenameOptionControl
         End Set
     End Property
 
-    Public Property ReplaceText As String Implements IRenameView.ReplaceText
+    Public Property ReplaceText As String
         Get
             Return TBReplace.Text
         End Get
@@ -61,7 +61,7 @@ Friend Class ReplaceControl : Implements IRenameView, c.IRenameOptionControl
 
     Private ReadOnly _ep As New ErrorProvider()
 
-    Public Function ApplyReplace(ByVal Input As String) As String Implements IRenameView.ApplyReplace
+    Public Function ApplyReplace(ByVal Input As String) As String
         ' Clear first so an earlier pattern error disappears once the pattern parses or is
         ' emptied.
         _ep.Clear()
@@ -79,15 +79,15 @@ Friend Class ReplaceControl : Implements IRenameView, c.IRenameOptionControl
         End If
     End Function
 
-    Private Sub Init(ByVal context As c.ColumnContext) Implements c.IRenameOptionControl.Init
+    Private Sub Init(ByVal context As ConfigNode) Implements IMenuVisitor.Visit
 
     End Sub
 
 
-    Private Sub Init_NoParent(ByVal context As c.ColumnContext) Implements c.IRenameOptionControl.InitNoParent
+    Private Sub Init_NoParent(ByVal context As ConfigNode) Implements IMenuVisitor.Leave
     End Sub
 
-    Private Function GetOptionName() As String Implements c.IRenameOptionControl.GetOptionName
+    Private Function GetOptionName() As String Implements IMenuVisitor.GetName
         Return "RenameFiles.OtherControls"
     End Function
 End Class

@@ -30,14 +30,14 @@ Friend Class ReplaceOperation
     End Property
 
     Public Overrides Function Transform(ByVal Str As String) As String
-        Return _Control.ReplaceString(Str)
+        Return _Control.ApplyReplace(Str)
     End Function
 
     ''' <summary>
     ''' Forwards the control's Apply event so the rule calls ApplyChanged when the user applies
     ''' edits.
     ''' </summary>
-    Private Sub _Control_Apply(ByVal sender As Object, ByVal e As EventArgs) Handles _Control.Apply
+    Private Sub _Control_Apply(ByVal sender As Object, ByVal e As EventArgs) Handles _Control.ContentChanged
         ApplyChanged()
     End Sub
 
@@ -51,30 +51,30 @@ Friend Class ReplaceOperation
         Replace
     End Enum
 
-    Protected Overloads Overrides Sub LoadSettings(ByVal RegistryKeySetting As Microsoft.Win32.RegistryKey)
+    Protected Friend Overloads Overrides Sub LoadSettings(ByVal RegistryKeySetting As Microsoft.Win32.RegistryKey)
         MyBase.LoadSettings(RegistryKeySetting)
         With Me._Control
             ' When a value is absent, regex is off and find and replace are empty.
-            ._UseRegularExpression = RegistryReader.GetValue(Of Boolean)(RegistryKeySetting, [Enum].GetName(GetType(Setting), Setting.UseRegularExpression), False)
-            ._Find = RegistryReader.GetValue(Of String)(RegistryKeySetting, [Enum].GetName(GetType(Setting), Setting.Find), String.Empty)
-            ._Replace = RegistryReader.GetValue(Of String)(RegistryKeySetting, [Enum].GetName(GetType(Setting), Setting.Replace), String.Empty)
+            .UseRegEx = RegistryReader.GetValue(Of Boolean)(RegistryKeySetting, [Enum].GetName(GetType(Setting), Setting.UseRegularExpression), False)
+            .FindText = RegistryReader.GetValue(Of String)(RegistryKeySetting, [Enum].GetName(GetType(Setting), Setting.Find), String.Empty)
+            .ReplaceText = RegistryReader.GetValue(Of String)(RegistryKeySetting, [Enum].GetName(GetType(Setting), Setting.Replace), String.Empty)
         End With
     End Sub
-    Protected Overloads Overrides Sub SaveSettings(ByVal RegistryKeySetting As Microsoft.Win32.RegistryKey)
+    Protected Friend Overloads Overrides Sub SaveSettings(ByVal RegistryKeySetting As Microsoft.Win32.RegistryKey)
         MyBase.SaveSettings(RegistryKeySetting)
         With Me._Control
-            RegistryKeySetting.SetValue([Enum].GetName(GetType(Setting), Setting.UseRegularExpression), ._UseRegularExpression)
-            RegistryKeySetting.SetValue([Enum].GetName(GetType(Setting), Setting.Find), ._Find)
-            RegistryKeySetting.SetValue([Enum].GetName(GetType(Setting), Setting.Replace), ._Replace)
+            RegistryKeySetting.SetValue([Enum].GetName(GetType(Setting), Setting.UseRegularExpression), .UseRegEx)
+            RegistryKeySetting.SetValue([Enum].GetName(GetType(Setting), Setting.Find), .FindText)
+            RegistryKeySetting.SetValue([Enum].GetName(GetType(Setting), Setting.Replace), .ReplaceText)
         End With
     End Sub
 
     Public Overrides Function SerializeSettings() As String
         ' L(2) declares three elements, indexes 0 to 2.
         Dim L(2) As RenameRule.StringPair
-        L(0) = New RenameRule.StringPair([Enum].GetName(GetType(Setting), Setting.UseRegularExpression), Me._Control._UseRegularExpression.ToString)
-        L(1) = New RenameRule.StringPair([Enum].GetName(GetType(Setting), Setting.Find), Me._Control._Find)
-        L(2) = New RenameRule.StringPair([Enum].GetName(GetType(Setting), Setting.Replace), Me._Control._Replace)
+        L(0) = New RenameRule.StringPair([Enum].GetName(GetType(Setting), Setting.UseRegularExpression), Me._Control.UseRegEx.ToString)
+        L(1) = New RenameRule.StringPair([Enum].GetName(GetType(Setting), Setting.Find), Me._Control.FindText)
+        L(2) = New RenameRule.StringPair([Enum].GetName(GetType(Setting), Setting.Replace), Me._Control.ReplaceText)
         Return RenameRule.Concat(L)
     End Function
 
@@ -82,9 +82,9 @@ Friend Class ReplaceOperation
         ' Enum.Parse throws on an unknown name. The value is written with Boolean.ToString, giving
         ' "True" or "False", which CBool reads back.
         Select Case CType([Enum].Parse(GetType(Setting), StrPair.Name), Setting)
-            Case Setting.UseRegularExpression : Me._Control._UseRegularExpression = CBool(StrPair.Value)
-            Case Setting.Find : Me._Control._Find = StrPair.Value
-            Case Setting.Replace : Me._Control._Replace = StrPair.Value
+            Case Setting.UseRegularExpression : Me._Control.UseRegEx = CBool(StrPair.Value)
+            Case Setting.Find : Me._Control.FindText = StrPair.Value
+            Case Setting.Replace : Me._Control.ReplaceText = StrPair.Value
         End Select
     End Sub
 End Class

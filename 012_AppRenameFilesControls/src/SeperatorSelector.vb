@@ -1,4 +1,4 @@
-Friend NotInheritable Class SeperatorSelector : Implements c.IRenameOptionControl
+Friend NotInheritable Class SeperatorSelector : Implements IMenuVisitor
     Public Sub New()
         'This call is required by the Windows Form Designer.
         InitializeComponent()
@@ -14,22 +14,22 @@ Friend NotInheritable Class SeperatorSelector : Implements c.IRenameOptionContro
     Public Property SeparatorMode As SeparatorKind
         Get
             If RBSpace.Checked Then
-                Return SeparatorKind.WhiteSpaces
+                Return SeparatorKind.Space
             Else : If RBAllPunctuationMarks.Checked Then
-                    Return SeparatorKind.PunctuationMarks
+                    Return SeparatorKind.AllPunctuationMarks
                 Else : If RBCustom.Checked Then
-                        Return SeparatorKind.Custom
+                        Return SeparatorKind.CustomSeparator
                     End If
                 End If
             End If
         End Get
         Set(ByVal value As SeparatorKind)
             Select Case value
-                Case SeparatorKind.WhiteSpaces
+                Case SeparatorKind.Space
                     Me.RBSpace.Checked = True
-                Case SeparatorKind.PunctuationMarks
+                Case SeparatorKind.AllPunctuationMarks
                     Me.RBAllPunctuationMarks.Checked = True
-                Case SeparatorKind.Custom
+                Case SeparatorKind.CustomSeparator
                     Me.RBCustom.Checked = True
             End Select
         End Set
@@ -47,15 +47,15 @@ Friend NotInheritable Class SeperatorSelector : Implements c.IRenameOptionContro
         End Set
     End Property
 
-    Private Sub Init(ByVal context As c.ColumnContext) Implements c.IRenameOptionControl.Init
+    Private Sub Init(ByVal context As ConfigNode) Implements IMenuVisitor.Visit
 
     End Sub
 
 
-    Private Sub Init_NoParent(ByVal context As c.ColumnContext) Implements c.IRenameOptionControl.InitNoParent
+    Private Sub Init_NoParent(ByVal context As ConfigNode) Implements IMenuVisitor.Leave
     End Sub
 
-    Private Function GetOptionName() As String Implements c.IRenameOptionControl.GetOptionName
+    Private Function GetOptionName() As String Implements IMenuVisitor.GetName
         Return "RenameFiles.SeperatorSelector"
     End Function
 End Class

@@ -31,7 +31,7 @@ Partial Friend NotInheritable Class ShellItemInfo
 
         Reference = ShellNative.ILCreateFromPath(Path)
         ' shellFolder_pidl - relative pidl for the file/folder, relative the the parent folder, 
-        ShellNative.SHBindToParent(Reference, ShellGuids.ShellFolder2, shellFolder2, shellFolder_pidl)
+        ShellNative.SHBindToParent(Reference, Global.Shell.Interop.NativeGuids.IID_IShellFolder2, shellFolder2, shellFolder_pidl)
     End Sub
 #Region "RowColumn"
 
@@ -266,7 +266,7 @@ Partial Friend NotInheritable Class ShellItemInfo
     Protected Sub ReleaseResources(ByVal disposing As Boolean)
         If Not _disposed AndAlso disposing Then
             ShellNative.ILFree(Reference)
-            If shellFolder2 IsNot Nothing Then
+            If shellFolder2 IsNot Nothing AndAlso Marshal.IsComObject(shellFolder2) Then
                 Marshal.ReleaseComObject(shellFolder2)
             End If
         End If

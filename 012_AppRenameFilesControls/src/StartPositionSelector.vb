@@ -1,7 +1,7 @@
 Imports ComponentFactory.Krypton.Toolkit
 
 Partial Friend Class StartPositionSelector
-    Implements c.IRenameOptionControl
+    Implements IMenuVisitor
     Implements IRenameView
 
 
@@ -16,28 +16,28 @@ Partial Friend Class StartPositionSelector
     End Property
 
 
-    Public Property Position() As SelectorPosition
+    Public Property Position() As SubstringMode
         Get
             If RBBegin.Checked Then
-                Return SelectorPosition.Begin
+                Return SubstringMode.FromStart
             ElseIf RBEnd.Checked Then
-                Return SelectorPosition.[End]
+                Return SubstringMode.FromEnd
             ElseIf RBCustom.Checked Then
-                Return SelectorPosition.Custom
+                Return SubstringMode.Custom
             Else
                 ' When no button is checked, this returns the enum's zero value.
                 Return Nothing
             End If
         End Get
-        Set(ByVal value As SelectorPosition)
+        Set(ByVal value As SubstringMode)
             ' A value that matches no case leaves the selection unchanged. Any other value raises
             ' PositionChanged through the button handler.
             Select Case value
-                Case SelectorPosition.Begin
+                Case SubstringMode.FromStart
                     RBBegin.Checked = True
-                Case SelectorPosition.[End]
+                Case SubstringMode.FromEnd
                     RBEnd.Checked = True
-                Case SelectorPosition.Custom
+                Case SubstringMode.Custom
                     RBCustom.Checked = True
             End Select
         End Set
@@ -76,13 +76,13 @@ Partial Friend Class StartPositionSelector
     ''' Begin or End is selected.
     ''' </summary>
     Private Sub CBFromBack_CheckChanged(sender As System.Object, e As System.EventArgs) Handles CBFromEnd.CheckedChanged
-        If Position = SelectorPosition.Custom Then
+        If Position = SubstringMode.Custom Then
             RaiseEvent PositionChanged(Me, System.EventArgs.Empty)
         End If
     End Sub
 
     Private Sub _ValueChanged(sender As System.Object, e As System.EventArgs) Handles NUD.ValueChanged
-        If Position = SelectorPosition.Custom Then
+        If Position = SubstringMode.Custom Then
             RaiseEvent PositionChanged(Me, System.EventArgs.Empty)
         End If
     End Sub
@@ -100,16 +100,16 @@ Partial Friend Class StartPositionSelector
 
 #Region "IRenameOptionControl Members"
 
-    Public Sub SetConfig(ByVal config As c.ColumnContext) Implements c.IRenameOptionControl.SetConfig
+    Public Sub SetConfig(ByVal config As ConfigNode) Implements IMenuVisitor.Visit
 
     End Sub
 
-    Public Sub OnEdit(ByVal config As c.ColumnContext) Implements c.IRenameOptionControl.OnEdit
+    Public Sub OnEdit(ByVal config As ConfigNode) Implements IMenuVisitor.Leave
 
     End Sub
 
 
-    Public Function GetName() As String Implements c.IRenameOptionControl.GetName
+    Public Function GetName() As String Implements IMenuVisitor.GetName
         Return "RenameFiles.PositionSelector"
     End Function
 #End Region

@@ -2,9 +2,9 @@ Imports TextKeys
 
 Friend NotInheritable Class Startup
 
-    Private Shared _application As ShellApplication
+    Private Shared _application As c.f.ApplicationHost
 
-    Public Shared ReadOnly Property GetApplication() As ShellApplication
+    Public Shared ReadOnly Property GetApplication() As c.f.ApplicationHost
         Get
             Return _application
         End Get
@@ -12,14 +12,14 @@ Friend NotInheritable Class Startup
 
     <STAThread()>
     Public Shared Sub Main(ByVal args As String())
-        _application = New ShellApplication(args, GetType(MainForm), CType(11, WellaLor.ApplicationName))
-        _application.IsSingleInstance = True
-        _application.AddStartupHandler(New AppConfig.StartupHandler(AddressOf OnNextInstance))
+        _application = New c.f.ApplicationHost(args, GetType(MainForm), CType(4, MineLor.WellaLor.ApplicationName))
+        _application.SingleInstance = True
+        _application.AddStartupHandler(New c.IApplicationHost.StartupHandler(AddressOf OnNextInstance))
         _application.Run()
     End Sub
 
-    Private Shared Sub OnNextInstance(ByVal sender As Object, ByVal e As StartupArgs)
-        CType(_application.MainFormInstance, MainForm).OpenArguments(e.CommandLine)
+    Private Shared Sub OnNextInstance(ByVal sender As Object, ByVal e As c.StartupEventArgs)
+        CType(_application.MainForm, MainForm).ProceedMergeFile(e.CommandLine)
     End Sub
 
 End Class

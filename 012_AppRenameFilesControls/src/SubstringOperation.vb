@@ -6,12 +6,12 @@ Friend Class SubstringOperation
 
     Public Sub New()
         MyBase.New()
-        _Control = New GetString
-        _ControlWrap = New GetStringWrap
+        _Control = New LengthSelector
+        _ControlWrap = New StartPositionSelector
     End Sub
 
-    Private WithEvents _Control As GetString
-    Private WithEvents _ControlWrap As GetStringWrap
+    Private WithEvents _Control As LengthSelector
+    Private WithEvents _ControlWrap As StartPositionSelector
     Private _ControlWithWrap As Control
     Protected Overrides ReadOnly Property GetLocalizedName As String
         Get
@@ -37,10 +37,10 @@ Friend Class SubstringOperation
     End Property
 
     Public Overrides Function Transform(ByVal Str As String) As String
-        Select Case _ControlWrap._StartPosition
-            Case SubstringMode.FromStart : Return GetString(Str, _Control._Length, False)
-            Case SubstringMode.FromEnd : Return GetString(Str, _Control._Length, True)
-            Case SubstringMode.Custom : Return GetString(Str, _ControlWrap._CustomPosition, _Control._Length, _ControlWrap._FromEnd)
+        Select Case _ControlWrap.Position
+            Case SubstringMode.FromStart : Return GetString(Str, _Control.Length, False)
+            Case SubstringMode.FromEnd : Return GetString(Str, _Control.Length, True)
+            Case SubstringMode.Custom : Return GetString(Str, _ControlWrap.Count, _Control.Length, _ControlWrap.FromEnd)
             ' A stored or parsed mode outside SubstringMode ends here.
             Case Else : Throw New ArgumentException
         End Select
@@ -75,11 +75,11 @@ Friend Class SubstringOperation
         Return Str.Substring(StartPos, Length)
     End Function
 
-    Private Sub _Control_Apply(ByVal sender As Object, ByVal e As EventArgs) Handles _Control.Apply
+    Private Sub _Control_Apply(ByVal sender As Object, ByVal e As EventArgs) Handles _Control.LengthChanged
         ApplyChanged()
     End Sub
 
-    Private Sub _ControlWrap_Apply(ByVal sender As Object, ByVal e As EventArgs) Handles _ControlWrap.Apply
+    Private Sub _ControlWrap_Apply(ByVal sender As Object, ByVal e As EventArgs) Handles _ControlWrap.PositionChanged
         ApplyChanged()
     End Sub
 
@@ -90,40 +90,40 @@ Friend Class SubstringOperation
         Length
     End Enum
 
-    Protected Overloads Overrides Sub LoadSettings(ByVal RegistryKeySetting As Microsoft.Win32.RegistryKey)
+    Protected Friend Overloads Overrides Sub LoadSettings(ByVal RegistryKeySetting As Microsoft.Win32.RegistryKey)
         MyBase.LoadSettings(RegistryKeySetting)
         With _ControlWrap
             ' Defaults are FromStart, offset 0 and length 1.
-            ._StartPosition = RegistryReader.GetValue(Of SubstringMode)(RegistryKeySetting, [Enum].GetName(GetType(Setting), Setting.StartPosition), SubstringMode.FromStart)
-            ._CustomPosition = RegistryReader.GetValue(Of Integer)(RegistryKeySetting, [Enum].GetName(GetType(Setting), Setting.CustomPosition), 0)
-            ._FromEnd = RegistryReader.GetValue(Of Boolean)(RegistryKeySetting, [Enum].GetName(GetType(Setting), Setting.FromEnd), False)
+            .Position = RegistryReader.GetValue(Of SubstringMode)(RegistryKeySetting, [Enum].GetName(GetType(Setting), Setting.StartPosition), SubstringMode.FromStart)
+            .Count = RegistryReader.GetValue(Of Integer)(RegistryKeySetting, [Enum].GetName(GetType(Setting), Setting.CustomPosition), 0)
+            .FromEnd = RegistryReader.GetValue(Of Boolean)(RegistryKeySetting, [Enum].GetName(GetType(Setting), Setting.FromEnd), False)
         End With
-        Me._Control._Length = RegistryReader.GetValue(Of Integer)(RegistryKeySetting, [Enum].GetName(GetType(Setting), Setting.Length), 1)
+        Me._Control.Length = RegistryReader.GetValue(Of Integer)(RegistryKeySetting, [Enum].GetName(GetType(Setting), Setting.Length), 1)
     End Sub
-    Protected Overloads Overrides Sub SaveSettings(ByVal RegistryKeySetting As Microsoft.Win32.RegistryKey)
+    Protected Friend Overloads Overrides Sub SaveSettings(ByVal RegistryKeySetting As Microsoft.Win32.RegistryKey)
         MyBase.SaveSettings(RegistryKeySetting)
         ' The mode is stored as its integer value, which LoadSettings and ApplySetting convert
         ' back.
-        RegistryKeySetting.SetValue([Enum].GetName(GetType(Setting), Setting.StartPosition), CInt(Me._ControlWrap._StartPosition))
-        RegistryKeySetting.SetValue([Enum].GetName(GetType(Setting), Setting.CustomPosition), Me._ControlWrap._CustomPosition)
-        RegistryKeySetting.SetValue([Enum].GetName(GetType(Setting), Setting.FromEnd), Me._ControlWrap._FromEnd)
-        RegistryKeySetting.SetValue([Enum].GetName(GetType(Setting), Setting.Length), Me._Control._Length)
+        RegistryKeySetting.SetValue([Enum].GetName(GetType(Setting), Setting.StartPosition), CInt(Me._ControlWrap.Position))
+        RegistryKeySetting.SetValue([Enum].GetName(GetType(Setting), Setting.CustomPosition), Me._ControlWrap.Count)
+        RegistryKeySetting.SetValue([Enum].GetName(GetType(Setting), Setting.FromEnd), Me._ControlWrap.FromEnd)
+        RegistryKeySetting.SetValue([Enum].GetName(GetType(Setting), Setting.Length), Me._Control.Length)
     End Sub
 
     Protected Overloads Overrides Sub ApplySetting(ByVal StrPair As RenameRule.StringPair)
         Select Case CType([Enum].Parse(GetType(Setting), StrPair.Name), Setting)
             ' There is no range check here, so an unknown number only fails later in Transform.
-            Case Setting.StartPosition : Me._ControlWrap._StartPosition = CType(CInt(StrPair.Value), SubstringMode)
-            Case Setting.CustomPosition : Me._ControlWrap._CustomPosition = CInt(StrPair.Value)
-            Case Setting.FromEnd : Me._ControlWrap._FromEnd = CBool(StrPair.Value)
-            Case Setting.Length : Me._Control._Length = CInt(StrPair.Value)
+            Case Setting.StartPosition : Me._ControlWrap.Position = CType(CInt(StrPair.Value), SubstringMode)
+            Case Setting.CustomPosition : Me._ControlWrap.Count = CInt(StrPair.Value)
+            Case Setting.FromEnd : Me._ControlWrap.FromEnd = CBool(StrPair.Value)
+            Case Setting.Length : Me._Control.Length = CInt(StrPair.Value)
         End Select
     End Sub
     Public Overrides Function SerializeSettings() As String
         Return RenameRule.Concat(New RenameRule.StringPair() { _
-            New RenameRule.StringPair([Enum].GetName(GetType(Setting), Setting.StartPosition), CStr(CInt(Me._ControlWrap._StartPosition))), _
-            New RenameRule.StringPair([Enum].GetName(GetType(Setting), Setting.CustomPosition), Me._ControlWrap._CustomPosition.ToString), _
-            New RenameRule.StringPair([Enum].GetName(GetType(Setting), Setting.FromEnd), Me._ControlWrap._FromEnd.ToString), _
-            New RenameRule.StringPair([Enum].GetName(GetType(Setting), Setting.Length), Me._Control._Length.ToString)})
+            New RenameRule.StringPair([Enum].GetName(GetType(Setting), Setting.StartPosition), CStr(CInt(Me._ControlWrap.Position))), _
+            New RenameRule.StringPair([Enum].GetName(GetType(Setting), Setting.CustomPosition), Me._ControlWrap.Count.ToString), _
+            New RenameRule.StringPair([Enum].GetName(GetType(Setting), Setting.FromEnd), Me._ControlWrap.FromEnd.ToString), _
+            New RenameRule.StringPair([Enum].GetName(GetType(Setting), Setting.Length), Me._Control.Length.ToString)})
     End Function
 End Class

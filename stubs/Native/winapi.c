@@ -215,3 +215,11 @@ int PathParseIconLocationW(char *location) {
     *comma = 0;
     return atoi(comma + 1);
 }
+
+/* user32 EnumDisplayMonitors (the screen layout, read when a full-screen window is sized): no
+   monitor to report, so the callback is never called. */
+int EnumDisplayMonitors(HANDLE hdc, const void *clip, void *callback, intptr_t data) { (void)hdc; (void)clip; (void)callback; (void)data; return 1; }
+
+/* user32 SendMessageTimeoutW (a broadcast that a system setting changed, also sent when the
+   screen saver settings open): there is no other window to answer it. */
+intptr_t SendMessageTimeoutW(HANDLE hWnd, unsigned msg, intptr_t wParam, intptr_t lParam, unsigned flags, unsigned timeout, intptr_t *result) { (void)hWnd; (void)msg; (void)wParam; (void)lParam; (void)flags; (void)timeout; if (result) *result = 0; return 1; }

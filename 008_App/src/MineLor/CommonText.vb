@@ -105,5 +105,7 @@ Namespace MineLor
 		ButDelete
 		ButSaveInformation
 		ProgramName
+		Clipboard
+		Quit
 	End Enum
 End Namespace

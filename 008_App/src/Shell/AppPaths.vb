@@ -15,6 +15,16 @@ Namespace Shell
             End Get
         End Property
 
+        ''' <summary>
+        ''' The folder the suite is installed in (the folder of this library), also when its code
+        ''' runs inside another program, such as Explorer with the shell extension.
+        ''' </summary>
+        Public Shared ReadOnly Property InstallDirectory As String
+            Get
+                Return IO.Path.GetDirectoryName(GetType(AppPaths).Assembly.Location)
+            End Get
+        End Property
+
         Public Shared ReadOnly Property CurrentProcessId As Integer
             Get
                 Return Process.GetCurrentProcess().Id

@@ -48,6 +48,20 @@ Public NotInheritable Class RegistryHelper
         ' unchanged, and a bare hive name gets no trailing backslash.
         If String.IsNullOrEmpty(tmp) Then Return tmp2 Else Return tmp2 & "\" & tmp
     End Function
+
+    ''' <summary>
+    ''' Opens the registry editor at the key (short hive names such as HKCU are expanded): the
+    ''' editor starts at the key its LastKey value names. A value name is then typed into the
+    ''' editor's value list, which selects that value.
+    ''' </summary>
+    Public Shared Sub JumpRegedit(ByVal keyName As String, Optional ByVal valueName As String = "")
+        Dim root As String = If(AppPaths.Version < LogLevel.Error, "My Computer\", "Computer\")
+        Microsoft.Win32.Registry.SetValue("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Applets\Regedit", "LastKey", root & ExpandHiveName(keyName.Trim().Trim("\"c)))
+        Dim editor As Process = Process.Start("regedit.exe")
+        If String.IsNullOrEmpty(valueName) Then Return
+        editor.WaitForInputIdle()
+        SendKeys.SendWait("{TAB}" & valueName)
+    End Sub
     Public Shared Function GetHiveHandle(ByVal fullName As String, ByRef subKeyName As String) As IntPtr
         ' RegistryHive values are the predefined native root handles, so the cast gives a handle
         ' that native calls accept directly.
@@ -657,6 +671,15 @@ Public NotInheritable Class RegistryHelper
         If (num < minValue) OrElse (num > maxValue) Then Return defaultValue
         Return num
     End Function
+
+    ''' <summary>
+    ''' Deletes every subkey of an open key, with their own subkeys; the key's values stay.
+    ''' </summary>
+    Public Shared Sub DeleteSubKeys(ByVal key As Microsoft.Win32.RegistryKey)
+        For Each name As String In key.GetSubKeyNames()
+            key.DeleteSubKeyTree(name)
+        Next
+    End Sub
 End Class
 End Namespace
 

@@ -24,6 +24,20 @@ Namespace c
             End Using
         End Function
 
+        ''' <summary>
+        ''' The checksum by the methods of the shell extension's column: Adler-32, or the
+        ''' algorithm of the same name (CRC is CRC32).
+        ''' </summary>
+        Public Shared Function Compute(ByVal fileName As String, ByVal method As MineLor.HashMethod) As String
+            If method <> MineLor.HashMethod.Adler Then Return Compute(fileName, CType(method - 1, MineLor.HashAlgorithm))
+            Dim a As UInteger = 1, b As UInteger
+            For Each value As Byte In File.ReadAllBytes(fileName)
+                a = (a + value) Mod 65521UI
+                b = (b + a) Mod 65521UI
+            Next
+            Return ((b << 16) Or a).ToString("X8")
+        End Function
+
         Private Shared Function Crc32(ByVal stream As Stream) As Byte()
             Dim table(255) As UInteger
             For i As UInteger = 0 To 255

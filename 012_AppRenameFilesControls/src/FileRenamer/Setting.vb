@@ -47,7 +47,7 @@ Friend NotInheritable Class FileRenamerSettings
     ''' <summary>
     ''' SaveSettings writes through this same key.
     ''' </summary>
-    Public Shared SettingsKey As Microsoft.Win32.RegistryKey = CommonService.GetRegistryKey(Startup.GetApplication().RegistryKeys.BaseName, True)
+    Public Shared SettingsKey As Microsoft.Win32.RegistryKey = Startup.GetApplication().Settings.Key
 
     Shared Sub New()
         NameArea = RegistryReader.GetValue(Of Integer)(SettingsKey, [Enum].GetName(GetType(FileRenamer.Setting), FileRenamer.Setting.NameArea), 0)
@@ -57,9 +57,10 @@ Friend NotInheritable Class FileRenamerSettings
         AutoCorrect = RegistryReader.GetValue(Of Boolean)(SettingsKey, [Enum].GetName(GetType(FileRenamer.Setting), FileRenamer.Setting.AutoCorrect), True)
         AutoRevert = RegistryReader.GetValue(Of Boolean)(SettingsKey, [Enum].GetName(GetType(FileRenamer.Setting), FileRenamer.Setting.AutoRevert), True)
         AutoReplace = RegistryReader.GetValue(Of Boolean)(SettingsKey, [Enum].GetName(GetType(FileRenamer.Setting), FileRenamer.Setting.AutoReplace), True)
-        ' Only a MultiString value is taken. Its entries pair with ReplaceableChars by position.
-        If RegistryReader.IsValueExist(SettingsKey, [Enum].GetName(GetType(FileRenamer.Setting), FileRenamer.Setting.InvalidCharsReplacements), Microsoft.Win32.RegistryValueKind.MultiString) Then
-            InvalidCharReplacements = CType(SettingsKey.GetValue([Enum].GetName(GetType(FileRenamer.Setting), FileRenamer.Setting.InvalidCharsReplacements)), String())
+        ' Only a MultiString value is taken. Its entries pair with ReplaceableChars by position; the
+        ' registry gives a stored empty entry back as Nothing, which is made empty again.
+        If RegistryKeyChecker.amb(SettingsKey, [Enum].GetName(GetType(FileRenamer.Setting), FileRenamer.Setting.InvalidCharsReplacements), Microsoft.Win32.RegistryValueKind.MultiString) Then
+            InvalidCharReplacements = Array.ConvertAll(CType(SettingsKey.GetValue([Enum].GetName(GetType(FileRenamer.Setting), FileRenamer.Setting.InvalidCharsReplacements)), String()), Function(s) If(s, String.Empty))
         Else
             ' Default is one empty string per replaceable character, so those characters are
             ' removed.
@@ -81,7 +82,7 @@ Friend NotInheritable Class FileRenamerSettings
         End If
         UseExplorerColumns = RegistryReader.GetValue(Of Boolean)(SettingsKey, [Enum].GetName(GetType(FileRenamer.Setting), FileRenamer.Setting.UseExplorerColumns), True)
         ' Special folder display names come from the shell once, at load.
-        With New ShellLogic(TextKeys.Interop.Enum.CSIDL.CSIDL_WINDOWS)
+        With New ShellLogic(MineLor.Interop.Enums.CSIDL.CSIDL_WINDOWS)
             SpecialFolders = .GetAllEnglishDisplayName
             SpecialFoldersUnfiltered = .GetAllDisplayName(False)
         End With

@@ -179,5 +179,15 @@ Namespace MineLor.WellaLor
 		''' Quản lý cửa sổ
 		''' </summary>
 		WindowManager
+
+		''' <summary>
+		''' Công cụ khác (Misc tools)
+		''' </summary>
+		MiscTools
+
+		''' <summary>
+		''' Phần mở rộng của Explorer (menu ngữ cảnh, biểu tượng phủ, cột)
+		''' </summary>
+		BelvaNia
 	End Enum
 End Namespace

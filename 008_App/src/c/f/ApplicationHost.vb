@@ -88,6 +88,17 @@ Namespace c.f
             End Set
         End Property
 
+        ''' <summary>
+        ''' How the main form shows; a top-level window of its own is the only way here.
+        ''' </summary>
+        Public Property WindowBehaviour As DisplayMode
+
+        ''' <summary>
+        ''' False: the main form is not the program's only window. It is shown and may hand over to
+        ''' another window, and the run lasts until the last open window closes.
+        ''' </summary>
+        Public Property Visible As Boolean = True
+
         Public ReadOnly Property CommandLine As String() Implements IApplicationHost.CommandLine
             Get
                 Return _commandLine
@@ -108,7 +119,15 @@ Namespace c.f
                 If e.Cancel Then Return
             End If
             _mainForm = DirectCast(Activator.CreateInstance(_mainFormType), Form)
-            Application.Run(_mainForm)
+            If Visible Then
+                Application.Run(_mainForm)
+            Else
+                Dim exitWhenNoWindow As EventHandler = Sub() If Application.OpenForms.Count = 0 Then Application.ExitThread()
+                AddHandler Application.Idle, exitWhenNoWindow
+                _mainForm.Show()
+                Application.Run()
+                RemoveHandler Application.Idle, exitWhenNoWindow
+            End If
             If _instanceListener IsNot Nothing Then _instanceListener.Stop()
         End Sub
 

@@ -5,6 +5,8 @@ Namespace Shell.a.a
     <Flags()>
     Public Enum ProcessAccess
         VMRead = &H10
+        SetQuota = &H100
+        AllAccess = &H1F0FFF
         QueryInformation = &H400
         QueryLimitedInformation = &H1000
     End Enum

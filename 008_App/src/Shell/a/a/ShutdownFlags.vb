@@ -13,6 +13,10 @@ Namespace Shell.a.a
         ExitApplicationFirst = 4
         PowerOff = 8
         ''' <summary>
+        ''' EWX_FORCEIFHUNG: programs that do not answer are closed.
+        ''' </summary>
+        ForceIfHung = &H10
+        ''' <summary>
         ''' Suspend and Hibernate go to SetSystemPowerState instead of ExitWindowsEx.
         ''' </summary>
         Suspend = &H10000
