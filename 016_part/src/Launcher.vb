@@ -19,7 +19,6 @@ Friend Class Launcher
     <STAThread>
     Public Shared Sub Main(ByVal args As String())
         hostInstance = New ApplicationHost(args, GetType(MainWindow), MineLor.WellaLor.ApplicationName.ServiceManager)
-        DirectCast(hostInstance, IAppHost).EnableVisualStyles = True
         DirectCast(hostInstance, IAppHost).Run()
     End Sub
 End Class

@@ -11,7 +11,7 @@ Friend Module ServiceRegistry
         End If
         Dim startType As Integer
         If key.GetValueKind("Start") = RegistryValueKind.DWord Then
-            startType = CInt(key.GetValue("start"))
+            startType = CInt(key.GetValue("Start"))
             If startType > 5 Then startType = 5
         Else
             startType = 5
@@ -24,9 +24,9 @@ Friend Module ServiceRegistry
         Dim key As RegistryKey = ServicesRootKey.OpenSubKey(serviceName, True)
         If key Is Nothing Then Return
         If disable Then
-            key.SetValue("start", 4)
+            key.SetValue("Start", 4)
         Else
-            key.SetValue("start", startType)
+            key.SetValue("Start", startType)
         End If
     End Sub
 
@@ -43,7 +43,7 @@ Friend Module ServiceRegistry
         SetStartType("ALG", value <> 0, 3)
     End Sub
     Public Function GetAppMgmtStartType() As Integer
-        Return GetStartType("")
+        Return GetStartType("AppMgmt")
     End Function
     Public Sub SetAppMgmtStartType(ByVal value As Integer)
         SetStartType("AppMgmt", value <> 0, 3)
@@ -67,7 +67,7 @@ Friend Module ServiceRegistry
         SetStartType("Browser", value <> 0, 2)
     End Sub
     Public Function GetCiSvcStartType() As Integer
-        Return GetStartType("")
+        Return GetStartType("CiSvc")
     End Function
     Public Sub SetCiSvcStartType(ByVal value As Integer)
         SetStartType("CiSvc", value <> 0, 3)
@@ -133,7 +133,7 @@ Friend Module ServiceRegistry
         SetStartType("ehSched", value <> 0, 2)
     End Sub
     Public Function GetErSvcStartType() As Integer
-        Return GetStartType("")
+        Return GetStartType("ERSvc")
     End Function
     Public Sub SetErSvcStartType(ByVal value As Integer)
         SetStartType("ERSvc", value <> 0, 2)
@@ -157,7 +157,7 @@ Friend Module ServiceRegistry
         SetStartType("FastUserSwitchingCompatibility", value <> 0, 2)
     End Sub
     Public Function GetHelpSvcStartType() As Integer
-        Return GetStartType("")
+        Return GetStartType("helpsvc")
     End Function
     Public Sub SetHelpSvcStartType(ByVal value As Integer)
         SetStartType("helpsvc", value <> 0, 2)
@@ -211,7 +211,7 @@ Friend Module ServiceRegistry
         SetStartType("MHN", value <> 0, 3)
     End Sub
     Public Function GetMnmSvcStartType() As Integer
-        Return GetStartType("")
+        Return GetStartType("mnmsrvc")
     End Function
     Public Sub SetMnmSvcStartType(ByVal value As Integer)
         SetStartType("mnmsrvc", value <> 0, 3)
@@ -259,13 +259,13 @@ Friend Module ServiceRegistry
         SetStartType("Nla", value <> 0, 3)
     End Sub
     Public Function GetNtLmSspStartType() As Integer
-        Return GetStartType("")
+        Return GetStartType("NtLmSsp")
     End Function
     Public Sub SetNtLmSspStartType(ByVal value As Integer)
         SetStartType("NtLmSsp", value <> 0, 3)
     End Sub
     Public Function GetNtmsSvcStartType() As Integer
-        Return GetStartType("")
+        Return GetStartType("NtmsSvc")
     End Function
     Public Sub SetNtmsSvcStartType(ByVal value As Integer)
         SetStartType("NtmsSvc", value <> 0, 3)
@@ -325,7 +325,7 @@ Friend Module ServiceRegistry
         SetStartType("RpcLocator", value <> 0, 3)
     End Sub
     Public Function GetRpcSsStartType() As Integer
-        Return GetStartType("")
+        Return GetStartType("RpcSs")
     End Function
     Public Sub SetRpcSsStartType(ByVal value As Integer)
         SetStartType("RpcSs", value <> 0, 2)
@@ -391,7 +391,7 @@ Friend Module ServiceRegistry
         SetStartType("srservice", value <> 0, 2)
     End Sub
     Public Function GetSsdpSrvStartType() As Integer
-        Return GetStartType("")
+        Return GetStartType("SSDPSRV")
     End Function
     Public Sub SetSsdpSrvStartType(ByVal value As Integer)
         SetStartType("SSDPSRV", value <> 0, 3)
@@ -403,7 +403,7 @@ Friend Module ServiceRegistry
         SetStartType("stisvc", value <> 0, 3)
     End Sub
     Public Function GetSwPrvStartType() As Integer
-        Return GetStartType("")
+        Return GetStartType("SwPrv")
     End Function
     Public Sub SetSwPrvStartType(ByVal value As Integer)
         SetStartType("SwPrv", value <> 0, 3)
@@ -433,13 +433,13 @@ Friend Module ServiceRegistry
         SetStartType("Themes", value <> 0, 2)
     End Sub
     Public Function GetTlntSvrStartType() As Integer
-        Return GetStartType("")
+        Return GetStartType("TlntSvr")
     End Function
     Public Sub SetTlntSvrStartType(ByVal value As Integer)
         SetStartType("TlntSvr", value <> 0, 4)
     End Sub
     Public Function GetTrkWksStartType() As Integer
-        Return GetStartType("")
+        Return GetStartType("TrkWks")
     End Function
     Public Sub SetTrkWksStartType(ByVal value As Integer)
         SetStartType("TrkWks", value <> 0, 2)
@@ -481,13 +481,13 @@ Friend Module ServiceRegistry
         SetStartType("WebClient", value <> 0, 2)
     End Sub
     Public Function GetWinmgmtStartType() As Integer
-        Return GetStartType("")
+        Return GetStartType("winmgmt")
     End Function
     Public Sub SetWinmgmtStartType(ByVal value As Integer)
         SetStartType("winmgmt", value <> 0, 2)
     End Sub
     Public Function GetWmdmPmSnStartType() As Integer
-        Return GetStartType("")
+        Return GetStartType("WmdmPmSN")
     End Function
     Public Sub SetWmdmPmSnStartType(ByVal value As Integer)
         SetStartType("WmdmPmSN", value <> 0, 3)
@@ -505,7 +505,7 @@ Friend Module ServiceRegistry
         SetStartType("WmiApSrv", value <> 0, 3)
     End Sub
     Public Function GetWscSvcStartType() As Integer
-        Return GetStartType("")
+        Return GetStartType("wscsvc")
     End Function
     Public Sub SetWscSvcStartType(ByVal value As Integer)
         SetStartType("wscsvc", value <> 0, 2)
@@ -517,13 +517,13 @@ Friend Module ServiceRegistry
         SetStartType("wuauserv", value <> 0, 2)
     End Sub
     Public Function GetWzcSvcStartType() As Integer
-        Return GetStartType("")
+        Return GetStartType("WZCSVC")
     End Function
     Public Sub SetWzcSvcStartType(ByVal value As Integer)
         SetStartType("WZCSVC", value <> 0, 2)
     End Sub
     Public Function GetXmlProvStartType() As Integer
-        Return GetStartType("")
+        Return GetStartType("xmlprov")
     End Function
     Public Sub SetXmlProvStartType(ByVal value As Integer)
         SetStartType("xmlprov", value <> 0, 3)

@@ -13,9 +13,9 @@ Friend NotInheritable Class ServiceStartupProfiles
         Dim reader As StringReader = Nothing
         Select Case SystemInfo.CurrentWindowsVersion
             Case WindowsVersion.WindowsXP
-                reader = New StringReader(ServiceResources.GetDefaultWindowsXPXML())
+                reader = New StringReader(ServiceResources.ServiceXP)
             Case WindowsVersion.Windows7
-                reader = New StringReader(ServiceResources.GetDefaultWindows7XML())
+                reader = New StringReader(ServiceResources.ServiceVista)
         End Select
         document = New XmlDocument()
         document.XmlResolver = Nothing
@@ -36,9 +36,9 @@ Friend NotInheritable Class ServiceStartupProfiles
         Dim reader As StringReader = Nothing
         Select Case SystemInfo.CurrentWindowsVersion
             Case WindowsVersion.WindowsXP
-                reader = New StringReader(ServiceResources.GetDefaultTweakedXPXML())
+                reader = New StringReader(ServiceResources.ServiceXPRcm)
             Case WindowsVersion.Windows7
-                reader = New StringReader(ServiceResources.GetDefaultWindows7XML())
+                reader = New StringReader(ServiceResources.ServiceVista)
         End Select
         document = New XmlDocument()
         document.XmlResolver = Nothing

@@ -14,6 +14,8 @@ Friend NotInheritable Class Program
     <STAThread>
     Public Shared Sub Main(args As String())
 
+        core = New StartupApplication(args, GetType(MainWindow), MineLor.WellaLor.ApplicationName.QuickCleaner)
+
         ' Only a single argument equal to "/Auto", compared case-insensitively, runs silently; any
         ' other arguments open the main window.
         If args.Length = 1 AndAlso [String].Compare(args(0), "/Auto", True) = 0 Then
@@ -31,7 +33,6 @@ Friend NotInheritable Class Program
             Return
         End If
 
-        core = New StartupApplication(args, GetType(MainWindow), MineLor.WellaLor.ApplicationName.QuickCleaner)
         DirectCast(core, IApplicationRunner).Run()
 
     End Sub
@@ -40,7 +41,7 @@ Friend NotInheritable Class Program
 
         Dim packs As Scanner() = ScannerCatalog.GetScanners()
 
-        Dim scannerOptions As Microsoft.Win32.RegistryKey = Application.Settings.RootKey.OpenSubKey("Scanners")
+        Dim scannerOptions As Microsoft.Win32.RegistryKey = Application.Settings.Key.OpenSubKey("Scanners")
 
         ' If the Scanners key is missing, every item keeps its default enabled state.
         If Not scannerOptions Is Nothing Then

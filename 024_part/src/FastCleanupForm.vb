@@ -2,8 +2,8 @@ Imports Microsoft.Win32
 Imports System.IO, System.Environment
 
 ''' <summary>
-''' Row indexes in LV are tied to actions in SS and BOK_Clicked, and each row's Tag names its saved
-''' checkbox value, so reordering designer rows means updating both methods.
+''' Row indexes in LV are tied to SS, and each row's Tag names its saved checkbox value and its
+''' action in Clean, so reordering designer rows means updating SS.
 ''' </summary>
 Public NotInheritable Class FastCleanupForm
     Implements IMenuVisitor
@@ -93,66 +93,76 @@ Public NotInheritable Class FastCleanupForm
 
 #Region "Event Handles"
     Private Sub BOK_Clicked(ByVal sender As Object, ByVal e As EventArgs) Handles BOK.Click
-        If LV.Items(0).Checked Then Me._clean(System.IO.Path.GetTempPath)
-        If LV.Items(1).Checked Then
-            ' Each delete failure is ignored, so locked logs are skipped and the rest still go.
-            For Each File As String In System.IO.Directory.GetFiles(GetFolderPath(SpecialFolder.Windows), "*.log")
-                Try
-                    System.IO.File.Delete(File)
-                Catch
-                End Try
-            Next File
-            Me._clean(SystemDirectory & "\wbem\Logs")
-        End If
-        If LV.Items(2).Checked Then Me._clean(GetFolderPath(SpecialFolder.Recent))
-        If LV.Items(3).Checked Then Me._clean(GetFolderPath(SpecialFolder.History))
-        If LV.Items(4).Checked Then Me._clean(GetFolderPath(SpecialFolder.InternetCache))
-        If LV.Items(5).Checked Then Me._clean(GetFolderPath(SpecialFolder.Cookies))
-        If LV.Items(6).Checked Then
-            RegistryHelper.DeleteKey("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\RunMRU")
-            RegistryHelper.DeleteKey("HKEY_CURRENT_USER\Software\Microsoft\Search Assistant\ACMru")
-            RegistryHelper.DeleteKey("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\RecentDocs")
-            RegistryHelper.DeleteValues("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\TrayNotify", "IconStreams")
-            RegistryHelper.DeleteValues("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\TrayNotify", "PastIconsStream")
-            RegistryHelper.DeleteKey("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\ComDlg32\LastVisitedMRU")
-            RegistryHelper.DeleteKey("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\ComDlg32\OpenSaveMRU")
-            RegistryHelper.DeleteValues("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\CopyMoveTo", "LastFolder")
-            RegistryHelper.DeleteValues("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Applets\Regedit", "LastKey")
-            RegistryHelper.DeleteKey("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\StreamMRU")
-            RegistryHelper.DeleteKey("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\Wallpaper\MRU")
-            RegistryHelper.DeleteKey("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\UserAssist\{75048700-EF1F-11D0-9888-006097DEACF9}\Count")
-            RegistryHelper.DeleteValues("HKEY_CURRENT_USER\Software\Microsoft\Office\8.0\Word\Data", "Settings")
-            RegistryHelper.DeleteValues("HKEY_CURRENT_USER\Software\Microsoft\Office\9.0\Word\Data", "Settings")
-            RegistryHelper.DeleteValues("HKEY_CURRENT_USER\Software\Microsoft\Office\10.0\Word\Data", "Settings")
-            RegistryHelper.DeleteValues("HKEY_CURRENT_USER\Software\Microsoft\Office\11.0\Word\Data", "Settings")
-            RegistryHelper.DeleteValues("HKEY_CURRENT_USER\Software\Microsoft\Office\12.0\Word\Data", "Settings")
-            RegistryHelper.DeleteKey("HKEY_CURRENT_USER\Software\Microsoft\MediaPlayer\Player\RecentFileList")
-            RegistryHelper.DeleteKey("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Applets\Paint\Recent File List")
-            RegistryHelper.DeleteKey("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Applets\Wordpad\Recent File List")
-            RegistryHelper.DeleteKey("HKEY_CURRENT_USER\Software\Microsoft\Internet Explorer\TypedURLs")
-            RegistryHelper.DeleteKey("HKEY_CURRENT_USER\Software\Microsoft\Conferencing\UI\CallMRU")
-            RegistryHelper.DeleteKey("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\Map Network Drive MRU")
-        End If
-        If LV.Items(7).Checked Then Me._clean(GetFolderPath(SpecialFolder.CommonApplicationData) & "\Microsoft\Windows\WER")
-        If LV.Items(8).Checked Then Me._clean(GetFolderPath(SpecialFolder.LocalApplicationData) & "\Microsoft\Windows\WER")
+        For Each item As ListViewItem In LV.Items
+            If item.Checked Then Clean(CStr(item.Tag))
+        Next
 
         Me.SS()
+    End Sub
+
+    ''' <summary>
+    ''' Cleans what the row of this Tag stands for; the quick cleaner runs its items through it too.
+    ''' </summary>
+    Public Shared Sub Clean(ByVal row As String)
+        Select Case row
+            Case "Temp" : _clean(System.IO.Path.GetTempPath)
+            Case "Log"
+                ' Each delete failure is ignored, so locked logs are skipped and the rest still go.
+                For Each File As String In System.IO.Directory.GetFiles(GetFolderPath(SpecialFolder.Windows), "*.log")
+                    Try
+                        System.IO.File.Delete(File)
+                    Catch
+                    End Try
+                Next File
+                _clean(SystemDirectory & "\wbem\Logs")
+            Case "Recent" : _clean(GetFolderPath(SpecialFolder.Recent))
+            Case "History" : _clean(GetFolderPath(SpecialFolder.History))
+            Case "InternetCache" : _clean(GetFolderPath(SpecialFolder.InternetCache))
+            Case "Cookie" : _clean(GetFolderPath(SpecialFolder.Cookies))
+            Case "Registry"
+                RegistryHelper.DeleteKey("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\RunMRU")
+                RegistryHelper.DeleteKey("HKEY_CURRENT_USER\Software\Microsoft\Search Assistant\ACMru")
+                RegistryHelper.DeleteKey("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\RecentDocs")
+                RegistryHelper.DeleteValues("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\TrayNotify", "IconStreams")
+                RegistryHelper.DeleteValues("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\TrayNotify", "PastIconsStream")
+                RegistryHelper.DeleteKey("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\ComDlg32\LastVisitedMRU")
+                RegistryHelper.DeleteKey("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\ComDlg32\OpenSaveMRU")
+                RegistryHelper.DeleteValues("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\CopyMoveTo", "LastFolder")
+                RegistryHelper.DeleteValues("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Applets\Regedit", "LastKey")
+                RegistryHelper.DeleteKey("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\StreamMRU")
+                RegistryHelper.DeleteKey("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\Wallpaper\MRU")
+                RegistryHelper.DeleteKey("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\UserAssist\{75048700-EF1F-11D0-9888-006097DEACF9}\Count")
+                RegistryHelper.DeleteValues("HKEY_CURRENT_USER\Software\Microsoft\Office\8.0\Word\Data", "Settings")
+                RegistryHelper.DeleteValues("HKEY_CURRENT_USER\Software\Microsoft\Office\9.0\Word\Data", "Settings")
+                RegistryHelper.DeleteValues("HKEY_CURRENT_USER\Software\Microsoft\Office\10.0\Word\Data", "Settings")
+                RegistryHelper.DeleteValues("HKEY_CURRENT_USER\Software\Microsoft\Office\11.0\Word\Data", "Settings")
+                RegistryHelper.DeleteValues("HKEY_CURRENT_USER\Software\Microsoft\Office\12.0\Word\Data", "Settings")
+                RegistryHelper.DeleteKey("HKEY_CURRENT_USER\Software\Microsoft\MediaPlayer\Player\RecentFileList")
+                RegistryHelper.DeleteKey("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Applets\Paint\Recent File List")
+                RegistryHelper.DeleteKey("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Applets\Wordpad\Recent File List")
+                RegistryHelper.DeleteKey("HKEY_CURRENT_USER\Software\Microsoft\Internet Explorer\TypedURLs")
+                RegistryHelper.DeleteKey("HKEY_CURRENT_USER\Software\Microsoft\Conferencing\UI\CallMRU")
+                RegistryHelper.DeleteKey("HKEY_CURRENT_USER\Software\Microsoft\Windows\CurrentVersion\Explorer\Map Network Drive MRU")
+
+            Case "WER" : _clean(GetFolderPath(SpecialFolder.CommonApplicationData) & "\Microsoft\Windows\WER")
+            Case "WERU" : _clean(GetFolderPath(SpecialFolder.LocalApplicationData) & "\Microsoft\Windows\WER")
+        End Select
     End Sub
 
     ''' <summary>
     ''' Any failure is swallowed; for a folder that does not exist, listing throws, so it is not
     ''' created here.
     ''' </summary>
-    Private Sub _clean(ByVal folder As String)
+    Private Shared Sub _clean(ByVal folder As String)
         Try
-            Me._clr(folder, False)
+            _clr(folder, False)
 
             ' Recreates the emptied folder so the path exists again after _clr removed the root.
             System.IO.Directory.CreateDirectory(folder)
         Catch
         End Try
     End Sub
-    Private Sub _clr(ByVal folder As String, Optional ByVal keepRoot As Boolean = False)
+    Private Shared Sub _clr(ByVal folder As String, Optional ByVal keepRoot As Boolean = False)
         ' Files go first so that emptied directories can then be removed; each locked file is
         ' skipped on its own.
         For Each FD As String In System.IO.Directory.GetFiles(folder, "*", System.IO.SearchOption.AllDirectories)

@@ -223,3 +223,229 @@ int EnumDisplayMonitors(HANDLE hdc, const void *clip, void *callback, intptr_t d
 /* user32 SendMessageTimeoutW (a broadcast that a system setting changed, also sent when the
    screen saver settings open): there is no other window to answer it. */
 intptr_t SendMessageTimeoutW(HANDLE hWnd, unsigned msg, intptr_t wParam, intptr_t lParam, unsigned flags, unsigned timeout, intptr_t *result) { (void)hWnd; (void)msg; (void)wParam; (void)lParam; (void)flags; (void)timeout; if (result) *result = 0; return 1; }
+
+/* The Explorer extension (028), driven by its host example: the selection Explorer hands over,
+   the menu the extension builds, and the file facts its overlays read. Paths are UTF-16 with "\"
+   standing for "/", as in PathIsDirectoryW above. */
+#include <fcntl.h>
+#include <unistd.h>
+static void utf8_path(const uint16_t *path, char *name, size_t size) {
+    size_t n = 0;
+    for (; path != NULL && *path != 0 && n < size - 4; path++) {
+        unsigned c = *path == '\\' ? '/' : *path;
+        if (c < 0x80) name[n++] = (char)c;
+        else if (c < 0x800) { name[n++] = (char)(0xC0 | c >> 6); name[n++] = (char)(0x80 | (c & 0x3F)); }
+        else { name[n++] = (char)(0xE0 | c >> 12); name[n++] = (char)(0x80 | (c >> 6 & 0x3F)); name[n++] = (char)(0x80 | (c & 0x3F)); }
+    }
+    name[n] = 0;
+}
+static size_t wide_length(const uint16_t *text) { size_t n = 0; while (text && text[n]) n++; return n; }
+
+/* shell32 item id lists: a list of items { uint16 size; bytes } ended by a size of 0. The Desktop
+   is the empty list, as on Windows; ILCreateFromPathW makes one item that holds the UTF-16 path,
+   which SHGetPathFromIDListW gives back (the empty list: $HOME/Desktop). */
+int32_t SHGetSpecialFolderLocation(HANDLE owner, int folder, uint8_t **pidl) {
+    (void)owner;
+    *pidl = NULL;
+    if (folder != 0) return (int32_t)0x80004005;
+    *pidl = calloc(1, 2);
+    return 0;
+}
+uint8_t *ILCreateFromPathW(const uint16_t *path) {
+    size_t bytes = (wide_length(path) + 1) * 2;
+    uint8_t *pidl = calloc(1, bytes + 4);
+    uint16_t size = (uint16_t)(bytes + 2);
+    memcpy(pidl, &size, 2);
+    memcpy(pidl + 2, path, bytes);
+    return pidl;
+}
+static size_t pidl_size(const uint8_t *pidl) {
+    size_t n = 0; uint16_t cb;
+    for (;;) { memcpy(&cb, pidl + n, 2); if (cb == 0) return n + 2; n += cb; }
+}
+int ILIsEqual(const uint8_t *a, const uint8_t *b) {
+    size_t n = pidl_size(a);
+    return n == pidl_size(b) && memcmp(a, b, n) == 0;
+}
+int SHGetPathFromIDListW(const uint8_t *pidl, uint16_t *buffer) {
+    uint16_t cb;
+    memcpy(&cb, pidl, 2);
+    if (cb == 0) {
+        const char *home = getenv("HOME"), *p;
+        size_t n = 0;
+        for (p = home ? home : ""; *p && n < 250; p++) buffer[n++] = (uint8_t)*p;
+        for (p = "/Desktop"; *p; p++) buffer[n++] = (uint8_t)*p;
+        buffer[n] = 0;
+        return 1;
+    }
+    memcpy(buffer, pidl + 2, cb - 2 < 520 ? cb - 2 : 520);
+    return 1;
+}
+
+/* shell32 DragQueryFileW over a DROPFILES block (the CF_HDROP data of a data object): index -1
+   gives the number of files, a NULL buffer the length of one name; else the name is copied. */
+typedef struct { uint32_t pFiles; int32_t x, y; int32_t fNC, fWide; } DROPFILES;
+unsigned DragQueryFileW(const uint8_t *drop, unsigned index, uint16_t *buffer, unsigned size) {
+    const DROPFILES *header = (const DROPFILES *)drop;
+    const uint16_t *name;
+    unsigned i = 0, n;
+    if (drop == NULL || !header->fWide) return 0;
+    for (name = (const uint16_t *)(drop + header->pFiles); *name; name += wide_length(name) + 1, i++) {
+        if (i != index) continue;
+        n = (unsigned)wide_length(name);
+        if (buffer == NULL) return n;
+        if (n >= size) n = size - 1;
+        memcpy(buffer, name, n * 2);
+        buffer[n] = 0;
+        return n;
+    }
+    return index == 0xFFFFFFFFu ? i : 0;
+}
+
+/* shell32 PathIsExe: a program by its extension. */
+int PathIsExe(const uint16_t *path) {
+    static const char *kinds[] = { "exe", "com", "pif", "cmd", "bat", "scf", "scr" };
+    char name[4096], *dot;
+    unsigned k;
+    utf8_path(path, name, sizeof name);
+    dot = strrchr(name, '.');
+    if (dot == NULL || strchr(dot, '/')) return 0;
+    for (k = 0; k < sizeof kinds / sizeof kinds[0]; k++) if (strcasecmp(dot + 1, kinds[k]) == 0) return 1;
+    return 0;
+}
+
+/* shlwapi PathIsRootW: "/", "\", a drive ("C:\") or a share ("\\server" or "\\server\share"). */
+int PathIsRootW(const uint16_t *path) {
+    size_t n = wide_length(path), i, parts = 0;
+    if (n == 1) return path[0] == '/' || path[0] == '\\';
+    if (n == 3 && path[1] == ':' && (path[2] == '\\' || path[2] == '/')) return 1;
+    if (n < 3 || path[0] != '\\' || path[1] != '\\') return 0;
+    for (i = 2; i < n; i++) if (path[i] == '\\') parts++;
+    return parts == 0 || (parts == 1 && path[n - 1] != '\\');
+}
+
+/* user32 GetKeyState: no key is held down here. */
+short GetKeyState(int key) { (void)key; return 0; }
+
+/* user32 menus, kept in memory: the extension inserts its items into the menu its host made, and
+   the host reads them back as Explorer would show them. */
+typedef struct { uint32_t cbSize, fMask, fType, fState, wID; HANDLE hSubMenu, hbmpChecked, hbmpUnchecked; uintptr_t dwItemData;
+                 uint16_t *dwTypeData; uint32_t cch; HANDLE hbmpItem; } MENUITEMINFOW;
+typedef struct { uint32_t type, state, id; HANDLE submenu, bitmap; uintptr_t data; uint16_t *text; } MenuEntry;
+typedef struct { int count; MenuEntry *items; } Menu;
+HANDLE CreatePopupMenu(void) { return (HANDLE)calloc(1, sizeof(Menu)); }
+static int menu_position(Menu *menu, unsigned item, int byPosition) {
+    int i;
+    if (byPosition) return (int)item;
+    for (i = 0; i < menu->count; i++) if (menu->items[i].id == item) return i;
+    return -1;
+}
+int DestroyMenu(HANDLE handle) {
+    Menu *menu = (Menu *)handle;
+    int i;
+    if (menu == NULL) return 0;
+    for (i = 0; i < menu->count; i++) { free(menu->items[i].text); if (menu->items[i].submenu) DestroyMenu(menu->items[i].submenu); }
+    free(menu->items);
+    free(menu);
+    return 1;
+}
+int InsertMenuItemW(HANDLE handle, unsigned item, int byPosition, const MENUITEMINFOW *info) {
+    Menu *menu = (Menu *)handle;
+    MenuEntry entry = { 0 };
+    int at = menu_position(menu, item, byPosition);
+    if (at < 0 || at > menu->count) at = menu->count;
+    if (info->fMask & 0x100) entry.type = info->fType;
+    if (info->fMask & 0x1) entry.state = info->fState;
+    if (info->fMask & 0x2) entry.id = info->wID;
+    if (info->fMask & 0x4) entry.submenu = info->hSubMenu;
+    if (info->fMask & 0x20) entry.data = info->dwItemData;
+    if (info->fMask & 0x80) entry.bitmap = info->hbmpItem;
+    if ((info->fMask & 0x40) && info->dwTypeData) {
+        size_t n = wide_length(info->dwTypeData);
+        entry.text = malloc((n + 1) * 2);
+        memcpy(entry.text, info->dwTypeData, (n + 1) * 2);
+    }
+    menu->items = realloc(menu->items, (menu->count + 1) * sizeof(MenuEntry));
+    memmove(menu->items + at + 1, menu->items + at, (menu->count - at) * sizeof(MenuEntry));
+    menu->items[at] = entry;
+    menu->count++;
+    return 1;
+}
+int GetMenuItemCount(HANDLE handle) { return handle ? ((Menu *)handle)->count : -1; }
+int GetMenuItemInfoW(HANDLE handle, unsigned item, int byPosition, MENUITEMINFOW *info) {
+    Menu *menu = (Menu *)handle;
+    int at = menu_position(menu, item, byPosition);
+    MenuEntry *entry;
+    if (at < 0 || at >= menu->count) return 0;
+    entry = &menu->items[at];
+    if (info->fMask & 0x100) info->fType = entry->type;
+    if (info->fMask & 0x1) info->fState = entry->state;
+    if (info->fMask & 0x2) info->wID = entry->id;
+    if (info->fMask & 0x4) info->hSubMenu = entry->submenu;
+    if (info->fMask & 0x20) info->dwItemData = entry->data;
+    if (info->fMask & 0x80) info->hbmpItem = entry->bitmap;
+    if (info->fMask & 0x40) {
+        uint32_t n = (uint32_t)wide_length(entry->text);
+        if (info->dwTypeData && info->cch > 0) {
+            uint32_t copy = n < info->cch - 1 ? n : info->cch - 1;
+            memcpy(info->dwTypeData, entry->text, copy * 2);
+            info->dwTypeData[copy] = 0;
+        }
+        info->cch = n;
+    }
+    return 1;
+}
+int DeleteMenu(HANDLE handle, unsigned item, unsigned flags) {
+    Menu *menu = (Menu *)handle;
+    int at = menu_position(menu, item, (flags & 0x400) != 0);
+    if (at < 0 || at >= menu->count) return 0;
+    free(menu->items[at].text);
+    if (menu->items[at].submenu) DestroyMenu(menu->items[at].submenu);
+    memmove(menu->items + at, menu->items + at + 1, (menu->count - at - 1) * sizeof(MenuEntry));
+    menu->count--;
+    return 1;
+}
+
+/* kernel32 files: hard links are link(2); CreateFileW opens an existing file or folder (the handle
+   is the file descriptor, INVALID_HANDLE_VALUE when it cannot), GetFileInformationByHandle reads
+   its stat(2) (the link count is st_nlink), GetFileAttributesW its attributes (a symbolic link
+   is a reparse point). */
+#include <sys/time.h>
+int CreateHardLinkW(const uint16_t *fileName, const uint16_t *existingFileName, void *security) {
+    char name[4096], existing[4096];
+    (void)security;
+    utf8_path(fileName, name, sizeof name);
+    utf8_path(existingFileName, existing, sizeof existing);
+    return link(existing, name) == 0;
+}
+HANDLE CreateFileW(const uint16_t *fileName, uint32_t access, uint32_t share, void *security, uint32_t disposition, uint32_t flags, HANDLE templateFile) {
+    char name[4096];
+    (void)access; (void)share; (void)security; (void)flags; (void)templateFile;
+    if (disposition != 3) return -1;
+    utf8_path(fileName, name, sizeof name);
+    return open(name, O_RDONLY);
+}
+int CloseHandle(HANDLE handle) { return handle > 2 && close((int)handle) == 0; }
+typedef struct { uint32_t dwFileAttributes; uint64_t ftCreationTime, ftLastAccessTime, ftLastWriteTime;
+                 uint32_t dwVolumeSerialNumber, nFileSizeHigh, nFileSizeLow, nNumberOfLinks, nFileIndexHigh, nFileIndexLow; } __attribute__((packed, aligned(4))) BY_HANDLE_FILE_INFORMATION;
+static uint64_t file_time(time_t t) { return ((uint64_t)t + 11644473600ULL) * 10000000ULL; }
+int GetFileInformationByHandle(HANDLE handle, BY_HANDLE_FILE_INFORMATION *info) {
+    struct stat st;
+    memset(info, 0, sizeof *info);
+    if (handle < 0 || fstat((int)handle, &st) != 0) return 0;
+    info->dwFileAttributes = S_ISDIR(st.st_mode) ? 0x10 : 0x80;
+    info->ftCreationTime = file_time(st.st_ctime); info->ftLastAccessTime = file_time(st.st_atime); info->ftLastWriteTime = file_time(st.st_mtime);
+    info->dwVolumeSerialNumber = (uint32_t)st.st_dev;
+    info->nFileSizeHigh = (uint32_t)((uint64_t)st.st_size >> 32); info->nFileSizeLow = (uint32_t)st.st_size;
+    info->nNumberOfLinks = (uint32_t)st.st_nlink;
+    info->nFileIndexHigh = (uint32_t)((uint64_t)st.st_ino >> 32); info->nFileIndexLow = (uint32_t)st.st_ino;
+    return 1;
+}
+uint32_t GetFileAttributesW(const uint16_t *fileName) {
+    char name[4096];
+    struct stat st;
+    utf8_path(fileName, name, sizeof name);
+    if (lstat(name, &st) != 0) return 0xFFFFFFFFu;
+    if (S_ISLNK(st.st_mode)) { struct stat target; return stat(name, &target) == 0 && S_ISDIR(target.st_mode) ? 0x410 : 0x400; }
+    return S_ISDIR(st.st_mode) ? 0x10 : 0x80;
+}

@@ -25,6 +25,11 @@ Namespace Shell
             End Get
         End Property
 
+        ''' <summary>
+        ''' The application ID that the suite's programs and their shortcuts share.
+        ''' </summary>
+        Public Const AppUserModelId As String = "SampleVendor.WellaLor"
+
         Public Shared ReadOnly Property CurrentProcessId As Integer
             Get
                 Return Process.GetCurrentProcess().Id

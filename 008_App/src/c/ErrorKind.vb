@@ -7,5 +7,6 @@ Namespace c
         NotFound
         Empty
         Invalid
+        NothingSelected
     End Enum
 End Namespace

@@ -13,6 +13,7 @@ Namespace c
         Private Const HasLinkInfo As Integer = &H2
         Private Const HasName As Integer = &H4
         Private Const HasRelativePath As Integer = &H8
+        Private Const HasArguments As Integer = &H20
         Private Const IsUnicode As Integer = &H80
         Private Shared ReadOnly LinkClsid As New Guid("00021401-0000-0000-C000-000000000046")
 
@@ -35,6 +36,16 @@ Namespace c
                 _targetPath = value
             End Set
         End Property
+
+        ''' <summary>
+        ''' The command-line arguments the shortcut passes to its target.
+        ''' </summary>
+        Public Property Arguments As String
+
+        ''' <summary>
+        ''' The application ID the taskbar groups the started program's windows by.
+        ''' </summary>
+        Public Property AppUserModelId As String
 
         Private Function ReadTarget(ByVal data As Byte()) As String
             Dim flags As Integer = BitConverter.ToInt32(data, &H14)
@@ -87,7 +98,7 @@ Namespace c
             Using stream As New MemoryStream(), writer As New BinaryWriter(stream)
                 writer.Write(HeaderSize)
                 writer.Write(LinkClsid.ToByteArray())
-                writer.Write(HasLinkInfo Or IsUnicode)
+                writer.Write(HasLinkInfo Or IsUnicode Or If(String.IsNullOrEmpty(Arguments), 0, HasArguments))
                 writer.Write(0) ' file attributes
                 writer.Write(New Byte(23) {}) ' creation, access and write times
                 writer.Write(0) ' file size
@@ -112,9 +123,40 @@ Namespace c
                 writer.Write(CByte(0)) ' empty suffix
                 writer.Write(basePathUnicode)
                 writer.Write(CShort(0)) ' empty unicode suffix
+                If Not String.IsNullOrEmpty(Arguments) Then
+                    writer.Write(CShort(Arguments.Length))
+                    writer.Write(Encoding.Unicode.GetBytes(Arguments))
+                End If
+                If Not String.IsNullOrEmpty(AppUserModelId) Then WritePropertyStore(writer)
                 writer.Write(0) ' terminal block
                 File.WriteAllBytes(_linkFile, stream.ToArray())
             End Using
+        End Sub
+
+        ''' <summary>
+        ''' The extra data block of the shortcut's properties, holding System.AppUserModel.ID
+        ''' (property 5 of its format) as a Unicode string.
+        ''' </summary>
+        Private Sub WritePropertyStore(ByVal writer As BinaryWriter)
+            Dim text As Byte() = Encoding.Unicode.GetBytes(AppUserModelId & vbNullChar)
+            Dim padded As Integer = (text.Length + 3) And Not 3
+            Dim valueSize As Integer = 4 + 4 + 1 + 2 + 2 + 4 + padded
+            Dim storageSize As Integer = 4 + 4 + 16 + valueSize + 4
+            writer.Write(8 + storageSize + 4)
+            writer.Write(&HA0000009)
+            writer.Write(storageSize)
+            writer.Write(&H53505331) ' "1SPS"
+            writer.Write(New Guid("9F4C2855-9F79-4B39-A8D0-E1D42DE1D5F3").ToByteArray())
+            writer.Write(valueSize)
+            writer.Write(5)
+            writer.Write(CByte(0))
+            writer.Write(CShort(&H1F)) ' VT_LPWSTR
+            writer.Write(CShort(0))
+            writer.Write(text.Length \ 2)
+            writer.Write(text)
+            writer.Write(New Byte(padded - text.Length - 1) {})
+            writer.Write(0) ' end of the values
+            writer.Write(0) ' end of the storages
         End Sub
     End Class
 End Namespace

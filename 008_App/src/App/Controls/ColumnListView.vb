@@ -4,6 +4,7 @@ Namespace App.Controls
     ''' </summary>
     Public Class ColumnListView
         Inherits ListView
+        Implements System.ComponentModel.ISupportInitialize
 
         ''' <summary>
         ''' The suite's look for its lists: drawn without flicker, whole rows selected.
@@ -18,6 +19,12 @@ Namespace App.Controls
         ''' </summary>
         Public Sub InitializeHeader()
             HeaderStyle = ColumnHeaderStyle.Clickable
+        End Sub
+
+        Public Sub BeginInit() Implements System.ComponentModel.ISupportInitialize.BeginInit
+        End Sub
+
+        Public Sub EndInit() Implements System.ComponentModel.ISupportInitialize.EndInit
         End Sub
     End Class
 End Namespace

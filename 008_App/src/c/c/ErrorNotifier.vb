@@ -7,8 +7,8 @@ Namespace c.c
     Public Class ErrorNotifier
         Inherits ErrorProvider
 
-        Public Sub ShowError(ByVal control As Control, ByVal kind As ErrorKind)
-            SetError(control, CommonTextProvider.GetText(kind))
+        Public Sub ShowError(ByVal control As Control, ByVal kind As ErrorKind, Optional ByVal detail As String = Nothing)
+            SetError(control, CommonTextProvider.GetText(kind) & If(detail Is Nothing, "", ": " & detail))
         End Sub
     End Class
 End Namespace
