@@ -6,7 +6,7 @@ Imports Microsoft.Win32
 ''' </summary>
 <ComClass(AssemblyOverlay.ClassId)>
 Public NotInheritable Class AssemblyOverlay
-    Implements IIconOverlayIdentifier
+    Implements IPathResolver
 
     Public Const ClassId As String = "26121986-0000-0000-0000-000000000013"
     Private m_filterEnabled As Boolean
@@ -17,21 +17,21 @@ Public NotInheritable Class AssemblyOverlay
     Public Sub New()
     End Sub
 
-    Private Function GetOverlayInfo(ByVal iconFile As IntPtr, ByVal maxLength As Integer, ByRef iconIndex As Integer, ByRef flags As Integer) As Integer Implements IIconOverlayIdentifier.GetOverlayInfo
+    Private Function GetOverlayInfo(ByVal iconFile As IntPtr, ByVal maxLength As Integer, ByRef iconIndex As Integer, ByRef flags As Integer) As Integer Implements IPathResolver.ResolveHandleRange
         ' A flags value of 1 (ISIOI_ICONFILE) tells the shell the icon file path is filled in.
         flags = 1
         Dim result As Integer
 
         ' Padded with spaces to maxLength, so copying maxLength characters stays inside the
         ' string.
-        Dim iconPath As String = (AppPaths.DataDirectory & "\IconOverlay\DN.ico").PadRight(maxLength)
+        Dim iconPath As String = (AppDataPaths.DataFolder & "\IconOverlay\DN.ico").PadRight(maxLength)
         Marshal.Copy(iconPath, 0, iconFile, maxLength)
 
         ' The filter is read here and cached for IsMemberOf. Registry changes take effect only
         ' when the shell asks for the overlay info again.
-        m_filterEnabled = RegistryHelper.GetValue(Of Boolean)(HandlerKeys.IconOverlayKey, "Assembly", "EnableFilter", True)
+        m_filterEnabled = RegistryHelper.GetSubKeyValue(HandlerKeys.IconOverlayKey, "Assembly", "EnableFilter", True)
         If m_filterEnabled Then
-            m_filters = RegistryHelper.GetValue(Of String)(HandlerKeys.IconOverlayKey, "Assembly", "Filter", "exe|dll|netmodule").Split("|"c)
+            m_filters = CStr(RegistryHelper.GetSubKeyValue(HandlerKeys.IconOverlayKey, "Assembly", "Filter", "exe|dll|netmodule")).Split("|"c)
             For index As Integer = 0 To m_filters.Length - 1
                 ' Lower-cased to match the lower-cased extension compared in IsMemberOf.
                 m_filters(index) = m_filters(index).ToLower
@@ -42,7 +42,7 @@ Public NotInheritable Class AssemblyOverlay
         Return result
     End Function
 
-    Private Function GetPriority(ByRef priority As Integer) As Integer Implements IIconOverlayIdentifier.GetPriority
+    Private Function GetPriority(ByRef priority As Integer) As Integer Implements IPathResolver.ResolveStatus
         ' 0 is the highest overlay priority.
         priority = 0
         Dim result As Integer
@@ -50,10 +50,10 @@ Public NotInheritable Class AssemblyOverlay
         Return result
     End Function
 
-    Private Function IsMemberOf(ByVal path As String, ByVal attributes As Integer) As Integer Implements IIconOverlayIdentifier.IsMemberOf
+    Private Function IsMemberOf(ByVal path As String, ByVal attributes As Integer) As Integer Implements IPathResolver.ResolvePath
         ' Returning 1 (S_FALSE) means no overlay. Directories (attribute 16) and drive roots
         ' never get one.
-        If (attributes And 16) <> 0 OrElse NativePath.PathIsRoot(path) Then Return 1
+        If (attributes And 16) <> 0 OrElse PathNative.PathIsRoot(path) Then Return 1
         'check if there is a file extension
         Dim result, index As Integer
         Dim found As Boolean
@@ -91,19 +91,19 @@ Public NotInheritable Class AssemblyOverlay
     End Sub
 
     Public Shared Function IsRegistered() As Boolean
-        Return RegistryHelper.GetValue(Of String)(Registry.LocalMachine, RegistryPath, "", "") = ClassIdBraced
+        Return RegistryHelper.GetSubKeyValue(Registry.LocalMachine, RegistryPath, "", "") = ClassIdBraced
     End Function
 
     Public Shared Sub SetRegistered(ByVal value As Boolean)
         If value Then
-            RegistryHelper.SetValue(Registry.LocalMachine, RegistryPath, "", ClassIdBraced)
+            RegistryHelper.SetSubKeyValue(Registry.LocalMachine, RegistryPath, "", ClassIdBraced)
         Else
             Registry.LocalMachine.DeleteSubKey(RegistryPath, False)
         End If
     End Sub
 
     Public Shared Function IsFilterEnabled() As Boolean
-        Return RegistryHelper.GetValue(Of Boolean)(HandlerKeys.IconOverlayKey, "Assembly", "EnableFilter", True)
+        Return RegistryHelper.GetSubKeyValue(HandlerKeys.IconOverlayKey, "Assembly", "EnableFilter", True)
     End Function
 
     Public Shared Sub SetEnableFilter(ByVal value As Boolean)
@@ -111,13 +111,13 @@ Public NotInheritable Class AssemblyOverlay
     End Sub
 
     Public Shared Function GetFilter() As String
-        Return RegistryHelper.GetValue(Of String)(HandlerKeys.IconOverlayKey, "Assembly", "Filter", "exe|dll|netmodule")
+        Return RegistryHelper.GetSubKeyValue(HandlerKeys.IconOverlayKey, "Assembly", "Filter", "exe|dll|netmodule")
     End Function
 
     Public Shared Sub SetFilter(ByVal value As String)
         ' An empty or Nothing value stores the default filter instead.
         If String.IsNullOrEmpty(value) Then value = "exe|dll|netmodule"
-        RegistryHelper.SetValue(HandlerKeys.IconOverlayKey, "Assembly", "Filter", value)
+        RegistryHelper.SetSubKeyValue(HandlerKeys.IconOverlayKey, "Assembly", "Filter", value)
     End Sub
 #End Region
 End Class

@@ -7,18 +7,19 @@ Friend NotInheritable Class HandlerKeys
     ''' Each key below is created if absent and opened once per process, when the class is first
     ''' used.
     ''' </summary>
-    Private Shared settingsKey As WellaLorKey = New WellaLorKey(MineLor.WellaLor.ApplicationName.BelvaNia)
-    Public Shared ContextMenuHandlerKey As RegistryKey = settingsKey.CreateBaseKey().CreateSubKey("ContextMenuHandler")
+    Private Shared settingsKey As Global.c.f.ApplicationSettings = New Global.c.f.ApplicationSettings(MineLor.WellaLor.ApplicationName.BelvaNia)
+    Public Shared ContextMenuHandlerKey As RegistryKey = settingsKey.Key.CreateSubKey("ContextMenuHandler")
 
-    Public Shared ColumnHandlerKey As RegistryKey = settingsKey.CreateBaseKey().CreateSubKey("ColumnHandler")
-    Public Shared IconOverlayKey As RegistryKey = settingsKey.CreateBaseKey().CreateSubKey("IconOverlay")
+    Public Shared ColumnHandlerKey As RegistryKey = settingsKey.Key.CreateSubKey("ColumnHandler")
+    Public Shared IconOverlayKey As RegistryKey = settingsKey.Key.CreateSubKey("IconOverlay")
+    Public Shared SettingsRoot As RegistryKey = settingsKey.Key
     Private Sub New()
     End Sub
 End Class
 
 <ComClass(ColumnHandler.ClassId)> _
 Public NotInheritable Class ColumnHandler
-    Implements IColumnProvider
+    Implements IStorageInfoProvider
 
     Public Const ClassId As String = "26121986-0000-0000-0000-000000000021"
 
@@ -39,7 +40,32 @@ Public NotInheritable Class ColumnHandler
         MyBase.New()
     End Sub
 
-    Private Function Initialize(ByRef info As ColumnInitInfo) As Integer Implements IColumnProvider.Initialize
+    Private Function Initialize(ByRef info As NativePathInfo) As Integer Implements IStorageInfoProvider.GetVolumeInfo
+        checksumMaxFileSize = GetMaxFileSize()
+        checksumMethod = CType(GetChecksumMethod(), HashMethod)
+    End Function
+
+    ''' <summary>
+    ''' The one column: a file's checksum, as text.
+    ''' </summary>
+    Private Function GetColumnInfo(ByVal index As Integer, ByRef info As NativeStreamInfo) As Integer Implements IStorageInfoProvider.GetItemDetails
+        If index > 0 Then Return 1
+        info.Column.FormatId = New Guid(ClassId)
+        info.ValueType = 8 ' VT_BSTR
+        info.Width = 20
+        info.State = &H21 ' SHCOLSTATE_TYPE_STR Or SHCOLSTATE_SLOW
+        info.Title = "Checksum"
+        info.Description = HASH_CAPTION
+    End Function
+
+    ''' <summary>
+    ''' The checksum of a file no larger than the limit (in MB), by the method chosen; folders
+    ''' and larger files have none (S_FALSE).
+    ''' </summary>
+    Private Function GetItemData(ByRef column As NativeObjectRef, ByRef item As NativePropertyKey, ByRef value As Object) As Integer Implements IStorageInfoProvider.GetPropertyValue
+        If column.FormatId <> New Guid(ClassId) OrElse (item.Attributes And 16) <> 0 Then Return 1
+        If New IO.FileInfo(item.File).Length > checksumMaxFileSize * 1048576L Then Return 1
+        value = FileHash.Compute(item.File, checksumMethod)
     End Function
 
 #Region "COM Registration Functions"
@@ -52,14 +78,14 @@ Public NotInheritable Class ColumnHandler
 #End Region
 
     Public Shared Function IsColumnHandlerRegistered() As Boolean
-        Return RegistryHelper.KeyExists(Registry.ClassesRoot, COLUMN_KEYNAME)
+        Return RegistryHelper.KeyExists(Registry.ClassesRoot.Name & "\" & COLUMN_KEYNAME)
     End Function
 
     Public Shared Sub SetColumnHandlerRegistered(ByVal register As Boolean)
         If register Then
             ' Writes the key's default value, which creates the key and marks the handler as
             ' registered.
-            RegistryHelper.SetValue(Registry.ClassesRoot, COLUMN_KEYNAME, "", "BelvaNia.ColumnHandler")
+            RegistryHelper.SetSubKeyValue(Registry.ClassesRoot, COLUMN_KEYNAME, "", "BelvaNia.ColumnHandler")
         Else
             ' Passing False means a missing key raises no error. The call still throws if the
             ' key has subkeys.
@@ -69,11 +95,11 @@ Public NotInheritable Class ColumnHandler
 
     Public Shared Function GetMaxFileSize() As Integer
         ' When the value is missing, the default is 10.
-        Return RegistryHelper.GetValue(Of Integer)(HandlerKeys.ColumnHandlerKey, "Checksum", "MaxFileSize", 10)
+        Return RegistryHelper.GetSubKeyValue(HandlerKeys.ColumnHandlerKey, "Checksum", "MaxFileSize", 10)
     End Function
 
     Public Shared Sub SetMaxFileSize(ByVal value As Integer)
-        RegistryHelper.SetValue(HandlerKeys.ColumnHandlerKey, "Checksum", "MaxFileSize", value)
+        RegistryHelper.SetSubKeyValue(HandlerKeys.ColumnHandlerKey, "Checksum", "MaxFileSize", value)
     End Sub
 
     Public Shared Function GetChecksumMethod() As Integer
@@ -85,11 +111,11 @@ Public NotInheritable Class ColumnHandler
             ' missing value read alike.
             Return 2
         End If
-        Return RegistryHelper.GetBoundedValue(key, "Method", 2, 0, 6)
+        Return RegistryHelper.GetValue(key, "Method", 2, 0, 6)
     End Function
 
     Public Shared Sub SetChecksumMethod(ByVal value As Integer)
-        RegistryHelper.SetValue(HandlerKeys.ColumnHandlerKey, "Checksum", "Method", value)
+        RegistryHelper.SetSubKeyValue(HandlerKeys.ColumnHandlerKey, "Checksum", "Method", value)
     End Sub
 
 End Class

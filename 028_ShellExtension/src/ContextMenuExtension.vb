@@ -8,10 +8,9 @@ Imports System.Runtime.InteropServices.ComTypes
 
 #Region " Component "
 ''' <summary>Shell context menu</summary>
-<ClassInterface(ClassInterfaceType.None)>
 <ComClass(ContextMenuExtension.ClassIdText)>
 Partial Public NotInheritable Class ContextMenuExtension
-  Implements ComShellBase, IShellInitializer
+  Implements IExtendedSink, ISimpleCallback
 
 
 #Region " ComRegister Function "
@@ -42,9 +41,9 @@ Partial Public NotInheritable Class ContextMenuExtension
   Public Shared Function IsServerRegistered() As Boolean
     Dim root As RegistryKey = Registry.ClassesRoot
     ' The shortcut-file key is not part of this check. IsLinkRegistered tests it separately.
-    If RegistryHelper.a(Of String)(root, FolderKey, "", "") <> ClassIdBraced _
-    OrElse RegistryHelper.a(Of String)(root, BackgroundKey, "", "") <> ClassIdBraced _
-    OrElse RegistryHelper.a(Of String)(root, AllFilesKey, "", "") <> ClassIdBraced _
+    If RegistryHelper.GetSubKeyValue(root, FolderKey, "", "") <> ClassIdBraced _
+    OrElse RegistryHelper.GetSubKeyValue(root, BackgroundKey, "", "") <> ClassIdBraced _
+    OrElse RegistryHelper.GetSubKeyValue(root, AllFilesKey, "", "") <> ClassIdBraced _
     Then Return False
     Return True
   End Function
@@ -54,9 +53,9 @@ Partial Public NotInheritable Class ContextMenuExtension
     ' lnkfile. DeleteSubKey with False does not throw for a missing key.
     If register Then
       Dim root As RegistryKey = Registry.ClassesRoot
-      RegistryHelper.a(root, FolderKey, "", ClassIdBraced)
-      RegistryHelper.a(root, BackgroundKey, "", ClassIdBraced)
-      RegistryHelper.a(root, AllFilesKey, "", ClassIdBraced)
+      RegistryHelper.SetSubKeyValue(root, FolderKey, "", ClassIdBraced)
+      RegistryHelper.SetSubKeyValue(root, BackgroundKey, "", ClassIdBraced)
+      RegistryHelper.SetSubKeyValue(root, AllFilesKey, "", ClassIdBraced)
       root = Nothing
     Else
       Dim root As RegistryKey = Registry.ClassesRoot
@@ -70,12 +69,12 @@ Partial Public NotInheritable Class ContextMenuExtension
 
   ''' <summary>[ Get ] Check if the handler is registered for shortcut files</summary>
   Public Shared Function IsLinkRegistered() As Boolean
-    Return RegistryHelper.a(Of String)(Registry.ClassesRoot, LinkFileKey, "", "") = ClassIdBraced
+    Return RegistryHelper.GetSubKeyValue(Registry.ClassesRoot, LinkFileKey, "", "") = ClassIdBraced
   End Function
   ''' <summary>[ Let ] Register/UnRegister the handler for shortcut files</summary>
   Public Shared Sub SetLinkRegistration(ByVal register As Boolean)
     If register Then
-      RegistryHelper.a(Registry.ClassesRoot, LinkFileKey, "", ClassIdBraced)
+      RegistryHelper.SetSubKeyValue(Registry.ClassesRoot, LinkFileKey, "", ClassIdBraced)
     Else
       Registry.ClassesRoot.DeleteSubKey(LinkFileKey, False)
     End If
@@ -91,8 +90,8 @@ Partial Public NotInheritable Class ContextMenuExtension
 
 #Region " Declaration "
   Private Shared ReadOnly desktopPidl As IntPtr ' Desktop folder
-  Private Shared ReadOnly isWin8OrLater As Boolean = (AppPaths.a >= EnvironmentVersion.Windows_8_and_8_1)
-  Private Shared labelTable As ChangeArgs
+  Private Shared ReadOnly isWin8OrLater As Boolean = (AppPaths.Version = LogLevel.Error AndAlso Environment.OSVersion.Version >= New Version(6, 2))
+  Private Shared labelTable As ConfigNode
   ''' <summary>
   ''' This starts out matching the built-in Vietnamese labels from BuildItems, so LoadMenuState
   ''' runs only when Locale.a() reports a different culture.
@@ -146,15 +145,15 @@ Partial Public NotInheritable Class ContextMenuExtension
   ''' <summary>Default root items</summary>
   Friend Shared Function GetDefaultItems() As ShellMenuItem()
     Dim items(2) As ShellMenuItem
-    items(0) = defaultItems(0).os(True)
-    items(1) = defaultItems(36).os(True)
-    items(2) = defaultItems(39).os(True)
+    items(0) = defaultItems(0).Clone(True)
+    items(1) = defaultItems(36).Clone(True)
+    items(2) = defaultItems(39).Clone(True)
     Return items
   End Function
 
   ''' <summary>Get Enabled Item</summary>
   Friend Shared Function GetItem(ByVal id As MenuID) As ShellMenuItem
-    Return defaultItems(id).os(False)
+    Return defaultItems(id).Clone(False)
   End Function
 
   Private Shared Sub BuildItems()
@@ -165,27 +164,27 @@ Partial Public NotInheritable Class ContextMenuExtension
     item = Nothing
 
     SetupItem(MenuID.CopyPath, ShellFlags.Everything, "Copy đường dẫn", "Copy file/folder paths to Clipboard . 7 key combinations", Resources.MenuIcons.CopyPathIcon())
-    SetupItem(MenuID.CommandPrompt, ShellFlags.Read Or ShellFlags.Write Or ShellFlags.Execute Or ShellFlags.f Or ShellFlags.Temporary, "Mở Command Prompt", "Open Command Prompt window here , and enter file name if you select an executable file", Resources.MenuIcons.CommandPromptIcon())
+    SetupItem(MenuID.CommandPrompt, ShellFlags.Read Or ShellFlags.Write Or ShellFlags.Execute Or ShellFlags.SystemFile Or ShellFlags.Temporary, "Mở Command Prompt", "Open Command Prompt window here , and enter file name if you select an executable file", Resources.MenuIcons.CommandPromptIcon())
     SetupItem(MenuID.SwapName, ShellFlags.Archive, "Đảo tên", "Swap two file/folder names", Resources.MenuIcons.SwapNameIcon())
-    SetupItem(MenuID.RunAsConstrainedUser, ShellFlags.f, "Chạy với quyền hạn chế", "Run as constrained User", Resources.MenuIcons.RunAsConstrainedUserIcon())
+    SetupItem(MenuID.RunAsConstrainedUser, ShellFlags.SystemFile, "Chạy với quyền hạn chế", "Run as constrained User", Resources.MenuIcons.RunAsConstrainedUserIcon())
     SetupItem(MenuID.SelectItems, ShellFlags.Read Or ShellFlags.Archive, "Chọn ...", "Select items in this Explorer window using Wildcard or Regular Expression", Resources.MenuIcons.SelectItemsIcon())
     SetupItem(MenuID.MapToDrive, ShellFlags.Read Or ShellFlags.Execute, "Tạo ổ đĩa ảo", "Associates this folder with a drive letter. CTRL: Auto choose first unused drive letter.", Resources.MenuIcons.MapToDriveIcon())
     SetupItem(MenuID.UnmapDrive, ShellFlags.Write, "Bỏ ổ đĩa ảo đã tạo", "Deletes this substituted (virtual) drive.", Resources.MenuIcons.UnmapDriveIcon())
-    SetupItem(MenuID.Checksum, ShellFlags.Hidden Or ShellFlags.f, "Tính Checksum", "Calculate unique checksum of file . Hold Ctrl to auto calculate", MenuLabels.a(ApplicationName.Checksum))
-    SetupItem(MenuID.AddToSendTo, ShellFlags.Read Or ShellFlags.Write Or ShellFlags.Execute Or ShellFlags.f Or ShellFlags.Temporary, "Tạo shortcut ở Send-To", "Create a shortcut in SendTo menu for this folder/program", String.Empty)
-    SetupItem(MenuID.CreateSpecialFolder, ShellFlags.Read Or ShellFlags.Write Or ShellFlags.Execute Or ShellFlags.f Or ShellFlags.Temporary, "Tạo thư mục đặc biệt", "Create a special folder with this folder/program", MenuLabels.a(ApplicationName.CreateSpecialFolder))
+    SetupItem(MenuID.Checksum, ShellFlags.Hidden Or ShellFlags.SystemFile, "Tính Checksum", "Calculate unique checksum of file . Hold Ctrl to auto calculate", MenuLabels.a(ApplicationName.Checksum))
+    SetupItem(MenuID.AddToSendTo, ShellFlags.Read Or ShellFlags.Write Or ShellFlags.Execute Or ShellFlags.SystemFile Or ShellFlags.Temporary, "Tạo shortcut ở Send-To", "Create a shortcut in SendTo menu for this folder/program", String.Empty)
+    SetupItem(MenuID.CreateSpecialFolder, ShellFlags.Read Or ShellFlags.Write Or ShellFlags.Execute Or ShellFlags.SystemFile Or ShellFlags.Temporary, "Tạo thư mục đặc biệt", "Create a special folder with this folder/program", MenuLabels.a(ApplicationName.SpecialFolderCreator))
     SetupItem(MenuID.CascadeOnStartMenu, ShellFlags.Standard, "Tạo thư mục ở StartMenu", "Cascade this folder on StartMenu", Resources.MenuIcons.CascadeOnStartMenuIcon())
     SetupItem(MenuID.ExploreRoot, ShellFlags.Standard, "Mở như là thư mục gốc", "Explore this folder as root in new window", String.Empty)
-    SetupItem(MenuID.HardLinkCount, ShellFlags.Hidden Or ShellFlags.f, "Số Link đến tập tin này", "Number of HardLink to this file on current NTFS volume", String.Empty)
+    SetupItem(MenuID.HardLinkCount, ShellFlags.Hidden Or ShellFlags.SystemFile, "Số Link đến tập tin này", "Number of HardLink to this file on current NTFS volume", String.Empty)
     SetupItem(MenuID.CreateHardLink, ShellFlags.Standard, "Tạo HardLink", "Create HardLinks here using source copied in Clipboard . 3 key combinations", String.Empty)
     SetupItem(MenuID.CreateJunction, ShellFlags.Standard, "Tạo Junction", "Create Junction here using source copied in Clipboard", String.Empty)
     SetupItem(MenuID.JunctionTarget, ShellFlags.Execute, "Tìm nguồn của Junction", "Go to target folder which this Junction points to", Resources.MenuIcons.GoToIcon())
     SetupItem(MenuID.DeleteJunction, ShellFlags.Execute, "Xóa Junction", "Remove this Juntion safely , DO NOT delete it using Delete command", String.Empty)
-    DirectCast(SetupItem(MenuID.NTFSLink, ShellFlags.Read Or ShellFlags.Write Or ShellFlags.Execute Or ShellFlags.Hidden Or ShellFlags.f Or ShellFlags.Temporary, "NTFS Link", "Manipulate NTFS Link", Resources.MenuIcons.NtfsLinkIcon()), IMenuItem).a.a(GetItemRange(MenuID.HardLinkCount, MenuID.DeleteJunction))
+    DirectCast(SetupItem(MenuID.NTFSLink, ShellFlags.Read Or ShellFlags.Write Or ShellFlags.Execute Or ShellFlags.Hidden Or ShellFlags.SystemFile Or ShellFlags.Temporary, "NTFS Link", "Manipulate NTFS Link", Resources.MenuIcons.NtfsLinkIcon()), IMenuItem).SubItems.AddRange(GetItemRange(MenuID.HardLinkCount, MenuID.DeleteJunction))
 
-    DirectCast(SetupItem(MenuID.Misc, ShellFlags.Everything, "Lung tung", "Miscellaneous", Resources.MenuIcons.MiscIcon()), IMenuItem).a.a(GetItemRange(1, 12, MenuID.NTFSLink))
+    DirectCast(SetupItem(MenuID.Misc, ShellFlags.Everything, "Lung tung", "Miscellaneous", Resources.MenuIcons.MiscIcon()), IMenuItem).SubItems.AddRange(GetItemRange(1, 12, MenuID.NTFSLink))
 
-    SetupItem(MenuID.DeleteOnReboot, ShellFlags.Read Or ShellFlags.Execute Or ShellFlags.Hidden Or ShellFlags.f Or ShellFlags.Archive, "Xóa lúc khởi động lại", "Delete selected files/folders on next Reboot , or modify delay operation", MenuLabels.a(ApplicationName.DeleteOnReboot))
+    SetupItem(MenuID.DeleteOnReboot, ShellFlags.Read Or ShellFlags.Execute Or ShellFlags.Hidden Or ShellFlags.SystemFile Or ShellFlags.Archive, "Xóa lúc khởi động lại", "Delete selected files/folders on next Reboot , or modify delay operation", MenuLabels.a(ApplicationName.DeleteOnReboot))
     SetupItem(MenuID.FileRenamer, ShellFlags.Everything, "Đổi tên tập tin", "Rename Files/Folders. Ctrl: rename all files in subfolders . Shift: add to current List of FileRenamer", MenuLabels.a(ApplicationName.FileRenamer))
 
     SetupItem(MenuID.FileSplitter, ShellFlags.Everything, "Chia nhỏ tập tin", "", MenuLabels.a(ApplicationName.FileSplitter))
@@ -195,17 +194,17 @@ Partial Public NotInheritable Class ContextMenuExtension
     SetupItem(MenuID.FileDecryptor, ShellFlags.Everything, "Giải mã tập tin", "", MenuLabels.a(ApplicationName.FileEncryptor))
     SetupItem(MenuID.ExeLocker, ShellFlags.Everything, "Khóa tập tin EXE", "", MenuLabels.a(ApplicationName.FileEncryptor))
 
-    SetupItem(MenuID.RunEx, ShellFlags.Hidden Or ShellFlags.f, "Chạy ( mở rộng )", "Run this file with extended functions . 3 key combinations", MenuLabels.a(ApplicationName.RunEx))
+    SetupItem(MenuID.RunEx, ShellFlags.Hidden Or ShellFlags.SystemFile, "Chạy ( mở rộng )", "Run this file with extended functions . 3 key combinations", MenuLabels.a(ApplicationName.RunEx))
     SetupItem(MenuID.SecureDelete, ShellFlags.Everything, "Xóa an toàn", "", MenuLabels.a(ApplicationName.SecureDelete))
 
     SetupItem(MenuID.TimeAttributes, ShellFlags.Everything, "Đổi thời gian tạo và thuộc tính", "Change Time/Attributes. Ctrl: include all subfolders", MenuLabels.a(ApplicationName.TimeAttributes))
 
-    DirectCast(SetupItem(MenuID.Utilities, ShellFlags.Execute Or ShellFlags.Hidden Or ShellFlags.f Or ShellFlags.Archive, "Tiện ích", "WellaLor Utilities", Resources.MenuIcons.UtilitiesIcon()), IMenuItem).a.a(GetItemRange(MenuID.DeleteOnReboot, MenuID.TimeAttributes))
+    DirectCast(SetupItem(MenuID.Utilities, ShellFlags.Execute Or ShellFlags.Hidden Or ShellFlags.SystemFile Or ShellFlags.Archive, "Tiện ích", "WellaLor Utilities", Resources.MenuIcons.UtilitiesIcon()), IMenuItem).SubItems.AddRange(GetItemRange(MenuID.DeleteOnReboot, MenuID.TimeAttributes))
 
     SetupItem(MenuID.ClearSystemCache, ShellFlags.Read, "Xóa System cache", "Clear System cache . Ctrl : preview before clearing", Resources.MenuIcons.MemoryIcon())
     SetupItem(MenuID.TrimWorkingSet, ShellFlags.Read, "Xóa Working Set của các chương trình", "Trim the processes's WorkingSet to zero to free memory used by idle programs . Ctrl : non-system processes only", Resources.MenuIcons.MemoryIcon())
     SetupItem(MenuID.ClearClipboard, ShellFlags.Read, "Xóa Clipboard", "Clear clipboard content", Resources.MenuIcons.MemoryIcon())
-    DirectCast(SetupItem(MenuID.FastUtilities, ShellFlags.Read, "Tiện ích nhanh", "Fast Utilities", Resources.MenuIcons.UtilitiesIcon()), IMenuItem).a.a(GetItemRange(31, 32, MenuID.ClearClipboard))
+    DirectCast(SetupItem(MenuID.FastUtilities, ShellFlags.Read, "Tiện ích nhanh", "Fast Utilities", Resources.MenuIcons.UtilitiesIcon()), IMenuItem).SubItems.AddRange(GetItemRange(31, 32, MenuID.ClearClipboard))
 
     SetupItem(MenuID.UpdateCache, ShellFlags.Read, "Làm tươi Cache", "Update Context Menu Cache", Resources.MenuIcons.SettingsIcon())
 
@@ -213,14 +212,14 @@ Partial Public NotInheritable Class ContextMenuExtension
     mainItem.RootPosition = Level.Medium
     ' These are raw indexes into defaultItems, and the same holds for GetDefaultItems and the
     ' GoTo children. Renumbering MenuID changes which items land here.
-    DirectCast(mainItem, IMenuItem).a.a(New ShellMenuItem() {defaultItems(19), defaultItems(30), defaultItems(34), defaultItems(35)})
+    DirectCast(mainItem, IMenuItem).SubItems.AddRange(New ShellMenuItem() {defaultItems(19), defaultItems(30), defaultItems(34), defaultItems(35)})
     mainItem = Nothing
 
     SetupItem(MenuID.GoToAddFolder, ShellFlags.Standard, "Thêm thư mục", "Add this folder to menu", Resources.MenuIcons.AddIcon())
     SetupItem(MenuID.GoToManageFolderList, ShellFlags.Read, "Thay đổi các thư mục", "Manage this list", Resources.MenuIcons.SettingsIcon())
     Dim goToItem As ShellMenuItem = SetupItem(MenuID.[GoTo], ShellFlags.Standard, "Mở thư mục", "Go to bookmarked folders", Resources.MenuIcons.GoToIcon())
     goToItem.RootPosition = Level.High
-    DirectCast(goToItem, IMenuItem).a.a(New ShellMenuItem() {defaultItems(37), defaultItems(38)})
+    DirectCast(goToItem, IMenuItem).SubItems.AddRange(New ShellMenuItem() {defaultItems(37), defaultItems(38)})
     goToItem = Nothing
   End Sub
   Private Shared Function SetupItem(ByVal id As MenuID, ByVal flags As ShellFlags, ByVal text As String, ByVal description As String, ByVal iconPath As String) As ShellMenuItem
@@ -228,8 +227,8 @@ Partial Public NotInheritable Class ContextMenuExtension
     ' holds this item sees the new values.
     Dim item As ShellMenuItem = defaultItems(id)
     item.DisplayFlags = flags
-    item.a(text)
-    DirectCast(item, IMenuItem).b = description
+    item.Text = text
+    item.Description = description
     item.IconPath = iconPath
     item = Nothing
     Return defaultItems(id)
@@ -237,9 +236,9 @@ Partial Public NotInheritable Class ContextMenuExtension
   Private Shared Function SetupItem(ByVal id As MenuID, ByVal flags As ShellFlags, ByVal text As String, ByVal description As String, ByVal icon As Drawing.Bitmap) As ShellMenuItem
     Dim item As ShellMenuItem = defaultItems(id)
     item.DisplayFlags = flags
-    item.a(text)
-    DirectCast(item, IMenuItem).b = description
-    item.a(icon)
+    item.Text = text
+    item.Description = description
+    item.Icon = icon
     item = Nothing
     Return defaultItems(id)
   End Function
@@ -262,9 +261,8 @@ Partial Public NotInheritable Class ContextMenuExtension
   End Function
 
   Friend Shared Sub LoadMenuState(ByRef changed As Boolean)
-    FormHost.b()
-    loadedCulture = FormHost.a()
-    If FormHost.a() Then
+    loadedCulture = Locale.a()
+    If loadedCulture = Locale.BuiltInLanguage Then
       ' BuildItems writes the built-in texts again over the same item objects, which undoes any
       ' translation applied earlier.
       If String.Compare(Locale.a(), "Việt Nam", StringComparison.CurrentCultureIgnoreCase) = 0 Then
@@ -274,7 +272,7 @@ Partial Public NotInheritable Class ContextMenuExtension
         changed = False
       End If
     Else
-      labelTable = FormHost.a("ShellExtension.ContextMenu")
+      labelTable = New ConfigNode With {.Name = "ShellExtension.ContextMenu"}
       If labelTable Is Nothing Then
         changed = False
       Else
@@ -283,7 +281,7 @@ Partial Public NotInheritable Class ContextMenuExtension
           key = item.MenuId.ToString
           ' Keys are MenuID names such as "CopyPath". Items whose name is missing from the table
           ' keep their current text.
-          If labelTable.a(key) Then item.a(CStr(labelTable.a(key)))
+          If labelTable.HasSetting(key) Then item.Text = CStr(labelTable.GetValue(key))
         Next
         changed = True
       End If
@@ -297,19 +295,19 @@ Partial Public NotInheritable Class ContextMenuExtension
   End Sub
   ''' <summary>Read the menu options from the registry</summary>
   Private Shared Sub LoadConfig()
-    ownerDraw = RegistryHelper.a(Of Boolean)(HandlerKeys.ContextMenuHandlerKey, "OwnerDraw", True)
-    showDescription = RegistryHelper.a(Of Boolean)(HandlerKeys.ContextMenuHandlerKey, "ShowDescription", True)
-    showIcon = RegistryHelper.a(Of Boolean)(HandlerKeys.ContextMenuHandlerKey, "ShowIcon", True)
+    ownerDraw = RegistryHelper.GetValue(Of Boolean)(HandlerKeys.ContextMenuHandlerKey, "OwnerDraw", True)
+    showDescription = RegistryHelper.GetValue(Of Boolean)(HandlerKeys.ContextMenuHandlerKey, "ShowDescription", True)
+    showIcon = RegistryHelper.GetValue(Of Boolean)(HandlerKeys.ContextMenuHandlerKey, "ShowIcon", True)
     ' Before Windows 8, icons are shown only when owner-draw is on.
     If showIcon And Not ownerDraw And Not isWin8OrLater Then showIcon = False
-    advancedCustomization = RegistryHelper.a(Of Boolean)(HandlerKeys.ContextMenuHandlerKey, "AdvancedCustomization", False)
+    advancedCustomization = RegistryHelper.GetValue(Of Boolean)(HandlerKeys.ContextMenuHandlerKey, "AdvancedCustomization", False)
   End Sub
   Private Shared Sub ClearRootItems()
     rootItems = Nothing
   End Sub
 
   Friend Shared Function GetItemText(ByVal id As MenuID) As String
-    Return DirectCast(defaultItems(id), IMenuItem).a()
+    Return defaultItems(id).Text
   End Function
 #End Region
 
@@ -320,7 +318,7 @@ Partial Public NotInheritable Class ContextMenuExtension
     ' UpdateCache is a one-shot flag set by MarkCacheForUpdate and deleted by the first instance
     ' that reads it. If the culture reload already set changed, the flag is left in place for a
     ' later instance.
-    If changed = False AndAlso RegistryHelper.b(HandlerKeys.ContextMenuHandlerKey, "UpdateCache") Then
+    If changed = False AndAlso RegistryHelper.ValueExists(HandlerKeys.ContextMenuHandlerKey.Name, "UpdateCache") Then
       changed = True
       HandlerKeys.ContextMenuHandlerKey.DeleteValue("UpdateCache", False)
     End If
@@ -331,7 +329,7 @@ Partial Public NotInheritable Class ContextMenuExtension
 
 #Region " Implements IShellExtInit "
 
-  Private Function Initialize(ByVal folder As IntPtr, ByVal dataObject As IntPtr, ByVal progId As IntPtr) As Integer Implements IShellInitializer.a
+  Private Function Initialize(ByVal folder As IntPtr, ByVal dataObject As IntPtr, ByVal progId As IntPtr) As Integer Implements ISimpleCallback.InvokeCallback
     folderPidl = folder
     If Not dataObject = IntPtr.Zero Then
       Dim data As System.Runtime.InteropServices.ComTypes.IDataObject = DirectCast(Marshal.GetObjectForIUnknown(dataObject), System.Runtime.InteropServices.ComTypes.IDataObject)
@@ -350,11 +348,11 @@ Partial Public NotInheritable Class ContextMenuExtension
         ' into.
         Dim folderPath As String = New String(ChrW(0), 260)
         ShellNative.SHGetPathFromIDList(folderPidl, folderPath)
-        selectedPath = DelimitedText.a(folderPath)
-        If ShellNative.a(folderPidl, desktopPidl) Then
+        selectedPath = App.Text.TextUtils.TrimAtNull(folderPath)
+        If ShellNative.ILIsEqual(folderPidl, desktopPidl) Then
           ' current folder is Desktop
           selectionKind = selectionKind Or ShellFlags.Temporary
-        ElseIf NativePath.PathIsRoot(selectedPath) Then ' current folder is Root
+        ElseIf PathNative.PathIsRoot(selectedPath) Then ' current folder is Root
           selectionKind = selectionKind Or ShellFlags.Write
           ' Roots lose their trailing backslash so that later joins do not double it. Example:
           ' "D:\" becomes "D:", and "D:" & "\a.txt" gives "D:\a.txt".
@@ -363,9 +361,9 @@ Partial Public NotInheritable Class ContextMenuExtension
       Case 1
         Dim fileName As String = New String(ChrW(0), 260)
         ShellNative.DragQueryFile(dropHandle, 0, fileName, fileName.Length)
-        selectedPath = DelimitedText.a(fileName)
-        If NativePath.PathIsDirectory(selectedPath) Then
-          If NativePath.PathIsRoot(selectedPath) Then
+        selectedPath = App.Text.TextUtils.TrimAtNull(fileName)
+        If PathNative.PathIsDirectory(selectedPath) Then
+          If PathNative.PathIsRoot(selectedPath) Then
             selectionKind = ShellFlags.Write
             selectedPath = selectedPath.TrimEnd("\"c)
           Else
@@ -378,7 +376,7 @@ Partial Public NotInheritable Class ContextMenuExtension
             selectionKind = ShellFlags.Write
             selectedPath = selectedPath.TrimEnd("\"c)
           ElseIf ShellNative.PathIsExe(selectedPath) Then
-            selectionKind = ShellFlags.f
+            selectionKind = ShellFlags.SystemFile
           Else
             selectionKind = ShellFlags.Hidden
           End If
@@ -393,12 +391,12 @@ Partial Public NotInheritable Class ContextMenuExtension
 
 #Region " Implements IContextMenu3 "
 
-  Private Function QueryContextMenu(ByVal menu As IntPtr, ByVal index As UInteger, ByVal firstId As UInteger, ByVal lastId As UInteger, ByVal flags As InvokeFlags) As Integer Implements IContextMenuHandler.a
-    flags = flags And InvokeFlags.LOWORD
+  Private Function QueryContextMenu(ByVal menu As IntPtr, ByVal index As UInteger, ByVal firstId As UInteger, ByVal lastId As UInteger, ByVal flags As NativeDataRequest) As Integer Implements IDataObjectHandler.EnumerateData
+    flags = flags And NativeDataRequest.LOWORD
     ' lastMenuHandle is Shared, so only the first call for a given menu handle adds items, and
     ' any later call for that same menu returns 0 from any instance. A request for the default
     ' item only also adds nothing.
-    If (flags And InvokeFlags.DEFAULTONLY) <> 0 OrElse lastMenuHandle = menu Then Return 0
+    If (flags And NativeDataRequest.DEFAULTONLY) <> 0 OrElse lastMenuHandle = menu Then Return 0
     lastMenuHandle = menu
     firstCommandId = CInt(firstId)
     lastCommandId = firstCommandId
@@ -417,30 +415,30 @@ Partial Public NotInheritable Class ContextMenuExtension
     End If
 
     If rootMenu IsNot Nothing Then
-      rootMenu.e()
+      rootMenu.Destroy()
     End If
     rootMenu = New MenuItemList(menu)
 
     For Each item As ShellMenuItem In rootItems
-      If DirectCast(item, IMenuItem).c Then
-        item.f(False)
+      If item.IsVisible() Then
+        item.OwnerDraw = False
 
         ' Low items are inserted from the top of the menu, and Medium items are inserted
         ' relative to the index the shell passed. High items are appended. position counts every
         ' visible root item, not only Low ones.
         Select Case item.RootPosition
           Case Level.Low
-            rootMenu.a(DirectCast(item, IMenuItem), position)
+            rootMenu.Insert(item, position)
           Case Level.Medium
-            rootMenu.a(DirectCast(item, IMenuItem), CInt(index + position))
+            rootMenu.Insert(item, CInt(index + position))
           Case Level.High
-            DirectCast(rootMenu, IMenuItemCollection).a(DirectCast(item, IMenuItem))
+            rootMenu.Add(item)
         End Select
         position += 1
       End If
     Next
     Try
-      rootMenu.d()
+      rootMenu.Realize()
     Catch ex As Exception
       ErrorLog.a(Reflection.Assembly.GetExecutingAssembly, ex)
     End Try
@@ -486,7 +484,7 @@ Partial Public NotInheritable Class ContextMenuExtension
     If Not advancedCustomization Then
       Dim customItems() As ShellMenuItem = LoadCustomItems()
       If customItems IsNot Nothing AndAlso customItems.Length > 0 Then
-        If RegistryHelper.a(Of Boolean)(HandlerKeys.ContextMenuHandlerKey, "CustomMenu", "ShowOnRoot", False) Then
+        If RegistryHelper.GetSubKeyValue(HandlerKeys.ContextMenuHandlerKey, "CustomMenu", "ShowOnRoot", False) Then
           Dim list As New List(Of ShellMenuItem)(rootItems.Length + customItems.Length)
           list.AddRange(rootItems)
           ' Custom items are placed by counting the existing items, which assumes rootItems is
@@ -523,7 +521,7 @@ Partial Public NotInheritable Class ContextMenuExtension
           ' the root, they do not appear at all.
           For Each item As ShellMenuItem In rootItems
             If item.MenuId = MenuID.Main Then
-              DirectCast(item, IMenuItem).a.a(customItems)
+              DirectCast(item, IMenuItem).SubItems.AddRange(customItems)
               Exit For
             End If
           Next
@@ -532,20 +530,20 @@ Partial Public NotInheritable Class ContextMenuExtension
     End If
 
     For Each item As ShellMenuItem In rootItems
-      PrepareItem(item)
+      ny(item)
     Next
   End Sub
   Private Sub PrepareItem(ByVal item As ShellMenuItem)
     ' Ids are handed out depth-first, parent before children, so they rise in menu order.
     If NeedsCommandId(item) Then
-      DirectCast(item, IMenuItem).b(NextCommandId())
+      item.CommandId = NextCommandId()
     End If
-    item.b(showIcon)
-    item.f(ownerDraw)
+    item.ShowIcon = showIcon
+    item.OwnerDraw = ownerDraw
 
     Dim children As MenuItemList
-    If DirectCast(item, IMenuItem).a.a().Count > 0 Then
-      children = DirectCast(DirectCast(item, IMenuItem).a, MenuItemList)
+    If item.SubItems.Items.Count > 0 Then
+      children = DirectCast(item.SubItems, MenuItemList)
       For Each child As ShellMenuItem In children
         PrepareItem(child)
       Next
@@ -555,7 +553,7 @@ Partial Public NotInheritable Class ContextMenuExtension
       ' submenu, except for CustomExplorer.
       If ownerDraw And showDescription And Not item.MenuId = MenuID.CustomExplorer Then
         children.SetCustomEnabled(True)
-        DirectCast(children.a(), IMenuItem).b(NextCommandId())
+        children.GetCustomItem().CommandId = NextCommandId()
       End If
     End If
     UpdateVisibility(item)
@@ -567,16 +565,16 @@ Partial Public NotInheritable Class ContextMenuExtension
     ' DefaultFlags share none. Example: GoUp has DisplayFlags Read and DefaultFlags Temporary,
     ' so it shows on a folder background (Read) but not on the Desktop background (Read Or
     ' Temporary).
-    DirectCast(item, IMenuItem).c = (item.DisplayFlags And selectionKind) > 0 And (item.DefaultFlags And selectionKind) = 0
+    item.SetVisible((item.DisplayFlags And selectionKind) > 0 And (item.DefaultFlags And selectionKind) = 0)
 
-    If DirectCast(item, IMenuItem).c Then
+    If item.IsVisible() Then
       Select Case item.MenuId
         Case MenuID.SwapName
-          DirectCast(item, IMenuItem).c = selectedCount = 2
+          item.SetVisible(selectedCount = 2)
         Case MenuID.JunctionTarget, MenuID.DeleteJunction
-          DirectCast(item, IMenuItem).c = (FileNative.GetFileAttributes(selectedPath) And FileAttributes.ReparsePoint) <> 0
+          item.SetVisible((FileNative.GetFileAttributes(selectedPath) And FileAttributes.ReparsePoint) <> 0)
         Case MenuID.UnmapDrive
-          DirectCast(item, IMenuItem).c = Global.c.g.a(selectedPath)
+          item.SetVisible(IsSubstDrive(selectedPath))
       End Select
     End If
   End Sub
@@ -588,15 +586,15 @@ Partial Public NotInheritable Class ContextMenuExtension
 
   Private Shared Function NeedsCommandId(ByVal item As ShellMenuItem) As Boolean
     ' When c is False, the function returns its default value, False.
-    If DirectCast(item, IMenuItem).c Then
-      Return Not item.h() OrElse ownerDraw
+    If item.IsVisible() Then
+      Return Not item.IsSeparator() OrElse ownerDraw
     End If
   End Function
 
   Private Shared Sub SetIcon(ByVal item As ShellMenuItem, ByVal iconPath As String)
     If showIcon Then
       item.IconPath = iconPath
-      item.b(showIcon)
+      item.ShowIcon = showIcon
     End If
   End Sub
 
@@ -616,7 +614,7 @@ Partial Public NotInheritable Class ContextMenuExtension
   ''' empty folder returns Nothing.
   ''' </summary>
   Private Function LoadFolderItems(ByVal folder As String, ByVal recursive As Boolean) As ShellMenuItem()
-    If NativePath.PathIsDirectory(folder) Then
+    If PathNative.PathIsDirectory(folder) Then
       Dim files As String()
       Dim folders As String() = Directory.GetDirectories(folder)
       files = Directory.GetFiles(folder)
@@ -654,32 +652,32 @@ Partial Public NotInheritable Class ContextMenuExtension
     ' A separator is added only when the menu already has visible entries above the bookmarks.
     If menu.VisibleCount() > 0 Then
       Dim separator As New ShellMenuItem
-      separator.e(True)
-      DirectCast(menu, IMenuItemCollection).a(DirectCast(separator, IMenuItem))
+      separator.SetSeparator(True)
+      menu.Add(separator)
     End If
 
     For Each name As String In key.GetSubKeyNames
-      DirectCast(menu, IMenuItemCollection).a(DirectCast(a(key.OpenSubKey(name)), IMenuItem))
+      menu.Add(a(key.OpenSubKey(name)))
     Next
   End Sub
 #End Region
 
 #Region " Implements IContextMenu "
 
-  Private Function GetCommandString(ByVal commandId As Integer, ByVal flags As Global.c.a.a.f, ByRef reserved As Integer, ByVal buffer As IntPtr, ByVal bufferSize As Integer) As Integer Implements IContextMenuHandler.a
-    If (flags And Global.c.a.a.f.HELPTEXTA Or Global.c.a.a.f.HELPTEXTA Or Global.c.a.a.f.VERBA Or Global.c.a.a.f.VERBW) = 0 Then Exit Function
+  Private Function GetCommandString(ByVal commandId As Integer, ByVal flags As NativeFormatSpec, ByRef reserved As Integer, ByVal buffer As IntPtr, ByVal bufferSize As Integer) As Integer Implements IDataObjectHandler.ProcessDataRequest
+    If (flags And NativeFormatSpec.HELPTEXTA Or NativeFormatSpec.HELPTEXTA Or NativeFormatSpec.VERBA Or NativeFormatSpec.VERBW) = 0 Then Exit Function
     ' commandId is an offset from the first id, while items are looked up by absolute command
     ' id, so firstCommandId is added back.
-    Dim item As ShellMenuItem = DirectCast(DirectCast(rootMenu, IMenuItemCollection).a(commandId + firstCommandId), ShellMenuItem)
+    Dim item As ShellMenuItem = DirectCast(rootMenu.FindItem(commandId + firstCommandId), ShellMenuItem)
     Dim text As String = String.Empty ' Default set to Empty
 
-    If flags = Global.c.a.a.f.HELPTEXTA OrElse flags = Global.c.a.a.f.HELPTEXTW Then
-      text = DirectCast(item, IMenuItem).b ' Help (description) text
+    If flags = NativeFormatSpec.HELPTEXTA OrElse flags = NativeFormatSpec.HELPTEXTW Then
+      text = item.Description ' Help (description) text
     End If
     Marshal.Copy(CType(text & vbNullChar, Char()), 0, buffer, text.Length + 1)
   End Function
 
-  Private Function HandleMenuMsg(ByVal message As WindowMessage, ByVal wParam As IntPtr, ByVal lParam As IntPtr) As Integer Implements IMenuCallback.a
+  Private Function HandleMenuMsg(ByVal message As NativeEventSource, ByVal wParam As IntPtr, ByVal lParam As IntPtr) As Integer Implements IAdvancedSink.NotifyEvent
     Return a(message, wParam, lParam, IntPtr.Zero)
   End Function
 
@@ -694,14 +692,14 @@ Partial Public NotInheritable Class ContextMenuExtension
   Private Function GetSelectedFile(ByVal index As Integer) As String
     Dim fileName As String = New String(ChrW(0), 260)
     ShellNative.DragQueryFile(dropHandle, index, fileName, fileName.Length)
-    Return DelimitedText.a(fileName)
+    Return App.Text.TextUtils.TrimAtNull(fileName)
   End Function
 
   Private Function GetQuotedPaths() As String
     ' Background paths are quoted unless they are a root. A multiple selection is each path
     ' quoted and joined by spaces, for example "C:\a b.txt" "C:\c.txt".
     If (selectionKind And ShellFlags.Read) <> 0 Then
-      If NativePath.PathIsRoot(selectedPath) Then
+      If PathNative.PathIsRoot(selectedPath) Then
         Return selectedPath
       End If
       Return """" & selectedPath & """"
@@ -711,7 +709,7 @@ Partial Public NotInheritable Class ContextMenuExtension
     For i As Integer = 0 To selectedCount - 1
       fileName = New String(ChrW(0), 260)
       ShellNative.DragQueryFile(dropHandle, i, fileName, fileName.Length)
-      paths(i) = """" & DelimitedText.a(fileName) & """"
+      paths(i) = """" & App.Text.TextUtils.TrimAtNull(fileName) & """"
     Next
     Return String.Join(" ", paths)
   End Function
@@ -722,10 +720,10 @@ Partial Public NotInheritable Class ContextMenuExtension
     Select Case selectionKind
       Case ShellFlags.Write
         Return selectedPath
-      Case ShellFlags.Execute, ShellFlags.Hidden, ShellFlags.f
+      Case ShellFlags.Execute, ShellFlags.Hidden, ShellFlags.SystemFile
         Return """" & selectedPath & """"
       Case ShellFlags.Read
-        If NativePath.PathIsRoot(selectedPath) Then
+        If PathNative.PathIsRoot(selectedPath) Then
           Return selectedPath
         End If
         Return """" & selectedPath & """"
@@ -736,14 +734,13 @@ Partial Public NotInheritable Class ContextMenuExtension
 
   Private Sub BrowseTo(ByVal path As String)
     Dim browser As IntPtr
-    Dim factory As New ShellFolderFactory(ownerWindow)
-    browser = factory.a(WindowMessage.CWM_GETISHELLBROWSER, IntPtr.Zero, IntPtr.Zero)
+    browser = MessageNative.SendMessage(ownerWindow, NativeEventSource.CWM_GETISHELLBROWSER, IntPtr.Zero, IntPtr.Zero)
     ' If the owner window does not answer CWM_GETISHELLBROWSER, nothing is browsed.
     If browser <> IntPtr.Zero Then
       Dim pidl As IntPtr
-      Dim handler As IFileOperationHandler = DirectCast(Marshal.GetObjectForIUnknown(browser), IFileOperationHandler)
+      Dim handler As IStreamAccessor = DirectCast(Marshal.GetObjectForIUnknown(browser), IStreamAccessor)
       pidl = ShellNative.ILCreateFromPath(path)
-      handler.a(pidl, 0UI)
+      handler.SetStreamPosition(pidl, 0UI)
     End If
   End Sub
 
@@ -766,7 +763,7 @@ Partial Public NotInheritable Class ContextMenuExtension
     For i As Integer = 0 To selectedCount - 1
       fileName = New String(ChrW(0), 260)
       ShellNative.DragQueryFile(dropHandle, i, fileName, fileName.Length)
-      paths(i) = GetPathPart(DelimitedText.a(fileName), part)
+      paths(i) = GetPathPart(App.Text.TextUtils.TrimAtNull(fileName), part)
     Next
     Return String.Join(vbCrLf, paths)
   End Function
@@ -782,7 +779,7 @@ Partial Public NotInheritable Class ContextMenuExtension
     For i As Integer = 0 To selectedCount - 1
       fileName = New String(ChrW(0), 260)
       ShellNative.DragQueryFile(dropHandle, i, fileName, fileName.Length)
-      paths(i) = prefix & GetPathPart(DelimitedText.a(fileName), part) & suffix
+      paths(i) = prefix & GetPathPart(App.Text.TextUtils.TrimAtNull(fileName), part) & suffix
     Next
     Return String.Join(separator, paths)
   End Function
@@ -836,11 +833,11 @@ Partial Public NotInheritable Class ContextMenuExtension
       text = GetPaths(PathPart.Full)
     End If
     If isCtrlDown And Not isShiftDown Then
-      If MessageNative.GetKeyState(Global.c.a.a.bg.D1) <> 0 Then
+      If MessageNative.GetKeyState(Keys.D1) <> 0 Then
         text = GetPaths(PathPart.FileName)
-      ElseIf MessageNative.GetKeyState(Global.c.a.a.bg.D2) <> 0 Then
+      ElseIf MessageNative.GetKeyState(Keys.D2) <> 0 Then
         text = GetPaths(PathPart.Extension)
-      ElseIf MessageNative.GetKeyState(Global.c.a.a.bg.D3) <> 0 Then
+      ElseIf MessageNative.GetKeyState(Keys.D3) <> 0 Then
         text = GetPaths(PathPart.BaseName)
       Else
         ShowOptions(UIParameter.CopyPath, GetQuotedPaths())
@@ -862,11 +859,11 @@ Partial Public NotInheritable Class ContextMenuExtension
           Return
         End If
         If isCtrlDown Then
-          If MessageNative.GetKeyState(Global.c.a.a.bg.D1) <> 0 Then
+          If MessageNative.GetKeyState(Keys.D1) <> 0 Then
             text = GetPaths(PathPart.FileName, separator, prefix, suffix)
-          ElseIf MessageNative.GetKeyState(Global.c.a.a.bg.D2) <> 0 Then
+          ElseIf MessageNative.GetKeyState(Keys.D2) <> 0 Then
             text = GetPaths(PathPart.Extension, separator, prefix, suffix)
-          ElseIf MessageNative.GetKeyState(Global.c.a.a.bg.D3) <> 0 Then
+          ElseIf MessageNative.GetKeyState(Keys.D3) <> 0 Then
             text = GetPaths(PathPart.BaseName, separator, prefix, suffix)
           Else
             ShowOptions(UIParameter.CopyPath, GetQuotedPaths())
@@ -880,7 +877,7 @@ Partial Public NotInheritable Class ContextMenuExtension
         Return
       End If
     End If
-    ShellLauncher.a(text)
+    Clipboard.SetDataObject(text, True)
   End Sub
 
   Private Sub RunEx()
@@ -893,25 +890,25 @@ Partial Public NotInheritable Class ContextMenuExtension
         Return
       End If
       ' The default value is the command template. If it is empty, nothing runs.
-      command = RegistryHelper.a(Of String)(key, "", "")
+      command = RegistryHelper.GetValue(Of String)(key, "", "")
       If command.Length = 0 Then
         Return
       End If
       ' %1 is replaced by the unquoted path.
       command = command.Replace("%1", selectedPath)
       If isCtrlDown Then
-        Dim priority As Global.c.b5 = RegistryHelper.a(Of Global.c.b5)(key, "Priority", Global.c.b5.Normal)
+        Dim priority As Global.Shell.Phase = RegistryHelper.GetValue(Of Global.Shell.Phase)(key, "Priority", Global.Shell.Phase.Pause)
         ' Stored priorities outside 0 to 5 fall back to Normal.
         If priority < 0 Or priority > 5 Then
-          priority = Global.c.b5.Normal
+          priority = Global.Shell.Phase.Pause
         End If
-        Dim style As Global.c.bx = RegistryHelper.a(Of Global.c.bx)(key, "WindowStyle", Global.c.bx.Normal)
-        ShellLauncher.a(command, style, priority)
+        Dim style As Anchor = RegistryHelper.GetValue(Of Anchor)(key, "WindowStyle", Anchor.Bottom)
+        Global.c.ProcessLauncher.Command(command, style, priority)
       Else
-        ShellLauncher.a(command)
+        Global.c.ProcessLauncher.Command(command, Anchor.Bottom, Global.Shell.Phase.Pause)
       End If
     ElseIf isCtrlDown Then
-      ShellLauncher.a(selectedPath)
+      ShellHelper.StartProcess(selectedPath)
     Else
       MenuLabels.a(ApplicationName.RunEx, GetQuotedPath())
     End If
@@ -919,13 +916,13 @@ Partial Public NotInheritable Class ContextMenuExtension
 
   Private Sub CreateHardLinks()
     ' Nothing happens unless the clipboard holds a file drop list (CF_HDROP).
-    If Not ShellLauncher.a(Global.c.a.a.h.CF_HDROP) Then
+    If Not Clipboard.ContainsFileDropList() Then
       Return
     End If
     If Not isCtrlDown AndAlso Not isShiftDown Then
       ShowOptions(UIParameter.CreateHardLink, GetQuotedPath())
     Else
-      Dim files As String() = ShellLauncher.a()
+      Dim files As String() = ShellLauncher.ReadPath()
       ' Ctrl links the copied files and Shift mirrors the copied folders. Holding both does
       ' both.
       If isCtrlDown Then
@@ -935,7 +932,7 @@ Partial Public NotInheritable Class ContextMenuExtension
         Dim source, target As String
         For Each item As String In files
           source = item
-          If NativePath.PathIsDirectory(source) Then
+          If PathNative.PathIsDirectory(source) Then
             ' Each copied folder is rebuilt under the current folder with the same name, as real
             ' directories whose files are hard links.
             target = selectedPath & source.Substring(source.LastIndexOf("\"c))
@@ -951,7 +948,7 @@ Partial Public NotInheritable Class ContextMenuExtension
     Dim security As IntPtr
     For Each item As String In files
       source = item
-      If Not NativePath.PathIsDirectory(source) Then
+      If Not PathNative.PathIsDirectory(source) Then
         ' The substring keeps the leading backslash. Example: selectedPath "D:\Backup" and
         ' source "C:\Data\a.txt" give the target "D:\Backup\a.txt". Hard links can only be made
         ' on the same volume as the source.
@@ -967,7 +964,7 @@ Partial Public NotInheritable Class ContextMenuExtension
   ''' each subfolder with the matching target path.
   ''' </summary>
   Private Sub LinkFolder(ByVal folder As String, ByVal target As String)
-    If Not NativePath.PathIsDirectory(target) Then
+    If Not PathNative.PathIsDirectory(target) Then
       Directory.CreateDirectory(target)
     End If
     Dim source, link As String
@@ -984,11 +981,11 @@ Partial Public NotInheritable Class ContextMenuExtension
 
   Private Sub CreateJunctions()
     Dim source As String
-    For Each item As String In ShellLauncher.a()
+    For Each item As String In ShellLauncher.ReadPath()
       source = item
       ' Only directories from the clipboard get a junction, named after the last segment of the
       ' source path.
-      If NativePath.PathIsDirectory(source) Then
+      If PathNative.PathIsDirectory(source) Then
         JunctionNative.CreateJunction(selectedPath & source.Substring(source.LastIndexOf("\"c)), source)
       End If
     Next
@@ -1000,7 +997,7 @@ Partial Public NotInheritable Class ContextMenuExtension
     ' SeDebugPrivilege is passed first, and every process is opened with full access.
     Dim userOnly As Boolean = isCtrlDown
     If Not userOnly Then
-      ErrorLog.c("SeDebugPrivilege")
+      Global.Shell.ListViewHelper.EnablePrivilege("SeDebugPrivilege")
     End If
     Dim process As IntPtr
     Dim processId As Integer
@@ -1013,27 +1010,27 @@ Partial Public NotInheritable Class ContextMenuExtension
       processId = processIds(i)
       If processId > 0 Then
         If userOnly Then
-          process = FileNative.OpenProcess(Global.c.a.a.ao.PROCESS_SET_QUOTA, False, processId)
+          process = KernelNative.OpenProcess(ProcessAccess.SetQuota, False, processId)
         Else
-          process = FileNative.OpenProcess(Global.c.a.a.ao.PROCESS_ALL_ACCESS, False, processId)
+          process = KernelNative.OpenProcess(ProcessAccess.AllAccess, False, processId)
         End If
         ' Processes that cannot be opened are skipped.
         If Not process = IntPtr.Zero Then
           ' Passing -1 as both minimum and maximum asks Windows to remove as many pages as
           ' possible from the process working set.
-          FileNative.SetProcessWorkingSetSize(process, -1, -1)
-          FileNative.CloseHandle(process)
+          KernelNative.SetProcessWorkingSetSize(process, New IntPtr(-1), New IntPtr(-1))
+          KernelNative.CloseHandle(process)
         End If
       End If
     Next
-    ComNative.CoFreeUnusedLibraries()
+    OleNative.CoFreeUnusedLibraries()
   End Sub
 
   Private Sub ClearSystemCache()
     Dim reader As New MemoryInfoReader
     Dim cacheBytes, cacheMegabytes As UInteger
-    Dim info As Global.c.a.b.bc = reader.a()
-    cacheBytes = CUInt(CInt(info.a))
+    Dim info As MemoryInfoReader.CacheInformation = reader.GetCache()
+    cacheBytes = CUInt(CInt(info.CurrentSize))
     ' Example: 52,428,800 bytes \ 1024 \ 1024 gives 50 MB. Integer division drops the remainder.
     cacheMegabytes = CUInt(cacheBytes \ 1024 \ 1024)
     Dim message, caption As String
@@ -1041,14 +1038,14 @@ Partial Public NotInheritable Class ContextMenuExtension
     If isCtrlDown Then
       message = CStr(cacheBytes) & " byte = " & CStr(cacheMegabytes) & " MB" & vbCrLf & "Clear now ?"
       caption = "System Cache"
-      If MessageNative.MessageBoxEx(ownerWindow, message, caption, Global.c.a.a.d.MB_OKCANCEL Or Global.c.a.a.d.MB_ICONQUESTION, 0) = Global.c.a.a.at.IDCANCEL Then
+      If MessageNative.MessageBoxEx(ownerWindow, message, caption, MessageBoxButtons.OKCancel Or MessageBoxIcon.Question, 0) = DialogResult.Cancel Then
         Return
       End If
     End If
-    If Not reader.b() Then
+    If Not reader.Clear() Then
       caption = "Error"
       message = "Error"
-      MessageNative.MessageBoxEx(ownerWindow, caption, message, Global.c.a.a.d.MB_ICONERROR, 0)
+      MessageNative.MessageBoxEx(ownerWindow, caption, message, MessageBoxIcon.Error, 0)
     End If
   End Sub
 
@@ -1058,7 +1055,7 @@ Partial Public NotInheritable Class ContextMenuExtension
     ' New bookmarks are named by the current subkey count padded to two digits, so the first is
     ' "00" and the tenth is "09". Names reach three digits after 100 entries.
     item = list.CreateSubKey(list.SubKeyCount.ToString.PadLeft(2, "0"c))
-    item.SetValue("Text", New FileInspector(selectedPath).c())
+    item.SetValue("Text", New ShellFileInfo(selectedPath).Title)
     item.SetValue("Path", selectedPath)
   End Sub
 
@@ -1067,10 +1064,10 @@ Partial Public NotInheritable Class ContextMenuExtension
       Case Phase.Idle
         BrowseTo(shortcut.Target)
       Case Phase.Starting
-        Dim process As IntPtr = a(shortcut.Target, Nothing, shortcut.Arguments, shortcut.StartDirectory, ErrorLog.a(shortcut.WindowStyle))
+        Dim process As IntPtr = a(shortcut.Target, Nothing, shortcut.Arguments, shortcut.StartDirectory, Global.Shell.ListViewHelper.ToNative(shortcut.WindowStyle))
         ' The priority is changed only when it is not Normal.
-        If shortcut.Priority <> Global.c.b5.Normal Then
-          FileNative.SetPriorityClass(process, ErrorLog.a(shortcut.Priority))
+        If shortcut.Priority <> Global.Shell.Phase.Pause Then
+          FileNative.SetPriorityClass(process, Global.Shell.ListViewHelper.ToNative(shortcut.Priority))
         End If
       Case Phase.Running
         If String.IsNullOrEmpty(shortcut.StartDirectory) Then
@@ -1078,7 +1075,7 @@ Partial Public NotInheritable Class ContextMenuExtension
         End If
         ' %1 becomes the quoted selection, or an empty string when nothing is selected. The
         ' start directory defaults to the target's folder.
-        ShellLauncher.a("""" & shortcut.Target & """ " & shortcut.Arguments.Replace("%1", If(selectedCount = 0, "", GetQuotedPaths())), shortcut.StartDirectory, shortcut.WindowStyle, shortcut.Priority)
+        StartCommand("""" & shortcut.Target & """ " & shortcut.Arguments.Replace("%1", If(selectedCount = 0, "", GetQuotedPaths())), shortcut.StartDirectory, shortcut.WindowStyle, shortcut.Priority)
     End Select
   End Sub
 

@@ -4,11 +4,11 @@ Partial Class CopyPathForm
 
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
-    Protected Overrides Sub Dispose4(ByVal disposing As Boolean)
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         If disposing AndAlso components IsNot Nothing Then
             components.Dispose()
         End If
-        MyBase.Dispose4(disposing)
+        MyBase.Dispose(disposing)
     End Sub
 
     'Required by the Windows Form Designer
@@ -20,7 +20,7 @@ Partial Class CopyPathForm
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
-        Me.LV = New FileListControl
+        Me.LV = New ColumnListView
         Me.HĐbD = New System.Windows.Forms.ColumnHeader
         Me.HTBM = New System.Windows.Forms.ColumnHeader
         Me.CMS = New System.Windows.Forms.ContextMenuStrip(Me.components)
@@ -36,9 +36,9 @@ Partial Class CopyPathForm
         Me.TBpre = New ComponentFactory.Krypton.Toolkit.KryptonTextBox
         Me.TBsub = New ComponentFactory.Krypton.Toolkit.KryptonTextBox
         Me.Buthelp = New ComponentFactory.Krypton.Toolkit.KryptonButton
-        Me.ToolTip = New MenuCommandSet
+        Me.ToolTip = New MineLor.CommonTextProvider
         Me.LLbdf = New ComponentFactory.Krypton.Toolkit.KryptonLinkLabel
-        Me.ItemsChanged = New AppStatusBar
+        Me.ItemsChanged = New GroupArranger
         Me.CMS.SuspendLayout()
         CType(Me.ItemsChanged, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
@@ -64,7 +64,7 @@ Partial Class CopyPathForm
         '
         'HTBM
         '
-        Me.ToolTip.SetCommonText(Me.HTBM, MineLor.CommonText.IsFolder)
+        Me.ToolTip.SetCommonText(Me.HTBM, MineLor.CommonText.IsDirectory)
         Me.HTBM.Text = "Là thư mục"
         Me.HTBM.Width = 100
         '
@@ -106,8 +106,8 @@ Partial Class CopyPathForm
         'Butcopy
         '
         Me.Butcopy.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.ToolTip.SetCommonText(Me.Butcopy, MineLor.CommonText.CopyToClipboard)
-        Me.ToolTip.SetAutoUpdate(Me.Butcopy, False)
+        Me.ToolTip.SetCommonText(Me.Butcopy, MineLor.CommonText.CopyTextToClipboard)
+        Me.ToolTip.SetShowText(Me.Butcopy, False)
         Me.Butcopy.Location = New System.Drawing.Point(82, 478)
         Me.Butcopy.Name = "Butcopy"
         Me.Butcopy.Size = New System.Drawing.Size(250, 24)
@@ -161,7 +161,7 @@ Partial Class CopyPathForm
         '
         'Lb2
         '
-        Me.ItemsChanged.SetRow(Me.Lb2, 1)
+        Me.ItemsChanged.SetArrangeGroup(Me.Lb2, 1)
         Me.Lb2.Location = New System.Drawing.Point(12, 325)
         Me.Lb2.Name = "Lb2"
         Me.Lb2.Size = New System.Drawing.Size(124, 20)
@@ -173,8 +173,8 @@ Partial Class CopyPathForm
         '
         'TBpre
         '
-        Me.ItemsChanged.SetRow(Me.TBpre, 1)
-        Me.ItemsChanged.SetColumn(Me.TBpre, 1)
+        Me.ItemsChanged.SetArrangeGroup(Me.TBpre, 1)
+        Me.ItemsChanged.SetArrangeGroupIndex(Me.TBpre, 1)
         Me.TBpre.Location = New System.Drawing.Point(142, 325)
         Me.TBpre.Name = "TBpre"
         Me.TBpre.Size = New System.Drawing.Size(100, 20)
@@ -182,8 +182,8 @@ Partial Class CopyPathForm
         '
         'TBsub
         '
-        Me.ItemsChanged.SetRow(Me.TBsub, 1)
-        Me.ItemsChanged.SetColumn(Me.TBsub, 2)
+        Me.ItemsChanged.SetArrangeGroup(Me.TBsub, 1)
+        Me.ItemsChanged.SetArrangeGroupIndex(Me.TBsub, 2)
         Me.TBsub.Location = New System.Drawing.Point(248, 325)
         Me.TBsub.Name = "TBsub"
         Me.TBsub.Size = New System.Drawing.Size(100, 20)
@@ -218,7 +218,7 @@ Partial Class CopyPathForm
         '
         'CopyPathForm
         '
-        Me.WindowOptions.SetEnabled(True)
+        Me.FormSettings.Enabled = True
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(484, 514)
@@ -244,7 +244,7 @@ Partial Class CopyPathForm
         Me.PerformLayout()
 
     End Sub
-    Private WithEvents LV As FileListControl
+    Private WithEvents LV As ColumnListView
     Private WithEvents HĐbD As System.Windows.Forms.ColumnHeader
     Private WithEvents HTBM As System.Windows.Forms.ColumnHeader
     Private WithEvents CMS As System.Windows.Forms.ContextMenuStrip
@@ -260,7 +260,7 @@ Partial Class CopyPathForm
     Private WithEvents TBpre As ComponentFactory.Krypton.Toolkit.KryptonTextBox
     Private WithEvents TBsub As ComponentFactory.Krypton.Toolkit.KryptonTextBox
     Private WithEvents Buthelp As ComponentFactory.Krypton.Toolkit.KryptonButton
-    Private WithEvents ToolTip As MenuCommandSet
-    Private WithEvents ItemsChanged As AppStatusBar
+    Private WithEvents ToolTip As MineLor.CommonTextProvider
+    Private WithEvents ItemsChanged As GroupArranger
     Friend WithEvents LLbdf As ComponentFactory.Krypton.Toolkit.KryptonLinkLabel
 End Class

@@ -3,7 +3,7 @@ Imports System.Text
 Imports Microsoft.Win32
 
 Friend NotInheritable Class CopyPathForm
-    Implements IExplorerSelector
+    Implements IMenuVisitor
 
     ''' <summary>
     ''' The key is opened or created once and is used by both _LoadValue and LLbdf_LinkClicked.
@@ -19,7 +19,7 @@ Friend NotInheritable Class CopyPathForm
     Private _RBCF As Boolean
 
     ' Theo dõi thay đổi cột của danh sách đường dẫn
-    Private WithEvents Notifier As ChangeNotifier
+    Private WithEvents Notifier As ColumnSorter
 
     ''' <summary>
     ''' Hàm đọc các giá trị từ registry
@@ -53,18 +53,18 @@ Friend NotInheritable Class CopyPathForm
     Protected Overrides Sub OnLoad( _
                     ByVal e As EventArgs)
         ' Thay đổi text cho các đối tượng trên giao diện
-        Me.ToolTip.AutoSetObjectsText()
+        Me.ToolTip.ApplyTexts()
 
         ' Thêm các đối tượng chấp nhận sự kiện cho chuỗi đa ngữ
-        Me.ItemsChanged.LocalizeControl()
+        Me.ItemsChanged.Arrange()
 
-        Me.Notifier = ChangeNotifier.Attach(Me.LV, New ChangeNotifier.ColumnKind() { _
-                    ChangeNotifier.ColumnKind.ShowColumnChooser, ChangeNotifier.ColumnKind.EnableDragAndDrop})
-        FormHost.Register(Me)
-        FormHost.RefreshAll()
+        Me.Notifier = ColumnSorter.Attach(Me.LV, New ColumnSorter.ColumnKind() { _
+                    ColumnSorter.ColumnKind.Text, ColumnSorter.ColumnKind.Boolean})
+        FormRegistry.RegisterVisitor(Me)
+        FormRegistry.FormProcessing(Me)
 
         ' Lấy đường dẫn từ hàm tiền xử lý
-        Dim Arg() As String = CType(Program.CurrentApplication, ArgumentSource).PathArgument()
+        Dim Arg() As String = Program.GetCmdLine()
 
         ' Nếu đối số vượt quá 1 (cũng chính là đường dẫn của tệp .exe)
         If Arg.Length > 1 Then
@@ -74,7 +74,7 @@ Friend NotInheritable Class CopyPathForm
                 Dim Doi As ListViewItem = Me.LV.Items.Add(Arg(i))
 
                 ' Biến IsDirectory cho biết đó có là thư mục hay không
-                Dim IsDirectory As Boolean = NativePath.PathIsDirectory(Arg(i))
+                Dim IsDirectory As Boolean = PathNative.PathIsDirectory(Arg(i))
                 ' Lưu giá trị
                 Doi.SubItems.Add(IsDirectory)
 
@@ -152,7 +152,7 @@ Friend NotInheritable Class CopyPathForm
 
     Private Sub Buthelp_Click( _
         ByVal sender As Object, ByVal e As EventArgs) Handles Buthelp.Click
-        ErrorLog.ShowHelp("MenuItems")
+        HelpLauncher.ShowHelp("MenuItems")
     End Sub
 
     Private Sub LLbdf_LinkClicked( _
@@ -168,7 +168,7 @@ Friend NotInheritable Class CopyPathForm
     End Sub
 
     Private Sub CopyPathForm_ColumnChanged( _
-    ByVal sender As Object, ByVal e As ChangeNotifier.ChangeEventArgs) Handles Notifier.ColumnChanged
+    ByVal sender As Object, ByVal e As ColumnSorter.SortChangedEventArgs) Handles Notifier.SortChanged
         Me.TBchar_TextChanged(Nothing, Nothing)
     End Sub
 
@@ -185,19 +185,19 @@ Friend NotInheritable Class CopyPathForm
         ByVal sender As Object, ByVal e As DragEventArgs) Handles LV.DragDrop
         For Each Doi As String In CType(e.Data.GetData(DataFormats.FileDrop), String())
             Dim item As ListViewItem = Me.LV.Items.Add(Doi)
-            Dim IsDirectory As Boolean = NativePath.PathIsDirectory(Doi)
+            Dim IsDirectory As Boolean = PathNative.PathIsDirectory(Doi)
             item.SubItems.Add(IsDirectory)
             If IsDirectory = True Then item.ForeColor = Color.Blue
         Next
     End Sub
 
-    Private Sub ApplyChange(ByVal args As ChangeArgs) Implements IExplorerSelector.ApplyChange
+    Private Sub ApplyChange(ByVal args As ConfigNode) Implements IMenuVisitor.Visit
     End Sub
 
-    Private Sub RevertChange(ByVal args As ChangeArgs) Implements IExplorerSelector.RevertChange
+    Private Sub RevertChange(ByVal args As ConfigNode) Implements IMenuVisitor.Leave
     End Sub
 
-    Private Function GetSelectorName() As String Implements IExplorerSelector.GetSelectorName
+    Private Function GetSelectorName() As String Implements IMenuVisitor.GetName
         Return "ShellExtension.CopyPathForm"
     End Function
 End Class

@@ -5,11 +5,11 @@ Partial Class CreateHardLinkForm
     Inherits BaseForm
 
     <System.Diagnostics.DebuggerNonUserCode()>
-    Protected Overrides Sub Dispose2(ByVal disposing As Boolean)
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         If disposing AndAlso components IsNot Nothing Then
             components.Dispose()
         End If
-        MyBase.Dispose2(disposing)
+        MyBase.Dispose(disposing)
     End Sub
 
     Private components As System.ComponentModel.IContainer
@@ -17,7 +17,7 @@ Partial Class CreateHardLinkForm
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
-        Me.LV = New FileListControl()
+        Me.LV = New ColumnListView()
         Me.CHPath = New System.Windows.Forms.ColumnHeader()
         Me.CHType = New System.Windows.Forms.ColumnHeader()
         Me.CMS = New System.Windows.Forms.ContextMenuStrip(Me.components)
@@ -32,8 +32,8 @@ Partial Class CreateHardLinkForm
         Me.BStart = New ComponentFactory.Krypton.Toolkit.KryptonButton()
         Me.CB1 = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox()
         Me.CB2 = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox()
-        Me.MenuCommands = New MenuCommandSet()
-        Me.AppStatus = New AppStatusBar()
+        Me.MenuCommands = New MineLor.CommonTextProvider()
+        Me.AppStatus = New GroupArranger()
         Me.CMS.SuspendLayout()
         DirectCast(Me.LV, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
@@ -58,13 +58,13 @@ Partial Class CreateHardLinkForm
         '
         'CHPath
         '
-        Me.MenuCommands.SetText(Me.CHPath, CommonText.Path)
+        Me.MenuCommands.SetCommonText(Me.CHPath, CommonText.Path)
         Me.CHPath.Text = "Đường dẫn"
         Me.CHPath.Width = 300
         '
         'CHType
         '
-        Me.MenuCommands.SetText(Me.CHType, CommonText.IsFolder)
+        Me.MenuCommands.SetCommonText(Me.CHType, CommonText.IsDirectory)
         Me.CHType.Text = "Là thư mục"
         Me.CHType.Width = 100
         '
@@ -101,8 +101,8 @@ Partial Class CreateHardLinkForm
         'Lbdest
         '
         Me.Lbdest.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.AppStatus.SetRow(Me.Lbdest, 1)
-        Me.MenuCommands.SetText(Me.Lbdest, CommonText.Destination)
+        Me.AppStatus.SetArrangeGroup(Me.Lbdest, 1)
+        Me.MenuCommands.SetCommonText(Me.Lbdest, CommonText.Destination)
         Me.Lbdest.Location = New System.Drawing.Point(12, 241)
         Me.Lbdest.Name = "Lbdest"
         Me.Lbdest.Size = New System.Drawing.Size(35, 22)
@@ -115,8 +115,8 @@ Partial Class CreateHardLinkForm
         'TBDestination
         '
         Me.TBDestination.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.AppStatus.SetRow(Me.TBDestination, 1)
-        Me.AppStatus.SetColumn(Me.TBDestination, 1)
+        Me.AppStatus.SetArrangeGroup(Me.TBDestination, 1)
+        Me.AppStatus.SetArrangeGroupIndex(Me.TBDestination, 1)
         Me.TBDestination.Location = New System.Drawing.Point(53, 241)
         Me.TBDestination.Name = "TBDestination"
         Me.TBDestination.Size = New System.Drawing.Size(350, 20)
@@ -125,9 +125,9 @@ Partial Class CreateHardLinkForm
         'BDestination
         '
         Me.BDestination.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.AppStatus.SetRow(Me.BDestination, 1)
-        Me.AppStatus.SetColumn(Me.BDestination, 2)
-        Me.MenuCommands.SetText(Me.BDestination, CommonText.Browse)
+        Me.AppStatus.SetArrangeGroup(Me.BDestination, 1)
+        Me.AppStatus.SetArrangeGroupIndex(Me.BDestination, 2)
+        Me.MenuCommands.SetCommonText(Me.BDestination, CommonText.Browse)
         Me.MenuCommands.SetShowText(Me.BDestination, False)
         Me.BDestination.Location = New System.Drawing.Point(409, 239)
         Me.BDestination.Name = "BDestination"
@@ -143,7 +143,7 @@ Partial Class CreateHardLinkForm
         'BStart
         '
         Me.BStart.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.MenuCommands.SetText(Me.BStart, CommonText.Start)
+        Me.MenuCommands.SetCommonText(Me.BStart, CommonText.Start)
         Me.BStart.Location = New System.Drawing.Point(12, 328)
         Me.BStart.Name = "BStart"
         Me.BStart.Size = New System.Drawing.Size(100, 24)
@@ -192,12 +192,12 @@ Partial Class CreateHardLinkForm
         Me.Controls.Add(Me.TBDestination)
         Me.Controls.Add(Me.Lbdest)
         Me.Controls.Add(Me.LV)
-        Me.DockingManager.SetEnableDocking(True)
-        Me.DockingManager.SetEnableDockingFill(True)
-        Me.DockingManager.SetEnableFloating(True)
-        Me.DockingManager.SetEnableTabbedDocument(True)
-        Me.DockingManager.SetIsFloatingWindow(True)
-        Me.DockingManager.SetIsHidden(True)
+        Me.FormSettings.RememberLocation = True
+        Me.FormSettings.RememberSize = True
+        Me.FormSettings.RememberState = True
+        Me.FormSettings.RememberTab = True
+        Me.FormSettings.RememberColumns = True
+        Me.FormSettings.RememberSplitter = True
         Me.MaximizeBox = False
         Me.MinimizeBox = False
         Me.MinimumSize = New System.Drawing.Size(500, 400)
@@ -210,7 +210,7 @@ Partial Class CreateHardLinkForm
 
     End Sub
     Private FBD As System.Windows.Forms.FolderBrowserDialog
-    Private WithEvents LV As FileListControl
+    Private WithEvents LV As ColumnListView
     Private WithEvents CHPath As System.Windows.Forms.ColumnHeader
     Private WithEvents CHType As System.Windows.Forms.ColumnHeader
     Private WithEvents Lbdest As ComponentFactory.Krypton.Toolkit.KryptonLabel
@@ -224,6 +224,6 @@ Partial Class CreateHardLinkForm
     Private WithEvents MIdsla As System.Windows.Forms.ToolStripMenuItem
     Private WithEvents CB1 As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
     Private WithEvents CB2 As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
-    Private WithEvents MenuCommands As MenuCommandSet
-    Private WithEvents AppStatus As AppStatusBar
+    Private WithEvents MenuCommands As MineLor.CommonTextProvider
+    Private WithEvents AppStatus As GroupArranger
 End Class

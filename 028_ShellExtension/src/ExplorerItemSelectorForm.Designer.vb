@@ -49,7 +49,7 @@ Partial Class ExplorerItemSelectorForm
         Me.CBGroupCharacter = New System.Windows.Forms.MenuItem
         Me.CBNonGroupCharacter = New System.Windows.Forms.MenuItem
         Me.CBRangeCharacter = New System.Windows.Forms.MenuItem
-        Me.CommandSet = New c.c.MenuCommandSet
+        Me.CommandSet = New MineLor.CommonTextProvider
         Me.PAdvanced.SuspendLayout()
         Me.PSimple.SuspendLayout()
         Me.SuspendLayout()
@@ -364,5 +364,5 @@ Partial Class ExplorerItemSelectorForm
     Private WithEvents CBGroupCharacter As System.Windows.Forms.MenuItem
     Private WithEvents CBNonGroupCharacter As System.Windows.Forms.MenuItem
     Private WithEvents CBRangeCharacter As System.Windows.Forms.MenuItem
-    Private WithEvents CommandSet As c.c.MenuCommandSet
+    Private WithEvents CommandSet As MineLor.CommonTextProvider
 End Class

@@ -1,12 +1,12 @@
 Imports MineLor
 Imports Microsoft.VisualBasic.CompilerServices
 Imports System.Text.RegularExpressions
-Imports c.Config.RegistryConfig.RegistryHelper
+Imports Shell.RegistryHelper
 
 Partial Friend NotInheritable Class ExplorerItemSelectorForm
-    Implements c.IExplorerSelector
+    Implements IMenuVisitor
 
-    Private explorerList As New ListViewHelper(c.a.MessageNative.GetFocus)
+    Private explorerList As New ListViewHelper(MessageNative.GetFocus())
     Private wildcard As String = ""
     Private regexPattern As String = ""
     Private start As String = ""
@@ -22,10 +22,10 @@ Partial Friend NotInheritable Class ExplorerItemSelectorForm
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
-        CommandSet.Initialize()
-        CommandSet.Apply()
-        c.FormHost.Register(Me)
-        c.FormHost.Attach(Me)
+        CommandSet.LoadTexts()
+        CommandSet.ApplyTexts()
+        FormRegistry.RegisterVisitor(Me)
+        FormRegistry.FormProcessing(Me)
     End Sub
 
     Private Sub ExplorerItemSelector_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
@@ -177,12 +177,12 @@ Partial Friend NotInheritable Class ExplorerItemSelectorForm
                     ' With nothing selected every item is tested. Otherwise only the current
                     ' selection is tested, so repeated runs narrow it. The indices are read
                     ' before any checked state is changed below.
-                    If explorerList.GetSelectedIndices.Length = 0 Then
-                        For i As Integer = 0 To explorerList.GetItems.Length - 1
+                    If explorerList.GetCheckedIndices.Length = 0 Then
+                        For i As Integer = 0 To explorerList.GetTexts.Length - 1
                             If Selectitem(i) Then matches.Add(i)
                         Next
                     Else
-                        For Each i As Integer In explorerList.GetSelectedIndices
+                        For Each i As Integer In explorerList.GetCheckedIndices
                             If Selectitem(i) Then matches.Add(i)
                         Next
                     End If
@@ -202,14 +202,14 @@ Partial Friend NotInheritable Class ExplorerItemSelectorForm
                     patternValid = False
                 End Try
                 If patternValid Then
-                    If explorerList.GetSelectedIndices.Length = 0 Then
-                        For i As Integer = 0 To explorerList.GetItems.Length - 1
+                    If explorerList.GetCheckedIndices.Length = 0 Then
+                        For i As Integer = 0 To explorerList.GetTexts.Length - 1
                             If SelectitemRegex(i) Then
                                 matches.Add(i)
                             End If
                         Next
                     Else
-                        For Each i As Integer In explorerList.GetSelectedIndices
+                        For Each i As Integer In explorerList.GetCheckedIndices
                             If SelectitemRegex(i) Then
                                 matches.Add(i)
                             End If
@@ -221,12 +221,12 @@ Partial Friend NotInheritable Class ExplorerItemSelectorForm
             ' With all three boxes empty nothing matches, so the selection is cleared rather
             ' than every item being selected.
             If start.Length <> 0 OrElse [end].Length <> 0 OrElse contain.Length <> 0 Then
-                If explorerList.GetSelectedIndices.Length = 0 Then
-                    For i As Integer = 0 To explorerList.GetItems.Length - 1
+                If explorerList.GetCheckedIndices.Length = 0 Then
+                    For i As Integer = 0 To explorerList.GetTexts.Length - 1
                         If SelectitemCombi(i) Then matches.Add(i)
                     Next
                 Else
-                    For Each i As Integer In explorerList.GetSelectedIndices
+                    For Each i As Integer In explorerList.GetCheckedIndices
                         If SelectitemCombi(i) Then matches.Add(i)
                     Next
                 End If
@@ -250,13 +250,13 @@ Partial Friend NotInheritable Class ExplorerItemSelectorForm
     Private Function Selectitem(ByVal index As Integer) As Boolean
         ' Like-pattern syntax, for example "*.txt" or "a?c". An empty wildcard matches only an
         ' empty name.
-        Return LikeOperator.LikeString(explorerList.GetItems()(index), wildcard, If(ignorecase, CompareMethod.Text, CompareMethod.Binary))
+        Return LikeOperator.LikeString(explorerList.GetTexts()(index), wildcard, If(ignorecase, CompareMethod.Text, CompareMethod.Binary))
     End Function
     Private Function SelectitemRegex(ByVal index As Integer) As Boolean
-        Return Regex.IsMatch(explorerList.GetItems()(index), regexPattern, If(ignorecase, RegexOptions.IgnoreCase, RegexOptions.None))
+        Return Regex.IsMatch(explorerList.GetTexts()(index), regexPattern, If(ignorecase, RegexOptions.IgnoreCase, RegexOptions.None))
     End Function
     Private Function SelectitemCombi(ByVal index As Integer) As Boolean
-        Dim s As String = explorerList.GetItems()(index)
+        Dim s As String = explorerList.GetTexts()(index)
         ' An empty prefix or suffix always matches, so only the boxes that are filled in
         ' constrain the result.
         If s.StartsWith(start, comparemode) AndAlso s.EndsWith([end], comparemode) Then
@@ -296,13 +296,13 @@ Partial Friend NotInheritable Class ExplorerItemSelectorForm
 #End Region
 
 #Region "IMPLEMENT"
-    Private Sub Implement(ByVal component As c.ChangeArgs) Implements c.IExplorerSelector.OnActivate
+    Private Sub Implement(ByVal component As ConfigNode) Implements IMenuVisitor.Visit
     End Sub
 
-    Private Sub Implement1(ByVal component As c.ChangeArgs) Implements c.IExplorerSelector.OnDeactivate
+    Private Sub Implement1(ByVal component As ConfigNode) Implements IMenuVisitor.Leave
     End Sub
 
-    Private Function GetName() As String Implements c.IExplorerSelector.GetName
+    Private Function GetName() As String Implements IMenuVisitor.GetName
         Return "ShellExtension.ExplorerItemSelector"
     End Function
 #End Region

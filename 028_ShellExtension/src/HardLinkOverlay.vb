@@ -6,7 +6,7 @@ Imports Microsoft.Win32
 ''' </summary>
 <ComClass(HardLinkOverlay.ClassId)>
 Public NotInheritable Class HardLinkOverlay
-    Implements IIconOverlayIdentifier
+    Implements IPathResolver
 
     Public Const ClassId As String = "26121986-0000-0000-0000-000000000012"
     Public Const ClassIdBraced As String = "{" & ClassId & "}"
@@ -15,7 +15,7 @@ Public NotInheritable Class HardLinkOverlay
     Public Sub New()
     End Sub
 
-    Private Function GetOverlayInfo(ByVal iconFile As IntPtr, ByVal maxLength As Integer, ByRef iconIndex As Integer, ByRef flags As Integer) As Integer Implements IIconOverlayIdentifier.GetOverlayInfo
+    Private Function GetOverlayInfo(ByVal iconFile As IntPtr, ByVal maxLength As Integer, ByRef iconIndex As Integer, ByRef flags As Integer) As Integer Implements IPathResolver.ResolveHandleRange
         flags = 1
         Dim result As Integer
 
@@ -27,16 +27,16 @@ Public NotInheritable Class HardLinkOverlay
         Return result
     End Function
 
-    Private Function GetPriority(ByRef priority As Integer) As Integer Implements IIconOverlayIdentifier.GetPriority
+    Private Function GetPriority(ByRef priority As Integer) As Integer Implements IPathResolver.ResolveStatus
         priority = 0
         Dim result As Integer
 
         Return result
     End Function
 
-    Private Function IsMemberOf(ByVal path As String, ByVal attributes As Integer) As Integer Implements IIconOverlayIdentifier.IsMemberOf
+    Private Function IsMemberOf(ByVal path As String, ByVal attributes As Integer) As Integer Implements IPathResolver.ResolvePath
         ' Directories (attribute 16) and drive roots never get the overlay.
-        If (attributes And 16) <> 0 OrElse NativePath.PathIsRoot(path) Then Return 1
+        If (attributes And 16) <> 0 OrElse PathNative.PathIsRoot(path) Then Return 1
 
         Dim info As FileInformation
         ' Opened with no access rights, which is enough to read the link count.
@@ -62,12 +62,12 @@ Public NotInheritable Class HardLinkOverlay
     End Sub
 
     Public Shared Function IsRegistered() As Boolean
-        Return RegistryHelper.GetValue(Of String)(Registry.LocalMachine, RegistryPath, "", "") = ClassIdBraced
+        Return RegistryHelper.GetSubKeyValue(Registry.LocalMachine, RegistryPath, "", "") = ClassIdBraced
     End Function
 
     Public Shared Sub SetRegistered(ByVal value As Boolean)
         If value Then
-            RegistryHelper.SetValue(Registry.LocalMachine, RegistryPath, "", ClassIdBraced)
+            RegistryHelper.SetSubKeyValue(Registry.LocalMachine, RegistryPath, "", ClassIdBraced)
         Else
             Registry.LocalMachine.DeleteSubKey(RegistryPath, False)
         End If

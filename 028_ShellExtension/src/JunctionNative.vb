@@ -31,7 +31,7 @@ Friend NotInheritable Class JunctionNative
     '<param name="target">target of the junction (full path)</param>
     Public Shared Function CreateJunction(ByVal path As String, ByVal target As String) As Boolean
         ' The target must be an existing directory.
-        If Not NativePath.PathIsDirectory(target) Then Return False
+        If Not PathNative.PathIsDirectory(target) Then Return False
 
         Dim bytesReturned As Integer
         Dim handle, buffer As IntPtr
@@ -43,12 +43,12 @@ Friend NotInheritable Class JunctionNative
         Dim candidate As String
         ' An existing path gets the first free " (n)" suffix, starting at 2. For example, if
         ' "C:\Link" and "C:\Link (2)" both exist, the result is "C:\Link (3)".
-        If NativePath.PathFileExists(path) Then
+        If PathNative.PathFileExists(path) Then
             counter = 1
             Do
                 counter += 1
                 candidate = path & " (" & counter & ")"
-            Loop While NativePath.PathFileExists(candidate)
+            Loop While PathNative.PathFileExists(candidate)
             path = path & " (" & counter & ")"
         End If
 
@@ -95,7 +95,7 @@ Friend NotInheritable Class JunctionNative
     Public Shared Function RemoveJunction(ByVal path As String) As Boolean
         ' The reparse point is removed first and the now-empty directory second, so the
         ' target's contents are never deleted.
-        If Not NativePath.PathIsDirectory(path) Then Return False
+        If Not PathNative.PathIsDirectory(path) Then Return False
 
         Dim bytesReturned As Integer
         Dim handle As IntPtr = OpenReparsePoint(path, FileAccessFlags.FileGenericWrite)

@@ -6,7 +6,7 @@ Imports Microsoft.Win32
 ''' </summary>
 <ComClass(JunctionOverlay.ClassId)>
 Public NotInheritable Class JunctionOverlay
-    Implements IIconOverlayIdentifier
+    Implements IPathResolver
 
     Public Const ClassId As String = "26121986-0000-0000-0000-000000000011"
     Public Const ClassIdBraced As String = "{" & ClassId & "}"
@@ -15,7 +15,7 @@ Public NotInheritable Class JunctionOverlay
     Public Sub New()
     End Sub
 
-    Private Function GetOverlayInfo(ByVal iconFile As IntPtr, ByVal maxLength As Integer, ByRef iconIndex As Integer, ByRef flags As Integer) As Integer Implements IIconOverlayIdentifier.GetOverlayInfo
+    Private Function GetOverlayInfo(ByVal iconFile As IntPtr, ByVal maxLength As Integer, ByRef iconIndex As Integer, ByRef flags As Integer) As Integer Implements IPathResolver.ResolveHandleRange
         flags = 1
         Dim result As Integer
 
@@ -25,14 +25,14 @@ Public NotInheritable Class JunctionOverlay
         Return result
     End Function
 
-    Private Function GetPriority(ByRef priority As Integer) As Integer Implements IIconOverlayIdentifier.GetPriority
+    Private Function GetPriority(ByRef priority As Integer) As Integer Implements IPathResolver.ResolveStatus
         priority = 0
         Dim result As Integer
 
         Return result
     End Function
 
-    Private Function IsMemberOf(ByVal path As String, ByVal attributes As Integer) As Integer Implements IIconOverlayIdentifier.IsMemberOf
+    Private Function IsMemberOf(ByVal path As String, ByVal attributes As Integer) As Integer Implements IPathResolver.ResolvePath
         ' Only items with the reparse-point attribute pass. Any reparse point qualifies, not
         ' only junctions, and unlike the other overlays directories are not excluded.
         If ((Not attributes) And 1024) <> 0 Then Return 1 'FILE_ATTRIBUTE_REPARSE_POINT = &H400
@@ -50,12 +50,12 @@ Public NotInheritable Class JunctionOverlay
     End Sub
 
     Public Shared Function IsRegistered() As Boolean
-        Return RegistryHelper.GetValue(Of String)(Registry.LocalMachine, RegistryPath, "", "") = ClassIdBraced
+        Return RegistryHelper.GetSubKeyValue(Registry.LocalMachine, RegistryPath, "", "") = ClassIdBraced
     End Function
 
     Public Shared Sub SetRegistered(ByVal value As Boolean)
         If value Then
-            RegistryHelper.SetValue(Registry.LocalMachine, RegistryPath, "", ClassIdBraced)
+            RegistryHelper.SetSubKeyValue(Registry.LocalMachine, RegistryPath, "", ClassIdBraced)
         Else
             ' Passing False means a missing key does not throw.
             Registry.LocalMachine.DeleteSubKey(RegistryPath, False)

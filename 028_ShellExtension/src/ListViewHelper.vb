@@ -100,14 +100,14 @@ Partial Public NotInheritable Class ListViewHelper
     End Sub
 
     Private Function QueryItemCount() As Integer
-        Return MessageNative.SendMessage(m_handle, WindowMessage.LVM_GETITEMCOUNT, IntPtr.Zero, IntPtr.Zero).ToInt32()
+        Return MessageNative.SendMessage(m_handle, NativeEventSource.LVM_GETITEMCOUNT, IntPtr.Zero, IntPtr.Zero).ToInt32()
     End Function
 
     Private Function QueryCheckedCount() As Integer
-        Return CInt(MessageNative.SendMessage(m_handle, WindowMessage.LVM_GETSELECTEDCOUNT, IntPtr.Zero, IntPtr.Zero))
+        Return CInt(MessageNative.SendMessage(m_handle, NativeEventSource.LVM_GETSELECTEDCOUNT, IntPtr.Zero, IntPtr.Zero))
     End Function
 
     Private Function IsItemChecked(ByVal index As Integer) As Boolean
-        Return MessageNative.SendMessage(m_handle, WindowMessage.LVM_GETITEMSTATE, CType(index, IntPtr), CType(LVIS_SELECTED, IntPtr)) <> IntPtr.Zero
+        Return MessageNative.SendMessage(m_handle, NativeEventSource.LVM_GETITEMSTATE, CType(index, IntPtr), CType(LVIS_SELECTED, IntPtr)) <> IntPtr.Zero
     End Function
 End Class

@@ -19,11 +19,11 @@ Partial Class MainForm
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.TC = New SettingsTabControl()
+        Me.TC = New RibbonTabControl()
         Me.TPSE = New System.Windows.Forms.TabPage()
         Me.CBse = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox()
         Me.TPCM = New System.Windows.Forms.TabPage()
-        Me.TCCM = New SettingsTabControl()
+        Me.TCCM = New RibbonTabControl()
         Me.TPCMGeneral = New System.Windows.Forms.TabPage()
         Me.KHGCMCustomizationMode = New ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup()
         Me.CBCMCustomOnRoot = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox()
@@ -35,9 +35,9 @@ Partial Class MainForm
         Me.CBShowDesc = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox()
         Me.CBOwnerDraw = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox()
         Me.TPCMSimple = New System.Windows.Forms.TabPage()
-        Me.simpleMenuEditor = New MenuEditor()
+        Me.simpleMenuEditor = New MenuEditorControl()
         Me.TPCMAdvanced = New System.Windows.Forms.TabPage()
-        Me.advancedMenuEditor = New MenuEditor()
+        Me.advancedMenuEditor = New MenuEditorControl()
         Me.TPIO = New System.Windows.Forms.TabPage()
         Me.ButIOAsmFilter = New ComponentFactory.Krypton.Toolkit.KryptonButton()
         Me.TBIOAsmFilter = New ComponentFactory.Krypton.Toolkit.KryptonTextBox()
@@ -54,8 +54,8 @@ Partial Class MainForm
         Me.NUDCSsize = New System.Windows.Forms.NumericUpDown()
         Me.LbCsSize = New ComponentFactory.Krypton.Toolkit.KryptonLabel()
         Me.OFD = New System.Windows.Forms.OpenFileDialog()
-        Me.StatusBar = New AppStatusBar()
-        Me.MenuCommands = New MenuCommandSet()
+        Me.StatusBar = New MineLor.CommonTextProvider()
+        Me.MenuCommands = New GroupArranger()
         Me.TC.SuspendLayout()
         Me.TPSE.SuspendLayout()
         Me.TPCM.SuspendLayout()
@@ -130,7 +130,7 @@ Partial Class MainForm
         '
         'TPCMGeneral
         '
-        Me.StatusBar.SetHelpText(Me.TPCMGeneral, CType(27, MineLor.CommonText))
+        Me.StatusBar.SetCommonText(Me.TPCMGeneral, CType(27, MineLor.CommonText))
         Me.TPCMGeneral.Controls.Add(Me.KHGCMCustomizationMode)
         Me.TPCMGeneral.Controls.Add(Me.CBCM)
         Me.TPCMGeneral.Controls.Add(Me.CBShowIcon)
@@ -146,8 +146,8 @@ Partial Class MainForm
         'KHGCMCustomizationMode
         '
         Me.KHGCMCustomizationMode.AutoSize = True
-        Me.StatusBar.SetHelpText(Me.KHGCMCustomizationMode, CType(43, MineLor.CommonText))
-        Me.StatusBar.SetShowHelp(Me.KHGCMCustomizationMode, False)
+        Me.StatusBar.SetCommonText(Me.KHGCMCustomizationMode, CType(43, MineLor.CommonText))
+        Me.StatusBar.SetShowText(Me.KHGCMCustomizationMode, False)
         Me.KHGCMCustomizationMode.HeaderStylePrimary = ComponentFactory.Krypton.Toolkit.HeaderStyle.Secondary
         Me.KHGCMCustomizationMode.HeaderVisibleSecondary = False
         Me.KHGCMCustomizationMode.Location = New System.Drawing.Point(3, 148)
@@ -261,7 +261,7 @@ Partial Class MainForm
         '
         'TPCMSimple
         '
-        Me.StatusBar.SetHelpText(Me.TPCMSimple, CType(64, MineLor.CommonText))
+        Me.StatusBar.SetCommonText(Me.TPCMSimple, CType(64, MineLor.CommonText))
         Me.TPCMSimple.Controls.Add(Me.simpleMenuEditor)
         Me.TPCMSimple.Location = New System.Drawing.Point(4, 25)
         Me.TPCMSimple.Name = "TPCMSimple"
@@ -279,7 +279,7 @@ Partial Class MainForm
         '
         'TPCMAdvanced
         '
-        Me.StatusBar.SetHelpText(Me.TPCMAdvanced, CType(2, MineLor.CommonText))
+        Me.StatusBar.SetCommonText(Me.TPCMAdvanced, CType(2, MineLor.CommonText))
         Me.TPCMAdvanced.Controls.Add(Me.advancedMenuEditor)
         Me.TPCMAdvanced.Location = New System.Drawing.Point(4, 25)
         Me.TPCMAdvanced.Name = "TPCMAdvanced"
@@ -290,7 +290,7 @@ Partial Class MainForm
         'advancedMenuEditor
         '
         Me.advancedMenuEditor.Dock = System.Windows.Forms.DockStyle.Fill
-        Me.advancedMenuEditor.AdvancedMode = True
+        Me.advancedMenuEditor.IsRootMenu = True
         Me.advancedMenuEditor.Location = New System.Drawing.Point(0, 0)
         Me.advancedMenuEditor.Name = "MEAdvanced"
         Me.advancedMenuEditor.Size = New System.Drawing.Size(618, 474)
@@ -313,7 +313,7 @@ Partial Class MainForm
         '
         'ButIOAsmFilter
         '
-        Me.StatusBar.SetHelpText(Me.ButIOAsmFilter, CType(4, MineLor.CommonText))
+        Me.StatusBar.SetCommonText(Me.ButIOAsmFilter, CType(4, MineLor.CommonText))
         Me.ButIOAsmFilter.Location = New System.Drawing.Point(233, 95)
         Me.ButIOAsmFilter.Name = "ButIOAsmFilter"
         Me.ButIOAsmFilter.Size = New System.Drawing.Size(100, 25)
@@ -368,8 +368,8 @@ Partial Class MainForm
         '
         'ButRtExplr
         '
-        Me.StatusBar.SetHelpText(Me.ButRtExplr, CType(55, MineLor.CommonText))
-        Me.StatusBar.SetShowHelp(Me.ButRtExplr, False)
+        Me.StatusBar.SetCommonText(Me.ButRtExplr, CType(55, MineLor.CommonText))
+        Me.StatusBar.SetShowText(Me.ButRtExplr, False)
         Me.ButRtExplr.Location = New System.Drawing.Point(8, 139)
         Me.ButRtExplr.Name = "ButRtExplr"
         Me.ButRtExplr.Size = New System.Drawing.Size(150, 24)
@@ -409,8 +409,8 @@ Partial Class MainForm
         '
         'LCHVistaDontSupport
         '
-        Me.StatusBar.SetHelpText(Me.LCHVistaDontSupport, CType(34, MineLor.CommonText))
-        Me.StatusBar.SetShowHelp(Me.LCHVistaDontSupport, False)
+        Me.StatusBar.SetCommonText(Me.LCHVistaDontSupport, CType(34, MineLor.CommonText))
+        Me.StatusBar.SetShowText(Me.LCHVistaDontSupport, False)
         Me.LCHVistaDontSupport.Location = New System.Drawing.Point(5, 3)
         Me.LCHVistaDontSupport.Name = "LCHVistaDontSupport"
         Me.LCHVistaDontSupport.Size = New System.Drawing.Size(254, 22)
@@ -422,7 +422,7 @@ Partial Class MainForm
         '
         'LbChCs
         '
-        Me.MenuCommands.SetRow(Me.LbChCs, 3)
+        Me.MenuCommands.SetArrangeGroup(Me.LbChCs, 3)
         Me.LbChCs.Location = New System.Drawing.Point(3, 64)
         Me.LbChCs.Name = "LbChCs"
         Me.LbChCs.Size = New System.Drawing.Size(192, 22)
@@ -446,8 +446,8 @@ Partial Class MainForm
         '
         'CbBCs
         '
-        Me.MenuCommands.SetRow(Me.CbBCs, 3)
-        Me.MenuCommands.SetColumn(Me.CbBCs, 1)
+        Me.MenuCommands.SetArrangeGroup(Me.CbBCs, 3)
+        Me.MenuCommands.SetArrangeGroupIndex(Me.CbBCs, 1)
         Me.CbBCs.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.CbBCs.DropDownWidth = 75
         Me.CbBCs.FormattingEnabled = False
@@ -459,8 +459,8 @@ Partial Class MainForm
         '
         'NUDCSsize
         '
-        Me.MenuCommands.SetRow(Me.NUDCSsize, 4)
-        Me.MenuCommands.SetColumn(Me.NUDCSsize, 1)
+        Me.MenuCommands.SetArrangeGroup(Me.NUDCSsize, 4)
+        Me.MenuCommands.SetArrangeGroupIndex(Me.NUDCSsize, 1)
         Me.NUDCSsize.Location = New System.Drawing.Point(286, 93)
         Me.NUDCSsize.Maximum = New Decimal(New Integer() {1000, 0, 0, 0})
         Me.NUDCSsize.Name = "NUDCSsize"
@@ -470,7 +470,7 @@ Partial Class MainForm
         '
         'LbCsSize
         '
-        Me.MenuCommands.SetRow(Me.LbCsSize, 4)
+        Me.MenuCommands.SetArrangeGroup(Me.LbCsSize, 4)
         Me.LbCsSize.Location = New System.Drawing.Point(3, 90)
         Me.LbCsSize.Name = "LbCsSize"
         Me.LbCsSize.Size = New System.Drawing.Size(274, 22)
@@ -520,7 +520,7 @@ Partial Class MainForm
     End Sub
     Private WithEvents CBIOAsmFilter As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
     Private WithEvents TBIOAsmFilter As ComponentFactory.Krypton.Toolkit.KryptonTextBox
-    Private WithEvents TC As SettingsTabControl
+    Private WithEvents TC As RibbonTabControl
     Private WithEvents TPCM As System.Windows.Forms.TabPage
     Private WithEvents OFD As System.Windows.Forms.OpenFileDialog
     Private WithEvents CBIOJt As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
@@ -542,10 +542,10 @@ Partial Class MainForm
     Private WithEvents CBShowDesc As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
     Private WithEvents CBOwnerDraw As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
     Private WithEvents CBShowIcon As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
-    Private WithEvents StatusBar As AppStatusBar
-    Private WithEvents MenuCommands As MenuCommandSet
+    Private WithEvents StatusBar As MineLor.CommonTextProvider
+    Private WithEvents MenuCommands As GroupArranger
     Private WithEvents TPCMGeneral As System.Windows.Forms.TabPage
-    Private WithEvents TCCM As SettingsTabControl
+    Private WithEvents TCCM As RibbonTabControl
     Private WithEvents KHGCMCustomizationMode As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
     Private WithEvents RBCMAdvanced As ComponentFactory.Krypton.Toolkit.KryptonRadioButton
     Private WithEvents RBCMSimple As ComponentFactory.Krypton.Toolkit.KryptonRadioButton
@@ -553,7 +553,7 @@ Partial Class MainForm
     Private WithEvents TPCMSimple As System.Windows.Forms.TabPage
     Private WithEvents LCHVistaDontSupport As ComponentFactory.Krypton.Toolkit.KryptonLabel
     Private WithEvents CBCMCustomOnRoot As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
-    Private WithEvents simpleMenuEditor As MenuEditor
-    Private WithEvents advancedMenuEditor As MenuEditor
+    Private WithEvents simpleMenuEditor As MenuEditorControl
+    Private WithEvents advancedMenuEditor As MenuEditorControl
 
 End Class

@@ -1,13 +1,14 @@
 #Region "Imports"
 Imports Microsoft.Win32
+Imports System.Runtime.InteropServices
 Imports ComponentFactory.Krypton.Toolkit
 #End Region
 
 Partial Friend NotInheritable Class MainForm
-    Implements IExplorerSelector
+    Implements IMenuVisitor
 
     Private sw As Boolean
-    Private ci As SettingsBinder
+    Private ci As RegistrySettings
     Private Shared ReadOnly guids() As String = {"{26121986-0000-0000-0000-000000000001}", _
                                            "{26121986-0000-0000-0000-000000000021}", _
                                            "{26121986-0000-0000-0000-000000000013}", _
@@ -18,19 +19,19 @@ Partial Friend NotInheritable Class MainForm
     Public Sub New()
         InitializeComponent()
 
-        ci = New SettingsBinder(HandlerKeys.ContextMenuHandlerKey)
-        With DirectCast(ci, IBindable)
-            .AddControl(CBOwnerDraw, "OwnerDraw", True, True)
-            .AddControl(CBShowDesc, "ShowDescription", True, True)
-            .AddControl(CBShowIcon, "ShowIcon", True, True)
+        ci = New RegistrySettings(HandlerKeys.ContextMenuHandlerKey)
+        With ci
+            .BindCheckBox(CBOwnerDraw, "OwnerDraw", True, True)
+            .BindCheckBox(CBShowDesc, "ShowDescription", True, True)
+            .BindCheckBox(CBShowIcon, "ShowIcon", True, True)
         End With
     End Sub
 
     Protected Overrides Sub OnLoad(ByVal e As EventArgs)
-        StatusBar.Initialize()
-        MenuCommands.Initialize()
-        FormHost.Register(Me)
-        FormHost.Activate()
+        StatusBar.ApplyTexts()
+        MenuCommands.Arrange()
+        FormRegistry.RegisterVisitor(Me)
+        FormRegistry.FormProcessing(Me)
         LoadSettings()
         ' The base call raises Load, so Load handlers already see the loaded settings.
         MyBase.OnLoad(e)
@@ -42,9 +43,9 @@ Partial Friend NotInheritable Class MainForm
     ''' </summary>
     Private Sub LoadSettings()
         sw = True
-        DirectCast(ci, IBindable).Load()
-        CBCMCustomOnRoot.Checked = RegistryHelper.ReadValue(Of Boolean)(HandlerKeys.ContextMenuHandlerKey, "CustomMenu", "ShowOnRoot", False)
-        If RegistryHelper.ReadValue(Of Boolean)(HandlerKeys.ContextMenuHandlerKey, "AdvancedCustomization", False) Then
+        ci.LoadControls()
+        CBCMCustomOnRoot.Checked = RegistryHelper.GetSubKeyValue(HandlerKeys.ContextMenuHandlerKey, "CustomMenu", "ShowOnRoot", False)
+        If RegistryHelper.GetValue(Of Boolean)(HandlerKeys.ContextMenuHandlerKey, "AdvancedCustomization", False) Then
             RBCMAdvanced.Checked = True
         Else
             RBCMSimple.Checked = True
@@ -52,8 +53,8 @@ Partial Friend NotInheritable Class MainForm
         ' reload sets sw back to False when it ends, so the two editor reloads below run with
         ' sw already False.
         reload()
-        simpleMenuEditor.Reload()
-        advancedMenuEditor.Reload()
+        simpleMenuEditor.ReloadMenu()
+        advancedMenuEditor.ReloadMenu()
         sw = False
     End Sub
 #End Region
@@ -69,7 +70,7 @@ Partial Friend NotInheritable Class MainForm
 
     Private Sub CustomOnRoot(ByVal A_0 As Object, ByVal A_1 As EventArgs) Handles CBCMCustomOnRoot.CheckedChanged
         If sw = False Then
-            RegistryHelper.WriteValue(HandlerKeys.ContextMenuHandlerKey, "CustomMenu", "ShowOnRoot", CBCMCustomOnRoot.Checked)
+            RegistryHelper.SetSubKeyValue(HandlerKeys.ContextMenuHandlerKey, "CustomMenu", "ShowOnRoot", CBCMCustomOnRoot.Checked)
             ContextMenuExtension.MarkCacheForUpdate()
         End If
     End Sub
@@ -91,7 +92,7 @@ Partial Friend NotInheritable Class MainForm
         CBIOJt.Checked = JunctionOverlay.IsRegistered()
         CBIOHl.Checked = HardLinkOverlay.IsRegistered()
         CBIOAsm.Checked = AssemblyOverlay.IsRegistered()
-        CBIOAsmFilter.Checked = AssemblyOverlay.GetEnableFilter()
+        CBIOAsmFilter.Checked = AssemblyOverlay.IsFilterEnabled()
         TBIOAsmFilter.Text = AssemblyOverlay.GetFilter()
         CBCH.Checked = ColumnHandler.IsColumnHandlerRegistered()
         ' A stored size of -1 is replaced with 10 before it is shown.
@@ -130,12 +131,34 @@ Partial Friend NotInheritable Class MainForm
         reload()
     End Sub
 
+    ''' <summary>
+    ''' Registers the extension's five COM classes (this assembly) for Explorer, or unregisters
+    ''' them and deletes what is left of their CLSID keys.
+    ''' </summary>
+    Private Sub RegisterClsids(ByVal register As Boolean)
+        Dim reg As New RegistrationServices
+        Dim asm As Reflection.Assembly = GetType(ContextMenuExtension).Assembly
+        Try
+            If register Then
+                ' SetCodeBase records the file's path, so COM loads it from where it is.
+                reg.RegisterAssembly(asm, AssemblyRegistrationFlags.SetCodeBase)
+            Else
+                reg.UnregisterAssembly(asm)
+                For Each guid As String In guids
+                    Registry.ClassesRoot.DeleteSubKeyTree("CLSID\" & guid, False)
+                Next
+            End If
+        Catch ex As Exception
+            MessageBox.Show(ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
+        End Try
+    End Sub
+
     Private Sub CheckAdmin(ByVal A_0 As Object, ByVal A_1 As EventArgs) Handles CBCM.CheckedChanged
         If sw = False Then
             Try
                 ContextMenuExtension.SetServerRegistration(CBCM.Checked)
             Catch ex As Exception
-                ErrorLog.Show(ex.Message, Me.Text)
+                MessageBox.Show(ex.Message, Me.Text)
             End Try
         End If
     End Sub
@@ -160,7 +183,7 @@ Partial Friend NotInheritable Class MainForm
             Try
                 JunctionOverlay.SetRegistered(CBIOJt.Checked)
             Catch ex As Exception
-                ErrorLog.Show(ex.Message, Me.Text)
+                MessageBox.Show(ex.Message, Me.Text)
             End Try
         End If
     End Sub
@@ -170,7 +193,7 @@ Partial Friend NotInheritable Class MainForm
             Try
                 HardLinkOverlay.SetRegistered(CBIOHl.Checked)
             Catch ex As Exception
-                ErrorLog.Show(ex.Message)
+                MessageBox.Show(ex.Message)
             End Try
         End If
     End Sub
@@ -180,7 +203,7 @@ Partial Friend NotInheritable Class MainForm
             Try
                 AssemblyOverlay.SetRegistered(CBIOAsm.Checked)
             Catch ex As Exception
-                ErrorLog.Show(ex.Message, Me.Text)
+                MessageBox.Show(ex.Message, Me.Text)
             End Try
         End If
     End Sub
@@ -197,13 +220,13 @@ Partial Friend NotInheritable Class MainForm
         Dim TBT As String = TBIOAsmFilter.Text
         ' Pipes at either end are removed before separators are collapsed, so "|exe|dll|" is
         ' saved as "exe|dll".
-        TBT = DelimitedText.CollapseSeparators(TBT.Trim("|"c), "|"c)
+        TBT = App.Text.TextUtils.CollapseRepeats(TBT.Trim("|"c), "|"c)
         TBIOAsmFilter.Text = TBT
         AssemblyOverlay.SetFilter(TBT)
     End Sub
 
     Private Sub RtExplr(ByVal A_0 As Object, ByVal A_1 As EventArgs) Handles ButRtExplr.Click
-        ShellLauncher.RestartExplorer()
+        ShellHelper.RestartExplorer()
     End Sub
 
     Private Sub ChecksumContentMenu(ByVal A_0 As Object, ByVal A_1 As EventArgs) Handles CBCH.CheckedChanged
@@ -211,20 +234,20 @@ Partial Friend NotInheritable Class MainForm
             Try
                 ColumnHandler.SetColumnHandlerRegistered(CBCH.Checked)
             Catch ex As Exception
-                ErrorLog.Show(ex.Message, Me.Text)
+                MessageBox.Show(ex.Message, Me.Text)
             End Try
         End If
     End Sub
 #End Region
 
 #Region "IExplorerSelector"
-    Private Sub SelectionChanged(ByVal A_0 As ChangeArgs) Implements IExplorerSelector.SelectionChanged
+    Private Sub SelectionChanged(ByVal A_0 As ConfigNode) Implements IMenuVisitor.Visit
     End Sub
 
-    Private Sub SelectionChanging(ByVal A_0 As ChangeArgs) Implements IExplorerSelector.SelectionChanging
+    Private Sub SelectionChanging(ByVal A_0 As ConfigNode) Implements IMenuVisitor.Leave
     End Sub
 
-    Private Function GetSelectorName() As String Implements IExplorerSelector.GetSelectorName
+    Private Function GetSelectorName() As String Implements IMenuVisitor.GetName
         Return "ShellExtension.MainForm"
     End Function
 #End Region

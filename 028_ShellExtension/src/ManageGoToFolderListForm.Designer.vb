@@ -1,14 +1,14 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class ManageGoToFolderListForm
-	Inherits Global.c.c.BaseForm
+	Inherits BaseForm
 
 	'NOTE: The following procedure is required by the Windows Form Designer
 	'It can be modified using the Windows Form Designer.  
 	'Do not modify it using the code editor.
 	<System.Diagnostics.DebuggerNonUserCode()> _
-	Protected Overrides Sub Dispose3(ByVal disposing As Boolean)
+	Protected Overrides Sub Dispose(ByVal disposing As Boolean)
 		If disposing AndAlso components IsNot Nothing Then components.Dispose()
-		MyBase.Dispose3(disposing)
+		MyBase.Dispose(disposing)
 	End Sub
 
 	'Required by the Windows Form Designer
@@ -35,7 +35,7 @@ Partial Class ManageGoToFolderListForm
 		Me.TSBUp = New System.Windows.Forms.ToolStripButton
 		Me.TSBDown = New System.Windows.Forms.ToolStripButton
 		Me.FBD = New System.Windows.Forms.FolderBrowserDialog
-		Me.T = New Global.c.c.MenuCommandSet
+		Me.T = New MineLor.CommonTextProvider
 		Me.KLPath = New ComponentFactory.Krypton.Toolkit.KryptonLabel
 		Me.KLDescription = New ComponentFactory.Krypton.Toolkit.KryptonLabel
 		Me.KBSBrowsePath = New ComponentFactory.Krypton.Toolkit.ButtonSpecAny
@@ -63,14 +63,14 @@ Partial Class ManageGoToFolderListForm
 		Me.TS.Name = "TS"
 		Me.TS.Size = New System.Drawing.Size(384, 45)
 		Me.TS.TabIndex = 0
-		Me.T.A(Me.TSBOK, MineLor.CommonText.OK)
+		Me.T.SetCommonText(Me.TSBOK, MineLor.CommonText.OK)
 		'
 		'TSBOK
 		'
 		Me.TSBOK.Name = "ButOK"
 		Me.TSBOK.Size = New System.Drawing.Size(69, 19)
 		Me.TSBOK.Text = "Chấp nhận"
-		Me.T.A(Me.TSBRefresh, MineLor.CommonText.Refresh)
+		Me.T.SetCommonText(Me.TSBRefresh, MineLor.CommonText.Refresh)
 		'
 		'TSBRefresh
 		'
@@ -82,7 +82,7 @@ Partial Class ManageGoToFolderListForm
 		'
 		Me.ToolStripSeparator1.Name = "ToolStripSeparator1"
 		Me.ToolStripSeparator1.Size = New System.Drawing.Size(6, 23)
-		Me.T.A(Me.TSSBAddFolder, MineLor.CommonText.Add)
+		Me.T.SetCommonText(Me.TSSBAddFolder, MineLor.CommonText.Add)
 		'
 		'TSSBAddFolder
 		'
@@ -109,14 +109,14 @@ Partial Class ManageGoToFolderListForm
 		Me.TSMIAddCategoryRoot.Name = "TSMIAddCategoryRoot"
 		Me.TSMIAddCategoryRoot.Size = New System.Drawing.Size(171, 22)
 		Me.TSMIAddCategoryRoot.Text = "Thêm mục tại gốc"
-		Me.T.A(Me.TSBRename, MineLor.CommonText.Rename)
+		Me.T.SetCommonText(Me.TSBRename, MineLor.CommonText.Rename)
 		'
 		'TSBRename
 		'
 		Me.TSBRename.Name = "TSBRename"
 		Me.TSBRename.Size = New System.Drawing.Size(49, 19)
 		Me.TSBRename.Text = "Đổi tên"
-		Me.T.A(Me.TSBDelete, MineLor.CommonText.Delete)
+		Me.T.SetCommonText(Me.TSBDelete, MineLor.CommonText.Delete)
 		'
 		'TSBDelete
 		'
@@ -128,14 +128,14 @@ Partial Class ManageGoToFolderListForm
 		'
 		Me.ToolStripSeparator2.Name = "ToolStripSeparator2"
 		Me.ToolStripSeparator2.Size = New System.Drawing.Size(6, 23)
-		Me.T.A(Me.TSBUp, MineLor.CommonText.Up)
+		Me.T.SetCommonText(Me.TSBUp, MineLor.CommonText.Up)
 		'
 		'TSBUp
 		'
 		Me.TSBUp.Name = "TSBUp"
 		Me.TSBUp.Size = New System.Drawing.Size(30, 19)
 		Me.TSBUp.Text = "Lên"
-		Me.T.A(Me.TSBDown, MineLor.CommonText.Down)
+		Me.T.SetCommonText(Me.TSBDown, MineLor.CommonText.Down)
 		'
 		'TSBDown
 		'
@@ -146,7 +146,7 @@ Partial Class ManageGoToFolderListForm
 		'KLPath
 		'
 		Me.KLPath.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-		Me.T.A(Me.KLPath, MineLor.CommonText.Path)
+		Me.T.SetCommonText(Me.KLPath, MineLor.CommonText.Path)
 		Me.KLPath.Location = New System.Drawing.Point(12, 306)
 		Me.KLPath.Name = "KLPath"
 		Me.KLPath.Size = New System.Drawing.Size(72, 20)
@@ -159,7 +159,7 @@ Partial Class ManageGoToFolderListForm
 		'KLDescription
 		'
 		Me.KLDescription.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-		Me.T.A(Me.KLDescription, MineLor.CommonText.Description)
+		Me.T.SetCommonText(Me.KLDescription, MineLor.CommonText.Description)
 		Me.KLDescription.Location = New System.Drawing.Point(12, 332)
 		Me.KLDescription.Name = "KLDescription"
 		Me.KLDescription.Size = New System.Drawing.Size(52, 20)
@@ -171,8 +171,8 @@ Partial Class ManageGoToFolderListForm
 		'
 		'KBSBrowsePath
 		'
-		Me.T.A(Me.KBSBrowsePath, MineLor.CommonText.Choose)
-		Me.T.B(Me.KBSBrowsePath, False)
+		Me.T.SetCommonText(Me.KBSBrowsePath, MineLor.CommonText.Browse)
+		Me.T.SetShowText(Me.KBSBrowsePath, False)
 		Me.KBSBrowsePath.ExtraText = ""
 		Me.KBSBrowsePath.Image = Nothing
 		Me.KBSBrowsePath.Text = ""
@@ -217,14 +217,14 @@ Partial Class ManageGoToFolderListForm
 		'
 		'TSBLeft
 		'
-		Me.T.A(Me.TSBLeft, MineLor.CommonText.Left)
+		Me.T.SetCommonText(Me.TSBLeft, MineLor.CommonText.Left)
 		Me.TSBLeft.Name = "TSBLeft"
 		Me.TSBLeft.Size = New System.Drawing.Size(31, 19)
 		Me.TSBLeft.Text = "Trái"
 		'
 		'TSBRight
 		'
-		Me.T.A(Me.TSBRight, MineLor.CommonText.Right)
+		Me.T.SetCommonText(Me.TSBRight, MineLor.CommonText.Right)
 		Me.TSBRight.Name = "TSBRight"
 		Me.TSBRight.Size = New System.Drawing.Size(34, 19)
 		Me.TSBRight.Text = "Phải"
@@ -257,7 +257,7 @@ Partial Class ManageGoToFolderListForm
     Private WithEvents TSBDown As System.Windows.Forms.ToolStripButton
     Private WithEvents FBD As System.Windows.Forms.FolderBrowserDialog
     Private WithEvents UIL As System.Windows.Forms.ImageList
-    Private WithEvents T As Global.c.c.MenuCommandSet
+    Private WithEvents T As MineLor.CommonTextProvider
     Private WithEvents KLPath As ComponentFactory.Krypton.Toolkit.KryptonLabel
     Private WithEvents KLDescription As ComponentFactory.Krypton.Toolkit.KryptonLabel
     Private WithEvents TV As System.Windows.Forms.TreeView

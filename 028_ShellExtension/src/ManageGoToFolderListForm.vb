@@ -1,25 +1,25 @@
 Friend NotInheritable Class ManageGoToFolderListForm
-    Implements Global.c.IExplorerSelector
+    Implements IMenuVisitor
 
     Private currentData As NodeData
-    Private WithEvents TreeBinder As Global.c.NodeTreeBinder
+    Private WithEvents TreeBinder As TreeBinder
 
     Public Sub New()
         MyBase.New()
 
         Me.InitializeComponent()
 
-        Me.T.d() : Me.T.c()
+        Me.T.LoadTexts() : Me.T.ApplyTexts()
 
         Call Me.LoadFolderList()
 
-        Call Global.c.FormHost.c(Me) : Call Global.c.FormHost.a()
+        Call FormRegistry.RegisterVisitor(Me) : Call FormRegistry.FormProcessing(Me)
 
-        Me.TV.ContextMenuStrip = New Global.c.ContextMenuFactory().a(Me.TS)
+        Me.TV.ContextMenuStrip = New ContextMenuFactory().InitMenu(Me.TS)
     End Sub
 
     Protected Overrides Sub OnLoad(e As EventArgs)
-        Me.TreeBinder = New Global.c.NodeTreeBinder(Me.TV)
+        Me.TreeBinder = New TreeBinder(Me.TV)
 
         MyBase.OnLoad(e)
     End Sub
@@ -29,7 +29,7 @@ Friend NotInheritable Class ManageGoToFolderListForm
         ' 0, the tree's default ImageIndex for nodes without their own icon.
         Me.TV.Nodes.Clear() : Me.UIL.Images.Clear()
 
-        Try : Me.UIL.Images.Add(New Global.c.FileInspector(Environment.GetFolderPath(Environment.SpecialFolder.Personal)).a(True)) : Catch : End Try
+        Try : Me.UIL.Images.Add(New ShellFileInfo(Environment.GetFolderPath(Environment.SpecialFolder.Personal)).Icon(True)) : Catch : End Try
 
         ' If the key does not exist yet, the tree simply stays empty.
         Dim o As Microsoft.Win32.RegistryKey = HandlerKeys.ContextMenuHandlerKey.OpenSubKey(BelvaNia.MenuID.GoTo.ToString())
@@ -45,14 +45,14 @@ Friend NotInheritable Class ManageGoToFolderListForm
 
     Private Function CreateNode(key As Microsoft.Win32.RegistryKey) As TreeNode
         ' Missing registry values load as empty strings, never Nothing.
-        Dim ti As New NodeData(Global.c.Config.RegistryConfig.RegistryHelper.a(Of String)(key, "Text", String.Empty), Global.c.Config.RegistryConfig.RegistryHelper.a(Of String)(key, "Path", String.Empty), Global.c.Config.RegistryConfig.RegistryHelper.a(Of String)(key, "Description", String.Empty))
+        Dim ti As New NodeData(RegistryHelper.GetValue(Of String)(key, "Text", String.Empty), RegistryHelper.GetValue(Of String)(key, "Path", String.Empty), RegistryHelper.GetValue(Of String)(key, "Description", String.Empty))
 
         Dim tn As New TreeNode(ti.Text) With {.Tag = ti}
 
         ' Only folders that still exist get their own icon, keyed by path; if the lookup or add
         ' fails, the node keeps the default icon.
         If IO.Directory.Exists(ti.Path) Then
-            Dim folderIcon As Icon = New Global.c.FileInspector(ti.Path).a(True)
+            Dim folderIcon As Icon = New ShellFileInfo(ti.Path).Icon(True)
 
             If folderIcon IsNot Nothing Then
                 Try
@@ -97,7 +97,7 @@ Friend NotInheritable Class ManageGoToFolderListForm
     End Sub
 
     Private Shared Sub AddFolder(folderPath As String, nodes As TreeNodeCollection)
-        Dim sText As String = New Global.c.FileInspector(folderPath).c()
+        Dim sText As String = New ShellFileInfo(folderPath).Title
 
         Dim tn As TreeNode = nodes.Add(sText) : tn.ToolTipText = folderPath
 
@@ -128,19 +128,19 @@ Friend NotInheritable Class ManageGoToFolderListForm
     End Sub
 
     Private Sub TSBUp_Click(sender As Object, e As EventArgs) Handles TSBUp.Click
-        Call Global.c.ErrorLog.a(Me.TV, Global.c.MoveDirection.Up)
+        Call ListItemMover.MoveSelectedNode(Me.TV, MoveDirection.Up)
     End Sub
 
     Private Sub TSBDown_Click(sender As Object, e As EventArgs) Handles TSBDown.Click
-        Call Global.c.ErrorLog.a(Me.TV, Global.c.MoveDirection.Down)
+        Call ListItemMover.MoveSelectedNode(Me.TV, MoveDirection.Down)
     End Sub
 
     Private Sub TSBLeft_Click(sender As Object, e As EventArgs) Handles TSBLeft.Click
-        Call Global.c.ErrorLog.a(Me.TV, Global.c.MoveDirection.Left)
+        Call ListItemMover.MoveSelectedNode(Me.TV, MoveDirection.Left)
     End Sub
 
     Private Sub TSBRight_Click(sender As Object, e As EventArgs) Handles TSBRight.Click
-        Call Global.c.ErrorLog.a(Me.TV, Global.c.MoveDirection.Right)
+        Call ListItemMover.MoveSelectedNode(Me.TV, MoveDirection.Right)
     End Sub
 
     Private Sub KBSBrowsePath_Click(sender As Object, e As EventArgs) Handles KBSBrowsePath.Click
@@ -179,7 +179,7 @@ Friend NotInheritable Class ManageGoToFolderListForm
 
         Dim o As Microsoft.Win32.RegistryKey = HandlerKeys.ContextMenuHandlerKey.CreateSubKey(BelvaNia.MenuID.GoTo.ToString())
 
-        Global.c.Config.RegistryConfig.RegistryHelper.b(o)
+        RegistryHelper.DeleteSubKeys(o)
 
         Dim i As Integer = 0
 
@@ -218,15 +218,15 @@ Friend NotInheritable Class ManageGoToFolderListForm
         If Me.TV.SelectedNode IsNot Nothing Then Me.TV.SelectedNode.BeginEdit()
     End Sub
 
-    Private Sub NotifyPendingChange(args As Global.c.ChangeArgs) Implements Global.c.IExplorerSelector.b
+    Private Sub NotifyPendingChange(args As ConfigNode) Implements IMenuVisitor.Leave
 
     End Sub
 
-    Private Sub NotifyChange(args As Global.c.ChangeArgs) Implements Global.c.IExplorerSelector.a
+    Private Sub NotifyChange(args As ConfigNode) Implements IMenuVisitor.Visit
 
     End Sub
 
-    Private Function GetSelectorId() As String Implements Global.c.IExplorerSelector.a
+    Private Function GetSelectorId() As String Implements IMenuVisitor.GetName
         Return "ShellExtension.ManageGoToForm"
     End Function
 

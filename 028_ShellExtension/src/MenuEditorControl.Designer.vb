@@ -65,7 +65,7 @@ Partial Class MenuEditorControl
         Me.TSMICollapse = New System.Windows.Forms.ToolStripMenuItem()
         Me.OpenDialog = New System.Windows.Forms.OpenFileDialog()
         Me.FolderBrowser = New System.Windows.Forms.FolderBrowserDialog()
-        Me.TTP = New ToolTipProvider()
+        Me.TTP = New MineLor.CommonTextProvider()
         Me.SplitContainer1.Panel1.SuspendLayout()
         Me.SplitContainer1.Panel2.SuspendLayout()
         Me.SplitContainer1.SuspendLayout()
@@ -182,8 +182,8 @@ Partial Class MenuEditorControl
         '
         'ButTarget
         '
-        Me.TTP.SetToolTipText(Me.ButTarget, CType(38, MineLor.CommonText))
-        Me.TTP.SetShowToolTip(Me.ButTarget, False)
+        Me.TTP.SetCommonText(Me.ButTarget, CType(38, MineLor.CommonText))
+        Me.TTP.SetShowText(Me.ButTarget, False)
         Me.ButTarget.Location = New System.Drawing.Point(341, 78)
         Me.ButTarget.Name = "ButTarget"
         Me.ButTarget.Size = New System.Drawing.Size(25, 24)
@@ -217,7 +217,7 @@ Partial Class MenuEditorControl
         '
         'ButWizard
         '
-        Me.TTP.SetToolTipText(Me.ButWizard, CType(67, MineLor.CommonText))
+        Me.TTP.SetCommonText(Me.ButWizard, CType(67, MineLor.CommonText))
         Me.ButWizard.Location = New System.Drawing.Point(341, 52)
         Me.ButWizard.Name = "ButWizard"
         Me.ButWizard.Size = New System.Drawing.Size(100, 24)
@@ -260,8 +260,8 @@ Partial Class MenuEditorControl
         '
         'ButStartIn
         '
-        Me.TTP.SetToolTipText(Me.ButStartIn, CType(38, MineLor.CommonText))
-        Me.TTP.SetShowToolTip(Me.ButStartIn, False)
+        Me.TTP.SetCommonText(Me.ButStartIn, CType(38, MineLor.CommonText))
+        Me.TTP.SetShowText(Me.ButStartIn, False)
         Me.ButStartIn.Location = New System.Drawing.Point(341, 125)
         Me.ButStartIn.Name = "ButStartIn"
         Me.ButStartIn.Size = New System.Drawing.Size(25, 24)
@@ -306,7 +306,7 @@ Partial Class MenuEditorControl
         '
         'TSBApply
         '
-        Me.TTP.SetToolTipText(Me.TSBApply, CType(4, MineLor.CommonText))
+        Me.TTP.SetCommonText(Me.TSBApply, CType(4, MineLor.CommonText))
         Me.TSBApply.Font = New System.Drawing.Font("Segoe UI", 9.0!, System.Drawing.FontStyle.Bold)
         Me.TSBApply.Name = "TSBApply"
         Me.TSBApply.Size = New System.Drawing.Size(68, 19)
@@ -314,7 +314,7 @@ Partial Class MenuEditorControl
         '
         'TSBCancel
         '
-        Me.TTP.SetToolTipText(Me.TSBCancel, CType(7, MineLor.CommonText))
+        Me.TTP.SetCommonText(Me.TSBCancel, CType(7, MineLor.CommonText))
         Me.TSBCancel.Name = "TSBCancel"
         Me.TSBCancel.Size = New System.Drawing.Size(50, 19)
         Me.TSBCancel.Text = "Hủy bỏ"
@@ -326,7 +326,7 @@ Partial Class MenuEditorControl
         '
         'TSDDBDefault
         '
-        Me.TTP.SetToolTipText(Me.TSDDBDefault, CType(1, MineLor.CommonText))
+        Me.TTP.SetCommonText(Me.TSDDBDefault, CType(1, MineLor.CommonText))
         Me.TSDDBDefault.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.TSMIAddChild, Me.TSMIAddRoot, Me.TSMIAddTemplate, Me.TSMICopyFromSimple})
         Me.TSDDBDefault.Name = "TSDDBAdd"
         Me.TSDDBDefault.Size = New System.Drawing.Size(51, 19)
@@ -334,39 +334,39 @@ Partial Class MenuEditorControl
         '
         'TSMIAddChild
         '
-        Me.TTP.SetToolTipText(Me.TSMIAddChild, CType(1, MineLor.CommonText))
-        Me.TTP.SetShowToolTip(Me.TSMIAddChild, False)
+        Me.TTP.SetCommonText(Me.TSMIAddChild, CType(1, MineLor.CommonText))
+        Me.TTP.SetShowText(Me.TSMIAddChild, False)
         Me.TSMIAddChild.Name = "TSMIAddChild"
         Me.TSMIAddChild.Size = New System.Drawing.Size(229, 22)
         Me.TSMIAddChild.Text = "Thêm con"
         '
         'TSMIAddRoot
         '
-        Me.TTP.SetToolTipText(Me.TSMIAddRoot, CType(1, MineLor.CommonText))
-        Me.TTP.SetShowToolTip(Me.TSMIAddRoot, False)
+        Me.TTP.SetCommonText(Me.TSMIAddRoot, CType(1, MineLor.CommonText))
+        Me.TTP.SetShowText(Me.TSMIAddRoot, False)
         Me.TSMIAddRoot.Name = "TSMIAddRoot"
         Me.TSMIAddRoot.Size = New System.Drawing.Size(229, 22)
         Me.TSMIAddRoot.Text = "Thêm tại gốc"
         '
         'TSMIAddTemplate
         '
-        Me.TTP.SetToolTipText(Me.TSMIAddTemplate, CType(67, MineLor.CommonText))
-        Me.TTP.SetShowToolTip(Me.TSMIAddTemplate, False)
+        Me.TTP.SetCommonText(Me.TSMIAddTemplate, CType(67, MineLor.CommonText))
+        Me.TTP.SetShowText(Me.TSMIAddTemplate, False)
         Me.TSMIAddTemplate.Name = "TSMIAddTemplate"
         Me.TSMIAddTemplate.Size = New System.Drawing.Size(229, 22)
         Me.TSMIAddTemplate.Text = "Thêm Menu mẫu"
         '
         'TSMICopyFromSimple
         '
-        Me.TTP.SetToolTipText(Me.TSMICopyFromSimple, CType(67, MineLor.CommonText))
-        Me.TTP.SetShowToolTip(Me.TSMICopyFromSimple, False)
+        Me.TTP.SetCommonText(Me.TSMICopyFromSimple, CType(67, MineLor.CommonText))
+        Me.TTP.SetShowText(Me.TSMICopyFromSimple, False)
         Me.TSMICopyFromSimple.Name = "TSMICopyFromSimple"
         Me.TSMICopyFromSimple.Size = New System.Drawing.Size(229, 22)
         Me.TSMICopyFromSimple.Text = "Copy từ menu tùy ý đơn giản"
         '
         'TSBRename
         '
-        Me.TTP.SetToolTipText(Me.TSBRename, CType(49, MineLor.CommonText))
+        Me.TTP.SetCommonText(Me.TSBRename, CType(49, MineLor.CommonText))
         Me.TSBRename.Name = "TSBRename"
         Me.TSBRename.Size = New System.Drawing.Size(49, 19)
         Me.TSBRename.Text = "Đổi tên"
@@ -374,7 +374,7 @@ Partial Class MenuEditorControl
         '
         'TSBDelete
         '
-        Me.TTP.SetToolTipText(Me.TSBDelete, CType(13, MineLor.CommonText))
+        Me.TTP.SetCommonText(Me.TSBDelete, CType(13, MineLor.CommonText))
         Me.TSBDelete.Name = "TSBDelete"
         Me.TSBDelete.Size = New System.Drawing.Size(31, 19)
         Me.TSBDelete.Text = "Xóa"
@@ -386,28 +386,28 @@ Partial Class MenuEditorControl
         '
         'TSBUp
         '
-        Me.TTP.SetToolTipText(Me.TSBUp, CType(65, MineLor.CommonText))
+        Me.TTP.SetCommonText(Me.TSBUp, CType(65, MineLor.CommonText))
         Me.TSBUp.Name = "TSBUp"
         Me.TSBUp.Size = New System.Drawing.Size(30, 19)
         Me.TSBUp.Text = "Lên"
         '
         'TSBDown
         '
-        Me.TTP.SetToolTipText(Me.TSBDown, CType(17, MineLor.CommonText))
+        Me.TTP.SetCommonText(Me.TSBDown, CType(17, MineLor.CommonText))
         Me.TSBDown.Name = "TSBDown"
         Me.TSBDown.Size = New System.Drawing.Size(46, 19)
         Me.TSBDown.Text = "Xuống"
         '
         'TSBLeft
         '
-        Me.TTP.SetToolTipText(Me.TSBLeft, CType(32, MineLor.CommonText))
+        Me.TTP.SetCommonText(Me.TSBLeft, CType(32, MineLor.CommonText))
         Me.TSBLeft.Name = "TSBLeft"
         Me.TSBLeft.Size = New System.Drawing.Size(31, 19)
         Me.TSBLeft.Text = "Trái"
         '
         'TSBRight
         '
-        Me.TTP.SetToolTipText(Me.TSBRight, CType(52, MineLor.CommonText))
+        Me.TTP.SetCommonText(Me.TSBRight, CType(52, MineLor.CommonText))
         Me.TSBRight.Name = "TSBRight"
         Me.TSBRight.Size = New System.Drawing.Size(34, 19)
         Me.TSBRight.Text = "Phải"
@@ -419,14 +419,14 @@ Partial Class MenuEditorControl
         '
         'TSBDefault
         '
-        Me.TTP.SetToolTipText(Me.TSBDefault, CType(12, MineLor.CommonText))
+        Me.TTP.SetCommonText(Me.TSBDefault, CType(12, MineLor.CommonText))
         Me.TSBDefault.Name = "TSBDefault"
         Me.TSBDefault.Size = New System.Drawing.Size(61, 19)
         Me.TSBDefault.Text = "Mặc định"
         '
         'TSBExpand
         '
-        Me.TTP.SetToolTipText(Me.TSBExpand, CType(39, MineLor.CommonText))
+        Me.TTP.SetCommonText(Me.TSBExpand, CType(39, MineLor.CommonText))
         Me.TSBExpand.DropDownItems.AddRange(New System.Windows.Forms.ToolStripItem() {Me.TSMIProperties, Me.TSMIExpand, Me.TSMICollapse})
         Me.TSBExpand.Name = "TSBExpand"
         Me.TSBExpand.Size = New System.Drawing.Size(69, 19)
@@ -437,7 +437,7 @@ Partial Class MenuEditorControl
         Me.TSMIProperties.Checked = True
         Me.TSMIProperties.CheckOnClick = True
         Me.TSMIProperties.CheckState = System.Windows.Forms.CheckState.Checked
-        Me.TTP.SetToolTipText(Me.TSMIProperties, CType(44, MineLor.CommonText))
+        Me.TTP.SetCommonText(Me.TSMIProperties, CType(44, MineLor.CommonText))
         Me.TSMIProperties.Name = "TSMIProperties"
         Me.TSMIProperties.Size = New System.Drawing.Size(157, 22)
         Me.TSMIProperties.Text = "Hiện thuộc tính"
@@ -515,6 +515,6 @@ Partial Class MenuEditorControl
     Private WithEvents TSMICollapse As System.Windows.Forms.ToolStripMenuItem
     Private WithEvents OpenDialog As System.Windows.Forms.OpenFileDialog
     Private WithEvents FolderBrowser As System.Windows.Forms.FolderBrowserDialog
-    Private WithEvents TTP As ToolTipProvider
+    Private WithEvents TTP As MineLor.CommonTextProvider
 
 End Class

@@ -5,7 +5,7 @@ Imports System.IO
 ''' Thành phần editor
 ''' </summary>
 Friend NotInheritable Class MenuEditorControl
-    Implements ILocalizable
+    Implements IMenuVisitor
 
     ''' <summary>
     ''' Entry order must follow RootPosition, because TVInitialize casts each index to RootPosition.
@@ -25,16 +25,16 @@ Friend NotInheritable Class MenuEditorControl
         Me.CbBWindowStyle.SelectedIndex = 1
         Me.CbBPriority.SelectedIndex = 3
         Me.TTP.LoadTexts()
-        Me.TTP.Refresh()
-        ConfigStore.AddStringArray(RootPositionText, "ShellExtension.MenuEditor.RootMenuItemPostions")
+        Me.TTP.ApplyTexts()
+        FormRegistry.RegisterStrings(RootPositionText, "ShellExtension.MenuEditor.RootMenuItemPostions")
         Try
             ' This becomes image 0, which TV and TV2 show for nodes without their own icon key. If
             ' the folder icon cannot be read, the list simply starts empty.
-            Me.IL.Images.Add(New FolderIconSource(Environment.GetFolderPath(Environment.SpecialFolder.Personal)).GetBitmap(True))
+            Me.IL.Images.Add(New ShellFileInfo(Environment.GetFolderPath(Environment.SpecialFolder.Personal)).Icon(True))
         Catch
         End Try
         Me.DragDropHelper = New TreeBinder(Me.TV)
-        Me.TV.ContextMenuStrip = New ContextMenuBuilder().BuildMenu(Me.TS)
+        Me.TV.ContextMenuStrip = New ContextMenuBuilder().Build(Me.TS)
         ' _RootMenu starts as False, so the property setter never fires for the default mode. This
         ' call opens the CustomMenu key and wires the TV2 handlers for it.
         If Not Me.IsRootMenu Then
@@ -57,7 +57,7 @@ Friend NotInheritable Class MenuEditorControl
     End Property
     Private RegCurrentMenu As RegistryKey
     Private Sub TSMIAddTemplate_CheckedChanged()
-        Me.RegCurrentMenu = ShellRegistry.CustomRegistryKey.CreateSubKey(If(IsRootMenu, "RootMenu", "CustomMenu"))
+        Me.RegCurrentMenu = HandlerKeys.ContextMenuHandlerKey.CreateSubKey(If(IsRootMenu, "RootMenu", "CustomMenu"))
         Me.TSMICopyFromSimple.Visible = Me.IsRootMenu
         Me.TV2.CheckBoxes = Not Me.IsRootMenu
         If IsRootMenu Then
@@ -98,27 +98,27 @@ Friend NotInheritable Class MenuEditorControl
         For I As Integer = 0 To RootPositionText.Length - 1
             Dim NewNode As TreeNode = Me.TV.Nodes.Add(RootPositionText(I))
             'Tag lưu vị trí dòng
-            NewNode.Tag = CType(I, RootPosition)
+            NewNode.Tag = CType(I, Level)
             NewNode.ForeColor = Color.Gray
         Next
         Me.RMIP_Top = Me.TV.Nodes(0)
         Me.RMIP_Center = Me.TV.Nodes(1)
         Me.RMIP_Bottom = Me.TV.Nodes(2)
-        Dim Child() As MenuEntry
+        Dim Child() As ShellMenuItem
         If Me.IsRootMenu Then
             For I As Integer = 0 To RootMenuItems.Length - 1
                 RootMenuItems(I) = False
             Next
             ' A root menu with nothing saved starts from the default items.
             If RegCurrentMenu.SubKeyCount = 0 Then
-                Child = MenuRepository.GetDefaultRootCustomMenuItems()
+                Child = ContextMenuExtension.GetDefaultItems()
             Else
-                Child = MenuEntry.EnumSubItem(RegCurrentMenu, True, True)
+                Child = ShellMenuItem.LoadFromRegistry(RegCurrentMenu, True, True)
             End If
         Else
-            Child = MenuEntry.EnumSubItem(RegCurrentMenu, True, True)
+            Child = ShellMenuItem.LoadFromRegistry(RegCurrentMenu, True, True)
         End If
-        For Each Item As MenuEntry In Child
+        For Each Item As ShellMenuItem In Child
             Me.AddRootToTV(Me.CreateTNode(Item))
         Next
     End Sub
@@ -128,19 +128,19 @@ Friend NotInheritable Class MenuEditorControl
     ''' other Position is not added.
     ''' </summary>
     Private Sub AddRootToTV(ByVal NewTNode As TreeNode)
-        Select Case DirectCast(NewTNode.Tag, MenuEntry).Position
-            Case RootPosition.Top
+        Select Case DirectCast(NewTNode.Tag, ShellMenuItem).RootPosition
+            Case Level.Low
                 Me.TV.Nodes.Insert(Me.RMIP_Center.Index, NewTNode)
-            Case RootPosition.Center
+            Case Level.Medium
                 Me.TV.Nodes.Insert(Me.RMIP_Bottom.Index, NewTNode)
-            Case RootPosition.Bottom
+            Case Level.High
                 Me.TV.Nodes.Add(NewTNode)
         End Select
     End Sub
     ''' <summary>
     ''' Tạo sẵn node (chưa thêm vào TreeView)
     ''' </summary>
-    Private Function CreateTNode(ByVal MenuItem As MenuEntry) As TreeNode
+    Private Function CreateTNode(ByVal MenuItem As ShellMenuItem) As TreeNode
         Dim NewTNode As New TreeNode(MenuItem.Text)
         NewTNode.ToolTipText = MenuItem.Description
         MenuItem.LoadIcon(True)
@@ -154,11 +154,11 @@ Friend NotInheritable Class MenuEditorControl
         End If
         ' In root mode the checkbox shows IsSetAsDefault, otherwise Checked. NodeSave writes the
         ' checkbox back to IsSetAsDefault.
-        NewTNode.Checked = If(Me.IsRootMenu, MenuItem.IsSetAsDefault, MenuItem.Checked)
-        If Me.IsRootMenu And MenuItem.ItemID < 41 Then
-            Me.RootMenuItems(MenuItem.ItemID) = True
+        NewTNode.Checked = If(Me.IsRootMenu, MenuItem.IsEnabled(), MenuItem.Checked)
+        If Me.IsRootMenu And MenuItem.MenuId < 41 Then
+            Me.RootMenuItems(MenuItem.MenuId) = True
         End If
-        For Each ChildCustomMenuItem As MenuEntry In MenuItem.SubItems
+        For Each ChildCustomMenuItem As ShellMenuItem In MenuItem.SubItems
             NewTNode.Nodes.Add(Me.CreateTNode(ChildCustomMenuItem))
         Next
         NewTNode.Tag = MenuItem
@@ -170,9 +170,9 @@ Friend NotInheritable Class MenuEditorControl
     ''' </summary>
     Private Shared Function IsCustomMenuItem(ByVal Target As TreeNode) As Boolean
         Dim Tag As Object = Target.Tag
-        If Tag Is Nothing OrElse Not TypeOf Tag Is MenuEntry _
-            OrElse DirectCast(Tag, MenuEntry).ItemID <> BelvaNia.MenuID.Custom _
-            OrElse DirectCast(Tag, MenuEntry).ItemInfo Is Nothing Then
+        If Tag Is Nothing OrElse Not TypeOf Tag Is ShellMenuItem _
+            OrElse DirectCast(Tag, ShellMenuItem).MenuId <> BelvaNia.MenuID.Custom _
+            OrElse DirectCast(Tag, ShellMenuItem).RegistryData Is Nothing Then
             Return False
         End If
         Return True
@@ -181,7 +181,7 @@ Friend NotInheritable Class MenuEditorControl
         If Me.TV.SelectedNode Is Nothing Then
             'Thêm gốc
             Me.AddToChildNodes(Me.TV.Nodes)
-        ElseIf TypeOf Me.TV.SelectedNode.Tag Is RootPosition Then
+        ElseIf TypeOf Me.TV.SelectedNode.Tag Is Level Then
             'Thêm vào đích cần thêm tiếp theo của dòng gốc
             Me.TV.Nodes.Insert(Me.TV.SelectedNode.Index + 1, Me.CreateNewTNode(Me.TV.Nodes.Count))
         Else
@@ -220,15 +220,15 @@ Friend NotInheritable Class MenuEditorControl
 
         Node = Me.TV.Nodes.Add("Favorite")
         Node.Checked = True
-        Node.Tag = New MenuEntry(BelvaNia.MenuID.Custom, "Favorite", 0, DefaultValues.DefaultItemSetting) With {.ItemInfo = New MenuSettings(TargetType.BrowseFolder, Environment.GetFolderPath(Environment.SpecialFolder.Favorites), "", "", WindowStyle.Normal, PriorityLevel.Normal), .Description = "Favorite"}
+        Node.Tag = New ShellMenuItem(BelvaNia.MenuID.Custom, "Favorite", 0, ShellFlags.Everything) With {.RegistryData = New ShortcutSettings(Phase.Paused, Environment.GetFolderPath(Environment.SpecialFolder.Favorites), "", "", Global.Shell.Anchor.Bottom, Global.Shell.Phase.Pause), .Description = "Favorite"}
     End Sub
     Private Sub TSMICopyFromSimple_Click() Handles TSMICopyFromSimple.Click
         ' Items from CustomMenu are added to the existing tree without replacing anything. Nothing
         ' happens when that key is missing.
-        Dim RootMenuRegSubKey As RegistryKey = ShellRegistry.CustomRegistryKey.OpenSubKey("CustomMenu")
+        Dim RootMenuRegSubKey As RegistryKey = HandlerKeys.ContextMenuHandlerKey.OpenSubKey("CustomMenu")
         If RootMenuRegSubKey IsNot Nothing Then
-            Dim List() As MenuEntry = MenuEntry.EnumSubItem(RootMenuRegSubKey, True, True)
-            For Each OneItem As MenuEntry In List
+            Dim List() As ShellMenuItem = ShellMenuItem.LoadFromRegistry(RootMenuRegSubKey, True, True)
+            For Each OneItem As ShellMenuItem In List
                 Me.AddRootToTV(Me.CreateTNode(OneItem))
             Next
         End If
@@ -239,7 +239,7 @@ Friend NotInheritable Class MenuEditorControl
     End Sub
     Private Function CreateNewTNode(ByVal Index As Integer) As TreeNode
         Dim NewTNode As New TreeNode(CStr(Index))
-        NewTNode.Tag = New MenuEntry(BelvaNia.MenuID.Custom, NewTNode.Text, 0, DefaultValues.DefaultItemSetting) With {.ItemInfo = New MenuSettings(CType(Me.CbBType.SelectedIndex, TargetType), "", "", "", WindowStyle.Normal, PriorityLevel.Normal)}
+        NewTNode.Tag = New ShellMenuItem(BelvaNia.MenuID.Custom, NewTNode.Text, 0, ShellFlags.Everything) With {.RegistryData = New ShortcutSettings(CType(Me.CbBType.SelectedIndex, Phase), "", "", "", Global.Shell.Anchor.Bottom, Global.Shell.Phase.Pause)}
         Return NewTNode
     End Function
     ''' <summary>
@@ -253,7 +253,7 @@ Friend NotInheritable Class MenuEditorControl
     Private Shared Function AddItemNodes(ByVal Nodes As TreeNodeCollection, ByVal Text As String, ByVal Description As String, ByVal Target As String, ByVal Param As String) As TreeNode
         Dim RSResult As TreeNode = Nodes.Add(Text)
         ' An empty target makes a folder-type parent entry. Any other target runs as a program.
-        RSResult.Tag = New MenuEntry(BelvaNia.MenuID.Custom, Text, 0, DefaultValues.DefaultItemSetting) With {.ItemInfo = New MenuSettings(If(Target.Length = 0, TargetType.OpenFolder, TargetType.RunProgram), Target, Param, "", WindowStyle.Normal, PriorityLevel.Normal), .Description = Description}
+        RSResult.Tag = New ShellMenuItem(BelvaNia.MenuID.Custom, Text, 0, ShellFlags.Everything) With {.RegistryData = New ShortcutSettings(If(Target.Length = 0, Phase.Idle, Phase.Running), Target, Param, "", Global.Shell.Anchor.Bottom, Global.Shell.Phase.Pause), .Description = Description}
         RSResult.Checked = True
         Return RSResult
     End Function
@@ -263,16 +263,16 @@ Friend NotInheritable Class MenuEditorControl
         End If
     End Sub
     Private Sub TSBUp_Click() Handles TSBUp.Click
-        MenuActions.MoveTreeNode(Me.TV, MoveDirection.Up)
+        ListItemMover.MoveSelectedNode(Me.TV, MoveDirection.Up)
     End Sub
     Private Sub TSBDown_Click() Handles TSBDown.Click
-        MenuActions.MoveTreeNode(Me.TV, MoveDirection.Down)
+        ListItemMover.MoveSelectedNode(Me.TV, MoveDirection.Down)
     End Sub
     Private Sub TSBLeft_Click() Handles TSBLeft.Click
-        MenuActions.MoveTreeNode(Me.TV, MoveDirection.Left)
+        ListItemMover.MoveSelectedNode(Me.TV, MoveDirection.Left)
     End Sub
     Private Sub TSBRight_Click() Handles TSBRight.Click
-        MenuActions.MoveTreeNode(Me.TV, MoveDirection.Right)
+        ListItemMover.MoveSelectedNode(Me.TV, MoveDirection.Right)
     End Sub
     Private Sub TV_AfterSelect(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs) Handles TV.AfterSelect
         ' Edits from the panel are written to the previously selected node before the fields are
@@ -287,16 +287,16 @@ Friend NotInheritable Class MenuEditorControl
         If IsCustomMenuItem(e.Node) Then
             Me.ChangeSelectForgot = e.Node
             Me.TSBApply.Enabled = True
-            Dim Item As MenuEntry = e.Node.Tag
+            Dim Item As ShellMenuItem = e.Node.Tag
             Me.TBName.Text = Item.Text
             Me.TBDescription.Text = Item.Description
-            Dim ItemInfo As MenuSettings = Item.ItemInfo
-            Me.CbBType.SelectedIndex = ItemInfo.Type
+            Dim ItemInfo As ShortcutSettings = Item.RegistryData
+            Me.CbBType.SelectedIndex = ItemInfo.TargetType
             Me.TBTarget.Text = ItemInfo.Target
-            Me.TBParam.Text = ItemInfo.Param
+            Me.TBParam.Text = ItemInfo.Arguments
             Me.TBStartIn.Text = ItemInfo.StartDirectory
             Me.CbBWindowStyle.SelectedIndex = ItemInfo.WindowStyle
-            Me.CbBPriority.SelectedIndex = ItemInfo.ProcessPriorityClass
+            Me.CbBPriority.SelectedIndex = ItemInfo.Priority
             ItemInfo = Nothing
             Item = Nothing
         Else
@@ -374,22 +374,22 @@ Friend NotInheritable Class MenuEditorControl
         If Me.TBName.TextLength = 0 Then
             Me.TBName.Text = Me.ChangeSelectForgot.Text
         End If
-        Dim Item As MenuEntry = Me.ChangeSelectForgot.Tag
+        Dim Item As ShellMenuItem = Me.ChangeSelectForgot.Tag
         Item.Text = Me.TBName.Text
         Item.Description = Me.TBDescription.Text
-        Dim ItemInfo As MenuSettings = Item.ItemInfo
-        ItemInfo.Type = CType(Me.CbBType.SelectedIndex, TargetType)
+        Dim ItemInfo As ShortcutSettings = Item.RegistryData
+        ItemInfo.TargetType = CType(Me.CbBType.SelectedIndex, Phase)
         ItemInfo.Target = Me.TBTarget.Text
-        ItemInfo.Param = Me.TBParam.Text
+        ItemInfo.Arguments = Me.TBParam.Text
         ItemInfo.StartDirectory = Me.TBStartIn.Text
-        ItemInfo.WindowStyle = CType(Me.CbBWindowStyle.SelectedIndex, WindowStyle)
-        ItemInfo.ProcessPriorityClass = CType(Me.CbBPriority.SelectedIndex, PriorityLevel)
+        ItemInfo.WindowStyle = CType(Me.CbBWindowStyle.SelectedIndex, Anchor)
+        ItemInfo.Priority = CType(Me.CbBPriority.SelectedIndex, Global.Shell.Phase)
         ItemInfo = Nothing
         Item = Nothing
         Me.ChangeSelectForgot.Text = Me.TBName.Text
     End Sub
     Private Sub TV_DragOver(ByVal sender As Object, ByVal e As NodeDragEventArgs) Handles DragDropHelper.DragOver
-        If TypeOf (e.HoverNode.Tag) Is RootPosition Then
+        If TypeOf (e.HoverNode.Tag) Is Level Then
             e.Effect = DragDropEffects.None
         End If
     End Sub
@@ -401,11 +401,11 @@ Friend NotInheritable Class MenuEditorControl
                 e.DragDropAdaptor = DropPosition.After
             End If
         Else
-            If TypeOf (e.HoverNode.Tag) Is RootPosition Then
+            If TypeOf (e.HoverNode.Tag) Is Level Then
                 ' Dropping inside a separator, or above the Top separator, turns into a drop just
                 ' after it. The node then becomes the first item of that section.
                 If e.DragDropAdaptor = DropPosition.Inside OrElse _
-                    (DirectCast(e.HoverNode.Tag, RootPosition) = RootPosition.Top AndAlso e.DragDropAdaptor = DropPosition.Before) Then
+                    (DirectCast(e.HoverNode.Tag, Level) = Level.Low AndAlso e.DragDropAdaptor = DropPosition.Before) Then
                     e.DragDropAdaptor = DropPosition.After
                 End If
             End If
@@ -419,25 +419,25 @@ Friend NotInheritable Class MenuEditorControl
         If Me.ChangeSelectForgot IsNot Nothing Then
             Me.Apply_Child()
         End If
-        ' All saved subkeys are dropped and rewritten from the tree. Index counts only MenuEntry
+        ' All saved subkeys are dropped and rewritten from the tree. Index counts only ShellMenuItem
         ' nodes, so separators leave no gaps and the seventh item is written as "06".
-        SettingsHelper.ClearSubKey(Me.RegCurrentMenu)
+        RegistryHelper.DeleteSubKeys(Me.RegCurrentMenu)
         Dim Index As Integer
         For Each Node As TreeNode In Me.TV.Nodes
-            If TypeOf Node.Tag Is MenuEntry Then
+            If TypeOf Node.Tag Is ShellMenuItem Then
                 Dim Key As RegistryKey = Me.RegCurrentMenu.CreateSubKey(Index.ToString.PadLeft(2, "0"c))
                 NodeSave(Node, Key)
                 ' The section comes from where the node sits relative to the separator nodes. With
                 ' separators at 0, 3 and 6, a node at index 2 is saved as Top, 4 as Center and 7
                 ' as Bottom.
                 Dim Pos As Integer = Node.Index
-                Dim PosT As RootPosition
+                Dim PosT As Level
                 If Pos < Me.RMIP_Center.Index Then
-                    PosT = RootPosition.Top
+                    PosT = Level.Low
                 ElseIf Pos < Me.RMIP_Bottom.Index Then
-                    PosT = RootPosition.Center
+                    PosT = Level.Medium
                 Else
-                    PosT = RootPosition.Bottom
+                    PosT = Level.High
                 End If
                 Key.SetValue("RootMenuItemPosition", CInt(PosT))
                 Index += 1
@@ -445,12 +445,12 @@ Friend NotInheritable Class MenuEditorControl
         Next
         ' The tree is rebuilt from what was just saved, which also recreates the separator nodes.
         Me.TVInitialize()
-        MenuRepository.RootMenuRegistryUpdate()
+        ContextMenuExtension.MarkCacheForUpdate()
     End Sub
     Private Shared Sub NodeSave(ByVal ParentNode As TreeNode, ByVal RegKey As RegistryKey)
-        Dim Item As MenuEntry = ParentNode.Tag
-        Item.IsSetAsDefault = ParentNode.Checked
-        Item.SaveToRegSubKey(RegKey)
+        Dim Item As ShellMenuItem = ParentNode.Tag
+        Item.SetEnabled(ParentNode.Checked)
+        Item.SaveToRegistry(RegKey)
         For Each Node As TreeNode In ParentNode.Nodes
             ' Child keys are named by index within their parent, giving "00", "01", and so on.
             NodeSave(Node, RegKey.CreateSubKey(Node.Index.ToString.PadLeft(2, "0"c)))
@@ -465,9 +465,9 @@ Friend NotInheritable Class MenuEditorControl
         End If
     End Sub
     Private Sub TSBDefault_Click() Handles TSBDefault.Click
-        If MessageBox.Show(MenuActions.GetMessage(MessageKey.ConfirmResetDefault), Me.FindForm.Text, MessageBoxButtons.OKCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.OK Then
+        If MessageBox.Show("Restore the default menu items?", Me.FindForm.Text, MessageBoxButtons.OKCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.OK Then
             ' In root mode an empty key makes TVInitialize load the default items.
-            SettingsHelper.ClearSubKey(Me.RegCurrentMenu)
+            RegistryHelper.DeleteSubKeys(Me.RegCurrentMenu)
             If Me.IsRootMenu Then
                 Me.ReloadMenu()
             Else
@@ -476,7 +476,7 @@ Friend NotInheritable Class MenuEditorControl
         End If
     End Sub
     Private Sub TV_DrawNode(ByVal sender As Object, ByVal e As System.Windows.Forms.DrawTreeNodeEventArgs) Handles TV.DrawNode
-        If TypeOf (e.Node.Tag) Is RootPosition Then
+        If TypeOf (e.Node.Tag) Is Level Then
             Dim TotalPartWidth As Integer = CInt(e.Graphics.MeasureString(e.Node.Text, Me.TV.Font).Width)
             ' The label is centred, with a line on each side. For a width of 200 and a text width
             ' of 60, CX is 70, so the lines run to 70 and from 130.
@@ -501,14 +501,14 @@ Friend NotInheritable Class MenuEditorControl
     Private Sub TVFInitialize()
         Me.TV2.Nodes.Clear()
         If Me.IsRootMenu Then
-            For Each Item As MenuEntry In MenuRepository.GetDefaultRootCustomMenuItems()
+            For Each Item As ShellMenuItem In ContextMenuExtension.GetDefaultItems()
                 ' Built-in items already placed in TV are not offered again.
-                If Not Me.RootMenuItems(Item.ItemID) Then
+                If Not Me.RootMenuItems(Item.MenuId) Then
                     Me.TV2.Nodes.Add(Me.CreateTNode(Item))
                 End If
             Next
         Else
-            For Each Item As MenuEntry In MenuRepository.GetDefaultRootCustomMenuItems()
+            For Each Item As ShellMenuItem In ContextMenuExtension.GetDefaultItems()
                 Me.TV2.Nodes.Add(Me.CreateTNode(Item))
             Next
         End If
@@ -517,8 +517,8 @@ Friend NotInheritable Class MenuEditorControl
     Private Sub TVFTagUpdate(ByVal Node As TreeNode)
         ' Only built-in IDs get a localized label, and only their subtrees are walked. Custom
         ' items keep the user's text.
-        If TypeOf Node.Tag Is MenuEntry AndAlso DirectCast(Node.Tag, MenuEntry).ItemID < 41 Then
-            Node.Text = MenuRepository.IDToText(DirectCast(Node.Tag, MenuEntry).ItemID)
+        If TypeOf Node.Tag Is ShellMenuItem AndAlso DirectCast(Node.Tag, ShellMenuItem).MenuId < 41 Then
+            Node.Text = ContextMenuExtension.GetItemText(DirectCast(Node.Tag, ShellMenuItem).MenuId)
             Dim Child As TreeNode
             For Each Child In Node.Nodes
                 Me.TVFTagUpdate(Child)
@@ -530,11 +530,11 @@ Friend NotInheritable Class MenuEditorControl
     ''' </summary>
     Private Sub TV2_AfterCheck(ByVal sender As Object, ByVal e As System.Windows.Forms.TreeViewEventArgs)
         If Not Me.Initializing Then
-            DirectCast(e.Node.Tag, MenuEntry).Checked = e.Node.Checked
+            DirectCast(e.Node.Tag, ShellMenuItem).Checked = e.Node.Checked
             ' When AdvancedCustomization is off (the default), each check change reaches the
             ' running menu at once.
-            If Not SettingsHelper.GetRegistryValue(Of Boolean)(ShellRegistry.CustomRegistryKey, "AdvancedCustomization", False) Then
-                MenuRepository.RootMenuRegistryUpdate()
+            If Not RegistryHelper.GetValue(Of Boolean)(HandlerKeys.ContextMenuHandlerKey, "AdvancedCustomization", False) Then
+                ContextMenuExtension.MarkCacheForUpdate()
             End If
         End If
     End Sub
@@ -547,7 +547,7 @@ Friend NotInheritable Class MenuEditorControl
         If e.Data.GetDataPresent(GetType(TreeNode)) Then
             Dim Node As TreeNode = e.Data.GetData(GetType(TreeNode))
             ' Only items from TV are accepted. Separators are refused.
-            If Node.TreeView Is Me.TV AndAlso TypeOf Node.Tag Is MenuEntry Then
+            If Node.TreeView Is Me.TV AndAlso TypeOf Node.Tag Is ShellMenuItem Then
                 e.Effect = DragDropEffects.Move
             Else
                 e.Effect = DragDropEffects.None
@@ -568,10 +568,10 @@ Friend NotInheritable Class MenuEditorControl
     End Sub
 #End Region
 
-    Private Sub Labelize(ByVal NewLabel As LocalizationContext) Implements ILocalizable.Relabel
+    Private Sub Labelize(ByVal NewLabel As ConfigNode) Implements IMenuVisitor.Visit
         Dim CheckedNode As TreeNode
         Dim Checked As Boolean = False
-        MenuRepository.AddLock(Checked)
+        ContextMenuExtension.LoadMenuState(Checked)
         For Each CheckedNode In Me.TV.Nodes
             Me.TVFTagUpdate(CheckedNode)
         Next
@@ -585,9 +585,9 @@ Friend NotInheritable Class MenuEditorControl
             Me.RMIP_Bottom.Text = RootPositionText(2)
         End If
     End Sub
-    Private Sub PrepareLabels(ByVal NewLabel As LocalizationContext) Implements ILocalizable.Prepare
+    Private Sub PrepareLabels(ByVal NewLabel As ConfigNode) Implements IMenuVisitor.Leave
     End Sub
-    Private Function LocalizationKey() As String Implements ILocalizable.GetKey
+    Private Function LocalizationKey() As String Implements IMenuVisitor.GetName
         Return "ShellExtension.MenuEditor"
     End Function
 End Class

@@ -3,25 +3,25 @@ Imports MineLor
 Imports MineLor.WellaLor
 
 Friend NotInheritable Class CreateHardLinkForm
-    Implements IExplorerSelector
+    Implements IMenuVisitor
 
     Public Sub New()
         InitializeComponent()
     End Sub
 
     Protected Overrides Sub OnLoad(ByVal e As System.EventArgs)
-        LV.ClearItems()
-        LV.ClearColumns()
-        ChangeNotifier.Add(LV, New ChangeNotifier.ColumnKind() {ChangeNotifier.ColumnKind.Path, ChangeNotifier.ColumnKind.Type})
-        FormHost.Register(Me)
-        FormHost.ApplyLayout()
+        LV.InitializeStyle()
+        LV.InitializeHeader()
+        ColumnSorter.Attach(LV, New ColumnSorter.ColumnKind() {ColumnSorter.ColumnKind.Text, ColumnSorter.ColumnKind.Boolean})
+        FormRegistry.RegisterVisitor(Me)
+        FormRegistry.FormProcessing(Me)
         ' Index 0 holds the tool switch parsed by SFormTypeOf, so at least two arguments are
         ' needed; the second is the default destination.
-        Me.TBDestination.Text = DirectCast(Program.CurrentApplication, ArgumentSource).CommandLineArgs()(1)
+        Me.TBDestination.Text = Program.GetCmdLine()(1)
         Dim paths() As String = ShellLauncher.ReadPath()
         For Each path2 As String In paths
             Dim lvi As ListViewItem = LV.Items.Add(path2)
-            Dim isfolder As Boolean = NativePath.PathIsDirectory(path2)
+            Dim isfolder As Boolean = PathNative.PathIsDirectory(path2)
             ' CStr of a Boolean gives "True" or "False", which Boolean.Parse in the option
             ' handlers reads back to tell folders from files.
             lvi.SubItems.Add(CStr(isfolder))
@@ -33,7 +33,7 @@ Friend NotInheritable Class CreateHardLinkForm
         ' linked, 2 is failed.
         Me.CM.Images.Add(ResourceImages.Folder16)
         Me.CM.Images.Add(ResourceImages.SmallTick16)
-        Me.CM.Images.Add(MenuCommandSet.GetImage(CommonText.Warning))
+        Me.CM.Images.Add(SystemIcons.Warning)
 
         ' Turning these on raises CheckedChanged, which gives every row image 0. This must
         ' come after the list is filled, or no row gets queued.
@@ -86,7 +86,7 @@ Friend NotInheritable Class CreateHardLinkForm
         Else
             ' A missing destination is created here. Any failure shows its message and cancels
             ' the whole run.
-            If Not NativePath.PathIsDirectory(TBDestination.Text) Then
+            If Not PathNative.PathIsDirectory(TBDestination.Text) Then
                 Try
                     System.IO.Directory.CreateDirectory(TBDestination.Text)
                 Catch ex As Exception
@@ -113,7 +113,7 @@ Friend NotInheritable Class CreateHardLinkForm
             ' With a destination of C:\Data, the name would equal the source itself, so it
             ' becomes C:\Data\HardLink of a.txt.
             If String.Compare(sources, dirname, True) = 0 Then dirname = dir + "\HardLink of " + sources.Substring(sources.LastIndexOf("\") + 1)
-            If NativePath.PathIsDirectory(sources) Then
+            If PathNative.PathIsDirectory(sources) Then
                 Try
                     CopyDirectory(sources, dirname)
                     item.ImageIndex = 1
@@ -132,7 +132,7 @@ Friend NotInheritable Class CreateHardLinkForm
         Next
     End Sub
     Private Sub CopyDirectory(ByVal sourceFolderName As String, ByVal destFolderName As String)
-        If Not NativePath.PathIsDirectory(destFolderName) Then System.IO.Directory.CreateDirectory(destFolderName)
+        If Not PathNative.PathIsDirectory(destFolderName) Then System.IO.Directory.CreateDirectory(destFolderName)
         For Each Files As String In System.IO.Directory.GetFiles(sourceFolderName)
             ' Substring keeps the leading backslash, so C:\Src\x.txt under C:\Out becomes
             ' C:\Out\x.txt.
@@ -145,41 +145,53 @@ Friend NotInheritable Class CreateHardLinkForm
         Next
     End Sub
 
-    Private Sub OnChanging(ByVal e As ChangeArgs) Implements IExplorerSelector.OnChanging
+    Private Sub OnChanging(ByVal e As ConfigNode) Implements IMenuVisitor.Visit
     End Sub
 
-    Private Sub OnChanged(ByVal e As ChangeArgs) Implements IExplorerSelector.OnChanged
+    Private Sub OnChanged(ByVal e As ConfigNode) Implements IMenuVisitor.Leave
     End Sub
 
-    Private Function GetSelectorName() As String Implements IExplorerSelector.GetSelectorName
+    Private Function GetSelectorName() As String Implements IMenuVisitor.GetName
         Return "ShellExtension.CreateHardLinkForm"
     End Function
 End Class
 
 Partial Friend NotInheritable Class Program
-    Private Shared fc As FormApplication
+    Private Shared fc As c.f.ApplicationHost
+    ''' <summary>
+    ''' The command line of the window opened last: this start's, or the one a later start
+    ''' handed on.
+    ''' </summary>
+    Private Shared cmdLine As String()
 
-    Public Shared ReadOnly Property CurrentApplication As FormApplication
+    Public Shared ReadOnly Property CurrentApplication As c.f.ApplicationHost
         Get
             Return fc
         End Get
     End Property
 
+    Public Shared Function GetCmdLine() As String()
+        Return cmdLine
+    End Function
+
     <STAThread()>
     Public Shared Sub Main(ByVal args() As String)
-        fc = New FormApplication(args, Nothing, ApplicationName.ShellExtension)
-        fc.Threading = ThreadingMode.Multithreaded
-        AddHandler fc.Launch, AddressOf FC_Launch
-        AddHandler fc.SingleLaunch, AddressOf FC_SingleLaunch
+        cmdLine = args
+        ' The first start opens the window of its switch, a switch that does not parse the main
+        ' window; a later start hands its command line to this one.
+        fc = New c.f.ApplicationHost(args, If(SFormTypeOf(args), GetType(MainForm)), ApplicationName.ShellExtension)
+        fc.SingleInstance = True
+        fc.AddStartupHandler(AddressOf FC_SingleLaunch)
         fc.Run()
     End Sub
 
-    Private Shared Sub FC_SingleLaunch(ByVal Sender As Object, ByVal e As SingleLaunchEventArgs)
-        Dim SFT As Type = SFormTypeOf(e.CommandLineArgs())
-        ' Returning without SetHandled leaves the launch to the default handling.
+    Private Shared Sub FC_SingleLaunch(ByVal Sender As Object, ByVal e As c.StartupEventArgs)
+        Dim SFT As Type = SFormTypeOf(e.CommandLine)
+        ' The main window opens only once, in the first start.
         If SFT Is GetType(MainForm) Then Exit Sub
-        e.SetHandled()
-        ErrorLog.CreateInstance(Of Form)(SFT).Show()
+        e.Cancel = True
+        cmdLine = e.CommandLine
+        DirectCast(Activator.CreateInstance(SFT), Form).Show()
     End Sub
 
     Private Shared Function SFormTypeOf(ByVal args() As String) As Type

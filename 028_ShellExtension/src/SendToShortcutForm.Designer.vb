@@ -23,7 +23,7 @@ Partial Friend Class SendToShortcutForm
         '
         'BBrowse
         '
-        Me.ManagerComponent.SetObjectText(Me.BBrowse, MineLor.CommonText.Browse)
+        Me.ManagerComponent.SetCommonText(Me.BBrowse, MineLor.CommonText.Browse)
         Me.ManagerComponent.SetShowText(Me.BBrowse, False)
         Me.BBrowse.Location = New System.Drawing.Point(348, 44)
         Me.BBrowse.Name = "BBrowse"

@@ -134,13 +134,13 @@ Partial Friend NotInheritable Class ShellMenuItem
         ' Ids below 41 read their own MainItems flag, which defaults to True. Higher ids
         ' simply follow the enabled state.
         If CInt(MenuId) < 41 Then
-            Return RegistryHelper.GetValue(Of Boolean)(HandlerKeys.ContextMenuHandlerKey, "MainItems", MenuId.ToString(), True)
+            Return RegistryHelper.GetSubKeyValue(HandlerKeys.ContextMenuHandlerKey, "MainItems", MenuId.ToString(), True)
         End If
         Return IsEnabled()
     End Function
 
     Public Sub SetMainItem(ByVal value As Boolean)
-        RegistryHelper.SetValue(HandlerKeys.ContextMenuHandlerKey, "MainItems", MenuId.ToString(), value)
+        RegistryHelper.SetSubKeyValue(HandlerKeys.ContextMenuHandlerKey, "MainItems", MenuId.ToString(), value)
     End Sub
 
     ''' <summary>

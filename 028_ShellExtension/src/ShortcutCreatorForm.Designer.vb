@@ -1,4 +1,3 @@
-Imports c.c
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Friend Class ShortcutCreatorForm
@@ -20,7 +19,7 @@ Partial Friend Class ShortcutCreatorForm
         Me.BOK = New ComponentFactory.Krypton.Toolkit.KryptonButton()
         Me.Label4 = New ComponentFactory.Krypton.Toolkit.KryptonLabel()
         Me.TPPath = New ComponentFactory.Krypton.Toolkit.KryptonHeader()
-        Me.ManagerComponent = New MenuCommandSet()
+        Me.ManagerComponent = New MineLor.CommonTextProvider()
         Me.SuspendLayout()
         '
         'TB
@@ -32,7 +31,7 @@ Partial Friend Class ShortcutCreatorForm
         '
         'BOK
         '
-        Me.ManagerComponent.SetObjectText(Me.BOK, MineLor.CommonText.Okay)
+        Me.ManagerComponent.SetCommonText(Me.BOK, MineLor.CommonText.OK)
         Me.BOK.Location = New System.Drawing.Point(267, 46)
         Me.BOK.Name = "BOK"
         Me.BOK.Size = New System.Drawing.Size(100, 25)
@@ -47,7 +46,7 @@ Partial Friend Class ShortcutCreatorForm
         '
         'Label4
         '
-        Me.ManagerComponent.SetObjectText(Me.Label4, MineLor.CommonText.TName)
+        Me.ManagerComponent.SetCommonText(Me.Label4, MineLor.CommonText.Name)
         Me.Label4.Location = New System.Drawing.Point(12, 47)
         Me.Label4.Name = "Label4"
         Me.Label4.Size = New System.Drawing.Size(30, 22)
@@ -77,7 +76,7 @@ Partial Friend Class ShortcutCreatorForm
         Me.Controls.Add(Me.Label4)
         Me.Controls.Add(Me.NameTextBox)
         Me.Controls.Add(Me.BOK)
-        Me.FormOptions.SetEnabled(True)
+        Me.FormSettings.Enabled = True
         Me.MaximizeBox = False
         Me.Name = "ShortcutCreatorForm"
         Me.ResumeLayout(False)
@@ -89,6 +88,6 @@ Partial Friend Class ShortcutCreatorForm
     Private WithEvents TPPath As ComponentFactory.Krypton.Toolkit.KryptonHeader
     Private WithEvents Label4 As ComponentFactory.Krypton.Toolkit.KryptonLabel
     Protected WithEvents NameTextBox As ComponentFactory.Krypton.Toolkit.KryptonTextBox
-    Protected WithEvents ManagerComponent As MenuCommandSet
+    Protected WithEvents ManagerComponent As MineLor.CommonTextProvider
 
 End Class

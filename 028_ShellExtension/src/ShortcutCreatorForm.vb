@@ -14,11 +14,11 @@ Partial Friend Class ShortcutCreatorForm
         Me.ManagerComponent.ApplyTexts()
 
         If Program.CurrentApplication IsNot Nothing Then
-            Dim f As String() = Program.CurrentApplication.GetCmdLine()
+            Dim f As String() = Program.GetCmdLine()
             ' The target is read from index 1, so at least two entries are needed. Otherwise the
             ' dialog opens with no target until a file is dropped.
             If f IsNot Nothing AndAlso f.Length > 1 Then
-                TargetPath = Program.CurrentApplication.GetCmdLine()(1)
+                TargetPath = Program.GetCmdLine()(1)
                 InitializePicture()
             End If
         End If
@@ -49,8 +49,8 @@ Partial Friend Class ShortcutCreatorForm
 
     Private Sub InitializePicture()
         NameTextBox.Text = TargetPath
-        Dim a As New FileInspector(TargetPath)
-        FileIcon = a.GetFileIcon(False)
+        Dim a As New ShellFileInfo(TargetPath)
+        FileIcon = a.Icon(False)
         If Not FileIcon Is Nothing Then TPPath.Values.Image = FileIcon.ToBitmap
         ' This overwrites the path set above. If the title is empty, the file name without its
         ' extension is used instead, e.g. "C:\Tools\app.exe" gives "app".

@@ -5,13 +5,13 @@ Friend NotInheritable Class ShortcutSettings
     Public Target As String
     Public Arguments As String
     Public StartDirectory As String
-    Public WindowStyle As ShowWindowStyle
-    Public Priority As ProcessPriority
+    Public WindowStyle As Anchor
+    Public Priority As Global.Shell.Phase
 
     Public Sub New()
     End Sub
 
-    Public Sub New(ByVal newTargetType As Phase, ByVal newTarget As String, ByVal newArguments As String, ByVal newStartDirectory As String, ByVal newWindowStyle As ShowWindowStyle, ByVal newPriority As ProcessPriority)
+    Public Sub New(ByVal newTargetType As Phase, ByVal newTarget As String, ByVal newArguments As String, ByVal newStartDirectory As String, ByVal newWindowStyle As Anchor, ByVal newPriority As Global.Shell.Phase)
         TargetType = newTargetType
         Target = newTarget
         Arguments = newArguments
@@ -31,8 +31,8 @@ Friend NotInheritable Class ShortcutSettings
             ' Arguments are stored as "Param" and the start folder as "StartIn". Save must use
             ' the same names.
             .Arguments = RegistryHelper.GetValue(Of String)(key, "Param", "")
-            .WindowStyle = RegistryHelper.GetValue(Of ShowWindowStyle)(key, "WindowStyle", ShowWindowStyle.Normal)
-            .Priority = RegistryHelper.GetValue(Of ProcessPriority)(key, "Priority", ProcessPriority.Normal)
+            .WindowStyle = RegistryHelper.GetValue(Of Anchor)(key, "WindowStyle", Anchor.Bottom)
+            .Priority = RegistryHelper.GetValue(Of Global.Shell.Phase)(key, "Priority", Global.Shell.Phase.Pause)
         End With
         Return settings
     End Function

@@ -11,7 +11,7 @@ Partial Friend Class StartMenuShortcutForm
         Dim FileName As String
         ' Before Vista the folder goes straight under Start Menu; later versions put it under
         ' "Start Menu\Programs".
-        If AppPaths.OSVersion < WindowsVersion.Vista Then
+        If AppPaths.Version < LogLevel.Error Then
             FileName = Environment.GetFolderPath(Environment.SpecialFolder.StartMenu) & "\" & NameTextBox.Text
         Else
             FileName = Environment.GetFolderPath(Environment.SpecialFolder.StartMenu) & "\Programs\" & NameTextBox.Text

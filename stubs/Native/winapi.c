@@ -449,3 +449,187 @@ uint32_t GetFileAttributesW(const uint16_t *fileName) {
     if (S_ISLNK(st.st_mode)) { struct stat target; return stat(name, &target) == 0 && S_ISDIR(target.st_mode) ? 0x410 : 0x400; }
     return S_ISDIR(st.st_mode) ? 0x10 : 0x80;
 }
+
+
+/* The notification area (033, the tray icon manager reads it as another program would): the
+   tray toolbar (Shell_TrayWnd > TrayNotifyWnd > SysPager > ToolbarWindow32) answers
+   TB_BUTTONCOUNT, TB_GETBUTTON, TB_HIDEBUTTON and TB_MOVEBUTTON; it belongs to this process, so
+   the memory a reader allocates in "its" process and reads back is this process's own. Its icons
+   are the lines of $HOME/.winapi-tray, in the tray's order, fields parted by tabs:
+     window  hidden(0/1)  tip  program path  window class  window caption
+   "window" (a number) is the handle of the icon's owner window, its process id and the button's
+   command id; the icon's id is 1, its callback message WM_USER+1, it has no icon image. Hiding
+   and moving write the file anew (whole, by a rename). A message posted to an owner window is
+   added to $HOME/.winapi-messages as "window message wParam lParam". The owner's texts and
+   program file are read by VB Declares, which Mono hands over as UTF-8 buffers (see
+   PathParseIconLocationW). */
+#include <stddef.h>
+enum { TRAY_WND = 0x7E01, TRAY_NOTIFY, TRAY_PAGER, TRAY_TOOLBAR, TRAY_PROCESS = 0x40000000, TRAY_MAX = 64 };
+typedef struct { int iBitmap, idCommand; uint8_t fsState, fsStyle; void *dwData; const uint16_t *iString; } TBBUTTON;
+typedef struct { intptr_t hWnd; uint32_t uID, uCallbackMessage, reserved[2]; intptr_t hIcon; } TRAYDATA;
+typedef struct { long window; int hidden; char tip[512], path[1024], cls[256], caption[512]; } TrayIcon;
+/* What TB_GETBUTTON last gave for each button: the tray data and the tip its pointers show. */
+static struct { TRAYDATA data; uint16_t tip[128]; } trayShown[TRAY_MAX];
+
+static void tray_path(const char *file, char *path, size_t size) {
+    const char *home = getenv("HOME");
+    snprintf(path, size, "%s/%s", home ? home : "/tmp", file);
+}
+static void tray_field(char **line, char *field, size_t size) {
+    char *end = strpbrk(*line, "\t\n");
+    size_t n = end ? (size_t)(end - *line) : strlen(*line);
+    snprintf(field, size, "%.*s", (int)n, *line);
+    *line += n + (end && *end == '\t');
+}
+/* The icons of the file, in a block the caller frees; count gets their number. */
+static TrayIcon *tray_load(int *count) {
+    char path[4096], line[4096], number[32], *p;
+    TrayIcon *icons = calloc(TRAY_MAX, sizeof *icons);
+    FILE *file;
+    *count = 0;
+    tray_path(".winapi-tray", path, sizeof path);
+    if ((file = fopen(path, "r")) == NULL) return icons;
+    while (*count < TRAY_MAX && fgets(line, sizeof line, file)) {
+        TrayIcon *t = &icons[*count];
+        p = line;
+        tray_field(&p, number, sizeof number); t->window = atol(number);
+        if (t->window == 0) continue;
+        tray_field(&p, number, sizeof number); t->hidden = atoi(number) != 0;
+        tray_field(&p, t->tip, sizeof t->tip); tray_field(&p, t->path, sizeof t->path);
+        tray_field(&p, t->cls, sizeof t->cls); tray_field(&p, t->caption, sizeof t->caption);
+        (*count)++;
+    }
+    fclose(file);
+    return icons;
+}
+static void tray_save(const TrayIcon *icons, int count) {
+    char path[4096], temp[4100];
+    int i;
+    FILE *file;
+    tray_path(".winapi-tray", path, sizeof path);
+    snprintf(temp, sizeof temp, "%s.new", path);
+    if ((file = fopen(temp, "w")) == NULL) return;
+    for (i = 0; i < count; i++) fprintf(file, "%ld\t%d\t%s\t%s\t%s\t%s\n", icons[i].window, icons[i].hidden, icons[i].tip, icons[i].path, icons[i].cls, icons[i].caption);
+    fclose(file);
+    rename(temp, path);
+}
+static int tray_find(const TrayIcon *icons, int count, intptr_t window) {
+    int i;
+    for (i = 0; i < count; i++) if (icons[i].window == window) return i;
+    return -1;
+}
+/* A text of the owner window's icon (field: an offset in TrayIcon) into a Declare's buffer, as
+   UTF-8; the length in UTF-16 units, as Windows gives it; 0 for no such window. */
+static int tray_text(intptr_t window, size_t field, char *buffer, int size) {
+    int count, at, n = 0;
+    TrayIcon *icons = tray_load(&count);
+    if ((at = tray_find(icons, count, window)) >= 0 && size > 0) {
+        snprintf(buffer, (size_t)size, "%s", (const char *)&icons[at] + field);
+        for (; *buffer; buffer++) n += ((unsigned char)*buffer & 0xC0) != 0x80 ? 1 + ((unsigned char)*buffer >= 0xF0) : 0;
+    }
+    free(icons);
+    return n;
+}
+
+intptr_t FindWindowExW(intptr_t parent, intptr_t after, const uint16_t *cls, const uint16_t *title) {
+    static const char *classes[] = { "Shell_TrayWnd", "TrayNotifyWnd", "SysPager", "ToolbarWindow32" };
+    int level = parent == 0 ? 0 : (int)(parent - TRAY_WND + 1), i;
+    (void)title;
+    if (after != 0 || cls == NULL || level < 0 || level > 3) return 0;
+    for (i = 0; classes[level][i] || cls[i]; i++) if (cls[i] != (uint16_t)classes[level][i]) return 0;
+    return TRAY_WND + level;
+}
+intptr_t SendMessageW(intptr_t hWnd, unsigned msg, intptr_t wParam, intptr_t lParam) {
+    int count, i, at;
+    intptr_t result = 0;
+    TrayIcon *icons, moved;
+    if (hWnd != TRAY_TOOLBAR) return 0;
+    icons = tray_load(&count);
+    if (msg == 0x418) result = count; /* TB_BUTTONCOUNT */
+    else if (msg == 0x417 && wParam >= 0 && wParam < count) { /* TB_GETBUTTON */
+        TBBUTTON *button = (TBBUTTON *)lParam;
+        const unsigned char *s = (const unsigned char *)icons[wParam].tip;
+        uint16_t *tip = trayShown[wParam].tip;
+        size_t n = 0;
+        for (; *s && n < 127; n++) {
+            if (*s < 0x80) tip[n] = *s++;
+            else if (*s < 0xE0 && s[1]) { tip[n] = (uint16_t)((*s & 0x1F) << 6 | (s[1] & 0x3F)); s += 2; }
+            else if (s[1] && s[2]) { tip[n] = (uint16_t)((*s & 0x0F) << 12 | (s[1] & 0x3F) << 6 | (s[2] & 0x3F)); s += 3; }
+            else break;
+        }
+        tip[n] = 0;
+        memset(&trayShown[wParam].data, 0, sizeof(TRAYDATA));
+        trayShown[wParam].data.hWnd = icons[wParam].window;
+        trayShown[wParam].data.uID = 1;
+        trayShown[wParam].data.uCallbackMessage = 0x401;
+        memset(button, 0, sizeof *button);
+        button->idCommand = (int)icons[wParam].window;
+        button->fsState = 4 | (icons[wParam].hidden ? 8 : 0); /* TBSTATE_ENABLED, TBSTATE_HIDDEN */
+        button->dwData = &trayShown[wParam].data;
+        button->iString = tip;
+        result = 1;
+    } else if (msg == 0x404 && (at = tray_find(icons, count, wParam)) >= 0) { /* TB_HIDEBUTTON */
+        icons[at].hidden = (lParam & 0xFFFF) != 0;
+        tray_save(icons, count);
+        result = 1;
+    } else if (msg == 0x452 && wParam >= 0 && wParam < count && lParam >= 0 && lParam < count) { /* TB_MOVEBUTTON */
+        moved = icons[wParam];
+        if (lParam > wParam) for (i = (int)wParam; i < lParam; i++) icons[i] = icons[i + 1];
+        else for (i = (int)wParam; i > lParam; i--) icons[i] = icons[i - 1];
+        icons[lParam] = moved;
+        tray_save(icons, count);
+        result = 1;
+    }
+    free(icons);
+    return result;
+}
+uint32_t GetWindowThreadProcessId(intptr_t hWnd, uint32_t *processId) {
+    int count;
+    TrayIcon *icons = tray_load(&count);
+    uint32_t id = 0;
+    if (hWnd >= TRAY_WND && hWnd <= TRAY_TOOLBAR) id = (uint32_t)getpid();
+    else if (tray_find(icons, count, hWnd) >= 0) id = (uint32_t)hWnd;
+    free(icons);
+    if (processId) *processId = id;
+    return id ? 1 : 0;
+}
+intptr_t OpenProcess(uint32_t access, int inherit, uint32_t processId) {
+    int count, found;
+    TrayIcon *icons = tray_load(&count);
+    (void)access; (void)inherit;
+    found = processId == (uint32_t)getpid() || tray_find(icons, count, processId) >= 0;
+    free(icons);
+    return found ? TRAY_PROCESS + processId : 0;
+}
+void *VirtualAllocEx(intptr_t process, void *address, size_t size, uint32_t type, uint32_t protect) {
+    (void)address; (void)type; (void)protect;
+    return process ? calloc(1, size) : NULL;
+}
+int VirtualFreeEx(intptr_t process, void *address, size_t size, uint32_t type) { (void)process; (void)size; (void)type; free(address); return 1; }
+int ReadProcessMemory(intptr_t process, const void *address, void *buffer, size_t size, size_t *read) {
+    if (process == 0 || address == NULL) return 0;
+    memcpy(buffer, address, size);
+    if (read) *read = size;
+    return 1;
+}
+uint32_t GetModuleFileNameExW(intptr_t process, intptr_t module, char *buffer, uint32_t size) {
+    (void)module;
+    return (uint32_t)tray_text(process - TRAY_PROCESS, offsetof(TrayIcon, path), buffer, (int)size);
+}
+int GetWindowTextW(intptr_t hWnd, char *buffer, int size) { return tray_text(hWnd, offsetof(TrayIcon, caption), buffer, size); }
+int GetClassNameW(intptr_t hWnd, char *buffer, int size) { return tray_text(hWnd, offsetof(TrayIcon, cls), buffer, size); }
+int PostMessageW(intptr_t hWnd, unsigned msg, intptr_t wParam, intptr_t lParam) {
+    char path[4096];
+    int count, found;
+    TrayIcon *icons = tray_load(&count);
+    FILE *file;
+    found = tray_find(icons, count, hWnd) >= 0;
+    free(icons);
+    tray_path(".winapi-messages", path, sizeof path);
+    if (!found || (file = fopen(path, "a")) == NULL) return 0;
+    fprintf(file, "%ld %u %ld %ld\n", (long)hWnd, msg, (long)wParam, (long)lParam);
+    fclose(file);
+    return 1;
+}
+/* user32 SetForegroundWindow: there is no other program's window in front to give way. */
+int SetForegroundWindow(intptr_t hWnd) { (void)hWnd; return 1; }

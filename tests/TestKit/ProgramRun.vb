@@ -34,6 +34,9 @@ Public NotInheritable Class ProgramRun
             If _window Is Nothing Then
                 WaitUntil(Function() OpenForms().Any(Function(f) Not _before.Contains(f) AndAlso f.IsHandleCreated AndAlso f.Visible))
                 _window = OpenForms().First(Function(f) Not _before.Contains(f) AndAlso f.Visible)
+                ' Mono makes a form visible before its Load handlers have run: wait for its Shown.
+                Dim shown As FieldInfo = GetType(Form).GetField("shown_raised", BindingFlags.Instance Or BindingFlags.NonPublic)
+                If shown IsNot Nothing Then WaitUntil(Function() CBool(shown.GetValue(_window)))
             End If
             Return _window
         End Get

@@ -72,7 +72,8 @@ Namespace Shell
         Public ReadOnly Property Text As String
             Get
                 Dim buffer As String = New String(ChrW(0), 512)
-                Return buffer.Substring(0, NativeMethods.GetWindowText(hWnd, buffer, buffer.Length))
+                Dim length As Integer = NativeMethods.GetWindowText(hWnd, buffer, buffer.Length)
+                Return buffer.Substring(0, length)
             End Get
         End Property
 
@@ -82,7 +83,8 @@ Namespace Shell
         Public ReadOnly Property Name As String
             Get
                 Dim buffer As String = New String(ChrW(0), 256)
-                Return buffer.Substring(0, NativeMethods.GetClassName(hWnd, buffer, buffer.Length))
+                Dim length As Integer = NativeMethods.GetClassName(hWnd, buffer, buffer.Length)
+                Return buffer.Substring(0, length)
             End Get
         End Property
 

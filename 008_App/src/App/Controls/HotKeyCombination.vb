@@ -42,6 +42,13 @@ Namespace App.Controls
         End Function
 
         ''' <summary>
+        ''' As "Ctrl, Shift + F9".
+        ''' </summary>
+        Public Overrides Function ToString() As String
+            Return If(Modifiers = 0, "", Modifiers.ToString() & " + ") & Key.ToString()
+        End Function
+
+        ''' <summary>
         ''' A global hot key needs a key and at least one modifier, so plain typing is not taken.
         ''' </summary>
         Public Function IsValid() As Boolean

@@ -95,7 +95,7 @@ Namespace c.f
 
         ''' <summary>
         ''' False: the main form is not the program's only window. It is shown and may hand over to
-        ''' another window, and the run lasts until the last open window closes.
+        ''' another window, and the run lasts while a window of the program shows.
         ''' </summary>
         Public Property Visible As Boolean = True
 
@@ -122,11 +122,11 @@ Namespace c.f
             If Visible Then
                 Application.Run(_mainForm)
             Else
-                Dim exitWhenNoWindow As EventHandler = Sub() If Application.OpenForms.Count = 0 Then Application.ExitThread()
-                AddHandler Application.Idle, exitWhenNoWindow
                 _mainForm.Show()
-                Application.Run()
-                RemoveHandler Application.Idle, exitWhenNoWindow
+                Using watch As New System.Windows.Forms.Timer With {.Interval = 500, .Enabled = True}
+                    AddHandler watch.Tick, Sub() If Not Application.OpenForms.Cast(Of Form)().Any(Function(f) f.Visible) Then Application.ExitThread()
+                    Application.Run()
+                End Using
             End If
             If _instanceListener IsNot Nothing Then _instanceListener.Stop()
         End Sub

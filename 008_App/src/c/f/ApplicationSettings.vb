@@ -54,6 +54,30 @@ Namespace c.f
         End Property
 
         ''' <summary>
+        ''' The program's own password (its "Protect" option): kept under its key as a SHA-256 hash.
+        ''' </summary>
+        Public WriteOnly Property Password As String
+            Set(ByVal value As String)
+                Key.SetValue("Password", Hash(value))
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Asks for the password; True when the one typed is the program's (none set: an empty one).
+        ''' </summary>
+        Public Function VerifyPassword() As Boolean
+            Using dialog As New PasswordForm()
+                Return dialog.ShowDialog() = DialogResult.OK AndAlso Hash(dialog.PasswordBox.Text) = CStr(Key.GetValue("Password", Hash("")))
+            End Using
+        End Function
+
+        Private Shared Function Hash(ByVal value As String) As String
+            Using sha As New Security.Cryptography.SHA256Managed()
+                Return BitConverter.ToString(sha.ComputeHash(System.Text.Encoding.UTF8.GetBytes(value)))
+            End Using
+        End Function
+
+        ''' <summary>
         ''' The suite's folder under the user's application data; not created here.
         ''' </summary>
         Public Shared ReadOnly Property DataFolder As String

@@ -4,6 +4,7 @@ Namespace Shell.a.a
     ''' </summary>
     <Flags()>
     Public Enum ProcessAccess
+        VMOperation = &H8
         VMRead = &H10
         SetQuota = &H100
         AllAccess = &H1F0FFF
