@@ -43,7 +43,7 @@ Friend NotInheritable Class WizardNavigator
         CType(pagina, Control).Visible = False
         pages.Add(pagina)
 
-        AddHandler pagina.Completed, AddressOf OnPageCompleted
+        pagina.AddCompletedHandler(AddressOf OnPageCompleted)
         CType(pagina, Control).Location = pageLocation
         ownerForm.Controls.Add(CType(pagina, Control))
     End Sub
@@ -52,23 +52,22 @@ Friend NotInheritable Class WizardNavigator
         pageIndex = 0
         CType(CurrentPage, Control).Visible = True
 
-        ' The result is ignored here. The call gives the first page a chance to update itself
-        ' when shown.
-        CurrentPage.PuedeAvanzarALaSiguientePagina()
+        ' The call gives the first page a chance to update itself when shown.
+        CurrentPage.Focus()
     End Sub
 
     Public Sub [Next]()
         ' On the last page a passing check raises Finished instead of moving on.
-        If pageIndex = (pages.Count - 1) AndAlso CurrentPage.PuedeAvanzarALaSiguientePagina() Then
+        If pageIndex = (pages.Count - 1) AndAlso CurrentPage.Save() Then
             RaiseEvent Finished()
-        ElseIf CurrentPage.PuedeAvanzarALaSiguientePagina() Then
+        ElseIf CurrentPage.Save() Then
 
             CType(CurrentPage, Control).Visible = False
             pageIndex = pageIndex + 1
             CType(CurrentPage, Control).Visible = True
             RaiseEvent MovedNext()
-            ' As in Start, the newly shown page is checked once and the result is ignored.
-            CurrentPage.PuedeAvanzarALaSiguientePagina()
+            ' As in Start, the newly shown page updates itself.
+            CurrentPage.Focus()
 
         End If
     End Sub
@@ -104,8 +103,16 @@ Friend NotInheritable Class WizardNavigator
 End Class
 
 Friend Interface IWizardPage
-    Event Completed As PageCompletedHandler
-    Function PuedeAvanzarALaSiguientePagina() As Boolean
+    Sub AddCompletedHandler(ByVal handler As PageCompletedHandler)
+    Sub RemoveCompletedHandler(ByVal handler As PageCompletedHandler)
+    ''' <summary>
+    ''' Checks the page's input and stores it in the task; False keeps the wizard on the page.
+    ''' </summary>
+    Function Save() As Boolean
+    ''' <summary>
+    ''' Fills the page's defaults when it is shown.
+    ''' </summary>
+    Sub Focus()
 
     Delegate Sub PageCompletedHandler(ByVal pagina As IWizardPage)
 End Interface

@@ -72,12 +72,12 @@ Friend Interface IComContainer
     Function ReadHandle(ByVal index As UShort, ByRef handle As IntPtr) As Integer
     <PreserveSig()>
     Function CompareItems(
-            <MarshalAs(UnmanagedType.Struct)> ByRef first As c.a.b.IComStore,
-            <MarshalAs(UnmanagedType.Struct)> ByRef second As c.a.b.IComStore,
+            <MarshalAs(UnmanagedType.Struct)> ByRef first As SystemTime,
+            <MarshalAs(UnmanagedType.Struct)> ByRef second As SystemTime,
             ByRef count As UShort,
             ByRef handle As IntPtr) As Integer
     <PreserveSig()>
-    Function Register(<MarshalAs(UnmanagedType.Struct)> ByRef item As c.a.b.IComStore) As Integer
+    Function Register(<MarshalAs(UnmanagedType.Struct)> ByRef item As SystemTime) As Integer
     <PreserveSig()>
     Function Swap(ByVal first As UShort, ByVal second As UShort) As Integer
     <PreserveSig()>
@@ -89,7 +89,7 @@ Friend Interface IComContainer
     <PreserveSig()>
     Function Seek(ByVal handle As IntPtr, ByVal flags As Integer) As Integer
     <PreserveSig()>
-    Function Unregister(<MarshalAs(UnmanagedType.Struct)> ByRef item As c.a.b.IComStore) As Integer
+    Function Unregister(<MarshalAs(UnmanagedType.Struct)> ByRef item As SystemTime) As Integer
     <PreserveSig()>
     Function GetError(<MarshalAs(UnmanagedType.Error)> ByRef code As Integer) As Integer
     <PreserveSig()>

@@ -1,6 +1,6 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial NotInheritable Class CreateTaskForm
-    Inherits Global.c.c.BaseDialog
+    Inherits BaseForm
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
@@ -9,18 +9,18 @@ Partial NotInheritable Class CreateTaskForm
     Private WithEvents ButNext As ComponentFactory.Krypton.Toolkit.KryptonButton
     Private WithEvents ButCancel As ComponentFactory.Krypton.Toolkit.KryptonButton
     Private WithEvents ButBack As ComponentFactory.Krypton.Toolkit.KryptonButton
-    Private WithEvents CommandBar1 As Global.c.c.HelpPanel
+    Private WithEvents CommandBar1 As MineLor.CommonTextProvider
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.ButNext = New ComponentFactory.Krypton.Toolkit.KryptonButton
         Me.ButCancel = New ComponentFactory.Krypton.Toolkit.KryptonButton
         Me.ButBack = New ComponentFactory.Krypton.Toolkit.KryptonButton
-        Me.CommandBar1 = New Global.c.c.HelpPanel
+        Me.CommandBar1 = New MineLor.CommonTextProvider
         Me.SuspendLayout()
         '
         'ButNext
         '
-        Me.CommandBar1.a(Me.ButNext, CType(39, MineLor.CommonText))
+        Me.CommandBar1.SetCommonText(Me.ButNext, CType(39, MineLor.CommonText))
         Me.ButNext.Location = New System.Drawing.Point(292, 408)
         Me.ButNext.Name = "ButNext"
         Me.ButNext.Size = New System.Drawing.Size(100, 24)
@@ -35,7 +35,7 @@ Partial NotInheritable Class CreateTaskForm
         '
         'ButCancel
         '
-        Me.CommandBar1.a(Me.ButCancel, CType(7, MineLor.CommonText))
+        Me.CommandBar1.SetCommonText(Me.ButCancel, CType(7, MineLor.CommonText))
         Me.ButCancel.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.ButCancel.Location = New System.Drawing.Point(12, 408)
         Me.ButCancel.Name = "ButCancel"
@@ -51,7 +51,7 @@ Partial NotInheritable Class CreateTaskForm
         '
         'ButBack
         '
-        Me.CommandBar1.a(Me.ButBack, CType(5, MineLor.CommonText))
+        Me.CommandBar1.SetCommonText(Me.ButBack, CType(5, MineLor.CommonText))
         Me.ButBack.Location = New System.Drawing.Point(186, 408)
         Me.ButBack.Name = "ButBack"
         Me.ButBack.Size = New System.Drawing.Size(100, 24)
@@ -84,7 +84,7 @@ Partial NotInheritable Class CreateTaskForm
 
 #Region "  Helper Code  "
     <System.Diagnostics.DebuggerNonUserCode()> _
-    Protected Overrides Sub a(ByVal A_0 As Boolean)
+    Protected Overrides Sub Dispose(ByVal A_0 As Boolean)
         'Clean up any resources being used.
         If A_0 Then
             If Me.components IsNot Nothing Then
@@ -92,7 +92,7 @@ Partial NotInheritable Class CreateTaskForm
             End If
         End If
 
-        MyBase.a(A_0)
+        MyBase.Dispose(A_0)
     End Sub
 #End Region
 End Class

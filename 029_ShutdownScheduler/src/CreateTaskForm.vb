@@ -3,14 +3,14 @@
 ''' </summary>
 ''' <remarks></remarks>
 Partial Friend NotInheritable Class CreateTaskForm
-    Inherits Global.c.c.BaseDialog
+    Inherits BaseForm
     Private WithEvents pUI As WizardNavigator
     Private pOptions As TaskSettings
     Private pShown As Boolean
 
-    Protected Overrides Sub a(ByVal A_0 As System.EventArgs)
-        CommandBar1.d()
-        CommandBar1.c()
+    Protected Overrides Sub OnLoad(ByVal A_0 As System.EventArgs)
+        CommandBar1.LoadTexts()
+        CommandBar1.ApplyTexts()
 
         If pShown = False Then
             ' Tạo giao diện và gắn mấy thứ này vào
@@ -25,37 +25,26 @@ Partial Friend NotInheritable Class CreateTaskForm
             pUI.Start()
             pShown = True
         End If
-        Global.c.AppRegistry.b(Me)
+        FormRegistry.FormProcessing(Me)
 
-        MyBase.a(A_0)
+        MyBase.OnLoad(A_0)
     End Sub
     Private Sub ButNext_Click(ByVal A_0 As Object, ByVal A_1 As System.EventArgs) Handles ButNext.Click
         pUI.Next()
-        If pUI.a() = 3 Then
-            If Global.c.AppRegistry.a() = True Then
-                ButNext.Text = "Hoàn thành"
-            Else
-                Global.c.AppRegistry.a(ButNext, CType(25, MineLor.CommonText))
-            End If
+        ' The texts come from the common texts, as the other buttons' do.
+        If pUI.CurrentIndex = 3 Then
+            MineLor.CommonTextProvider.SetText(ButNext, CType(25, MineLor.CommonText))
         Else
-            If Global.c.AppRegistry.a() = True Then
-                ButNext.Text = "Tiếp theo"
-            Else
-                Global.c.AppRegistry.a(ButNext, CType(39, MineLor.CommonText))
-            End If
+            MineLor.CommonTextProvider.SetText(ButNext, CType(39, MineLor.CommonText))
         End If
     End Sub
     Private Sub ButBack_Click(ByVal A_0 As Object, ByVal A_1 As System.EventArgs) Handles ButBack.Click
         pUI.Previous()
 
-        If Global.c.AppRegistry.a() = True Then
-            ButNext.Text = "Tiếp theo"
-        Else
-            Global.c.AppRegistry.a(ButNext, CType(39, MineLor.CommonText))
-        End If
+        MineLor.CommonTextProvider.SetText(ButNext, CType(39, MineLor.CommonText))
     End Sub
     Private Sub ButCancel_Click(ByVal A_0 As Object, ByVal A_1 As System.EventArgs) Handles ButCancel.Click
-        CommandBar1.d()
+        CommandBar1.LoadTexts()
     End Sub
 #Region "   Declare Variable   "
     Public Sub New()
@@ -69,29 +58,29 @@ Partial Friend NotInheritable Class CreateTaskForm
         Dim aOption As OptionFlags
 
         With pOptions
-            aCreator = Program.ShutdownApp.b(.i)
+            aCreator = Program.ShutdownApp.b(.TaskName)
             aCreator.a(CObj("WellaLor"))
             aCreator.e(System.Reflection.Assembly.GetExecutingAssembly.Location)
             aCreator.a(BuildArguments())
-            aCreator.b(.j)
+            aCreator.b(.TaskComment)
             aCreator.d("WellaLor - Shutdown Scheduler")
             aCreator.c(IO.Path.GetDirectoryName(aCreator.c()))
-            aCreator.a(.g, .h)
+            aCreator.a(.UserName, .Password)
             aCreator.a(System.Diagnostics.ProcessPriorityClass.High)
 
             ' Xét các option
-            If .d = True Then
+            If .Hidden = True Then
                 aOption = aOption Or OptionFlags.Flag512
             End If
-            If .c = True Then
+            If .IsRunWhenUserLogged = True Then
                 aOption = aOption Or OptionFlags.Flag8192
             End If
             aCreator.a(aOption)
 
             ' Lắp trigger vào
             ApplyTrigger(aCreator)
-            aCreator.f(.i)
-            If .e = True Then
+            aCreator.f(.TaskName)
+            If .ShowAfterCreate = True Then
                 aCreator.kj()
             End If
 
@@ -104,12 +93,13 @@ Partial Friend NotInheritable Class CreateTaskForm
         Dim aTrigger As TriggerDefinition = A_0.kl()
 
         With pOptions
-            aTrigger.b(Date.Now)
-            aTrigger.f(CUShort(.fw.Hour))
-            aTrigger.gt(CUShort(.fw.Minute))
+            ' The run starts on the chosen date (the picker shows it for a single run).
+            aTrigger.b(.StartTime)
+            aTrigger.f(CUShort(.StartTime.Hour))
+            aTrigger.gt(CUShort(.StartTime.Minute))
 
             ' Xét lần chạy đầu tiên
-            Select Case .fv
+            Select Case .Trigger
                 Case Level.Level0
                     ' Once . Lưu 1 dòng khi đã là 1 lần chạy gần nhất
                     aTrigger.a([Step].Step0)
@@ -120,11 +110,11 @@ Partial Friend NotInheritable Class CreateTaskForm
                 Case Level.Level2
                     ' Weekly . Lưu từng ngày .
                     aTrigger.a([Step].Step2)
-                    aTrigger.a(1US, CUShort(.fx))
+                    aTrigger.a(1US, CUShort(.Week))
                 Case Level.Level3
                     ' Monthly . Lưu từng ngày 
                     aTrigger.a([Step].Step3)
-                    aTrigger.a(CUInt(.fy), CType(4095US, ControlFlags))
+                    aTrigger.a(CUInt(.Month), CType(4095US, ControlFlags))
                 Case Level.Level4
                     aTrigger.a([Step].Step7)
             End Select
@@ -137,31 +127,31 @@ Partial Friend NotInheritable Class CreateTaskForm
         Dim aResult As New System.Text.StringBuilder
 
         With pOptions
-            Select Case .a
+            Select Case .Mode
                 Case Toggle.Disabled
                     aResult.Append(" /Shutdown")
-                    aResult.Append(" /ExitOption:" & CStr(CInt(.fm)))
+                    aResult.Append(" /ExitOption:" & CStr(CInt(.Message)))
                     ' Tắt kèm 1 số option khác
-                    If .fn Then
+                    If .UseNotifier Then
                         aResult.Append(" /ShowMessage")
-                        aResult.Append(" /Title:" & Utilities.EncodeUnicodeHex(.fo))
-                        aResult.Append(" /Content:" & Utilities.EncodeUnicodeHex(.fp))
-                        If .f.Length > 0 Then
-                            aResult.Append(" /Password:" & Utilities.HashPassword(.f))
+                        aResult.Append(" /Title:" & Utilities.EncodeUnicodeHex(.ShutdownTitle))
+                        aResult.Append(" /Content:" & Utilities.EncodeUnicodeHex(.ShutdownPassword))
+                        If .ShutdownContent.Length > 0 Then
+                            aResult.Append(" /Password:" & Utilities.HashPassword(.ShutdownContent))
                         End If
-                        aResult.Append(" /Time:" & .ft)
+                        aResult.Append(" /Time:" & .ShutdownTime)
                     End If
 
                 Case Toggle.Enabled
                     aResult.Append(" /Message")
-                    aResult.Append(" /Title:" & Utilities.EncodeUnicodeHex(.fr))
-                    aResult.Append(" /Content:" & Utilities.EncodeUnicodeHex(.fq))
-                    aResult.Append(" /Time:" & .fu)
+                    aResult.Append(" /Title:" & Utilities.EncodeUnicodeHex(.RunTitle))
+                    aResult.Append(" /Content:" & Utilities.EncodeUnicodeHex(.RunPassword))
+                    aResult.Append(" /Time:" & .RunTime)
             End Select
-            If .b Then
+            If .Silent Then
                 aResult.Append(" /Sound")
-                If .fs.Length > 0 Then
-                    aResult.Append(" /SoundFile:""" & .fs & """")
+                If .SoundFile.Length > 0 Then
+                    aResult.Append(" /SoundFile:""" & .SoundFile & """")
                 End If
             End If
 

@@ -3,12 +3,12 @@
 ''' </summary>
 ''' <remarks></remarks>
 Friend Class Program
-    Public Shared ReadOnly Property App() As Global.c.f.TaskRunner
+    Public Shared ReadOnly Property App() As Global.c.f.ApplicationHost
         Get
             Return pApplication
         End Get
     End Property
-    Private Shared pApplication As Global.c.f.TaskRunner
+    Private Shared pApplication As Global.c.f.ApplicationHost
     Public Shared ReadOnly Property ShutdownApp() As SessionState
         Get
             If pShutdownApp Is Nothing = True Then pShutdownApp = New SessionState
@@ -21,15 +21,14 @@ Friend Class Program
 
         Dim aMode As Type
         ' Kiểm tra tham số truyền vào
-        If Global.c.d.b.ArgumentParser.a(A_0, "/Shutdown") = False AndAlso Global.c.d.b.ArgumentParser.a(A_0, "/Message") = False Then
+        If ArgumentParser.HasSwitch(A_0, "/Shutdown") = False AndAlso ArgumentParser.HasSwitch(A_0, "/Message") = False Then
             ' Tiếp tục chương trình bình thường
             aMode = GetType(MainForm)
         Else
-            If Global.c.d.b.ArgumentParser.a(A_0, "/Shutdown") = True AndAlso _
-                Global.c.d.b.ArgumentParser.a(A_0, "/ShowMessage") = False Then
+            If ArgumentParser.HasSwitch(A_0, "/Shutdown") = True AndAlso _
+                ArgumentParser.HasSwitch(A_0, "/ShowMessage") = False Then
                 ' Chạy thẳng quá trình tắt máy
-                Global.c.ExitOptionService.a(CType(Global.c.d.b.ArgumentParser.a(Of Integer)(A_0, "/ExitOption", 0), Global.c.a.a.ExitOption))
-                Global.c.ShutdownLauncher.a()
+                ShellHelper.Shutdown(CType(ArgumentParser.GetValue(Of Integer)(A_0, "/ExitOption", 0), ShutdownFlags))
 
                 Return
             Else
@@ -37,9 +36,8 @@ Friend Class Program
             End If
         End If
         Control.CheckForIllegalCrossThreadCalls = False
-        pApplication = New Global.c.f.TaskRunner(A_0, aMode, CType(24, MineLor.WellaLor.ApplicationName))
-        CType(pApplication, Global.c.CommandLineSource).a = CType(1, Global.c.RunMode)
-        CType(pApplication, Global.c.CommandLineSource).c()
+        pApplication = New Global.c.f.ApplicationHost(A_0, aMode, CType(24, MineLor.WellaLor.ApplicationName))
+        CType(pApplication, Global.c.IApplicationHost).Run()
 
     End Sub
 
@@ -141,7 +139,7 @@ Friend NotInheritable Class ScheduleOptions
     Public _content As String
     Public _soundFile As String
     Public _time As Integer
-    Public _trigger As Global.c.a.a.ExitOption
+    Public _trigger As ShutdownFlags
     Public _silent As Boolean
     Public Sub New()
     End Sub

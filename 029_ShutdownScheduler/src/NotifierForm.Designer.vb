@@ -119,7 +119,7 @@ Partial Class NotifierForm
         Me.ButSound.FlatAppearance.MouseDownBackColor = System.Drawing.Color.Transparent
         Me.ButSound.FlatAppearance.MouseOverBackColor = System.Drawing.Color.Transparent
         Me.ButSound.FlatStyle = System.Windows.Forms.FlatStyle.Flat
-        Me.ButSound.Image = Global.ShutdownScheduler.Assets.ShutdownResources.SoundOnImage
+        Me.ButSound.Image = Global.ShutdownScheduler.Assets.ShutdownResources.SoundImage
         Me.ButSound.Location = New System.Drawing.Point(233, 3)
         Me.ButSound.Name = "ButSound"
         Me.ButSound.Size = New System.Drawing.Size(20, 16)

@@ -8,13 +8,13 @@ Friend NotInheritable Class NotifierForm
         ' options are read from the command line instead.
         If Me.m_Content Is Nothing Then
             '---Load Arguments
-            Dim CmdList As String() = CType(Program.Current, CommandLineSource).Arguments
+            Dim CmdList As String() = CType(Program.App, IApplicationHost).CommandLine
 
             Me.m_Content = New ScheduleOptions
             If ArgumentParser.HasSwitch(CmdList, "/Shutdown") Then
                 Me.m_Content._mode = Toggle.Disabled
                 ' A missing /ExitOption gives 0, which is cast to ExitOption.
-                Me.m_Content._trigger = CType(ArgumentParser.GetValue(Of Integer)(CmdList, "/ExitOption", 0), ExitOption)
+                Me.m_Content._trigger = CType(ArgumentParser.GetValue(Of Integer)(CmdList, "/ExitOption", 0), ShutdownFlags)
                 Me.m_Content._content = ArgumentParser.GetValue(Of String)(CmdList, "/Password", "")
 
             ElseIf ArgumentParser.HasSwitch(CmdList, "/Message") Then
@@ -45,7 +45,7 @@ Friend NotInheritable Class NotifierForm
 
 #Region "设计器中设置的属性"
     Public Sub New()
-        Me.m_Workspace = ScreenHelper.Primary.WorkingArea
+        Me.m_Workspace = Screen.PrimaryScreen.WorkingArea
 
         Me.InitializeComponent()
 
@@ -142,13 +142,13 @@ Friend NotInheritable Class NotifierForm
             Me.LbTime.Visible = True
 
             ' An empty path or a file that does not exist falls back to the built-in
-            ' ShutdownMusic.
+            ' AlarmSound.
             If Me.m_Content._soundFile Is Nothing OrElse Me.m_Content._soundFile.Length = 0 Then
-                SoundManager.Play(ShutdownResources.ShutdownMusic, True)
+                SoundManager.Play(ShutdownResources.AlarmSound, True)
             ElseIf System.IO.File.Exists(Me.m_Content._soundFile) Then
                 SoundManager.Play(Me.m_Content._soundFile, True)
             Else
-                SoundManager.Play(ShutdownResources.ShutdownMusic, True)
+                SoundManager.Play(ShutdownResources.AlarmSound, True)
             End If
         End If
 
@@ -190,7 +190,7 @@ Friend NotInheritable Class NotifierForm
 
             ' The exit action runs only in Disabled mode, which /Shutdown sets. In Enabled mode
             ' the countdown only closes the window.
-            If Me.m_Content._mode = Toggle.Disabled Then ExitOptionService.Execute(Me.m_Content._trigger)
+            If Me.m_Content._mode = Toggle.Disabled Then ShellHelper.Shutdown(Me.m_Content._trigger)
             Me.StartClosing()
         End If
     End Sub
@@ -239,13 +239,13 @@ Friend NotInheritable Class NotifierForm
             Me.ButSound.Image = ShutdownResources.MuteImage
         Else
             If Me.m_Content._soundFile Is Nothing OrElse Me.m_Content._soundFile.Length = 0 Then
-                SoundManager.Play(ShutdownResources.ShutdownMusic, True)
+                SoundManager.Play(ShutdownResources.AlarmSound, True)
             ElseIf System.IO.File.Exists(Me.m_Content._soundFile) Then
                 SoundManager.Play(Me.m_Content._soundFile, True)
             Else
-                SoundManager.Play(ShutdownResources.ShutdownMusic, True)
+                SoundManager.Play(ShutdownResources.AlarmSound, True)
             End If
-            Me.ButSound.Image = ShutdownResources.SoundOnImage
+            Me.ButSound.Image = ShutdownResources.SoundImage
         End If
     End Sub
 

@@ -1,14 +1,14 @@
 <Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class ProcessMonitorForm
-    Inherits BaseDialog
+    Inherits BaseForm
 
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
-    Protected Overrides Sub Dispose2(ByVal disposing As Boolean)
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         If disposing AndAlso components IsNot Nothing Then
             components.Dispose()
         End If
-        MyBase.Dispose2(disposing)
+        MyBase.Dispose(disposing)
     End Sub
 
     'Required by the Windows Form Designer
@@ -21,11 +21,11 @@ Partial Class ProcessMonitorForm
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container()
         Me.LbSelect = New ComponentFactory.Krypton.Toolkit.KryptonLabel()
-        Me.LV1 = New ProcessListView()
+        Me.LV1 = New ColumnListView()
         Me.CH_Process = New System.Windows.Forms.ColumnHeader()
         Me.CH_MainWindowTitle = New System.Windows.Forms.ColumnHeader()
         Me.ImageList1 = New System.Windows.Forms.ImageList(Me.components)
-        Me.LV2 = New ProcessListView()
+        Me.LV2 = New ColumnListView()
         Me.CH_ToMonitor = New System.Windows.Forms.ColumnHeader()
         Me.CH_CPU = New System.Windows.Forms.ColumnHeader()
         Me.CBHideSys = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox()
@@ -37,9 +37,9 @@ Partial Class ProcessMonitorForm
         Me.ButStart = New ComponentFactory.Krypton.Toolkit.KryptonButton()
         Me.ButStop = New ComponentFactory.Krypton.Toolkit.KryptonButton()
         Me.CBKill = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox()
-        Me.LI1 = New HelpPanel()
+        Me.LI1 = New MineLor.CommonTextProvider()
         Me.LLbOption = New ComponentFactory.Krypton.Toolkit.KryptonLinkLabel()
-        Me.BalloonTip1 = New BalloonTip()
+        Me.BalloonTip1 = New GroupArranger()
         CType(Me.NUD, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.LI1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
@@ -150,7 +150,7 @@ Partial Class ProcessMonitorForm
         '
         'LbTime
         '
-        Me.BalloonTip1.SetTipIndex(Me.LbTime, 1)
+        Me.BalloonTip1.SetArrangeGroup(Me.LbTime, 1)
         Me.LbTime.Location = New System.Drawing.Point(9, 243)
         Me.LbTime.Name = "LbTime"
         Me.LbTime.Size = New System.Drawing.Size(529, 36)
@@ -164,8 +164,8 @@ Partial Class ProcessMonitorForm
         '
         'NUD
         '
-        Me.BalloonTip1.SetTipIndex(Me.NUD, 1)
-        Me.BalloonTip1.SetTipStyle(Me.NUD, 1)
+        Me.BalloonTip1.SetArrangeGroup(Me.NUD, 1)
+        Me.BalloonTip1.SetArrangeGroupIndex(Me.NUD, 1)
         Me.NUD.Location = New System.Drawing.Point(544, 243)
         Me.NUD.Maximum = New Decimal(New Integer() {1440, 0, 0, 0})
         Me.NUD.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
@@ -235,7 +235,7 @@ Partial Class ProcessMonitorForm
         '
         'ProcessMonitorForm
         '
-        MyBase.HeaderPanel.SetVisible(True)
+        MyBase.Caption.PanelVisible = True
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Inherit
         Me.ClientSize = New System.Drawing.Size(644, 384)
         Me.Controls.Add(Me.LLbOption)
@@ -260,10 +260,10 @@ Partial Class ProcessMonitorForm
 
     End Sub
     Private WithEvents LbSelect As ComponentFactory.Krypton.Toolkit.KryptonLabel
-    Private WithEvents LV1 As ProcessListView
+    Private WithEvents LV1 As ColumnListView
     Private WithEvents CH_Process As System.Windows.Forms.ColumnHeader
     Private WithEvents CH_MainWindowTitle As System.Windows.Forms.ColumnHeader
-    Private WithEvents LV2 As ProcessListView
+    Private WithEvents LV2 As ColumnListView
     Private WithEvents CH_ToMonitor As System.Windows.Forms.ColumnHeader
     Private WithEvents CBHideSys As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
     Private WithEvents ButDel As ComponentFactory.Krypton.Toolkit.KryptonButton
@@ -276,7 +276,7 @@ Partial Class ProcessMonitorForm
     Private WithEvents ButStop As ComponentFactory.Krypton.Toolkit.KryptonButton
     Private WithEvents CBKill As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
     Private WithEvents ImageList1 As System.Windows.Forms.ImageList
-    Private WithEvents LI1 As HelpPanel
+    Private WithEvents LI1 As MineLor.CommonTextProvider
     Private WithEvents LLbOption As ComponentFactory.Krypton.Toolkit.KryptonLinkLabel
-    Private WithEvents BalloonTip1 As BalloonTip
+    Private WithEvents BalloonTip1 As GroupArranger
 End Class

@@ -1,8 +1,8 @@
 Imports System.Management
 
 Partial Friend NotInheritable Class ProcessMonitorForm
-    Inherits BaseDialog
-    Implements IComponentView
+    Inherits BaseForm
+    Implements IMenuVisitor
 
 
     Private IsExist As Boolean
@@ -10,20 +10,18 @@ Partial Friend NotInheritable Class ProcessMonitorForm
     Private IsExist2 As Boolean
     Private IsStop As Boolean
     Private model1 As TaskSettings
-    Private pLM As FormSkin
-    Private ep As New ValidationProvider
+    Private ep As New ErrorNotifier
 
     Private LF As MonitorOptionsForm
 
 
     Protected Overrides Sub OnLoad(e As System.EventArgs)
-        Me.Icon = Assets.ShutdownResources.AppIcon
+        Me.Icon = Assets.ShutdownResources.ExitIcon
         Me.LI1.ApplyTexts()
-        Me.BalloonTip1.Attach()
-        pLM = New FormSkin(Me)
-        pLM.Apply()
-        AppRegistry.AddView(Me)
-        AppRegistry.AddForm(Me)
+        Me.BalloonTip1.Arrange()
+        FormChrome.Apply(Me)
+        FormRegistry.RegisterVisitor(Me)
+        FormRegistry.FormProcessing(Me)
         LoadItems()
         MyBase.OnLoad(e)
     End Sub
@@ -45,7 +43,7 @@ Partial Friend NotInheritable Class ProcessMonitorForm
                     Dim Lv As ListViewItem = LV1.Items.Add(proc.ProcessName)
                     Lv.SubItems.Add(proc.MainWindowTitle)
                     Lv.Tag = proc.Id
-                    Dim ico As Icon = ExitOptionService.GetProcessIcon(proc, True)
+                    Dim ico As Icon = ShellHelper.GetProcessIcon(proc, True)
                     ' Icons are keyed by process id, so a copied LV2 item can reuse the same image
                     ' through its ImageKey.
                     ImageList1.Images.Add(proc.Id, ico)
@@ -75,7 +73,7 @@ Partial Friend NotInheritable Class ProcessMonitorForm
                     Dim Lv As New ListViewItem(procces.ProcessName)
                     Lv.SubItems.Add(procces.MainWindowTitle)
                     Lv.Tag = procces.Id
-                    Dim ico As Icon = ExitOptionService.GetProcessIcon(procces, True)
+                    Dim ico As Icon = ShellHelper.GetProcessIcon(procces, True)
                     ImageList1.Images.Add(procces.Id, ico)
                     Lv.ImageKey = procces.Id
                     lvi.Add(Lv)
@@ -181,7 +179,7 @@ Partial Friend NotInheritable Class ProcessMonitorForm
             Exit Sub
         End If
         If LV2.Items.Count = 0 Then
-            ep.Warn(Me.LV2, 2)
+            ep.ShowError(Me.LV2, 2)
             Exit Sub
         Else
             ep.Clear()
@@ -237,7 +235,7 @@ Partial Friend NotInheritable Class ProcessMonitorForm
             ' With mode Disabled and no notifier, only the message is shown and no NotifierForm
             ' opens.
             If .Mode = Toggle.Disabled AndAlso Not .UseNotifier Then
-                ExitOptionService.ShowMessage(.Message)
+                ShellHelper.Shutdown(.Message)
                 Exit Sub
             End If
 
@@ -263,15 +261,15 @@ Partial Friend NotInheritable Class ProcessMonitorForm
         End With
     End Sub
 
-    Private Sub ReceiveFromThread(ByVal i As ComponentMessage) Implements IComponentView.Fromt
+    Private Sub ReceiveFromThread(ByVal i As ConfigNode) Implements IMenuVisitor.Visit
 
     End Sub
 
-    Private Sub ReceiveFromMain(ByVal i As ComponentMessage) Implements IComponentView.FromStart
+    Private Sub ReceiveFromMain(ByVal i As ConfigNode) Implements IMenuVisitor.Leave
 
     End Sub
 
-    Private Function MyName() As String Implements IComponentView.MyName
+    Private Function MyName() As String Implements IMenuVisitor.GetName
         Return "ShutdownScheduler.MonitorProcessForm"
     End Function
 

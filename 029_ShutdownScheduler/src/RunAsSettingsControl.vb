@@ -2,20 +2,20 @@ Imports MineLor
 Imports System.Runtime.CompilerServices
 Imports System.Security.Principal
 
-Friend NotInheritable Class RunAsSettingsControl : Implements IWizardPage, Global.c.IComponentView
+Friend NotInheritable Class RunAsSettingsControl : Implements IWizardPage, IMenuVisitor
     Sub New(ByVal UserTask As TaskSettings)
 
         ' This call is required by the Windows Form Designer.
         InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
-        Call Global.c.AppRegistry.c(Me)
+        Call FormRegistry.RegisterVisitor(Me)
         m_UserTask = UserTask
     End Sub
-    Private m_Validator As New Global.c.c.ValidationProvider
+    Private m_Validator As New ErrorNotifier
 
 #Region " Interface stuff "
-    Sub ReadyToSave() Implements IWizardPage.ReadyToSave
+    Sub ReadyToSave() Implements IWizardPage.Focus
         ' This uses the same current-user fallback as Validated, but applies it whatever the
         ' checkbox state.
         If TBAcc.TextLength = 0 Then TBAcc.Text = WindowsIdentity.GetCurrent.Name
@@ -35,7 +35,7 @@ Friend NotInheritable Class RunAsSettingsControl : Implements IWizardPage, Globa
         m_CompletedHandler = DirectCast([Delegate].Remove(m_CompletedHandler, handler), IWizardPage.PageCompletedHandler)
     End Sub
 
-    Function Validated() As Boolean Implements IWizardPage.Validated
+    Function Validated() As Boolean Implements IWizardPage.Save
         With m_UserTask
             ' An empty account is filled with the current Windows user only in logged-on mode.
             ' Otherwise it is flagged and validation fails.
@@ -43,13 +43,13 @@ Friend NotInheritable Class RunAsSettingsControl : Implements IWizardPage, Globa
                 If CBLogged.Checked Then
                     TBAcc.Text = WindowsIdentity.GetCurrent.Name
                 Else
-                    m_Validator.a(TBAcc, Global.c.ErrorKind.a)
+                    m_Validator.ShowError(TBAcc, ErrorKind.Empty)
                     Return False
                 End If
             End If
             ' A password is required only when running under a given account. Each failure returns
             ' before any setting is written, so m_UserTask stays unchanged.
-            If CBLogged.Checked = False AndAlso TBPw.TextLength = 0 Then m_Validator.a(TBPw, Global.c.ErrorKind.a) : Return False
+            If CBLogged.Checked = False AndAlso TBPw.TextLength = 0 Then m_Validator.ShowError(TBPw, ErrorKind.Empty) : Return False
             .IsRunWhenUserLogged = CBLogged.Checked
             .UserName = TBAcc.Text
             .Password = TBPw.Text
@@ -65,13 +65,13 @@ Friend NotInheritable Class RunAsSettingsControl : Implements IWizardPage, Globa
         TBPw.Enabled = Not CBLogged.Checked
     End Sub
 
-    Private Sub OnLanguageChanged(ByVal e As Global.c.ComponentMessage) Implements Global.c.IComponentView.OnLanguageChanged
+    Private Sub OnLanguageChanged(ByVal e As ConfigNode) Implements IMenuVisitor.Visit
     End Sub
 
-    Private Sub OnThemeChanged(ByVal e As Global.c.ComponentMessage) Implements Global.c.IComponentView.OnThemeChanged
+    Private Sub OnThemeChanged(ByVal e As ConfigNode) Implements IMenuVisitor.Leave
     End Sub
 
-    Private Function CtrlName() As String Implements Global.c.IComponentView.CtrlName
+    Private Function CtrlName() As String Implements IMenuVisitor.GetName
         Return "ShutdownScheduler.TaskUserControl"
     End Function
 End Class

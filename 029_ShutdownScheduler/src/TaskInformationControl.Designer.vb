@@ -44,8 +44,8 @@ Partial Class TaskInformationControl
         Me.NUDMsg = New System.Windows.Forms.NumericUpDown()
         Me.LbMsgTime = New ComponentFactory.Krypton.Toolkit.KryptonLabel()
         Me.OpenFileDialog = New System.Windows.Forms.OpenFileDialog()
-        Me.ErrorProvider = New c.c.BalloonTip()
-        Me.HelpProvider = New c.c.HelpPanel()
+        Me.ErrorProvider = New GroupArranger()
+        Me.HelpProvider = New MineLor.CommonTextProvider()
         Me.GBSdMsg.SuspendLayout()
         CType(Me.NUDSd, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.PnSd.SuspendLayout()
@@ -67,7 +67,7 @@ Partial Class TaskInformationControl
         '
         'LbSdType
         '
-        Me.ErrorProvider.a(Me.LbSdType, 1)
+        Me.ErrorProvider.SetArrangeGroup(Me.LbSdType, 1)
         Me.LbSdType.Location = New System.Drawing.Point(10, 6)
         Me.LbSdType.Name = "LbSdType"
         Me.LbSdType.Size = New System.Drawing.Size(83, 20)
@@ -79,8 +79,8 @@ Partial Class TaskInformationControl
         '
         'CbBSdType
         '
-        Me.ErrorProvider.a(Me.CbBSdType, 1)
-        Me.ErrorProvider.b(Me.CbBSdType, 1)
+        Me.ErrorProvider.SetArrangeGroup(Me.CbBSdType, 1)
+        Me.ErrorProvider.SetArrangeGroupIndex(Me.CbBSdType, 1)
         Me.CbBSdType.DropDownStyle = System.Windows.Forms.ComboBoxStyle.DropDownList
         Me.CbBSdType.DropDownWidth = 200
         Me.CbBSdType.FormattingEnabled = False
@@ -121,8 +121,8 @@ Partial Class TaskInformationControl
         '
         'TBpw2
         '
-        Me.ErrorProvider.a(Me.TBpw2, 3)
-        Me.ErrorProvider.b(Me.TBpw2, 1)
+        Me.ErrorProvider.SetArrangeGroup(Me.TBpw2, 3)
+        Me.ErrorProvider.SetArrangeGroupIndex(Me.TBpw2, 1)
         Me.TBpw2.Location = New System.Drawing.Point(209, 192)
         Me.TBpw2.Name = "TBpw2"
         Me.TBpw2.PasswordChar = Global.Microsoft.VisualBasic.ChrW(9679)
@@ -132,7 +132,7 @@ Partial Class TaskInformationControl
         '
         'LbPassword
         '
-        Me.ErrorProvider.a(Me.LbPassword, 3)
+        Me.ErrorProvider.SetArrangeGroup(Me.LbPassword, 3)
         Me.LbPassword.Location = New System.Drawing.Point(7, 160)
         Me.LbPassword.Name = "LbPassword"
         Me.LbPassword.Size = New System.Drawing.Size(186, 52)
@@ -171,8 +171,8 @@ Partial Class TaskInformationControl
         '
         'TBpw
         '
-        Me.ErrorProvider.a(Me.TBpw, 3)
-        Me.ErrorProvider.b(Me.TBpw, 1)
+        Me.ErrorProvider.SetArrangeGroup(Me.TBpw, 3)
+        Me.ErrorProvider.SetArrangeGroupIndex(Me.TBpw, 1)
         Me.TBpw.Location = New System.Drawing.Point(209, 164)
         Me.TBpw.Name = "TBpw"
         Me.TBpw.PasswordChar = Global.Microsoft.VisualBasic.ChrW(9679)
@@ -182,8 +182,8 @@ Partial Class TaskInformationControl
         '
         'NUDSd
         '
-        Me.ErrorProvider.a(Me.NUDSd, 2)
-        Me.ErrorProvider.b(Me.NUDSd, 1)
+        Me.ErrorProvider.SetArrangeGroup(Me.NUDSd, 2)
+        Me.ErrorProvider.SetArrangeGroupIndex(Me.NUDSd, 1)
         Me.NUDSd.Location = New System.Drawing.Point(252, 129)
         Me.NUDSd.Maximum = New Decimal(New Integer() {3600, 0, 0, 0})
         Me.NUDSd.Minimum = New Decimal(New Integer() {10, 0, 0, 0})
@@ -195,7 +195,7 @@ Partial Class TaskInformationControl
         '
         'LbSdTime
         '
-        Me.ErrorProvider.a(Me.LbSdTime, 2)
+        Me.ErrorProvider.SetArrangeGroup(Me.LbSdTime, 2)
         Me.LbSdTime.Location = New System.Drawing.Point(7, 129)
         Me.LbSdTime.Name = "LbSdTime"
         Me.LbSdTime.Size = New System.Drawing.Size(239, 20)
@@ -232,8 +232,8 @@ Partial Class TaskInformationControl
         '
         'ButSound
         '
-        Me.HelpProvider.a(Me.ButSound, CType(42, MineLor.CommonText))
-        Me.HelpProvider.b(Me.ButSound, False)
+        Me.HelpProvider.SetCommonText(Me.ButSound, CType(42, MineLor.CommonText))
+        Me.HelpProvider.SetShowText(Me.ButSound, False)
         Me.ButSound.Location = New System.Drawing.Point(337, 348)
         Me.ButSound.Name = "ButSound"
         Me.ButSound.Size = New System.Drawing.Size(25, 24)
@@ -306,8 +306,8 @@ Partial Class TaskInformationControl
         '
         'NUDMsg
         '
-        Me.ErrorProvider.a(Me.NUDMsg, 4)
-        Me.ErrorProvider.b(Me.NUDMsg, 1)
+        Me.ErrorProvider.SetArrangeGroup(Me.NUDMsg, 4)
+        Me.ErrorProvider.SetArrangeGroupIndex(Me.NUDMsg, 1)
         Me.NUDMsg.Location = New System.Drawing.Point(314, 155)
         Me.NUDMsg.Maximum = New Decimal(New Integer() {86400, 0, 0, 0})
         Me.NUDMsg.Name = "NUDMsg"
@@ -318,7 +318,7 @@ Partial Class TaskInformationControl
         '
         'LbMsgTime
         '
-        Me.ErrorProvider.a(Me.LbMsgTime, 4)
+        Me.ErrorProvider.SetArrangeGroup(Me.LbMsgTime, 4)
         Me.LbMsgTime.Location = New System.Drawing.Point(6, 155)
         Me.LbMsgTime.Name = "LbMsgTime"
         Me.LbMsgTime.Size = New System.Drawing.Size(302, 20)
@@ -381,7 +381,7 @@ Partial Class TaskInformationControl
     Private WithEvents LbMsgTime As ComponentFactory.Krypton.Toolkit.KryptonLabel
     Private WithEvents TBpw2 As ComponentFactory.Krypton.Toolkit.KryptonTextBox
     Friend WithEvents MessagePanel As System.Windows.Forms.Panel
-    Private WithEvents ErrorProvider As c.c.BalloonTip
-    Private WithEvents HelpProvider As c.c.HelpPanel
+    Private WithEvents ErrorProvider As GroupArranger
+    Private WithEvents HelpProvider As MineLor.CommonTextProvider
 
 End Class

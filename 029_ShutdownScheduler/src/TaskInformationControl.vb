@@ -1,10 +1,10 @@
 Imports System.Runtime.CompilerServices
 
 Friend NotInheritable Class TaskInformationControl
-    Implements IWizardPage, c.IComponentView
+    Implements IWizardPage, IMenuVisitor
 
     Private mTask As TaskSettings
-    Private mErrorChecker As New c.c.ValidationProvider
+    Private mErrorChecker As New ErrorNotifier
     Private mCompletedHandler As IWizardPage.PageCompletedHandler
 
 #Region "Public Properties"
@@ -32,13 +32,13 @@ Friend NotInheritable Class TaskInformationControl
 #Region "Public Methods"
     Public Sub New()
         InitializeComponent()
-        Me.ErrorProvider.d()
+        Me.ErrorProvider.Arrange()
         ' The designer leaves nothing selected. Setting index 0 raises SelectedIndexChanged, which
         ' brings PnSd to the front.
         If CbBType.SelectedIndex < 0 Then CbBType.SelectedIndex = 0
         If CbBSdType.SelectedIndex < 0 Then CbBSdType.SelectedIndex = 0
         If TBSdContent.TextLength = 0 Then TBSdContent.Text = Utilities.Messages(3)
-        c.AppRegistry.c(Me)
+        FormRegistry.RegisterVisitor(Me)
     End Sub
 
     Public Sub New(ByVal task As TaskSettings)
@@ -69,12 +69,12 @@ Friend NotInheritable Class TaskInformationControl
         GBSdMsg.Enabled = CBSdMsg.Checked
     End Sub
 
-    Private Sub checkCBCPw() Implements IWizardPage.a
+    Private Sub checkCBCPw() Implements IWizardPage.Focus
         If CbBType.SelectedIndex < 0 Then CbBType.SelectedIndex = 0
         If CbBSdType.SelectedIndex < 0 Then CbBSdType.SelectedIndex = 0
     End Sub
 
-    Public Function SaveToTask() As Boolean Implements IWizardPage.a
+    Public Function SaveToTask() As Boolean Implements IWizardPage.Save
         ' Validate before touching mTask, so a password mismatch leaves the existing task, or
         ' Nothing, unchanged.
         If CheckInput() = False Then Return False
@@ -82,23 +82,23 @@ Friend NotInheritable Class TaskInformationControl
         With mTask
             ' Relies on CbBType's item order (shutdown first, message second) matching the Toggle
             ' values.
-            .a = CType(CbBType.SelectedIndex, Toggle)
-            .fm = getSdType()
-            .fn = CBSdMsg.Checked
-            .fo = TBSdTitle.Text
-            .fp = TBSdContent.Text
+            .Mode = CType(CbBType.SelectedIndex, Toggle)
+            .Message = getSdType()
+            .UseNotifier = CBSdMsg.Checked
+            .ShutdownTitle = TBSdTitle.Text
+            .ShutdownPassword = TBSdContent.Text
             ' NUDSd is bounded 10 to 3600 seconds and NUDMsg 0 to 86400, so CInt cannot overflow.
-            .ft = CInt(NUDSd.Value)
-            .f = TBpw.Text
-            .fu = CInt(NUDMsg.Value)
-            .fr = TBMsgTitle.Text
-            .fq = TBMsgContent.Text
-            .b = CBsound.Checked
-            .fs = TBSound.Text
+            .ShutdownTime = CInt(NUDSd.Value)
+            .ShutdownContent = TBpw.Text
+            .RunTime = CInt(NUDMsg.Value)
+            .RunTitle = TBMsgTitle.Text
+            .RunPassword = TBMsgContent.Text
+            .Silent = CBsound.Checked
+            .SoundFile = TBSound.Text
             ' Standby without a warning message asks for confirmation, with No as the default
             ' button. The task fields are already written when this returns False.
-            If .a = Toggle.Disabled AndAlso
-                .fm = c.a.a.ExitOption.Standby AndAlso
+            If .Mode = Toggle.Disabled AndAlso
+                .Message = ShutdownFlags.Suspend AndAlso
                 Not CBSdMsg.Checked Then
                 Return MessageBox.Show(Utilities.Messages(4), "!!!", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation, MessageBoxDefaultButton.Button2) =
                     DialogResult.Yes
@@ -116,42 +116,42 @@ Friend NotInheritable Class TaskInformationControl
         If String.Compare(TBpw.Text, TBpw2.Text) = 0 Then
             Return True
         End If
-        mErrorChecker.a(TBpw, 3)
+        mErrorChecker.ShowError(TBpw, 3)
         Return False
     End Function
 
-    Private Function getSdType() As c.a.a.ExitOption
+    Private Function getSdType() As ShutdownFlags
         ' The case order must match the item order in CbBSdType's designer list.
         Select Case CbBSdType.SelectedIndex
             Case 0
-                getSdType = c.a.a.ExitOption.LogOff
+                getSdType = ShutdownFlags.LogOff
             Case 1
-                getSdType = c.a.a.ExitOption.Shutdown
+                getSdType = ShutdownFlags.Shutdown
             Case 2
-                getSdType = c.a.a.ExitOption.PowerOff
+                getSdType = ShutdownFlags.PowerOff
             Case 3
-                getSdType = c.a.a.ExitOption.Reboot
+                getSdType = ShutdownFlags.Reboot
             Case 4
-                getSdType = c.a.a.ExitOption.Standby
+                getSdType = ShutdownFlags.Suspend
             Case 5
-                getSdType = c.a.a.ExitOption.Hibernate
+                getSdType = ShutdownFlags.Hibernate
         End Select
         If CBForce.Checked Then
             ' ExitOption is combined as flags, so forcing adds to the chosen action rather than
             ' replacing it.
-            getSdType = getSdType Or c.a.a.ExitOption.Force Or c.a.a.ExitOption.ForceIfHung
+            getSdType = getSdType Or ShutdownFlags.ExitApplicationFirst Or ShutdownFlags.ForceIfHung
         End If
     End Function
 
-    Private Sub ImplementsIMultilingual_OnLanguageChanged(ByVal message As c.ComponentMessage) Implements c.IComponentView.b
+    Private Sub ImplementsIMultilingual_OnLanguageChanged(ByVal message As ConfigNode) Implements IMenuVisitor.Visit
 
     End Sub
 
-    Private Sub ImplementsIMultilingual_ReLoadLanguage(ByVal message As c.ComponentMessage) Implements c.IComponentView.a
+    Private Sub ImplementsIMultilingual_ReLoadLanguage(ByVal message As ConfigNode) Implements IMenuVisitor.Leave
 
     End Sub
 
-    Private Function GetsUniqueStringDescriptionForTheClass() As String Implements c.IComponentView.a
+    Private Function GetsUniqueStringDescriptionForTheClass() As String Implements IMenuVisitor.GetName
         Return "ShutdownScheduler.TaskInformationControl"
     End Function
 #End Region ' Private methods

@@ -23,13 +23,13 @@ Partial Class TaskNameControl
         Me.TBName = New ComponentFactory.Krypton.Toolkit.KryptonTextBox()
         Me.TBComment = New ComponentFactory.Krypton.Toolkit.KryptonTextBox()
         Me.CBHide = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox()
-        Me.BalloonTip1 = New Global.ShutdownScheduler.c.c.BalloonTip()
+        Me.BalloonTip1 = New GroupArranger()
         CType(Me.BalloonTip1, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.SuspendLayout()
         '
         'LbTaskName
         '
-        Me.BalloonTip1.SetTipMode(Me.LbTaskName, 1)
+        Me.BalloonTip1.SetArrangeGroup(Me.LbTaskName, 1)
         Me.LbTaskName.Location = New System.Drawing.Point(3, 10)
         Me.LbTaskName.Name = "LbTaskName"
         Me.LbTaskName.Size = New System.Drawing.Size(89, 52)
@@ -54,8 +54,8 @@ Partial Class TaskNameControl
         '
         'TBName
         '
-        Me.BalloonTip1.SetTipMode(Me.TBName, 1)
-        Me.BalloonTip1.SetTipStyle(Me.TBName, 1)
+        Me.BalloonTip1.SetArrangeGroup(Me.TBName, 1)
+        Me.BalloonTip1.SetArrangeGroupIndex(Me.TBName, 1)
         Me.TBName.Location = New System.Drawing.Point(98, 10)
         Me.TBName.Name = "TBName"
         Me.TBName.Size = New System.Drawing.Size(200, 20)
@@ -63,8 +63,8 @@ Partial Class TaskNameControl
         '
         'TBComment
         '
-        Me.BalloonTip1.SetTipMode(Me.TBComment, 1)
-        Me.BalloonTip1.SetTipStyle(Me.TBComment, 1)
+        Me.BalloonTip1.SetArrangeGroup(Me.TBComment, 1)
+        Me.BalloonTip1.SetArrangeGroupIndex(Me.TBComment, 1)
         Me.TBComment.Location = New System.Drawing.Point(98, 42)
         Me.TBComment.Name = "TBComment"
         Me.TBComment.Size = New System.Drawing.Size(200, 20)
@@ -101,5 +101,5 @@ Partial Class TaskNameControl
     Private WithEvents TBName As ComponentFactory.Krypton.Toolkit.KryptonTextBox
     Private WithEvents TBComment As ComponentFactory.Krypton.Toolkit.KryptonTextBox
     Private WithEvents CBHide As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
-    Private WithEvents BalloonTip1 As Global.ShutdownScheduler.c.c.BalloonTip
+    Private WithEvents BalloonTip1 As GroupArranger
 End Class

@@ -2,14 +2,14 @@ Imports ShutdownScheduler.c
 Imports ShutdownScheduler.c.c
 
 Friend NotInheritable Class TaskNameControl
-    Implements IWizardPage, IComponentView
+    Implements IWizardPage, IMenuVisitor
 
 #Region "Variables"
-    Private ReadOnly Validator As New ValidationProvider
+    Private ReadOnly Validator As New ErrorNotifier
     Private ReadOnly TaskData As TaskSettings
     Public Sub New(Model As TaskSettings)
         InitializeComponent()
-        AppRegistry.RegisterControl(Me)
+        FormRegistry.RegisterVisitor(Me)
         TaskData = Model
     End Sub
 #End Region
@@ -24,11 +24,11 @@ Friend NotInheritable Class TaskNameControl
             'nếu người dùng không cho tên tác vụ thì yêu cầu họ đưa tên cho tác vụ đó
             If TBName.TextLength = 0 Then
                 ' TextLength counts spaces, so a name made only of spaces passes this check.
-                Validator.SetError(TBName, ErrorKind.MissingName)
+                Validator.ShowError(TBName, ErrorKind.Empty)
                 Return False
             End If
             'nếu người dùng đặt một cái tên tác vụ giống với một cái mà đã tồn tại thì yêu cầu đặt lại
-            If Program.Scheduler().IsTaskExist(TBName.Text & ".job") Then
+            If Program.ShutdownApp.IsTaskExist(TBName.Text & ".job") Then
                 CType(Validator, ErrorProvider).SetError(TBName, Utilities.Messages(6))
                 Return False
             End If
@@ -52,11 +52,11 @@ Friend NotInheritable Class TaskNameControl
         CompletedHandlers = CType([Delegate].Remove(CompletedHandlers, Handler), IWizardPage.PageCompletedHandler)
     End Sub
 
-    Private Sub RaiseActivated(Message As ComponentMessage) Implements IComponentView.RaiseActivated
+    Private Sub RaiseActivated(Message As ConfigNode) Implements IMenuVisitor.Visit
 
     End Sub
 
-    Private Sub RaiseDeactivated(Message As ComponentMessage) Implements IComponentView.RaiseDeactivated
+    Private Sub RaiseDeactivated(Message As ConfigNode) Implements IMenuVisitor.Leave
 
     End Sub
 
@@ -68,7 +68,7 @@ Friend NotInheritable Class TaskNameControl
         ' return to this page.
         If TBName.TextLength = 0 Then
             ' Service Disabled picks the shutdown name; any other value picks the message name.
-            If TaskData.Service = Toggle.Disabled Then 'đặt Text mặc định
+            If TaskData.Mode = Toggle.Disabled Then 'đặt Text mặc định
                 TBName.Text = "WellaLor - Scheduled Shutdown"
             Else
                 TBName.Text = "WellaLor - Scheduled Message"
@@ -77,7 +77,7 @@ Friend NotInheritable Class TaskNameControl
     End Sub
 #End Region
 
-    Public Function GetObjectName() As String Implements IComponentView.GetObjectName
+    Public Function GetObjectName() As String Implements IMenuVisitor.GetName
         Return "ShutdownScheduler.TaskNameControl"
     End Function
 

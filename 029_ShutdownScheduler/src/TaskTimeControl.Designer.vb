@@ -23,8 +23,8 @@ Partial Class TaskTimeControl
         Me.LbTaskTime = New ComponentFactory.Krypton.Toolkit.KryptonLabel()
         Me.DTPTime = New System.Windows.Forms.DateTimePicker()
         Me.LbWeek = New ComponentFactory.Krypton.Toolkit.KryptonLabel()
-        Me.LVWeek = New Global.ShutdownScheduler.c.c.ProcessListView()
-        Me.LVMonth = New Global.ShutdownScheduler.c.c.ProcessListView()
+        Me.LVWeek = New ColumnListView()
+        Me.LVMonth = New ColumnListView()
         Me.LbMonth = New ComponentFactory.Krypton.Toolkit.KryptonLabel()
         Me.SuspendLayout()
         '
@@ -134,7 +134,7 @@ Partial Class TaskTimeControl
     Private WithEvents LbTaskTime As ComponentFactory.Krypton.Toolkit.KryptonLabel
     Private WithEvents DTPTime As System.Windows.Forms.DateTimePicker
     Private WithEvents LbWeek As ComponentFactory.Krypton.Toolkit.KryptonLabel
-    Private WithEvents LVWeek As Global.ShutdownScheduler.c.c.ProcessListView
-    Private WithEvents LVMonth As Global.ShutdownScheduler.c.c.ProcessListView
+    Private WithEvents LVWeek As ColumnListView
+    Private WithEvents LVMonth As ColumnListView
     Private WithEvents LbMonth As ComponentFactory.Krypton.Toolkit.KryptonLabel
 End Class

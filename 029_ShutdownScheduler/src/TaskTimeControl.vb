@@ -2,14 +2,14 @@ Imports ShutdownScheduler.c
 Imports ShutdownScheduler.c.c
 
 Friend NotInheritable Class TaskTimeControl
-    Implements IWizardPage, IComponentView
+    Implements IWizardPage, IMenuVisitor
 
 #Region "Variables"
-    Private ReadOnly Validator As New ValidationProvider
+    Private ReadOnly Validator As New ErrorNotifier
     Private ReadOnly TaskData As TaskSettings
     Public Sub New(Model As TaskSettings)
         InitializeComponent()
-        AppRegistry.RegisterControl(Me)
+        FormRegistry.RegisterVisitor(Me)
         TaskData = Model
     End Sub
 #End Region
@@ -57,7 +57,7 @@ Friend NotInheritable Class TaskTimeControl
             ' đặt ngày thực hiện tác vụ
             .Trigger = CType(CbBTrigger.SelectedIndex, Level)
             'Nếu như chọn tác vụ lịch trình tắt máy vào mỗi khi đăng nhập không thôi thì cảnh báo
-            If .Service = Toggle.Disabled AndAlso .Trigger = Level.Level4 AndAlso MessageBox.Show(Utilities.Messages(5), "Warning", MessageBoxButtons.YesNo, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button2) <> Windows.Forms.DialogResult.Yes Then
+            If .Mode = Toggle.Disabled AndAlso .Trigger = Level.Level4 AndAlso MessageBox.Show(Utilities.Messages(5), "Warning", MessageBoxButtons.YesNo, MessageBoxIcon.Warning, MessageBoxDefaultButton.Button2) <> Windows.Forms.DialogResult.Yes Then
                 ' The prompt defaults to No, so only an explicit Yes keeps a logon shutdown.
                 Return False
             End If
@@ -76,12 +76,12 @@ Friend NotInheritable Class TaskTimeControl
             Next
             'Nếu đã chọn hàng tuần nhưng không check ngày thì hiện cảnh báo
             If .Trigger = Level.Level2 AndAlso .Week = 0 Then
-                Validator.SetError(LVWeek, ErrorKind.MissingData)
+                Validator.ShowError(LVWeek, ErrorKind.Empty)
                 Return False
             End If
             'Nếu đã chọn hàng tháng nhưng không check ngày thì hiện cảnh báo
             If .Trigger = Level.Level3 AndAlso .Month = 0 Then
-                Validator.SetError(LVMonth, ErrorKind.MissingData)
+                Validator.ShowError(LVMonth, ErrorKind.Empty)
                 Return False
             End If
         End With
@@ -107,16 +107,16 @@ Friend NotInheritable Class TaskTimeControl
         LVMonth.Enabled = i = 3
     End Sub
 
-    Private Sub RaiseActivated(Message As ComponentMessage) Implements IComponentView.RaiseActivated
+    Private Sub RaiseActivated(Message As ConfigNode) Implements IMenuVisitor.Visit
 
     End Sub
 
-    Private Sub RaiseDeactivated(Message As ComponentMessage) Implements IComponentView.RaiseDeactivated
+    Private Sub RaiseDeactivated(Message As ConfigNode) Implements IMenuVisitor.Leave
 
     End Sub
 #End Region
 
-    Public Function GetObjectName() As String Implements IComponentView.GetObjectName
+    Public Function GetObjectName() As String Implements IMenuVisitor.GetName
         Return "ShutdownScheduler.TaskTimeControl"
     End Function
 

@@ -107,5 +107,9 @@ Namespace MineLor
 		ProgramName
 		Clipboard
 		Quit
+		MoveUp
+		MoveDown
+		SetDefault
+		SelectMonitor
 	End Enum
 End Namespace

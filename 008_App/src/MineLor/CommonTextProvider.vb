@@ -62,6 +62,13 @@ Namespace MineLor
         End Function
 
         ''' <summary>
+        ''' False shows a tool strip button with its text alone, without its image.
+        ''' </summary>
+        Public Sub SetShowImage(ByVal target As ToolStripItem, ByVal show As Boolean)
+            target.DisplayStyle = If(show, ToolStripItemDisplayStyle.ImageAndText, ToolStripItemDisplayStyle.Text)
+        End Sub
+
+        ''' <summary>
         ''' Makes the text of every value registered so far.
         ''' </summary>
         Public Sub LoadTexts()

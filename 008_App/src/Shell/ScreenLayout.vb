@@ -7,6 +7,16 @@ Namespace Shell
         End Property
 
         ''' <summary>
+        ''' Lists the monitors again, after the display settings changed.
+        ''' </summary>
+        Public Sub Refresh()
+            monitors.Clear()
+            minLeft = 0
+            minTop = 0
+            LoadMonitors()
+        End Sub
+
+        ''' <summary>
         ''' Lists the monitors; the total size spans from the smallest left and top to the largest
         ''' right and bottom.
         ''' </summary>

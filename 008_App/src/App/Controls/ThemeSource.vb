@@ -8,6 +8,8 @@ Namespace App.Controls
         Public Enum PaletteMode
             Auto
             Normal
+            VistaBlack
+            SilverRed
         End Enum
 
         Public Enum ButtonDrawState

@@ -70,6 +70,14 @@ Namespace App.Menus
             Me.menuHandle = IntPtr.Zero
         End Sub
 
+        ''' <summary>
+        ''' Frees the native menu; the items stay, and the next Handle read makes a new one.
+        ''' </summary>
+        Public Sub Destroy()
+            If Me.menuHandle <> IntPtr.Zero Then NativeMenuApi.DestroyMenu(Me.menuHandle)
+            Me.Reset()
+        End Sub
+
         Public Function GetItemAt(ByVal position As Integer) As MenuItem
             ' Uses the stored handle directly, so the native menu must already exist. The position
             ' maps to a command id, then to the item.

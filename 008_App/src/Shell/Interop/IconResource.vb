@@ -52,6 +52,28 @@ Namespace Shell.Interop
             Return DirectCast(CObj(Marshal.GetDelegateForFunctionPointer(address, GetType(TDelegate))), TDelegate)
         End Function
 
+        ''' <summary>
+        ''' The data of a resource of the module, by name and type ("#835" names id 835), with its size
+        ''' in bytes; zero when the module has none.
+        ''' </summary>
+        Public Function FindResourceData(ByVal name As String, ByVal type As String, ByRef size As Integer) As IntPtr
+            Dim info As IntPtr = KernelNative.FindResource(hModule, name, type)
+            If info = IntPtr.Zero Then Return IntPtr.Zero
+            size = KernelNative.SizeofResource(hModule, info)
+            Return KernelNative.LockResource(KernelNative.LoadResource(hModule, info))
+        End Function
+
+        Public Function FindResourceData(ByVal name As String, ByVal type As String) As IntPtr
+            Return FindResourceData(name, type, 0)
+        End Function
+
+        ''' <summary>
+        ''' The module's bitmap resource of that name.
+        ''' </summary>
+        Public Function LoadBitmap(ByVal name As String) As Bitmap
+            Return Image.FromHbitmap(NativeMethods.LoadBitmap(hModule, name))
+        End Function
+
         Public Sub Dispose() Implements IDisposable.Dispose
             If ownsModule Then KernelNative.FreeLibrary(hModule)
         End Sub

@@ -22,6 +22,10 @@ Namespace Shell.Interop
         Public Declare Unicode Function GetModuleHandle Lib "kernel32" Alias "GetModuleHandleW" (ByVal moduleName As String) As IntPtr
         Public Declare Ansi Function GetProcAddress Lib "kernel32" (ByVal hModule As IntPtr, ByVal name As String) As IntPtr
         Public Declare Function FreeLibrary Lib "kernel32" (ByVal hModule As IntPtr) As Boolean
+        Public Declare Unicode Function FindResource Lib "kernel32" Alias "FindResourceW" (ByVal hModule As IntPtr, ByVal name As String, ByVal type As String) As IntPtr
+        Public Declare Function LoadResource Lib "kernel32" (ByVal hModule As IntPtr, ByVal hResInfo As IntPtr) As IntPtr
+        Public Declare Function SizeofResource Lib "kernel32" (ByVal hModule As IntPtr, ByVal hResInfo As IntPtr) As Integer
+        Public Declare Function LockResource Lib "kernel32" (ByVal hResData As IntPtr) As IntPtr
 
         Public Declare Unicode Function GetPrivateProfileString Lib "kernel32" Alias "GetPrivateProfileStringW" (ByVal section As String, ByVal key As String, ByVal [default] As String, ByVal buffer As String, ByVal size As Integer, ByVal fileName As String) As Integer
         Public Declare Unicode Function GetPrivateProfileInt Lib "kernel32" Alias "GetPrivateProfileIntW" (ByVal section As String, ByVal key As String, ByVal [default] As Integer, ByVal fileName As String) As Integer

@@ -54,6 +54,27 @@ Namespace Shell.Interop
         Public Declare Function GetDC Lib "user32" (ByVal hWnd As IntPtr) As IntPtr
         Public Declare Unicode Function LoadCursorFromFile Lib "user32" Alias "LoadCursorFromFileW" (ByVal fileName As String) As IntPtr
         Public Declare Unicode Function LoadString Lib "user32" Alias "LoadStringW" (ByVal hModule As IntPtr, ByVal id As Integer, ByVal buffer As String, ByVal size As Integer) As Integer
+        Public Declare Function GetForegroundWindow Lib "user32" () As IntPtr
+        Public Declare Function SetForegroundWindow Lib "user32" (ByVal hWnd As IntPtr) As Boolean
+        Public Declare Function IsWindow Lib "user32" (ByVal hWnd As IntPtr) As Boolean
+        Public Declare Function IsIconic Lib "user32" (ByVal hWnd As IntPtr) As Boolean
+        Public Declare Function IsZoomed Lib "user32" (ByVal hWnd As IntPtr) As Boolean
+        Public Declare Function EnableWindow Lib "user32" (ByVal hWnd As IntPtr, ByVal enable As Boolean) As Boolean
+        Public Declare Function FlashWindow Lib "user32" (ByVal hWnd As IntPtr, ByVal invert As Boolean) As Boolean
+        Public Declare Function GetWindow Lib "user32" (ByVal hWnd As IntPtr, ByVal command As Integer) As IntPtr
+        Public Declare Function SetParent Lib "user32" (ByVal hWnd As IntPtr, ByVal parent As IntPtr) As IntPtr
+        Public Declare Unicode Function GetWindowLong Lib "user32" Alias "GetWindowLongW" (ByVal hWnd As IntPtr, ByVal index As Integer) As Integer
+        Public Declare Unicode Function SetWindowLong Lib "user32" Alias "SetWindowLongW" (ByVal hWnd As IntPtr, ByVal index As Integer, ByVal value As Integer) As Integer
+        Public Declare Function SetWindowPos Lib "user32" (ByVal hWnd As IntPtr, ByVal insertAfter As IntPtr, ByVal x As Integer, ByVal y As Integer, ByVal width As Integer, ByVal height As Integer, ByVal flags As Integer) As Boolean
+        Public Declare Function GetClientRect Lib "user32" (ByVal hWnd As IntPtr, ByRef rect As MenuItem) As Boolean
+        Public Declare Function SetLayeredWindowAttributes Lib "user32" (ByVal hWnd As IntPtr, ByVal key As Integer, ByVal alpha As Byte, ByVal flags As Integer) As Boolean
+        Public Declare Function GetSystemMetrics Lib "user32" (ByVal index As Integer) As Integer
+        Public Declare Function GetWindowDC Lib "user32" (ByVal hWnd As IntPtr) As IntPtr
+        Public Declare Function ReleaseDC Lib "user32" (ByVal hWnd As IntPtr, ByVal hdc As IntPtr) As Integer
+        Public Declare Function PrintWindow Lib "user32" (ByVal hWnd As IntPtr, ByVal hdc As IntPtr, ByVal flags As Integer) As Boolean
+        Public Declare Function RegisterHotKey Lib "user32" (ByVal hWnd As IntPtr, ByVal id As Integer, ByVal modifiers As Integer, ByVal key As Integer) As Boolean
+        Public Declare Function UnregisterHotKey Lib "user32" (ByVal hWnd As IntPtr, ByVal id As Integer) As Boolean
+        Public Declare Unicode Function LoadBitmap Lib "user32" Alias "LoadBitmapW" (ByVal hInstance As IntPtr, ByVal name As String) As IntPtr
         Public Declare Unicode Function PrivateExtractIcons Lib "user32" Alias "PrivateExtractIconsW" (ByVal fileName As String, ByVal index As Integer, ByVal width As Integer, ByVal height As Integer, ByRef icon As IntPtr, ByVal iconIds As IntPtr, ByVal count As Integer, ByVal flags As Integer) As Integer
     End Class
 End Namespace

@@ -10,6 +10,22 @@ Namespace App.Shell.a
 
         Public Property Text As String
         Public Property Id As Integer
+        Public Property IsSeparator As Boolean
+        Public Property Checked As Boolean
+        Public Property RadioCheck As Boolean
+        Public Property Enabled As Boolean = True
+        ''' <summary>
+        ''' What the item stands for, for the code that handles its command.
+        ''' </summary>
+        Public Property Tag As Object
+
+        Public Sub New()
+        End Sub
+
+        Public Sub New(ByVal text As String, ByVal id As Integer)
+            Me.Text = text
+            Me.Id = id
+        End Sub
         Public Property Parent As PopupMenu
         Public ReadOnly Property SubMenu As New PopupMenu
 
@@ -26,11 +42,13 @@ Namespace App.Shell.a
         ''' Adds the native item at the end of the parent's native menu.
         ''' </summary>
         Public Sub Create()
-            If SubMenu.Items.Count > 0 Then
+            If IsSeparator Then
+                NativeMenuApi.AppendMenu(Parent.Handle, MenuFlags.Separator, IntPtr.Zero, Nothing)
+            ElseIf SubMenu.Items.Count > 0 Then
                 SubMenu.Expand()
                 NativeMenuApi.AppendMenu(Parent.Handle, MenuFlags.Popup, SubMenu.Handle, Text)
             Else
-                NativeMenuApi.AppendMenu(Parent.Handle, MenuFlags.String, New IntPtr(Id), Text)
+                NativeMenuApi.AppendMenu(Parent.Handle, MenuFlags.String Or If(Checked, MenuFlags.Checked, 0) Or If(Enabled, 0, MenuFlags.Grayed), New IntPtr(Id), Text)
             End If
         End Sub
 

@@ -9,6 +9,7 @@ Namespace App.Shell.a
         End Sub
 
         Public Declare Function CreatePopupMenu Lib "user32" () As IntPtr
+        Public Declare Function DestroyMenu Lib "user32" (ByVal hMenu As IntPtr) As Boolean
         Public Declare Function GetMenuItemID Lib "user32" (ByVal hMenu As IntPtr, ByVal position As Integer) As Integer
         Public Declare Function DeleteMenu Lib "user32" (ByVal hMenu As IntPtr, ByVal position As Integer, ByVal flags As MenuFlags) As Boolean
         Public Declare Function TrackPopupMenuEx Lib "user32" (ByVal hMenu As IntPtr, ByVal flags As TrackFlags, ByVal x As Integer, ByVal y As Integer, ByVal owner As IntPtr, ByVal parameters As IntPtr) As Integer

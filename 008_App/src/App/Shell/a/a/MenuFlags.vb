@@ -5,6 +5,8 @@ Namespace App.Shell.a.a
     <Flags()>
     Public Enum MenuFlags
         [String] = 0
+        Grayed = 1
+        Checked = 8
         Popup = &H10
         Separator = &H800
         ByPosition = &H400
