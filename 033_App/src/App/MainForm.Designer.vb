@@ -39,7 +39,7 @@ Partial Class MainForm
     Private WithEvents TSMIExit As System.Windows.Forms.ToolStripMenuItem
     Private WithEvents DGV As ComponentFactory.Krypton.Toolkit.KryptonDataGridView
     Private WithEvents TSBLeftClick As System.Windows.Forms.ToolStripButton
-    Private WithEvents PaletteManager1 As PaletteManager
+    Private WithEvents PaletteManager1 As MineLor.CommonTextProvider
     Private WithEvents TSDDBSort As System.Windows.Forms.ToolStripDropDownButton
     Private WithEvents TSMISortByTip As System.Windows.Forms.ToolStripMenuItem
     Private WithEvents TSMISortByProgram As System.Windows.Forms.ToolStripMenuItem
@@ -87,7 +87,7 @@ Partial Class MainForm
         Me.CProgram = New ComponentFactory.Krypton.Toolkit.KryptonDataGridViewTextBoxColumn()
         Me.CWindowClass = New ComponentFactory.Krypton.Toolkit.KryptonDataGridViewTextBoxColumn()
         Me.CWindowCaption = New ComponentFactory.Krypton.Toolkit.KryptonDataGridViewTextBoxColumn()
-        Me.PaletteManager1 = New PaletteManager()
+        Me.PaletteManager1 = New MineLor.CommonTextProvider()
         Me.TS.SuspendLayout()
         Me.CMS.SuspendLayout()
         CType(Me.DGV, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -314,7 +314,7 @@ Partial Class MainForm
         '
         'MainForm
         '
-        Me.Theme.Enabled = True
+        Me.FormSettings.Enabled = True
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(584, 364)

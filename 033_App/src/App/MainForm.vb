@@ -5,7 +5,7 @@ Imports Common.Registry
 
 Namespace App
 Friend Class MainForm
-    Implements ILocalizable
+    Implements IMenuVisitor
 #Region "Field"
     Private m_Model As ItemStore
     Private m_MySetting As MenuState
@@ -16,7 +16,43 @@ Friend Class MainForm
 #End Region 'Field
 
 #Region "Form Event"
-    Private Sub OnShowRequested(ByVal sender As Object, ByVal e As ShowEventArgs)
+    ''' <summary>
+    ''' Reads back what OnFormClosed saved.
+    ''' </summary>
+    Public Sub New()
+        InitializeComponent()
+        Dim TheKey As RegistryKey = Program.GetApplication().Settings.Key
+        m_MySetting = New MenuState()
+        m_MySetting.IsVisible = RegistryHelper.GetValue(Of Boolean)(TheKey, "Protect", False)
+        m_MySetting.IsActive = RegistryHelper.GetValue(Of Boolean)(TheKey, "EnableHotKey", False)
+        m_MySetting.OwnerCallback = HotKeyCombination.FromInt32(RegistryHelper.GetValue(Of Integer)(TheKey, "HotKey", 0))
+        TSMIReverse.Checked = RegistryHelper.GetValue(Of Boolean)(TheKey, "ReverseSortOrder", False)
+        m_Model = New ItemStore(TheKey.CreateSubKey("HiddenItems"))
+        AddHandler m_Model.OnNewItemInserted, AddressOf OnModelNewItemInserted
+        AddHandler m_Model.OnItemRemoved, AddressOf OnModelItemRemoved
+        AddHandler m_Model.OnItemModified, AddressOf OnModelItemModified
+        AddHandler m_Model.OnOrderChanged, AddressOf OnModelOrderChanged
+        m_MyContextMenu = New TrayMenuDropDown()
+        m_HotKeyClass = New HotKeyRegistry()
+        m_HotKeyID = -1
+        If m_MySetting.IsActive Then RegisterHotKey()
+        NIC.Icon = Me.Icon
+        NIC.Text = Me.Text
+        TSMIMainForm.Text = Me.Text
+        PaletteManager1.ApplyTexts()
+        FormRegistry.RegisterVisitor(Me)
+        FormRegistry.FormProcessing(Me)
+    End Sub
+
+    ''' <summary>
+    ''' The icons are listed once the window has its handle, which the model's changes are posted to.
+    ''' </summary>
+    Protected Overrides Sub OnLoad(ByVal e As EventArgs)
+        MyBase.OnLoad(e)
+        RefreshList()
+    End Sub
+
+    Private Sub OnShowRequested(ByVal sender As Object, ByVal e As c.StartupEventArgs)
         Me.Show()
     End Sub
 
@@ -32,7 +68,7 @@ Friend Class MainForm
 
     Protected Overloads Overrides Sub OnFormClosed(ByVal e As System.Windows.Forms.FormClosedEventArgs)
         Dim TheKey As RegistryKey
-        TheKey = Program.GetApplication().Settings.UserKey
+        TheKey = Program.GetApplication().Settings.Key
 
         ' SetValue stores these Boolean values as strings such as "True", so whatever reads them
         ' must parse text.
@@ -41,12 +77,12 @@ Friend Class MainForm
         ' the password.
         TheKey.SetValue("Protect", m_MySetting.IsVisible)
         TheKey.SetValue("EnableHotKey", m_MySetting.IsActive)
-        TheKey.SetValue("HotKey", m_MySetting.OwnerCallback.Serialize())
+        TheKey.SetValue("HotKey", m_MySetting.OwnerCallback.Value)
 
         Dim TheSubKey As RegistryKey = TheKey.CreateSubKey("HiddenItems")
         ' The subkey is emptied first so that entries from a longer earlier list do not survive
         ' the save.
-        RegistryHelper.DeleteAllSubKeysAndValues(TheSubKey)
+        RegistryHelper.DeleteSubKeys(TheSubKey)
         Dim i As Integer
         For i = 0 To m_Model.ItemList.Count - 1
             ' Subkeys are named by list position and padded to three digits, so 7 becomes "007"
@@ -82,7 +118,7 @@ Friend Class MainForm
         ' Values must follow ColumnIndex2 order, which matches the designer's column order.
         With DGV.Rows(DGV.Rows.Add(pIcon.VisibleState, pIcon.Visible, pIcon.Icon, _
                                    pIcon.Tip, pIcon.ExecutablePath, _
-                                   pIcon.TheNICWnd.ClassName, pIcon.TheNICWnd.Text))
+                                   pIcon.TheNICWnd.Name, pIcon.TheNICWnd.Text))
             .Tag = pIcon
         End With
         If Not pIcon.Visible Then
@@ -92,7 +128,7 @@ Friend Class MainForm
     Private Sub InsertNewItemToDGV_With_PostInsertAction(ByVal pIndex As Integer, ByVal pIcon As TrayItem)
         DGV.Rows.Insert(pIndex, pIcon.VisibleState, pIcon.Visible, pIcon.Icon, _
                                 pIcon.Tip, pIcon.ExecutablePath, _
-                                pIcon.TheNICWnd.ClassName, pIcon.TheNICWnd.Text)
+                                pIcon.TheNICWnd.Name, pIcon.TheNICWnd.Text)
         DGV.Rows(pIndex).Tag = pIcon
         If Not pIcon.Visible Then
             InsertIconToListView(pIcon)
@@ -219,8 +255,9 @@ Friend Class MainForm
 
 #Region "Model Event"
     Private Sub OnModelItemModified(ByVal sender As Object, ByVal e As ItemStatusEventArgs)
-        Dim T As New System.Threading.Thread(AddressOf UpdateItem)
-        T.Start(e)
+        ' Posted rather than run on a thread of its own, so that the grid takes the model's changes
+        ' in the order they were made.
+        Me.BeginInvoke(New Consumer(Of ItemStatusEventArgs)(AddressOf UpdateItem), e)
     End Sub
     Private Sub UpdateItem(ByVal e As ItemStatusEventArgs)
         Dim TheRow As DataGridViewRow
@@ -231,7 +268,7 @@ Friend Class MainForm
                 ' The model raises this on another thread. Invoking back keeps every grid and menu
                 ' change on the UI thread, and the update is dropped when the form has no window
                 ' handle yet.
-                Me.Invoke(New InvokeCallback(Of ItemStatusEventArgs)(AddressOf UpdateItem), New Object() {e})
+                Me.Invoke(New Consumer(Of ItemStatusEventArgs)(AddressOf UpdateItem), New Object() {e})
             End If
         Else
             TheRow = DGV.Rows(e.Index)
@@ -267,14 +304,13 @@ Friend Class MainForm
     End Sub
 
     Private Sub OnModelItemRemoved(ByVal sender As Object, ByVal e As ItemEventArgs)
-        Dim T As New System.Threading.Thread(AddressOf RemoveRow)
-        T.Start(e.Index)
+        Me.BeginInvoke(New Consumer(Of Integer)(AddressOf RemoveRow), e.Index)
     End Sub
     Private Sub RemoveRow(ByVal pIndex As Integer)
         Dim TheCell As DataGridViewCell
         Dim TheRow As DataGridViewRow
         If Me.InvokeRequired Then
-            Me.Invoke(New InvokeCallback(Of Integer)(AddressOf RemoveRow), New Object() {pIndex})
+            Me.Invoke(New Consumer(Of Integer)(AddressOf RemoveRow), New Object() {pIndex})
         Else
             TheRow = DGV.Rows(pIndex)
             TheCell = TheRow.Cells(ColumnIndex2.Visible)
@@ -288,12 +324,11 @@ Friend Class MainForm
     End Sub
 
     Private Sub OnModelOrderChanged(ByVal sender As Object, ByVal e As GridUpdateArgs)
-        Dim T As New System.Threading.Thread(AddressOf MoveRow)
-        T.Start(e)
+        Me.BeginInvoke(New Consumer(Of GridUpdateArgs)(AddressOf MoveRow), e)
     End Sub
     Private Sub MoveRow(ByVal e As GridUpdateArgs)
         If Me.InvokeRequired Then
-            Me.Invoke(New InvokeCallback(Of GridUpdateArgs)(AddressOf MoveRow), New Object() {e})
+            Me.Invoke(New Consumer(Of GridUpdateArgs)(AddressOf MoveRow), New Object() {e})
         Else
             c_BeingChanged = True
             GridHelpers.MoveRow(DGV, e.OldIndex, e.NewIndex)
@@ -325,12 +360,11 @@ Friend Class MainForm
     End Function
 
     Private Sub OnModelNewItemInserted(ByVal sender As Object, ByVal e As ItemEventArgs)
-        Dim T As New System.Threading.Thread(AddressOf InsertRow)
-        T.Start(e.Index)
+        Me.BeginInvoke(New Consumer(Of Integer)(AddressOf InsertRow), e.Index)
     End Sub
     Private Sub InsertRow(ByVal pIndex As Integer)
         If Me.InvokeRequired Then
-            Me.Invoke(New InvokeCallback(Of Integer)(AddressOf InsertRow), New Object() {pIndex})
+            Me.Invoke(New Consumer(Of Integer)(AddressOf InsertRow), New Object() {pIndex})
         Else
             c_BeingChanged = True
             ' The item is read from the model when the UI thread runs, not when the event fired.
@@ -426,7 +460,7 @@ Friend Class MainForm
                     ' unregistered before the new one is registered.
                     If m_HotKeyID = -1 Then
                         RegisterHotKey()
-                    ElseIf CallbackHandler.IsDifferent(m_HotKeyClass.GetHotKey(m_HotKeyID), m_MySetting.OwnerCallback) Then
+                    ElseIf HotKeyCombination.AreDifferent(m_HotKeyClass.GetHotKey(m_HotKeyID), m_MySetting.OwnerCallback) Then
                         m_HotKeyClass.Unregister(m_HotKeyID)
 
                         RegisterHotKey()
@@ -452,14 +486,14 @@ Friend Class MainForm
     End Sub
 
 #Region "ILocalizable"
-    Private Sub ApplyText(ByVal e As TextChangeArgs) Implements ILocalizable.LanguageChanged
+    Private Sub ApplyText(ByVal e As ConfigNode) Implements IMenuVisitor.Leave
         ' The sort items reuse the column headers so they follow the same localized text.
         TSMISortByTip.Text = CTip.HeaderText
         TSMISortByProgram.Text = CProgram.HeaderText
     End Sub
-    Private Sub PrepareText(ByVal e As TextChangeArgs) Implements ILocalizable.LanguageChanging
+    Private Sub PrepareText(ByVal e As ConfigNode) Implements IMenuVisitor.Visit
     End Sub
-    Private Function GetLocalizationName() As String Implements ILocalizable.GetName
+    Private Function GetLocalizationName() As String Implements IMenuVisitor.GetName
         Return "TrayIconManager.MainForm"
     End Function
 #End Region 'ILocalizable

@@ -7,7 +7,7 @@ Friend Class MenuState
 
     Public IsActive As Boolean
 
-    Public OwnerCallback As CallbackHandler
+    Public OwnerCallback As HotKeyCombination
 
 End Class
 End Namespace

@@ -6,7 +6,7 @@ Imports System.Threading.Thread
 Namespace App
 Friend NotInheritable Class Program
 
-    Private Shared _application As c.f.g
+    Private Shared _application As c.f.ApplicationHost
 
     Private Sub New()
     End Sub
@@ -14,7 +14,7 @@ Friend NotInheritable Class Program
     ''' <summary>
     ''' Returns Nothing until Main has assigned it.
     ''' </summary>
-    Public Shared ReadOnly Property GetApplication As c.f.g
+    Public Shared ReadOnly Property GetApplication As c.f.ApplicationHost
         Get
             Return _application
         End Get
@@ -28,9 +28,9 @@ Friend NotInheritable Class Program
     Public Shared Sub Main(ByVal args As String())
         Control.CheckForIllegalCrossThreadCalls = False
 
-        _application = New c.f.g(args, GetType(MainForm), CType(31, ApplicationName))
-        DirectCast(_application, c.ca).a = True
-        DirectCast(_application, c.ca).c()
+        _application = New c.f.ApplicationHost(args, GetType(MainForm), CType(31, ApplicationName))
+        DirectCast(_application, c.IApplicationHost).SingleInstance = True
+        DirectCast(_application, c.IApplicationHost).Run()
     End Sub
 
 End Class

@@ -63,9 +63,9 @@ Friend Class TrayMenuDropDown
 
     Public Sub New()
         Me.MenuStrip = New TrayMenuStrip()
-        Me.a(DropDownStyle.Flat)
-        MyBase.b(Me.MenuStrip)
-        Me.a = False
+        Me.ApplyStyle(DropDownStyle.Flat)
+        MyBase.SetContent(Me.MenuStrip)
+        Me.FocusOnOpen = False
         Me.MenuStrip.AutoSize = False
         Me.MenuStrip.Renderer = New TrayMenuRenderer()
         Me.MenuStrip.LayoutStyle = ToolStripLayoutStyle.Flow
@@ -79,6 +79,7 @@ Friend Class TrayMenuDropDown
         Private hoveredItem As ToolStripItem
 
         Public Sub New()
+            MyBase.New()
             ' Built-in item tooltips are off so only tipHelper's tooltip shows.
             Me.ShowItemToolTips = False
         End Sub
@@ -88,12 +89,12 @@ Friend Class TrayMenuDropDown
             If itemAt Is Nothing Then
                 ' Clearing the item lets re-entering the same item show its tip again.
                 Me.hoveredItem = Nothing
-                Me.tipHelper.a()
+                Me.tipHelper.Hide()
             Else
                 ' The tip is reshown only when the hovered item changes, not on every move.
                 If Me.hoveredItem Is Nothing OrElse Me.hoveredItem IsNot itemAt Then
                     Me.hoveredItem = itemAt
-                    Me.tipHelper.a(itemAt.ToolTipText, ToolTipIcon.None)
+                    Me.tipHelper.Show(itemAt.ToolTipText, ToolTipIcon.None)
                 End If
             End If
             ' The base handler still runs so the strip's own mouse handling is kept.

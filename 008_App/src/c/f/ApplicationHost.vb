@@ -94,8 +94,8 @@ Namespace c.f
         Public Property WindowBehaviour As DisplayMode
 
         ''' <summary>
-        ''' False: the main form is not the program's only window. It is shown and may hand over to
-        ''' another window, and the run lasts while a window of the program shows.
+        ''' False: the main form shows itself and may hand over to another window as it loads; the
+        ''' run lasts while the window shown then stays open.
         ''' </summary>
         Public Property Visible As Boolean = True
 
@@ -123,10 +123,8 @@ Namespace c.f
                 Application.Run(_mainForm)
             Else
                 _mainForm.Show()
-                Using watch As New System.Windows.Forms.Timer With {.Interval = 500, .Enabled = True}
-                    AddHandler watch.Tick, Sub() If Not Application.OpenForms.Cast(Of Form)().Any(Function(f) f.Visible) Then Application.ExitThread()
-                    Application.Run()
-                End Using
+                Dim shown As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(f) f.Visible)
+                If shown IsNot Nothing Then Application.Run(shown)
             End If
             If _instanceListener IsNot Nothing Then _instanceListener.Stop()
         End Sub
