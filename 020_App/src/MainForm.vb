@@ -40,11 +40,11 @@ Friend NotInheritable Class MainForm
     Property BMdirectory() As String
         Get
             Dim bm As String
-            bm = RegistryHelper.GetValueOrDefault(Of String)("HKEY_CURRENT_USER\Software\VELDEDEX\WellaLor", "RegistryBackup", AppDataPaths.DataFolder + "\RegistryBackup")
+            bm = RegistryHelper.GetValueOrDefault(Of String)("HKEY_CURRENT_USER\Software\SampleVendor\WellaLor", "RegistryBackup", AppDataPaths.DataFolder + "\RegistryBackup")
             Return bm
         End Get
         Set(ByVal value As String)
-            Microsoft.Win32.Registry.SetValue("HKEY_CURRENT_USER\Software\VELDEDEX\WellaLor", "RegistryBackup", value)
+            Microsoft.Win32.Registry.SetValue("HKEY_CURRENT_USER\Software\SampleVendor\WellaLor", "RegistryBackup", value)
         End Set
     End Property
     ''' <summary>

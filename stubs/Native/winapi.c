@@ -633,3 +633,12 @@ int PostMessageW(intptr_t hWnd, unsigned msg, intptr_t wParam, intptr_t lParam) 
 }
 /* user32 SetForegroundWindow: there is no other program's window in front to give way. */
 int SetForegroundWindow(intptr_t hWnd) { (void)hWnd; return 1; }
+/* user32 GetDC (036's window finder keeps the screen's device context): there is no Windows
+   screen, so no context. */
+intptr_t GetDC(intptr_t hWnd) { (void)hWnd; return 0; }
+/* user32 RegisterWindowMessageW (036's window manager registers its one message): the first id
+   of the range Windows gives registered messages. */
+unsigned RegisterWindowMessageW(const void *name) { (void)name; return 0xC000; }
+/* user32 EnumChildWindows (036 lists the top-level windows of the desktop): there are no windows
+   of other programs to list. */
+int EnumChildWindows(intptr_t parent, void *callback, intptr_t data) { (void)parent; (void)callback; (void)data; return 1; }

@@ -11,7 +11,7 @@ Public Class HiveToolsTests
     Implements IDisposable
 
     Private Const HiveListPath As String = "SYSTEM\CurrentControlSet\Control\HiveList"
-    Private Const BackupKey As String = "Software\VELDEDEX\WellaLor"
+    Private Const BackupKey As String = "Software\SampleVendor\WellaLor"
     Private Const System As String = "\REGISTRY\MACHINE\SYSTEM"
     Private ReadOnly _root As String = Path.Combine(Path.GetTempPath(), "hivetools-" & Guid.NewGuid().ToString("N"))
     Private ReadOnly _hive As String = Path.Combine(_root, "SYSTEM")

@@ -46,7 +46,7 @@ Namespace Shell
             ' Lookup order is this library's own cache, then the Windows MUI cache key chosen by
             ' RenameOptions.Version. Versions not listed skip the Windows cache.
             If AllowReadCache Then
-                Result = RegistryHelper.GetValueAs(Of String)("HKEY_CURRENT_USER\Software\ExampleSoft\WellaLor\MUICache", MuiResourcePath)
+                Result = RegistryHelper.GetValueAs(Of String)("HKEY_CURRENT_USER\Software\SampleVendor\WellaLor\MUICache", MuiResourcePath)
                 If Not String.IsNullOrEmpty(Result) Then Return Result
                 Select Case AppPaths.Version
                     Case LogLevel.Debug, LogLevel.Info, LogLevel.Warn
@@ -68,7 +68,7 @@ Namespace Shell
                         ' Only non-empty strings are cached and returned; an empty string falls
                         ' through to return the input.
                         If SaveCacheIfFound Then
-                            Registry.SetValue("HKEY_CURRENT_USER\Software\ExampleSoft\WellaLor\MUICache", MuiResourcePath, Res2)
+                            Registry.SetValue("HKEY_CURRENT_USER\Software\SampleVendor\WellaLor\MUICache", MuiResourcePath, Res2)
                         End If
                         Return Res2
                     End If

@@ -1,7 +1,7 @@
 Imports Localization
 Imports App.ExplorerPolicies
 
-Namespace App
+Namespace WellaLor
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class PanelInformation
     Inherits System.Windows.Forms.UserControl
@@ -58,7 +58,7 @@ Partial Class PanelInformation
         Me.TBro = New ComponentFactory.Krypton.Toolkit.KryptonTextBox()
         Me.Lbowner = New System.Windows.Forms.Label()
         Me.OpenFileDialog1 = New System.Windows.Forms.OpenFileDialog()
-        Me.rDCS = New WindowsVersionProvider()
+        Me.rDCS = New MineLor.CommonTextProvider()
         Me.plugin = New Global.c.c.ContainerPanel()
         Me.GBoem.SuspendLayout()
         Me.TCOem.SuspendLayout()
@@ -71,7 +71,7 @@ Partial Class PanelInformation
         '
         'Butview
         '
-        Me.rDCS.SetDayCap(Me.Butview, CommonText.ButCheckMark)
+        Me.rDCS.SetCommonText(Me.Butview, MineLor.CommonText.ButCheckMark)
         Me.Butview.Location = New System.Drawing.Point(13, 504)
         Me.Butview.Name = "Butview"
         Me.Butview.Size = New System.Drawing.Size(100, 24)
@@ -119,7 +119,6 @@ Partial Class PanelInformation
         Me.TPWinXp.Controls.Add(Me.TBXPModel)
         Me.TPWinXp.Location = New System.Drawing.Point(4, 28)
         Me.TPWinXp.Name = "TPWinXp"
-        Me.rDCS.SetOs(Me.TPWinXp, PolicyFlags.Value7)
         Me.TPWinXp.Padding = New System.Windows.Forms.Padding(3)
         Me.TPWinXp.Size = New System.Drawing.Size(522, 268)
         Me.TPWinXp.TabIndex = 0
@@ -177,7 +176,7 @@ Partial Class PanelInformation
         '
         'ButOEMXPLogoSl
         '
-        Me.rDCS.SetDayCap(Me.ButOEMXPLogoSl, CommonText.ButFileDirectory)
+        Me.rDCS.SetCommonText(Me.ButOEMXPLogoSl, MineLor.CommonText.ButFileDirectory)
         Me.rDCS.SetShowText(Me.ButOEMXPLogoSl, False)
         Me.ButOEMXPLogoSl.Location = New System.Drawing.Point(354, 113)
         Me.ButOEMXPLogoSl.Name = "ButOEMXPLogoSl"
@@ -217,7 +216,6 @@ Partial Class PanelInformation
         Me.TPWinVi.Controls.Add(Me.TBVIModel)
         Me.TPWinVi.Location = New System.Drawing.Point(4, 28)
         Me.TPWinVi.Name = "TPWinVi"
-        Me.rDCS.SetOs(Me.TPWinVi, PolicyFlags.Value8)
         Me.TPWinVi.Padding = New System.Windows.Forms.Padding(3)
         Me.TPWinVi.Size = New System.Drawing.Size(522, 268)
         Me.TPWinVi.TabIndex = 1
@@ -272,7 +270,7 @@ Partial Class PanelInformation
         '
         'ButOEMVIPLogoSl
         '
-        Me.rDCS.SetDayCap(Me.ButOEMVIPLogoSl, CommonText.ButFileDirectory)
+        Me.rDCS.SetCommonText(Me.ButOEMVIPLogoSl, MineLor.CommonText.ButFileDirectory)
         Me.rDCS.SetShowText(Me.ButOEMVIPLogoSl, False)
         Me.ButOEMVIPLogoSl.Location = New System.Drawing.Point(352, 139)
         Me.ButOEMVIPLogoSl.Name = "ButOEMVIPLogoSl"
@@ -301,7 +299,7 @@ Partial Class PanelInformation
         '
         'Butoemidel
         '
-        Me.rDCS.SetDayCap(Me.Butoemidel, CommonText.ButDelete)
+        Me.rDCS.SetCommonText(Me.Butoemidel, MineLor.CommonText.ButDelete)
         Me.Butoemidel.Location = New System.Drawing.Point(265, 325)
         Me.Butoemidel.Name = "Butoemidel"
         Me.Butoemidel.Size = New System.Drawing.Size(100, 24)
@@ -316,7 +314,7 @@ Partial Class PanelInformation
         '
         'Butoemi
         '
-        Me.rDCS.SetDayCap(Me.Butoemi, CommonText.ButSaveInformation)
+        Me.rDCS.SetCommonText(Me.Butoemi, MineLor.CommonText.ButSaveInformation)
         Me.Butoemi.Location = New System.Drawing.Point(159, 325)
         Me.Butoemi.Name = "Butoemi"
         Me.Butoemi.Size = New System.Drawing.Size(100, 24)
@@ -357,7 +355,7 @@ Partial Class PanelInformation
         '
         'Butsi
         '
-        Me.rDCS.SetDayCap(Me.Butsi, CommonText.ButSaveInformation)
+        Me.rDCS.SetCommonText(Me.Butsi, MineLor.CommonText.ButSaveInformation)
         Me.Butsi.Location = New System.Drawing.Point(366, 55)
         Me.Butsi.Name = "Butsi"
         Me.Butsi.Size = New System.Drawing.Size(100, 24)
@@ -417,12 +415,16 @@ Partial Class PanelInformation
         '
         'PanelInformation
         '
-        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Inherit
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.Controls.Add(Me.Butview)
         Me.Controls.Add(Me.GBoem)
         Me.Controls.Add(Me.GBreg)
+        Me.AutoScroll = True
+        Me.BackColor = System.Drawing.Color.Transparent
+        Me.Location = New System.Drawing.Point(180, 15)
         Me.Name = "PanelInformation"
-        Me.Size = New System.Drawing.Size(575, 530)
+        Me.Size = New System.Drawing.Size(510, 500)
         Me.GBoem.ResumeLayout(False)
         Me.TCOem.ResumeLayout(False)
         Me.TPWinXp.ResumeLayout(False)
@@ -438,7 +440,7 @@ Partial Class PanelInformation
     End Sub
 
 #Region "DAYCHECK"
-    Friend WithEvents rDCS As WindowsVersionProvider
+    Friend WithEvents rDCS As MineLor.CommonTextProvider
 #End Region
     Friend WithEvents plugin As Global.c.c.ContainerPanel
 

@@ -1,43 +1,32 @@
 Imports ComponentFactory.Krypton.Toolkit
-Imports App.ExplorerPolicies
-Imports c
 
-Namespace App
-Partial Friend NotInheritable Class PanelInformation
-    Implements IPolicy, IPanelHost
+Namespace WellaLor
+Partial Public NotInheritable Class PanelInformation
 
     Sub New()
         ' This call is required by the designer.
         InitializeComponent()
         ' Add any initialization after the InitializeComponent() call.
-        rDCS.DayInit()
+        rDCS.LoadTexts()
     End Sub
     ''' <summary>
-    ''' Only the registration fields and the Vista fields are bound to tweaks here. The XP fields
-    ''' come from OEMINFO.INI in ReadInfoOEM.
+    ''' The Vista page's fields are values of this key, named as vistanames lists them. The XP
+    ''' fields come from OEMINFO.INI in ReadInfoOEM.
     ''' </summary>
-    Private Sub UserControl1_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        SettingsCollection.BindTextBox(DirectCast(SystemHelper.Tweaks.RegisteredOwner, ValueTweak(Of String)), TBro, New Control() {})
-        SettingsCollection.BindTextBox(DirectCast(SystemHelper.Tweaks.RegisteredOrganization, ValueTweak(Of String)), TBrorg, New Control() {})
-        SettingsCollection.BindTextBox(DirectCast(SystemHelper.Tweaks.ProductId, ValueTweak(Of String)), TBpid, New Control() {})
-        SettingsCollection.BindTextBox(DirectCast(SystemHelper.Tweaks.OemManufacturer, ValueTweak(Of String)), TBVIManufacturer, New Control() {})
-        SettingsCollection.BindTextBox(DirectCast(SystemHelper.Tweaks.OemModel, ValueTweak(Of String)), TBVIModel, New Control() {})
-        SettingsCollection.BindTextBox(DirectCast(SystemHelper.Tweaks.OemSupportUrl, ValueTweak(Of String)), TBVISupportUrl, New Control() {})
-        SettingsCollection.BindTextBox(DirectCast(SystemHelper.Tweaks.OemSupportHours, ValueTweak(Of String)), TBVISupportHour, New Control() {})
-        SettingsCollection.BindTextBox(DirectCast(SystemHelper.Tweaks.OemSupportPhone, ValueTweak(Of String)), TBVISupportPhone, New Control() {})
-        SettingsCollection.BindTextBox(DirectCast(SystemHelper.Tweaks.OemLogo, ValueTweak(Of String)), TBVILogo, New Control() {})
-    End Sub
+    Private oeminformation As String = hklmsw & "Microsoft\Windows\CurrentVersion\OEMInformation"
+    Private vistanames() As String = {"Manufacturer", "Model", "SupportURL", "SupportHours", "SupportPhone", "Logo"}
+    Private Function vistaboxes() As KryptonTextBox()
+        Return {TBVIManufacturer, TBVIModel, TBVISupportUrl, TBVISupportHour, TBVISupportPhone, TBVILogo}
+    End Function
 #Region "EventButton"
     Private Sub CommonEvents(ByVal sender As Object, ByVal e As System.EventArgs) Handles _
         Butsi.Click, Butoemi.Click, Butoemidel.Click
         Dim con As Control = sender
-        ' LogPath is set to the button name before any action runs.
-        SystemHelper.LogPath = con.Name
         Select Case con.Name
             Case Butsi.Name
-                SystemHelper.Tweaks.RegisteredOwner.SetValue(TBro.Text)
-                SystemHelper.Tweaks.RegisteredOrganization.SetValue(TBrorg.Text)
-                SystemHelper.Tweaks.ProductId.SetValue(TBpid.Text)
+                ro = TBro.Text
+                rorg = TBrorg.Text
+                pid = TBpid.Text
             Case Butoemi.Name
                 savevi()
             Case Butoemidel.Name
@@ -45,7 +34,7 @@ Partial Friend NotInheritable Class PanelInformation
         End Select
     End Sub
     Private Function ShowProductKey2() As String
-        Dim P As Byte() = CType(RegistryRedirector.ReadValueFromPath("HKEY_LOCAL_MACHINE\SOFTWARE" _
+        Dim P As Byte() = CType(getvalue("HKEY_LOCAL_MACHINE\SOFTWARE" _
                                                & "\Microsoft\Windows NT\CurrentVersion", "DigitalProductId", Nothing), Byte())
         Return DecodeProductKey(P)
     End Function
@@ -116,11 +105,11 @@ Partial Friend NotInheritable Class PanelInformation
         ' Windows Vista tab, in the order they are added to TCOem.
         If TCOem.SelectedIndex = 0 Then
             If ButOEMXPLogoSl.Enabled Then
-                If System.IO.File.Exists(RegistryRedirector.SystemDirectoryPath & "\OEMINFO.INI") Then
+                If System.IO.File.Exists(sysdir & "\OEMINFO.INI") Then
                     ' Normal clears read-only, hidden and system attributes before the file is
                     ' removed.
-                    System.IO.File.SetAttributes(RegistryRedirector.SystemDirectoryPath & "\OEMINFO.INI", System.IO.FileAttributes.Normal)
-                    FileHelper.DeleteFile(RegistryRedirector.SystemDirectoryPath & "\OEMINFO.INI")
+                    System.IO.File.SetAttributes(sysdir & "\OEMINFO.INI", System.IO.FileAttributes.Normal)
+                    System.IO.File.Delete(sysdir & "\OEMINFO.INI")
                 End If
                 ' Each line of TBXPSupportInfo becomes its own numbered entry, starting at 1.
                 Dim INFData As New List(Of String)
@@ -138,41 +127,37 @@ Partial Friend NotInheritable Class PanelInformation
                 Next
                 ' The file is rewritten in full as UTF-16 with a byte order mark, so every key in
                 ' it comes from the text boxes.
-                System.IO.File.WriteAllLines(RegistryRedirector.SystemDirectoryPath & "\OEMINFO.INI", INFData.ToArray, System.Text.Encoding.Unicode)
+                System.IO.File.WriteAllLines(sysdir & "\OEMINFO.INI", INFData.ToArray, System.Text.Encoding.Unicode)
                 ' If the chosen logo already is the system OEMLOGO.BMP, nothing is copied.
                 ' Deleting the target first would otherwise remove the source before the copy. The
                 ' paths are compared case-insensitively.
-                If TBXPLogo.Text.ToLower <> (RegistryRedirector.SystemDirectoryPath & "\OEMLOGO.BMP").ToLower Then
-                    If System.IO.File.Exists(RegistryRedirector.SystemDirectoryPath & "\OEMLOGO.BMP") Then
-                        FileHelper.DeleteFile(RegistryRedirector.SystemDirectoryPath & "\OEMLOGO.BMP")
+                If TBXPLogo.Text.ToLower <> (sysdir & "\OEMLOGO.BMP").ToLower Then
+                    If System.IO.File.Exists(sysdir & "\OEMLOGO.BMP") Then
+                        System.IO.File.Delete(sysdir & "\OEMLOGO.BMP")
                     End If
                     If System.IO.File.Exists(TBXPLogo.Text) Then
-                        System.IO.File.Copy(TBXPLogo.Text, RegistryRedirector.SystemDirectoryPath & "\OEMLOGO.BMP", True)
+                        System.IO.File.Copy(TBXPLogo.Text, sysdir & "\OEMLOGO.BMP", True)
                     End If
                 End If
             End If
         ElseIf TCOem.SelectedIndex = 1 Then
             If TPWinVi.Enabled Then
-                ' These six tweaks are the ones bound to the TBVI text boxes in UserControl1_Load.
-                DirectCast(SystemHelper.Tweaks.OemManufacturer, ValueTweak(Of String)).ReadControl()
-                DirectCast(SystemHelper.Tweaks.OemModel, ValueTweak(Of String)).ReadControl()
-                DirectCast(SystemHelper.Tweaks.OemSupportUrl, ValueTweak(Of String)).ReadControl()
-                DirectCast(SystemHelper.Tweaks.OemSupportHours, ValueTweak(Of String)).ReadControl()
-                DirectCast(SystemHelper.Tweaks.OemSupportPhone, ValueTweak(Of String)).ReadControl()
-                DirectCast(SystemHelper.Tweaks.OemLogo, ValueTweak(Of String)).ReadControl()
+                For i As Integer = 0 To vistanames.Length - 1
+                    Microsoft.Win32.Registry.SetValue(oeminformation, vistanames(i), vistaboxes(i).Text)
+                Next
             End If
         End If
     End Sub
     Private Sub delvi()
         If TCOem.SelectedIndex = 0 Then
             If ButOEMXPLogoSl.Enabled Then
-                If System.IO.File.Exists(RegistryRedirector.SystemDirectoryPath & "\OEMINFO.INI") Then
-                    System.IO.File.SetAttributes(RegistryRedirector.SystemDirectoryPath & "\OEMINFO.INI", System.IO.FileAttributes.Normal)
-                    FileHelper.DeleteFile(RegistryRedirector.SystemDirectoryPath & "\OEMINFO.INI")
+                If System.IO.File.Exists(sysdir & "\OEMINFO.INI") Then
+                    System.IO.File.SetAttributes(sysdir & "\OEMINFO.INI", System.IO.FileAttributes.Normal)
+                    System.IO.File.Delete(sysdir & "\OEMINFO.INI")
                 End If
-                If System.IO.File.Exists(RegistryRedirector.SystemDirectoryPath & "\OEMLOGO.BMP") Then
-                    System.IO.File.SetAttributes(RegistryRedirector.SystemDirectoryPath & "\OEMLOGO.BMP", System.IO.FileAttributes.Normal)
-                    FileHelper.DeleteFile(RegistryRedirector.SystemDirectoryPath & "\OEMLOGO.BMP")
+                If System.IO.File.Exists(sysdir & "\OEMLOGO.BMP") Then
+                    System.IO.File.SetAttributes(sysdir & "\OEMLOGO.BMP", System.IO.FileAttributes.Normal)
+                    System.IO.File.Delete(sysdir & "\OEMLOGO.BMP")
                 End If
                 ' This re-reads the files just deleted, so the XP boxes and logo preview come back
                 ' empty.
@@ -180,27 +165,18 @@ Partial Friend NotInheritable Class PanelInformation
             End If
         ElseIf TCOem.SelectedIndex = 1 Then
             If TPWinVi.Enabled Then
-                DirectCast(SystemHelper.Tweaks.OemManufacturer, ValueTweak(Of String)).Apply(True)
-                DirectCast(SystemHelper.Tweaks.OemModel, ValueTweak(Of String)).Apply(True)
-                DirectCast(SystemHelper.Tweaks.OemSupportUrl, ValueTweak(Of String)).Apply(True)
-                DirectCast(SystemHelper.Tweaks.OemSupportHours, ValueTweak(Of String)).Apply(True)
-                DirectCast(SystemHelper.Tweaks.OemSupportPhone, ValueTweak(Of String)).Apply(True)
-                DirectCast(SystemHelper.Tweaks.OemLogo, ValueTweak(Of String)).Apply(True)
+                For i As Integer = 0 To vistanames.Length - 1
+                    delvalue(oeminformation, vistanames(i))
+                    vistaboxes(i).Clear()
+                Next
             End If
         End If
     End Sub
 
 
     Private Sub ButViewClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Butview.Click
-        ' Only XP and Seven open a window. Any other OsGeneration does nothing.
-        Select Case AppPaths.OsVersion
-            Case OsGeneration.XP
-                Process.Start("rundll32.exe", "shell32.dll,Control_RunDLL sysdm.cpl,,0")
-                Exit Sub
-            Case OsGeneration.Seven
-                Process.Start("control.exe", "/name Microsoft.System")
-                Exit Sub
-        End Select
+        ' The System Properties of Windows XP.
+        Process.Start("rundll32.exe", "shell32.dll,Control_RunDLL sysdm.cpl,,0")
     End Sub
 #End Region
     Private Sub ReadInfoOEM()
@@ -209,19 +185,19 @@ Partial Friend NotInheritable Class PanelInformation
         TBXPSupportUrl.Clear()
         TBXPLocalFile.Clear()
         TBXPSupportInfo.Clear()
-        Dim OEM As String = RegistryRedirector.SystemDirectoryPath & "\OEMINFO.INI"
+        Dim OEM As String = sysdir & "\OEMINFO.INI"
         If System.IO.File.Exists(OEM) Then
-            Dim thread As PanelState = PanelState.Reader.Default.LoadFile(OEM)
+            Dim thread As Shell.ConfigNode = Shell.ConfigNode.IniParser.Default.LoadFile(OEM)
             If Not thread Is Nothing Then
-                Dim t As PanelState = thread.GetEntry("General")
+                Dim t As Shell.ConfigNode = thread.GetChild("General")
                 If Not t Is Nothing Then
-                    TBXPManufacturer.Text = t.GetEntry("Manufacturer")
-                    TBXPModel.Text = t.GetEntry("Model")
-                    TBXPSupportUrl.Text = t.GetEntry("SupportURL")
-                    TBXPLocalFile.Text = t.GetEntry("LocalFile")
+                    TBXPManufacturer.Text = t.GetValue("Manufacturer")
+                    TBXPModel.Text = t.GetValue("Model")
+                    TBXPSupportUrl.Text = t.GetValue("SupportURL")
+                    TBXPLocalFile.Text = t.GetValue("LocalFile")
                 End If
 
-                t = thread.GetEntry("Support Information")
+                t = thread.GetChild("Support Information")
                 If Not t Is Nothing Then
                     Dim ObjDataOem As String
                     Dim Position As Integer
@@ -229,7 +205,7 @@ Partial Friend NotInheritable Class PanelInformation
                         Position += 1
                         ' The entries are read as Line1, Line2 and so on, and the first missing
                         ' number ends the list. A gap in the numbering hides every line after it.
-                        ObjDataOem = t.GetEntry("Line" & Position)
+                        ObjDataOem = t.GetValue("Line" & Position)
                         If ObjDataOem Is Nothing Then
                             Exit Do
                         End If
@@ -241,19 +217,23 @@ Partial Friend NotInheritable Class PanelInformation
         End If
         ' The logo path is shown only when OEMLOGO.BMP exists in the system directory. Any other
         ' path typed earlier is dropped.
-        If System.IO.File.Exists(RegistryRedirector.SystemDirectoryPath & "\OEMLOGO.BMP") Then
-            TBXPLogo.Text = RegistryRedirector.SystemDirectoryPath & "\OEMLOGO.BMP"
-            PBXPLogo.ImageLocation = RegistryRedirector.SystemDirectoryPath & "\OEMLOGO.BMP"
+        If System.IO.File.Exists(sysdir & "\OEMLOGO.BMP") Then
+            TBXPLogo.Text = sysdir & "\OEMLOGO.BMP"
+            PBXPLogo.ImageLocation = sysdir & "\OEMLOGO.BMP"
         Else
             TBXPLogo.Clear()
             PBXPLogo.ImageLocation = Nothing
         End If
     End Sub
 
-    Private Sub DayChecking(ByVal giatri As Boolean) Implements IPolicy.WriteValue
-    End Sub
-    Private Sub ReadInfo() Implements IPolicy.ReadValue
-        SystemHelper.LogPath = "GetProductKey"
+    Public Sub detect()
+        currentsetting = 1
+        TBro.Text = ro
+        currentsetting = 2
+        TBrorg.Text = rorg
+        currentsetting = 3
+        TBpid.Text = pid
+        currentsetting = 4
         ' A failure while reading or decoding the key shows "error", and the OEM read still runs
         ' afterwards.
         Try
@@ -261,29 +241,30 @@ Partial Friend NotInheritable Class PanelInformation
         Catch ex As Exception
             TBproductkey.Text = "error"
         End Try
-        SystemHelper.LogPath = "ReadOEMInfo"
+        currentsetting = 5
         ' Errors here are swallowed. Since the boxes are cleared first, a failure can leave them
         ' empty or only partly filled.
         Try
             ReadInfoOEM()
         Catch ex As Exception
         End Try
+        currentsetting = 6
+        For i As Integer = 0 To vistanames.Length - 1
+            vistaboxes(i).Text = getvalue(oeminformation, vistanames(i), "")
+        Next
         ' With an empty value, PBVILogo keeps whatever image it already had.
-        If SystemHelper.Tweaks.OemLogo.CurrentValue.Length > 0 Then
-            PBVILogo.ImageLocation = SystemHelper.Tweaks.OemLogo.CurrentValue
+        If TBVILogo.Text.Length > 0 Then
+            PBVILogo.ImageLocation = TBVILogo.Text
         End If
     End Sub
 
-    Private Function plugin_s() As String Implements IPanelHost.GetName
-        Return "WellaLor.PanelInformation"
-    End Function
-
-    Private Sub SavePanelState(ByVal state As PanelState) Implements IPanelHost.SaveState
-
-    End Sub
-
-    Private Sub LoadPanelState(ByVal state As PanelState) Implements IPanelHost.LoadState
-
+    Public Sub loadlanguage()
+        Do
+        Loop Until readlanguage.ReadLine.ToUpper = "[INFORMATION]"
+        readlanguage.ReadLine()
+        For Each o As Control In New Control() {GBreg, Lbowner, Lborg, Lbkey, Butsi, GBoem, LbOemXp, LbOemVi, Butoemi, Butoemidel, Butview}
+            o.Text = readlanguage.ReadLine.Replace("{ENTER}", xd)
+        Next
     End Sub
 End Class
 End Namespace

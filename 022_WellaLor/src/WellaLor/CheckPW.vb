@@ -26,11 +26,11 @@ Public Class CheckPW
             My.Computer.Audio.PlaySystemSound(System.Media.SystemSounds.Beep)
             If j = 3 Then
                 validpw = False
-                Me.Dispose()
+                Me.Close()
             End If
         Else
             validpw = True
-            Me.Dispose()
+            Me.Close()
         End If
     End Sub
 End Class

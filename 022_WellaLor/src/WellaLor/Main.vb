@@ -67,12 +67,12 @@ Public Class Main
     End Sub
 
     Sub setdefaultvalue()
-        If MD.openkey("HKEY_CURRENT_USER\Software\KN\WellaLor") Is Nothing Then
-            Registry.SetValue("HKEY_CURRENT_USER\Software\KN\WellaLor", "Animate", "True")
-            Registry.SetValue("HKEY_CURRENT_USER\Software\KN\WellaLor", "BG", "default")
-            Registry.SetValue("HKEY_CURRENT_USER\Software\KN\WellaLor", "sound", "True")
-            Registry.SetValue("HKEY_CURRENT_USER\Software\KN\WellaLor", "language", "Việt Nam")
-            Registry.SetValue("HKEY_CURRENT_USER\Software\KN\WellaLor", "registrybackup", MD.currentdir & "\RegistryBackup")
+        If MD.openkey("HKEY_CURRENT_USER\Software\SampleVendor\WellaLor") Is Nothing Then
+            Registry.SetValue("HKEY_CURRENT_USER\Software\SampleVendor\WellaLor", "Animate", "True")
+            Registry.SetValue("HKEY_CURRENT_USER\Software\SampleVendor\WellaLor", "BG", "default")
+            Registry.SetValue("HKEY_CURRENT_USER\Software\SampleVendor\WellaLor", "sound", "True")
+            Registry.SetValue("HKEY_CURRENT_USER\Software\SampleVendor\WellaLor", "language", "Việt Nam")
+            Registry.SetValue("HKEY_CURRENT_USER\Software\SampleVendor\WellaLor", "registrybackup", MD.currentdir & "\RegistryBackup")
         End If
     End Sub
 

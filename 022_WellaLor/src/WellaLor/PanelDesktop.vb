@@ -366,7 +366,7 @@ Partial Public Class PanelDesktop
 
     Private Sub LLbappearance_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LLbappearance.LinkClicked
         ' This opens Display properties at page index 2.
-        Shell("rundll32.exe shell32.dll,Control_RunDLL desk.cpl,,2", AppWinStyle.NormalFocus)
+        Interaction.Shell("rundll32.exe shell32.dll,Control_RunDLL desk.cpl,,2", AppWinStyle.NormalFocus)
     End Sub
 
 End Class

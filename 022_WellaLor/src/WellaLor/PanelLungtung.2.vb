@@ -246,27 +246,27 @@ Partial Public Class PanelLungtung
    Private Sub Butnoviewvideo_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Butnoviewvideo.Click
       ' /u unregisters and /s suppresses regsvr32's message boxes. Shell does not wait, so success
       ' or failure is never reported back to the panel.
-      Shell("regsvr32 /u /s " & sysdir & "\shmedia.dll", AppWinStyle.Hide)
+      Interaction.Shell("regsvr32 /u /s " & sysdir & "\shmedia.dll", AppWinStyle.Hide)
       End Sub
    
    Private Sub Butviewvideo_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Butviewvideo.Click
-      Shell("regsvr32 /s " & sysdir & "\shmedia.dll", AppWinStyle.Hide)
+      Interaction.Shell("regsvr32 /s " & sysdir & "\shmedia.dll", AppWinStyle.Hide)
       End Sub
    
    Private Sub Butnopictureviewer_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Butnopictureviewer.Click
-      Shell("regsvr32 /u /s " & sysdir & "\shimgvw.dll", AppWinStyle.Hide)
+      Interaction.Shell("regsvr32 /u /s " & sysdir & "\shimgvw.dll", AppWinStyle.Hide)
       End Sub
    
    Private Sub Butpictureviewer_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Butpictureviewer.Click
-      Shell("regsvr32 /s " & sysdir & "\shimgvw.dll", AppWinStyle.Hide)
+      Interaction.Shell("regsvr32 /s " & sysdir & "\shimgvw.dll", AppWinStyle.Hide)
       End Sub
    
    Private Sub Butnozipfolder_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Butnozipfolder.Click
-      Shell("regsvr32 /u /s " & sysdir & "\zipfldr.dll", AppWinStyle.Hide)
+      Interaction.Shell("regsvr32 /u /s " & sysdir & "\zipfldr.dll", AppWinStyle.Hide)
       End Sub
    
    Private Sub Butzipfolder_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Butzipfolder.Click
-      Shell("regsvr32 /s " & sysdir & "\zipfldr.dll", AppWinStyle.Hide)
+      Interaction.Shell("regsvr32 /s " & sysdir & "\zipfldr.dll", AppWinStyle.Hide)
       End Sub
    
    Private Sub Butpb_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Butpb.Click
@@ -331,12 +331,12 @@ Partial Public Class PanelLungtung
       End Sub
    
    Private Sub Butwcs_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Butwcs.Click
-      Shell("rundll32.exe shell32.dll,Control_RunDLL appwiz.cpl,,2", AppWinStyle.NormalFocus)
+      Interaction.Shell("rundll32.exe shell32.dll,Control_RunDLL appwiz.cpl,,2", AppWinStyle.NormalFocus)
       End Sub
    
    Private Sub CBallpath_MouseDown(ByVal sender As Object, ByVal e As MouseEventArgs) Handles CBallpath.MouseDown
       If e.Button = MouseButtons.Right Then
-         Main.NI.BalloonTipText = str(9)
+         Main.NI.BalloonTipText = str(7)
          Main.NI.ShowBalloonTip(20000)
          End If
       End Sub
@@ -356,8 +356,8 @@ Partial Public Class PanelLungtung
       RBSFCScan2.Enabled = CBSFCScan.Checked
       End Sub
    
-   Private Sub Butsfcscannow_Click(ByVal sender As Object, ByVal e As EventArgs)
-      Shell("sfc /scannow", AppWinStyle.NormalFocus)
+   Private Sub Butsfcscannow_Click(ByVal sender As Object, ByVal e As EventArgs) Handles LLbsfcscannow.LinkClicked
+      Interaction.Shell("sfc /scannow", AppWinStyle.NormalFocus)
       End Sub
    
    Private Sub Butwpdsl_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Butwpdsl.Click

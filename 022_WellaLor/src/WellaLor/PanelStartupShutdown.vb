@@ -28,7 +28,7 @@ Public Class PanelStartupShutdown
         currentsetting = 10
         CBbe.Checked = be
     End Sub
-    Public Sub Apply(ByVal sender As Object, ByVal e As System.EventArgs) Handles Butwaittokill.Click, CBnss.CheckedChanged, CBcpf.CheckedChanged, Butboottime.Click, Butact.Click, CBrbo.CheckedChanged, CBpdasd.CheckedChanged, CBpdasd.CheckedChanged, CBbe.CheckedChanged
+    Public Sub Apply(ByVal sender As Object, ByVal e As System.EventArgs) Handles Butwaittokill.Click, CBnss.CheckedChanged, CBcpf.CheckedChanged, Butboottime.Click, Butact.Click, CBrbo.CheckedChanged, CBpdasd.CheckedChanged, CBbe.CheckedChanged
         ' Setting the controls in detect raises CheckedChanged, so the Loading check keeps those
         ' events from writing the values straight back.
         If Loading = False Then

@@ -88,7 +88,7 @@ Public Class PanelUtilities
         Select Case i
             Case 0 To 7
                 Try
-                    Shell(cmd(i), AppWinStyle.NormalFocus)
+                    Interaction.Shell(cmd(i), AppWinStyle.NormalFocus)
                 Catch
                 End Try
             Case 8 To 10
@@ -121,7 +121,7 @@ Public Class PanelUtilities
         ' Rejecting a double quote keeps the path inside its quoted argument. Style 0 hides
         ' regedit, and True waits for the export, so the panel blocks until it ends.
         If TBregbackup.Text > "" AndAlso TBregbackup.Text.IndexOf(""""c) < 0 Then
-            Shell("regedit.exe /e """ & TBregbackup.Text & """", 0, True)
+            Interaction.Shell("regedit.exe /e """ & TBregbackup.Text & """", 0, True)
         End If
     End Sub
 

@@ -5,7 +5,7 @@ Public Class PanelWizard
 
     Private Sub Butasetting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Butasetting.Click
         ' Control_RunDLL opens sysdm.cpl with the tab index given after the two commas, here 3.
-        Shell("rundll32.exe shell32.dll,Control_RunDLL sysdm.cpl,,3", AppWinStyle.NormalFocus)
+        Interaction.Shell("rundll32.exe shell32.dll,Control_RunDLL sysdm.cpl,,3", AppWinStyle.NormalFocus)
         ' SendKeys goes to whichever window has focus, so this pause gives the dialog time to open
         ' and take focus before the key is sent. If the dialog is slower than 500 ms, the key
         ' lands elsewhere.
@@ -170,7 +170,7 @@ Public Class PanelWizard
 
     Private Sub LLbservicemanager_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LLbservicemanager.LinkClicked
         If IO.File.Exists(MD.currentdir + "\servicemanager.exe") Then
-            Shell(MD.currentdir + "\servicemanager.exe", AppWinStyle.NormalFocus)
+            Interaction.Shell(MD.currentdir + "\servicemanager.exe", AppWinStyle.NormalFocus)
         End If
     End Sub
 

@@ -6,7 +6,6 @@ Imports System.IO
 Namespace WellaLor
 Public Module Reg
     Public nos As Integer         'number of strings
-    Public los As List(Of String) 'list of strings 
     Public Sub savesetting(ByVal file As String, ByVal desc As String)
         ' CreateText replaces any existing file at this path.
         Dim wf As StreamWriter = System.IO.File.CreateText(file)

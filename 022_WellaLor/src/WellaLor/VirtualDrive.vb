@@ -38,7 +38,7 @@ Public Class VirtualDrive
 
     Private Sub Butok_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Butok.Click
         ' Quotes keep a folder path with spaces as one argument.
-        Shell("subst " & CbB1.Text & ": " & """" & TB.Text & """", AppWinStyle.Hide)
+        Interaction.Shell("subst " & CbB1.Text & ": " & """" & TB.Text & """", AppWinStyle.Hide)
         If CB1.Checked Then
             ' The value name is the fixed prefix plus the drive letter. detectstartup and
             ' Butdel_Click rebuild this same name, so all three must stay in step.
@@ -52,7 +52,7 @@ Public Class VirtualDrive
     End Sub
 
     Private Sub Butdel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Butdel.Click
-        Shell("subst " & CbB2.Text & ": /d", AppWinStyle.Hide)
+        Interaction.Shell("subst " & CbB2.Text & ": /d", AppWinStyle.Hide)
         ' CB2 is enabled only when the cached startup names hold this letter's entry, so
         ' DeleteValue runs only for a name seen in the last read.
         If CB2.Enabled And CB2.Checked Then

@@ -4,7 +4,7 @@ Partial Public Module Reg
     ''' The app's own preferences (background, animation, sound, language, cpuname) live under HKCU,
     ''' so they can be read and written without admin rights.
     ''' </summary>
-    Private key As String = "HKEY_CURRENT_USER\Software\ExampleDev\WellaLor"
+    Private key As String = "HKEY_CURRENT_USER\Software\SampleVendor\WellaLor"
 
 #Region "Load Reg"
     ''' <summary>

@@ -1,0 +1,232 @@
+Imports System.IO
+Imports System.Text
+Imports Microsoft.Win32
+Imports TestKit
+Imports WellaLor
+
+''' <summary>
+''' The tweaks program from its own start (the application framework's Main), on Mono's registry.
+''' </summary>
+Public Class WellaLorTests
+    Implements IDisposable
+
+    Private Const AppKey As String = "Software\SampleVendor\WellaLor"
+    Private Const PasswordKey As String = "CLSID\{26121986-8304-4010-1441-830414411455}"
+    Private Const DesktopKey As String = "Control Panel\Desktop"
+    Private Const IEMainKey As String = "Software\Microsoft\Internet Explorer\Main"
+    Private Const ExplorerPolicies As String = "Software\Microsoft\Windows\CurrentVersion\Policies\Explorer"
+    Private ReadOnly _language As String = Path.Combine(Application.StartupPath, "Language")
+
+    Public Sub New()
+        Dispose()
+        ' Every Windows XP machine has C:\boot.ini, which the Startup/Shutdown panel reads at start.
+        Directory.CreateDirectory("C:")
+        File.WriteAllText(Path.Combine("C:", "boot.ini"), "[boot loader]" & vbCrLf & "timeout=30" & vbCrLf & "default=multi(0)disk(0)rdisk(0)partition(1)\WINDOWS" & vbCrLf &
+                          "[operating systems]" & vbCrLf & "multi(0)disk(0)rdisk(0)partition(1)\WINDOWS=""Windows XP"" /fastdetect" & vbCrLf)
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Registry.CurrentUser.DeleteSubKeyTree(AppKey, False)
+        Registry.ClassesRoot.DeleteSubKeyTree(PasswordKey, False)
+        Registry.CurrentUser.CreateSubKey(DesktopKey).DeleteValue("AutoEndTasks", False)
+        Registry.CurrentUser.CreateSubKey(IEMainKey).DeleteValue("Window Title", False)
+        Registry.CurrentUser.DeleteSubKeyTree(ExplorerPolicies, False)
+        Registry.LocalMachine.DeleteSubKeyTree("SOFTWARE\Classes\.wltest", False)
+        Registry.LocalMachine.DeleteSubKeyTree("SOFTWARE\Classes\wltestfile", False)
+        If Directory.Exists(_language) Then Directory.Delete(_language, True)
+        If Directory.Exists("C:") Then Directory.Delete("C:", True)
+    End Sub
+
+    Private Shared Function Start() As ProgramRun
+        Return New ProgramRun(Sub() Global.My.MyApplication.Main(New String() {}))
+    End Function
+
+    ''' <summary>
+    ''' The open window of the given type, once it is shown (a start takes a while on a busy machine).
+    ''' </summary>
+    Private Shared Function Window(Of T As Form)() As T
+        Dim found As T = Nothing
+        ProgramRun.WaitUntil(Function()
+                                 found = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible)
+                                 Return found IsNot Nothing
+                             End Function, 60)
+        Return found
+    End Function
+
+    ''' <summary>
+    ''' Acts on the main window on its own thread, once its start has detected every panel and
+    ''' closed the splash screen.
+    ''' </summary>
+    Private Shared Function Read(Of R)(ByVal value As Func(Of Main, R)) As R
+        Dim form As Main = Window(Of Main)()
+        ProgramRun.WaitUntil(Function() Not MD.Loading AndAlso form.psystem.CbBmft.SelectedIndex > -1 AndAlso Not Application.OpenForms.OfType(Of SplashScreen)().Any())
+        Return DirectCast(form.Invoke(value, form), R)
+    End Function
+
+    Private Shared Sub Act(ByVal action As Action(Of Main))
+        Read(Function(f)
+                 action(f)
+                 Return True
+             End Function)
+    End Sub
+
+    ''' <summary>
+    ''' Starts a handler that opens a modal dialog; the function tells when the handler returned.
+    ''' </summary>
+    Private Shared Function Modal(ByVal handler As Action(Of Main)) As Func(Of Boolean)
+        Dim returned As Boolean
+        Act(Sub(f) f.BeginInvoke(New MethodInvoker(Sub()
+                                                       handler(f)
+                                                       returned = True
+                                                   End Sub)))
+        Return Function() returned
+    End Function
+
+    Private Shared Sub Close(ByVal run As ProgramRun)
+        Act(Sub(f) f.Close())
+        Assert.True(run.WaitForExit())
+    End Sub
+
+    <Fact>
+    Public Sub LiveToggleShowsTheStoredValueAndWritesItsChange()
+        Registry.CurrentUser.CreateSubKey(DesktopKey).SetValue("AutoEndTasks", "1")
+        Dim run As ProgramRun = Start()
+        Assert.True(Read(Function(f) f.psystem.CBaet.Checked))
+        Act(Sub(f) f.psystem.CBaet.Checked = False)
+        Assert.Null(Registry.CurrentUser.OpenSubKey(DesktopKey).GetValue("AutoEndTasks"))
+        Act(Sub(f) f.psystem.CBaet.Checked = True)
+        Assert.Equal("1", Registry.CurrentUser.OpenSubKey(DesktopKey).GetValue("AutoEndTasks"))
+        ' Reload reads what changed outside the program, and writes nothing back while it does.
+        Registry.CurrentUser.CreateSubKey(DesktopKey).DeleteValue("AutoEndTasks")
+        Act(Sub(f) f.Butrefresh.PerformClick())
+        Assert.False(Read(Function(f) f.psystem.CBaet.Checked))
+        Assert.Null(Registry.CurrentUser.OpenSubKey(DesktopKey).GetValue("AutoEndTasks"))
+        Close(run)
+    End Sub
+
+    <Fact>
+    Public Sub ValueFieldIsWrittenByItsApplyButtonAndAnEmptyOneIsDeleted()
+        Registry.CurrentUser.CreateSubKey(IEMainKey).SetValue("Window Title", "Old")
+        Dim run As ProgramRun = Start()
+        Assert.Equal("Old", Read(Function(f) f.plungtung.TBietitle.Text))
+        Act(Sub(f)
+                f.plungtung.TBietitle.Text = "My browser"
+                f.plungtung.Butietitle.PerformClick()
+            End Sub)
+        Assert.Equal("My browser", Registry.CurrentUser.OpenSubKey(IEMainKey).GetValue("Window Title"))
+        Act(Sub(f)
+                f.plungtung.TBietitle.Text = ""
+                f.plungtung.Butietitle.PerformClick()
+            End Sub)
+        Assert.Null(Registry.CurrentUser.OpenSubKey(IEMainKey).GetValue("Window Title"))
+        Close(run)
+    End Sub
+
+    <Fact>
+    Public Sub NewMenuEditorAddsSwitchesOffAndDeletesAnEntry()
+        Registry.LocalMachine.CreateSubKey("SOFTWARE\Classes\.wltest").SetValue("", "wltestfile")
+        Registry.LocalMachine.CreateSubKey("SOFTWARE\Classes\wltestfile").SetValue("", "WL test file")
+        Dim run As ProgramRun = Start()
+        Dim returned As Func(Of Boolean) = Modal(Sub(f) f.pContextMenu.Butnew.PerformClick())
+        Dim editor As MenuNew = Window(Of MenuNew)()
+        Dim item As Func(Of ListViewItem) = Function() editor.LV.Items.Cast(Of ListViewItem)().FirstOrDefault(Function(i) i.Text = ".wltest")
+        editor.Invoke(New MethodInvoker(Sub()
+                                            editor.TB.Text = "wltest"
+                                            editor.Butadd.PerformClick()
+                                        End Sub))
+        Assert.Equal("WL test file", editor.Invoke(Function() item().SubItems(1).Text))
+        Assert.Equal("", Registry.LocalMachine.OpenSubKey("SOFTWARE\Classes\.wltest\shellnew").GetValue("nullfile"))
+        editor.Invoke(New MethodInvoker(Sub() item().Checked = False))
+        Assert.Equal("", Registry.LocalMachine.OpenSubKey("SOFTWARE\Classes\.wltest\ShellNew-").GetValue("nullfile"))
+        Assert.Null(Registry.LocalMachine.OpenSubKey("SOFTWARE\Classes\.wltest\shellnew"))
+        editor.Invoke(New MethodInvoker(Sub()
+                                            item().Selected = True
+                                            editor.Butdel.PerformClick()
+                                        End Sub))
+        Assert.Null(Registry.LocalMachine.OpenSubKey("SOFTWARE\Classes\.wltest\ShellNew-"))
+        Assert.Null(editor.Invoke(Function() item()))
+        editor.Invoke(New MethodInvoker(AddressOf editor.Close))
+        ProgramRun.WaitUntil(returned)
+        Close(run)
+    End Sub
+
+    <Fact>
+    Public Sub HideDrivesDialogShowsAndWritesTheDriveMasks()
+        Registry.CurrentUser.CreateSubKey(ExplorerPolicies).SetValue("NoDrives", 1)
+        Dim run As ProgramRun = Start()
+        Dim returned As Func(Of Boolean) = Modal(Sub(f) ProgramRun.Call(f.pSecurity, "LLbhidedrive_LinkClicked", Nothing, Nothing))
+        Dim dialog As Drive = Window(Of Drive)()
+        dialog.Invoke(New MethodInvoker(Sub()
+                                            Dim a As CheckBox = dialog.GB1.Controls("CB10"), d As CheckBox = dialog.GB2.Controls("CB23")
+                                            Assert.True(a.Checked)
+                                            a.Checked = False
+                                            d.Checked = True
+                                            dialog.Butok.PerformClick()
+                                        End Sub))
+        ProgramRun.WaitUntil(returned)
+        Assert.Null(Registry.CurrentUser.OpenSubKey(ExplorerPolicies).GetValue("NoDrives"))
+        Assert.Equal(8, Registry.CurrentUser.OpenSubKey(ExplorerPolicies).GetValue("NoViewOnDrive"))
+        Close(run)
+    End Sub
+
+    ''' <summary>
+    ''' The password is kept as the hex codes of its characters, as the program reads it.
+    ''' </summary>
+    <Fact>
+    Public Sub PasswordGateClosesAfterThreeWrongTriesAndOpensForTheRightOne()
+        Registry.ClassesRoot.CreateSubKey(PasswordKey).SetValue("", "6B6579")
+        Dim run As ProgramRun = Start()
+        For attempt As Integer = 1 To 3
+            Dim gate As CheckPW = Window(Of CheckPW)()
+            gate.Invoke(New MethodInvoker(Sub()
+                                              gate.TB.Text = "nope"
+                                              gate.Butok.PerformClick()
+                                          End Sub))
+        Next
+        Assert.True(run.WaitForExit())
+        Assert.True(Application.OpenForms.OfType(Of Main)().All(Function(f) f.IsDisposed))
+        run = Start()
+        Dim pass As CheckPW = Window(Of CheckPW)()
+        pass.Invoke(New MethodInvoker(Sub()
+                                          pass.TB.Text = "key"
+                                          pass.Butok.PerformClick()
+                                      End Sub))
+        Assert.True(Read(Function(f) f.Visible AndAlso f.Enabled))
+        Close(run)
+    End Sub
+
+    ''' <summary>
+    ''' A language chosen in the Option panel is loaded at the next start, section by section.
+    ''' </summary>
+    <Fact>
+    Public Sub ChosenTranslationIsLoadedAtTheNextStart()
+        Directory.CreateDirectory(_language)
+        Dim text As New StringBuilder("[GENERAL]" & vbCrLf)
+        For word As Integer = 0 To 20
+            ' Word 16 is the file filter of the program pickers.
+            text.AppendLine(If(word = 16, "Programs|*.exe", "Word " & word))
+        Next
+        For Each section As String In New String() {"MAIN", "SYSTEM", "MEMORY", "STARTUP SHUTDOWN", "HARDWARE", "LUNG TUNG", "CONTEXT MENU", "TASKBAR STARTMENU",
+                                                  "DESKTOP ICON", "LOGON", "INFORMATION", "SECURITY", "WIZARD", "MISC", "OPTION", "SETTINGS", "PASSWORD"}
+            text.AppendLine("[" & section & "]").AppendLine("English")
+            If section = "MAIN" Then text.AppendLine("Error in {0}").AppendLine("Access denied").AppendLine("Restart Shell").AppendLine("Reload").AppendLine("Exit")
+            If section = "SYSTEM" Then text.AppendLine("Keep the kernel in memory")
+            For line As Integer = 1 To 120
+                text.AppendLine("Item A{ENTER}Item B{ENTER}Item C{ENTER}Item D{ENTER}Item E{ENTER}Item F{ENTER}Item G")
+            Next
+        Next
+        File.WriteAllText(Path.Combine(_language, "English.txt"), text.ToString)
+        Dim run As ProgramRun = Start()
+        Act(Sub(f)
+                f.pOption.CbBlanguage.SelectedItem = "English"
+                f.pOption.Butlanguage.PerformClick()
+            End Sub)
+        Close(run)
+        run = Start()
+        Assert.Equal("Keep the kernel in memory", Read(Function(f) f.psystem.CBdpe.Text))
+        Assert.Equal("Error in {0}", Read(Function(f) f.loi))
+        Assert.Equal("Exit", Read(Function(f) f.CMS.Items(2).Text))
+        Assert.Equal("Item A", Read(Function(f) f.pOption.GBoption.Text.Split(CChar(vbCr))(0)))
+        Close(run)
+    End Sub
+End Class
