@@ -44,8 +44,11 @@ Friend Class Main
         T.Start()
     End Sub
 
+    ''' <summary>
+    ''' Runs on the worker thread; what it shows goes through the window's thread.
+    ''' </summary>
     Private Sub StartUninstall()
-        Me.Text = "Uninstalling , please wait ..."
+        Invoke(New MethodInvoker(Sub() Me.Text = "Uninstalling , please wait ..."))
 
         If Not TryDelAll Then Detect()
 
@@ -54,12 +57,12 @@ Friend Class Main
 
         NGEN()
 
-        PB.PerformStep()
+        Invoke(New MethodInvoker(AddressOf PB.PerformStep))
 
         If Not TryDelAll Then
             AddText("Delete Files")
             DelFiles()
-            PB.PerformStep()
+            Invoke(New MethodInvoker(AddressOf PB.PerformStep))
         End If
 
         If Not TryDelAll Then
@@ -79,16 +82,16 @@ Friend Class Main
             DelSetting()
         End If
 
-        PB.PerformStep()
+        Invoke(New MethodInvoker(AddressOf PB.PerformStep))
 
         If CB1.Checked Then
             AddText("Delete all files in " & Path)
             DelDir()
         End If
 
-        PB.PerformStep()
+        Invoke(New MethodInvoker(AddressOf PB.PerformStep))
 
-        Me.Text = "Complete Uninstall"
+        Invoke(New MethodInvoker(Sub() Me.Text = "Complete Uninstall"))
 
         ' The manual-deletion notice is shown only when files actually remain under Path.
         If CantDelete AndAlso IO.Directory.GetFiles(Path, "*", IO.SearchOption.AllDirectories).Length > 0 Then
@@ -102,7 +105,7 @@ Friend Class Main
             Process.Start(Path)
         End If
 
-        Me.Close()
+        Invoke(New MethodInvoker(AddressOf Close))
     End Sub
 
     ' Load full path of files from 'UninstallData' Registry key .
@@ -371,6 +374,7 @@ Friend Class Main
     End Function
 
     Private Sub AddText(ByVal s As String, Optional ByVal PadLeft As Boolean = False)
+        If InvokeRequired Then Invoke(New MethodInvoker(Sub() AddText(s, PadLeft))) : Return
         If Not PadLeft Then
             TB.AppendText(s & xd)
         Else
@@ -381,6 +385,7 @@ Friend Class Main
     End Sub
 
     Private Sub AppendException(ByVal e As Exception)
+        If InvokeRequired Then Invoke(New MethodInvoker(Sub() AppendException(e))) : Return
         TB.AppendText(Space(5) & e.Message & xd)
         Me.TB.ScrollToCaret()
     End Sub

@@ -34,9 +34,7 @@ Public NotInheritable Class ProgramRun
             If _window Is Nothing Then
                 WaitUntil(Function() OpenForms().Any(Function(f) Not _before.Contains(f) AndAlso f.IsHandleCreated AndAlso f.Visible))
                 _window = OpenForms().First(Function(f) Not _before.Contains(f) AndAlso f.Visible)
-                ' Mono makes a form visible before its Load handlers have run: wait for its Shown.
-                Dim shown As FieldInfo = GetType(Form).GetField("shown_raised", BindingFlags.Instance Or BindingFlags.NonPublic)
-                If shown IsNot Nothing Then WaitUntil(Function() CBool(shown.GetValue(_window)))
+                WaitUntil(Function() IsShown(_window))
             End If
             Return _window
         End Get
@@ -51,6 +49,15 @@ Public NotInheritable Class ProgramRun
 
     Public Function [Get](Of T)(ByVal read As Func(Of Form, T)) As T
         Return DirectCast(Window.Invoke(read, Window), T)
+    End Function
+
+    ''' <summary>
+    ''' True once the form's Shown has been raised: Mono makes a form visible before its Load
+    ''' handlers have run.
+    ''' </summary>
+    Public Shared Function IsShown(ByVal form As Form) As Boolean
+        Dim shown As FieldInfo = GetType(Form).GetField("shown_raised", BindingFlags.Instance Or BindingFlags.NonPublic)
+        Return shown Is Nothing OrElse CBool(shown.GetValue(form))
     End Function
 
     ''' <summary>

@@ -26,6 +26,10 @@ Public Class WellaLorTests
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        ' A test that failed half-way leaves its windows open: close them before the next start.
+        For Each open As Form In Application.OpenForms.Cast(Of Form)().Reverse().Where(Function(f) f.IsHandleCreated AndAlso Not f.IsDisposed).ToArray()
+            open.Invoke(New MethodInvoker(AddressOf open.Close))
+        Next
         Registry.CurrentUser.DeleteSubKeyTree(AppKey, False)
         Registry.ClassesRoot.DeleteSubKeyTree(PasswordKey, False)
         Registry.CurrentUser.CreateSubKey(DesktopKey).DeleteValue("AutoEndTasks", False)
@@ -47,7 +51,7 @@ Public Class WellaLorTests
     Private Shared Function Window(Of T As Form)() As T
         Dim found As T = Nothing
         ProgramRun.WaitUntil(Function()
-                                 found = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible)
+                                 found = Application.OpenForms.OfType(Of T)().FirstOrDefault(Function(f) f.Visible AndAlso ProgramRun.IsShown(f))
                                  Return found IsNot Nothing
                              End Function, 60)
         Return found

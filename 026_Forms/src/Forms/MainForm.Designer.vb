@@ -1,17 +1,17 @@
 Namespace Forms
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class MainForm
-    Inherits MineLor.CommonForm
+    Inherits ThemedForm
 
     'フォームがコンポーネントの一覧をクリーンアップするために dispose をオーバーライドします。
     <System.Diagnostics.DebuggerNonUserCode()> _
-    Protected Overrides Sub Dispose2(ByVal disposing As Boolean)
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         Try
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
             End If
         Finally
-            MyBase.Dispose2(disposing)
+            MyBase.Dispose(disposing)
         End Try
     End Sub
 
@@ -47,7 +47,7 @@ Partial Class MainForm
         Me.ButUp = New ComponentFactory.Krypton.Toolkit.KryptonButton
         Me.CommonTextProvider1 = New MineLor.CommonTextProvider
         Me.LbIntro = New ComponentFactory.Krypton.Toolkit.KryptonHeader
-        Me.LayoutExtender1 = New MineLor.LayoutExtender
+        Me.LayoutExtender1 = New GroupArranger
         Me.Panel1 = New System.Windows.Forms.Panel
         CType(Me.NUD, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.Panel1.SuspendLayout()
@@ -184,7 +184,7 @@ Partial Class MainForm
         '
         'LbInterval
         '
-        Me.LayoutExtender1.SetAlignment(Me.LbInterval, 1)
+        Me.LayoutExtender1.SetArrangeGroup(Me.LbInterval, 1)
         Me.LbInterval.Location = New System.Drawing.Point(3, 3)
         Me.LbInterval.Name = "LbInterval"
         Me.LbInterval.Size = New System.Drawing.Size(147, 20)
@@ -207,8 +207,8 @@ Partial Class MainForm
         '
         'NUD
         '
-        Me.LayoutExtender1.SetAlignment(Me.NUD, 1)
-        Me.LayoutExtender1.SetVerticalAlignment(Me.NUD, 1)
+        Me.LayoutExtender1.SetArrangeGroup(Me.NUD, 1)
+        Me.LayoutExtender1.SetArrangeGroupIndex(Me.NUD, 1)
         Me.NUD.Location = New System.Drawing.Point(156, 2)
         Me.NUD.Maximum = New Decimal(New Integer() {86400, 0, 0, 0})
         Me.NUD.Minimum = New Decimal(New Integer() {1, 0, 0, 0})
@@ -307,7 +307,7 @@ Partial Class MainForm
         '
         'MainForm
         '
-        Me.FormOptions.SetRememberLayout(True)
+        Me.FormSettings.Enabled = True
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(634, 524)
@@ -355,7 +355,7 @@ Partial Class MainForm
     Private WithEvents CommonTextProvider1 As MineLor.CommonTextProvider
     Private WithEvents ButUp As ComponentFactory.Krypton.Toolkit.KryptonButton
     Private WithEvents LbIntro As ComponentFactory.Krypton.Toolkit.KryptonHeader
-    Private WithEvents LayoutExtender1 As MineLor.LayoutExtender
+    Private WithEvents LayoutExtender1 As GroupArranger
     Private WithEvents Panel1 As System.Windows.Forms.Panel
 
 End Class

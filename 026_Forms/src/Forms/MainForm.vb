@@ -6,8 +6,8 @@ Imports ScreenSaverRandomizer
 
 Namespace Forms
     Partial Friend Class MainForm
-        Inherits MineLor.CommonForm
-        Implements MineLor.ILanguageAware
+        Inherits ThemedForm
+        Implements IMenuVisitor
 
         Private Enum Stage
             First
@@ -30,7 +30,7 @@ Namespace Forms
 
         Private mScreenSaverList As String()
         Private mDefaultScreenSaverList As String()
-        Private WithEvents mLanguageAwareManager As MineLor.LanguageAwareManager
+        Private WithEvents mLanguageAwareManager As ColumnSorter
 
 
         Public Sub New()
@@ -38,11 +38,9 @@ Namespace Forms
             Me.InitializeComponent()
 
             ' InitializeComponent() 呼び出しの後で初期化を追加します。
-            Me.mLanguageAwareManager = MineLor.LanguageAwareManager.Create(Me.LV, New MineLor.LanguageAwareManager.TextOf() {MineLor.LanguageAwareManager.TextOf.DesForm, MineLor.LanguageAwareManager.TextOf.DesPanel})
-            Me.mLanguageAwareManager.UpdateColumnHeaders()
-            Me.mLanguageAwareManager.SortByTextChange()
-            MineLor.Language.AddLanguageAware(Me)
-            MineLor.Language.AssignTheme(Me)
+            Me.mLanguageAwareManager = ColumnSorter.Attach(Me.LV, New ColumnSorter.ColumnKind() {ColumnSorter.ColumnKind.Checked, ColumnSorter.ColumnKind.Number})
+            FormRegistry.RegisterVisitor(Me)
+            FormRegistry.FormProcessing(Me)
             Me.ResetContent()
         End Sub
 
@@ -70,13 +68,13 @@ Namespace Forms
             ' Setting Checked raises CheckedChanged, so BeScreenSaver runs when the stored value
             ' differs from the box, rewriting the registry and broadcasting. The path match
             ' ignores case.
-            Me.CBInstall.Checked = String.Compare(CStr(mix_Registry.GetSingle(RegKeyDeskTop, RegValueScreenSaver)), Constants.DefaultScreenSaverPath, True) = 0
+            Me.CBInstall.Checked = String.Compare(CStr(RegistryHelper.GetRawValue(RegKeyDeskTop, RegValueScreenSaver)), Constants.DefaultScreenSaverPath, True) = 0
 
             Me.mScreenSaverList = New String() {}
             Me.mDefaultScreenSaverList = New String() {}
 
-            Dim tKey As RegistryKey = Program.Host.CurrentUser.SubKey
-            If RegistryValueHelper.IsValueExistsAndHasDataTyped(tKey, Setting.ScreenSavers.ToString, RegistryValueKind.MultiString) = True Then
+            Dim tKey As RegistryKey = Program.Host.Settings.Key
+            If RegistryKeyChecker.amb(tKey, Setting.ScreenSavers.ToString, RegistryValueKind.MultiString) = True Then
                 Dim tList As New List(Of String)
                 For Each ss As String In CType(tKey.GetValue(Setting.ScreenSavers.ToString), String())
                     ' Stored entries whose file no longer exists are dropped on load. The rest
@@ -89,7 +87,7 @@ Namespace Forms
                 Me.mScreenSaverList = tList.ToArray
             End If
 
-            If RegistryValueHelper.IsValueExistsAndHasDataTyped(tKey, Setting.SelectedScreenSavers.ToString, RegistryValueKind.MultiString) = True Then
+            If RegistryKeyChecker.amb(tKey, Setting.SelectedScreenSavers.ToString, RegistryValueKind.MultiString) = True Then
                 Dim tList As New List(Of String)
                 For Each ss As String In CType(tKey.GetValue(Setting.SelectedScreenSavers.ToString), String())
                     If System.IO.File.Exists(ss) = True Then
@@ -101,12 +99,12 @@ Namespace Forms
             End If
 
             ' The interval defaults to 1 when no value is stored.
-            Me.NUD.Value = CDec(RegistryValueHelper.GetSingle(Of Integer)(tKey, Setting.Interval.ToString, 1))
+            Me.NUD.Value = CDec(RegistryHelper.GetValue(Of Integer)(tKey, Setting.Interval.ToString, 1))
             If Me.NUD.Value < 1 Then
                 Me.NUD.Value = 1
             End If
 
-            Me.CBRandom.Checked = RegistryValueHelper.GetSingle(Of Boolean)(tKey, Setting.Random.ToString, False)
+            Me.CBRandom.Checked = RegistryHelper.GetValue(Of Boolean)(tKey, Setting.Random.ToString, False)
 
             tKey = Nothing
         End Sub
@@ -135,7 +133,7 @@ Namespace Forms
                     ' from index 3.
                     item.SubItems.Add(aFile)            ' 4
 
-                    Dim anIcon As System.Drawing.Icon = New Win32File(aFile).ExtractIcon(True)
+                    Dim anIcon As System.Drawing.Icon = New ShellFileInfo(aFile).Icon(True)
                     If anIcon IsNot Nothing Then
                         ' If the icon cannot be added, the row is kept without an icon.
                         Try
@@ -158,7 +156,7 @@ Namespace Forms
                     End If
 
                     item.Tag = tTag
-                    item.Checked = ScreenSaverFileHelper.Contains(Me.mDefaultScreenSaverList, aFile)
+                    item.Checked = ListHelpers.ContainsIgnoreCase(Me.mDefaultScreenSaverList, aFile)
                 End If
             Next
         End Sub
@@ -187,9 +185,9 @@ Namespace Forms
         End Sub
 
         Private Sub ApplyChange(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButOK.Click
-            Dim tKey As RegistryKey = Program.Host.CurrentUser.SubKey
+            Dim tKey As RegistryKey = Program.Host.Settings.Key
             ' Checked paths are saved in list order, so reordering changes the fixed order.
-            tKey.SetValue(Setting.SelectedScreenSavers.ToString, ScreenSaverFileHelper.GetCheckList(Me.LV, ScreenSaverFileHelper.ItemState.Checked, 3))
+            tKey.SetValue(Setting.SelectedScreenSavers.ToString, ListViewHelper.GetColumnValues(Me.LV, ListViewScope.Checked, 3))
 
             Dim tList As New List(Of String)
             For Each item As ListViewItem In Me.LV.Items
@@ -250,17 +248,17 @@ Namespace Forms
         ''' <summary>
         ''' This renumbers the serial column for both the changing and changed events.
         ''' </summary>
-        Private Sub ListViewChanged(ByVal sender As Object, ByVal args As MineLor.LanguageAwareManager.ListViewChangedArgs) Handles mLanguageAwareManager.ListViewChanged, mLanguageAwareManager.ListViewChanging
+        Private Sub ListViewChanged(ByVal sender As Object, ByVal args As ColumnSorter.SortChangedEventArgs) Handles mLanguageAwareManager.SortChanged
             Me.UpSerial()
         End Sub
 
         Private Sub MoveDown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButDown.Click
-            ScreenSaverFileHelper.MoveSelected(Me.LV, MoveDirection.Down)
+            ListItemMover.MoveFirstSelectedItemUpOrDownInAListView(Me.LV, MoveDirection.Down)
             Me.UpSerial()
         End Sub
 
         Private Sub MoveUp(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButUp.Click
-            ScreenSaverFileHelper.MoveSelected(Me.LV, MoveDirection.Up)
+            ListItemMover.MoveFirstSelectedItemUpOrDownInAListView(Me.LV, MoveDirection.Up)
             Me.UpSerial()
         End Sub
 
@@ -272,16 +270,16 @@ Namespace Forms
             Next
         End Sub
 
-        Private Sub Krypton_LanguageChanged(ByVal sender As MineLor.LanguageAware) Implements MineLor.ILanguageAware.LanguageChanged
+        Private Sub Krypton_LanguageChanged(ByVal sender As ConfigNode) Implements IMenuVisitor.Leave
             ' This fills {0} with the window title, e.g. "Dùng {0}" becomes "Dùng ScreenSaver
             ' Randomizer".
             Me.CBInstall.Text = CStr(String.Format(Me.CBInstall.Text, Me.Text))
         End Sub
 
-        Private Sub Krypton_LanguageChanging(ByVal sender As MineLor.LanguageAware) Implements MineLor.ILanguageAware.LanguageChanging
+        Private Sub Krypton_LanguageChanging(ByVal sender As ConfigNode) Implements IMenuVisitor.Visit
         End Sub
 
-        Private Function Identify() As String Implements ILanguageAware.LanguageAwareName
+        Private Function Identify() As String Implements IMenuVisitor.GetName
             Return "ScreenSaverRandomizer.MainForm"
         End Function
     End Class

@@ -1,9 +1,9 @@
 Namespace Forms
  Friend NotInheritable Class Program
 #Region ""
-  Private Shared _host As ScreenSaverHost
+  Private Shared _host As ApplicationHost
 
-  Public Shared ReadOnly Property Host As ScreenSaverHost
+  Public Shared ReadOnly Property Host As ApplicationHost
    Get
     Return _host
    End Get
@@ -30,7 +30,7 @@ Namespace Forms
     End If
    End If
 
-   _host = New ScreenSaverHost(A_0, formType, MineLor.WellaLor.ApplicationName.ScreenSaverRandomizer)
+   _host = New ApplicationHost(A_0, formType, MineLor.WellaLor.ApplicationName.ScreenSaverRandomizer)
    _host.WindowBehaviour = DisplayMode.independent_window
    _host.Visible = visible
    _host.Run()

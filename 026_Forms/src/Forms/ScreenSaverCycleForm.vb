@@ -33,7 +33,7 @@ Namespace Forms
             End If
 
             With Me
-                .Size = ScreenSaverInfo.a.b.Size
+                .Size = ScreenLayout.Instance.Bounds.Size
                 .BackColor = Color.Black
                 .Location = New Point(0, 0)
                 ' Raised and then dropped after Show, so the form comes to the front once without
@@ -46,9 +46,9 @@ Namespace Forms
             _NextSavers()
 
             With cycleTimer
-                ' Converts minutes to milliseconds, so 5 becomes 300000. Values above 35791
-                ' minutes overflow Integer.
-                .Interval = intervalMinutes * 60000
+                ' Converts minutes to milliseconds, so 5 becomes 300000. A timer waits at most
+                ' Integer.MaxValue milliseconds (about 35791 minutes), so longer intervals wait that.
+                .Interval = Math.Min(intervalMinutes * 60000L, Integer.MaxValue)
                 .Start()
             End With
 
@@ -56,10 +56,10 @@ Namespace Forms
         End Sub
 
         Private Function _LoadSetting() As Boolean
-            Dim settingKey As RegistryKey = Program.Host.a.b
+            Dim settingKey As RegistryKey = Program.Host.Settings.Key
 
             'SelectedScreenSavers
-            If RegistryValueHelper.a(settingKey, Setting.SelectedScreenSavers.ToString, RegistryValueKind.MultiString) Then
+            If RegistryKeyChecker.amb(settingKey, Setting.SelectedScreenSavers.ToString, RegistryValueKind.MultiString) Then
                 Dim buffer_savers As New List(Of String)
 
                 For Each saver As String In CType(settingKey.GetValue(Setting.SelectedScreenSavers.ToString.ToString), String())
@@ -84,38 +84,39 @@ Namespace Forms
             End If
 
             'NextScreenSavers
-            If RegistryValueHelper.a(settingKey, Setting.NextScreenSavers.ToString, RegistryValueKind.MultiString) Then
+            If RegistryKeyChecker.amb(settingKey, Setting.NextScreenSavers.ToString, RegistryValueKind.MultiString) Then
                 For Each saver As String In CType(settingKey.GetValue(Setting.NextScreenSavers.ToString), String())
-                    If (ScreenSaverFileHelper.a(screenSavers, saver)) Then
+                    If (ListHelpers.ContainsIgnoreCase(screenSavers, saver)) Then
                         nextScreenSavers.Add(saver)
                     End If
                 Next
             End If
 
             'Interval
-            intervalMinutes = RegistryValueHelper.a(Of Integer)(settingKey, Setting.Interval.ToString, 1)
+            intervalMinutes = RegistryHelper.GetValue(Of Integer)(settingKey, Setting.Interval.ToString, 1)
             ' Timer intervals must be positive, so stored values of 0 or below become one minute.
             If (intervalMinutes < 1) Then
                 intervalMinutes = 1
             End If
 
             'Random
-            randomOrder = RegistryValueHelper.a(Of Boolean)(settingKey, Setting.Random.ToString, False)
+            randomOrder = RegistryHelper.GetValue(Of Boolean)(settingKey, Setting.Random.ToString, False)
 
             settingKey = Nothing
             Return True
         End Function
 
         Private Sub screenSaverProcess_Exited(ByVal sender As Object, ByVal e As EventArgs) Handles screenSaverProcess.Exited
-            ' Exits caused by _NextSavers stopping the old saver must not close the form.
-            If isSwitching Then
+            ' Exits caused by _NextSavers stopping the old saver must not close the form. Such an
+            ' exit can come in after the next saver started, so one while a saver runs is ignored.
+            If isSwitching OrElse IsRunning() Then
                 Return
             End If
 
             ' Saving the queue lets the next run resume the cycle. A failed write is ignored and
             ' the form still closes.
             Try
-                Program.Host.a.b.SetValue(Setting.NextScreenSavers.ToString, nextScreenSavers.ToArray)
+                Program.Host.Settings.Key.SetValue(Setting.NextScreenSavers.ToString, nextScreenSavers.ToArray)
             Catch
             Finally
                 Close()
