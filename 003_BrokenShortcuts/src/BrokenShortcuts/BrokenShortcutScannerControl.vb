@@ -60,15 +60,15 @@ Partial Class BrokenShortcutScannerControl
     End Class
 
 #Region "Interface Implements"
-    Public Sub OnScanStarted(ByVal entry As ScanEntry) Implements IScanItem.OnScanStarted
+    Public Sub OnScanStarted(ByVal entry As ScanEntry) Implements IScanItem.Visit
 
     End Sub
 
-    Public Sub OnScanCompleted(ByVal entry As ScanEntry) Implements IScanItem.OnScanCompleted
+    Public Sub OnScanCompleted(ByVal entry As ScanEntry) Implements IScanItem.Leave
 
     End Sub
 
-    Public Function ControlId() As String Implements IScanItem.ControlId
+    Public Function ControlId() As String Implements IScanItem.GetName
         Return "DiskCleaner.BrokenShortcutScannerControl"
     End Function
 #End Region

@@ -7,11 +7,11 @@ Partial Friend Class DuplicateSkippedForm
 
 	'Form overrides dispose to clean up the component list.
 	<System.Diagnostics.DebuggerNonUserCode()> _
-	Protected Overrides Sub Dispose2(ByVal disposing As Boolean)
+	Protected Overrides Sub Dispose(ByVal disposing As Boolean)
 		If disposing AndAlso components IsNot Nothing Then
 			components.Dispose()
 		End If
-		MyBase.Dispose2(disposing)
+		MyBase.Dispose(disposing)
 	End Sub
 
 	'Required by the Windows Form Designer
@@ -50,7 +50,7 @@ Partial Friend Class DuplicateSkippedForm
 		'
 		'ButDel
 		'
-		Me.KryptonAdded.SetKryptonAdded(Me.ButDel, MineLor.CommonText.Delete)
+		Me.KryptonAdded.SetCommonText(Me.ButDel, MineLor.CommonText.Delete)
 		Me.ButDel.Location = New System.Drawing.Point(126, 218)
 		Me.ButDel.Name = "ButDel"
 		Me.ButDel.Size = New System.Drawing.Size(100, 25)
@@ -65,7 +65,7 @@ Partial Friend Class DuplicateSkippedForm
 		'
 		'ButAdd
 		'
-		Me.KryptonAdded.SetKryptonAdded(Me.ButAdd, MineLor.CommonText.Add)
+		Me.KryptonAdded.SetCommonText(Me.ButAdd, MineLor.CommonText.Add)
 		Me.ButAdd.Location = New System.Drawing.Point(20, 218)
 		Me.ButAdd.Name = "ButAdd"
 		Me.ButAdd.Size = New System.Drawing.Size(100, 25)
@@ -108,11 +108,11 @@ Partial Friend Class JunkSkippedForm
 
 	'Form overrides dispose to clean up the component list.
 	<System.Diagnostics.DebuggerNonUserCode()> _
-	Protected Overrides Sub Dispose3(ByVal disposing As Boolean)
+	Protected Overrides Sub Dispose(ByVal disposing As Boolean)
 		If disposing AndAlso components IsNot Nothing Then
 			components.Dispose()
 		End If
-		MyBase.Dispose3(disposing)
+		MyBase.Dispose(disposing)
 	End Sub
 
 	'Required by the Windows Form Designer
@@ -151,7 +151,7 @@ Partial Friend Class JunkSkippedForm
 		'
 		'ButDel
 		'
-		Me.KryptonAdded.SetKryptonAdded(Me.ButDel, MineLor.CommonText.Delete)
+		Me.KryptonAdded.SetCommonText(Me.ButDel, MineLor.CommonText.Delete)
 		Me.ButDel.Location = New System.Drawing.Point(125, 218)
 		Me.ButDel.Name = "ButDel"
 		Me.ButDel.Size = New System.Drawing.Size(100, 25)
@@ -166,7 +166,7 @@ Partial Friend Class JunkSkippedForm
 		'
 		'ButAdd
 		'
-		Me.KryptonAdded.SetKryptonAdded(Me.ButAdd, MineLor.CommonText.Add)
+		Me.KryptonAdded.SetCommonText(Me.ButAdd, MineLor.CommonText.Add)
 		Me.ButAdd.Location = New System.Drawing.Point(19, 218)
 		Me.ButAdd.Name = "ButAdd"
 		Me.ButAdd.Size = New System.Drawing.Size(100, 25)

@@ -5,14 +5,16 @@ Namespace BrokenShortcuts
 Friend NotInheritable Class DuplicateSkippedForm
 	Inherits KryptonForm
 
+	Private fu As DuplicateFileScanner
+
 	''' <summary>
 	''' The scanner is kept so the edited skip list can be written back to it on close.
 	''' </summary>
 	Public Sub New(ByVal lp As DuplicateFileScanner)
 		InitializeComponent()
 
-		LV.d()
-		LV.c()
+		KryptonAdded.LoadTexts()
+		KryptonAdded.ApplyTexts()
 		fu = lp
 	End Sub
 
@@ -57,11 +59,13 @@ End Class
 Friend NotInheritable Class JunkSkippedForm
 	Inherits KryptonForm
 
+	Private iv As JunkFileScanner
+
 	Public Sub New(ByVal lp As JunkFileScanner)
 		InitializeComponent()
 
-		LV.d()
-		LV.c()
+		KryptonAdded.LoadTexts()
+		KryptonAdded.ApplyTexts()
 		iv = lp
 	End Sub
 

@@ -10,7 +10,7 @@ Namespace BrokenShortcuts
         ''' One shared type-info object parses and saves the file-type list for all instances.
         ''' </summary>
         Shared Sub New()
-            fileTypeInfo = New ScanEntry.EntryTypeInfo(ScanEntry.EntryTypeInfo.EntryType.ContentCommonFileTypes)
+            fileTypeInfo = New ScanEntry.IniParser(CType(195, ScanEntry.IniParser.IniOptions))
         End Sub
         Public Sub New()
             ' All three match criteria default to on, the same as in ResetSettings.
@@ -46,13 +46,13 @@ Namespace BrokenShortcuts
                     Return
                 End If
                 Dim lstext As New List(Of String)
-                For Each child As ScanEntry In Me.ApplyRootItem.Children
-                    For Each opt As ScanEntry.EntryOption In child.Options
+                For Each child As ScanEntry In Me.ApplyRootItem.Childs
+                    For Each opt As ScanEntry.Setting In child.Settings
                         If Not String.IsNullOrEmpty(CStr(opt.Value)) Then
                             Dim last As Integer = DirectCast(opt.Value, String).IndexOf("="c)
                             If last >= 0 Then
                                 If Boolean.Parse(DirectCast(opt.Value, String).Substring(last + 1)) Then
-                                    lstext.Add(opt.Name.ToLower)
+                                    lstext.Add(opt.Key.ToLower)
                                 End If
                             End If
                         End If
@@ -88,7 +88,7 @@ Namespace BrokenShortcuts
             If Me.fileTypeLines Is Nothing Then
                 Me.fileTypeLines = LoadDefaultFileTypes()
             End If
-            Me.ApplyRootItem = fileTypeInfo.Load(Me.fileTypeLines)
+            Me.ApplyRootItem = fileTypeInfo.ParseLines(Me.fileTypeLines)
             Me.sameName = RegistryValueReader.GetValue(Of Boolean)(settings, "SameName", True)
             Me.sameSize = RegistryValueReader.GetValue(Of Boolean)(settings, "SameSize", True)
             Me.sameDate = RegistryValueReader.GetValue(Of Boolean)(settings, "SameDate", True)
@@ -108,6 +108,9 @@ Namespace BrokenShortcuts
                 ' FileGroup.
                 group(i) = New ListViewGroup(fp.Tag)
                 group(i).Tag = fp
+                ' The group is put in the list first: Mono's ListView takes items into a group only
+                ' once the group is in a list.
+                lst.Groups.Add(group(i))
                 Dim item(fp.Entries.Length - 1) As ListViewItem
                 For j As Integer = 0 To item.Length - 1
                     Dim f As FileInfoEntry = fp.Entries(j)
@@ -120,7 +123,6 @@ Namespace BrokenShortcuts
                 ' collection to be shown at all.
                 lst.Items.AddRange(item)
             Next
-            lst.Groups.AddRange(group)
             lst.EndUpdate()
         End Sub
         Public Overrides Sub ResetSettings()
@@ -130,13 +132,13 @@ Namespace BrokenShortcuts
             Me.sameDate = True
             Me.scanAllFiles = False
             Me.fileTypeLines = LoadDefaultFileTypes()
-            Me.ApplyRootItem = fileTypeInfo.Load(Me.fileTypeLines)
+            Me.ApplyRootItem = fileTypeInfo.ParseLines(Me.fileTypeLines)
         End Sub
         Public Overrides Sub SaveSettings(ByVal Settings As RegistryKey)
             MyBase.SaveSettings(Settings)
             ' The file-type list is saved back from ApplyRootItem, so option changes made through
             ' it persist.
-            Settings.SetValue("FileTypesIniContent", TextListCodec.ToLines(fileTypeInfo.Save(Me.ApplyRootItem, False)))
+            Settings.SetValue("FileTypesIniContent", TextListCodec.ToLines(fileTypeInfo.ToIniString(Me.ApplyRootItem, False)))
             Settings.SetValue("SameName", Me.sameName)
             Settings.SetValue("SameSize", Me.sameSize)
             Settings.SetValue("SameDate", Me.sameDate)

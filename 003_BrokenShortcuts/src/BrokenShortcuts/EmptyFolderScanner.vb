@@ -6,7 +6,7 @@ Namespace BrokenShortcuts
 #Region "Properties"
         Public Overrides ReadOnly Property ListView As ListView
             Get
-                Return Me.folderView.ListView
+                Return Me.folderView.ResultsView
             End Get
         End Property
         Public Overrides ReadOnly Property Id As String
@@ -30,7 +30,7 @@ Namespace BrokenShortcuts
         Public Overrides Sub Initialize()
             MyBase.Initialize()
             ' Reads the view's Auto option, so the view must already exist.
-            Me.autoScan = Me.folderView.Auto
+            Me.autoScan = Me.folderView.ZeroFilesOnly
         End Sub
 #End Region
 

@@ -69,7 +69,7 @@ Namespace BrokenShortcuts
             Settings.SetValue("ScanZeroFile", Me.scanZeroFiles)
         End Sub
         Private Shared Function LoadDefaultFileTypes() As String()
-            Return AppUtilities.Explode(Global.Scanning.Localization.Strings.JunkFileTypes, vbCrLf)
+            Return ListViewHelper.SplitString(Global.Scanning.Localization.Strings.JunkFileTypes, vbCrLf)
         End Function
 #End Region
 

@@ -18,13 +18,13 @@ Friend NotInheritable Class CleanerHost
         DirectCast(host, IAppLifecycle).SingleInstance = True
 
         ' Loaded before Run so the main window starts with stored options.
-        Settings.Load(host.GetSettingsStore().GetKey())
+        Settings.Load(host.Settings.Key)
         Control.CheckForIllegalCrossThreadCalls = False
 
         DirectCast(host, IAppLifecycle).Run()
 
         ' Reached only after Run returns, so session changes are written on exit.
-        Settings.Save(host.GetSettingsStore().GetKey())
+        Settings.Save(host.Settings.Key)
 
     End Sub
 

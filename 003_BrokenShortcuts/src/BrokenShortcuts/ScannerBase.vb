@@ -97,14 +97,14 @@ Namespace BrokenShortcuts
         ''' </summary>
         Protected Sub DeleteItem(ByVal path As String)
             If Options.CleanRecycleBin Then
-                FileDeleter.Delete(path, True)
+                ShellOperations.ExploreFolder(path, True)
             Else
                 FileSystemHelper.Delete(path)
             End If
         End Sub
         Protected Sub DeleteItemPermanently(ByVal path As String)
             If Options.CleanRecycleBin Then
-                FileDeleter.Delete(path, True)
+                ShellOperations.ExploreFolder(path, True)
             Else
                 FileSystemHelper.Delete(path, True)
             End If
@@ -115,6 +115,7 @@ Namespace BrokenShortcuts
             Me.isChecking = True
             Me.RemoveChecked(Me.ListView.CheckedIndices)
             Me.isChecking = False
+            Me.isCancelled = False
             RaiseEvent SelectionChanged(Me, EventArgs.Empty)
         End Sub
         Public Overridable Sub LoadSettings(ByVal settings As RegistryKey)
@@ -225,9 +226,9 @@ Namespace BrokenShortcuts
 #End Region
 
 #Region "Interface Implementations"
-        Private Sub SaveLanguage(ByVal entry As ScanEntry) Implements IScanItem.SaveLanguage
+        Private Sub SaveLanguage(ByVal entry As ScanEntry) Implements IScanItem.Leave
         End Sub
-        Private Sub LoadLanguage(ByVal entry As ScanEntry) Implements IScanItem.LoadLanguage
+        Private Sub LoadLanguage(ByVal entry As ScanEntry) Implements IScanItem.Visit
             ' The same variable is reused for both lookups. An absent attribute leaves the current
             ' text unchanged.
             Dim value As String = Nothing
@@ -238,7 +239,7 @@ Namespace BrokenShortcuts
                 Me.Description = value
             End If
         End Sub
-        Private Function GetFullName() As String Implements IScanItem.FullName
+        Private Function GetFullName() As String Implements IScanItem.GetName
             ' For example, "DiskCleaner.Scanner.DuplicateFile".
             Return String.Concat("DiskCleaner.Scanner.", Me.Id)
         End Function

@@ -41,7 +41,7 @@ Friend NotInheritable Class FileGroup
 		' which is not a valid index.
 		Dim kr As Integer = 0
 		For i As Integer = 1 To ((Entries.Length - 1))
-			If Entries(kr).ef < Entries(i).ef Then kr = i
+			If Entries(kr).Modified < Entries(i).Modified Then kr = i
 		Next
 		Return kr
 	End Function
@@ -56,7 +56,7 @@ Friend NotInheritable Class FileGroup
 		' still returns 0.
 		Dim cq As Integer = 0
 		For i As Integer = 1 To ((Entries.Length - 1))
-			If Entries(cq).ef > Entries(i).ef Then cq = i
+			If Entries(cq).Modified > Entries(i).Modified Then cq = i
 		Next
 		Return cq
 	End Function
@@ -71,7 +71,7 @@ Friend NotInheritable Class FileGroup
 		' Ties keep the first entry. For values 5, 9, 9 the result is 1.
 		Dim kr As Integer = 0
 		For i As Integer = 1 To ((Entries.Length - 1))
-			If Entries(kr).ee < Entries(i).ee Then kr = i
+			If Entries(kr).Size < Entries(i).Size Then kr = i
 		Next
 		Return kr
 	End Function
@@ -85,7 +85,7 @@ Friend NotInheritable Class FileGroup
 		' Ties keep the first entry. For values 7, 3, 3 the result is 1.
 		Dim cq As Integer = 0
 		For i As Integer = 1 To ((Entries.Length - 1))
-			If Entries(cq).ee > Entries(i).ee Then cq = i
+			If Entries(cq).Size > Entries(i).Size Then cq = i
 		Next
 		Return cq
 	End Function

@@ -23,16 +23,16 @@ Partial Class EmptyFolderScannerControl
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
-        Me.pathLabel = New c.c.c
+        Me.pathLabel = New MineLor.CommonTextProvider
         Me.nameColumn = New System.Windows.Forms.ColumnHeader
         Me.zeroFilesRadio = New ComponentFactory.Krypton.Toolkit.KryptonRadioButton
         Me.emptyOnlyRadio = New ComponentFactory.Krypton.Toolkit.KryptonRadioButton
-        Me.resultsList = New c.c.ShortcutListView
+        Me.resultsList = New ShortcutListView
         Me.SuspendLayout()
         '
         'nameColumn
         '
-        Me.pathLabel.a(Me.nameColumn, MineLor.CommonText.FolderName)
+        Me.pathLabel.SetCommonText(Me.nameColumn, MineLor.CommonText.FolderName)
         Me.nameColumn.Text = "Tên thư mục"
         Me.nameColumn.Width = 600
         '
@@ -88,10 +88,10 @@ Partial Class EmptyFolderScannerControl
         Me.PerformLayout()
 
     End Sub
-    Private WithEvents pathLabel As c.c.c
+    Private WithEvents pathLabel As MineLor.CommonTextProvider
     Private WithEvents zeroFilesRadio As ComponentFactory.Krypton.Toolkit.KryptonRadioButton
     Private WithEvents emptyOnlyRadio As ComponentFactory.Krypton.Toolkit.KryptonRadioButton
-    Private WithEvents resultsList As c.c.ShortcutListView
+    Private WithEvents resultsList As ShortcutListView
     Private WithEvents nameColumn As System.Windows.Forms.ColumnHeader
 End Class
 End Namespace
