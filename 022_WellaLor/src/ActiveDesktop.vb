@@ -14,7 +14,7 @@ Friend NotInheritable Class NoComponents
     ''' </summary>
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bmj & "\ActiveDesktop", "NoComponents", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bmj & "\ActiveDesktop", "NoComponents", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bmm, "NoComponents", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -30,7 +30,7 @@ Friend NotInheritable Class NoAddingComponents
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bmj & "\ActiveDesktop", "NoAddingComponents", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bmj & "\ActiveDesktop", "NoAddingComponents", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bmm, "NoAddingComponents", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -46,7 +46,7 @@ Friend NotInheritable Class NoDeletingComponents
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bmj & "\ActiveDesktop", "NoDeletingComponents", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bmj & "\ActiveDesktop", "NoDeletingComponents", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bmm, "NoDeletingComponents", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -62,7 +62,7 @@ Friend NotInheritable Class NoEditingComponents
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bmj & "\ActiveDesktop", "NoEditingComponents", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bmj & "\ActiveDesktop", "NoEditingComponents", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bmm, "NoEditingComponents", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -78,7 +78,7 @@ Friend NotInheritable Class NoClosingComponents
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bmj & "\ActiveDesktop", "NoClosingComponents", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bmj & "\ActiveDesktop", "NoClosingComponents", False)
         End Get
         Set(value As Boolean)
             ' The same read and write key pair applies here as for NoComponents.
@@ -97,7 +97,7 @@ Friend NotInheritable Class NoHtmlWallPaper
         Get
             ' The string keeps the policy spelling NoHTMLWallPaper rather than the class name.
             ' Registry value names ignore case, but the text must otherwise match exactly.
-            Return RegistryHelper.b(RegistryHelper2.bmj & "\ActiveDesktop", "NoHTMLWallPaper", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bmj & "\ActiveDesktop", "NoHTMLWallPaper", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bmm, "NoHTMLWallPaper", 1, 0, RegistryHelper2.RegistryHiveKind.b)

@@ -14,7 +14,7 @@ Friend NotInheritable Class NoAddRemovePrograms
     ''' </summary>
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.s, "NoAddRemovePrograms", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.s, "NoAddRemovePrograms", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.s, "NoAddRemovePrograms", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -33,7 +33,7 @@ Friend NotInheritable Class NoRemovePage
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.s, "NoRemovePage", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.s, "NoRemovePage", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.s, "NoRemovePage", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -46,7 +46,7 @@ Friend NotInheritable Class NoAddPage
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.s, "NoAddPage", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.s, "NoAddPage", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.s, "NoAddPage", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -59,7 +59,7 @@ Friend NotInheritable Class NoWindowsSetupPage
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.s, "NoWindowsSetupPage", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.s, "NoWindowsSetupPage", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.s, "NoWindowsSetupPage", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -72,7 +72,7 @@ Friend NotInheritable Class NoChooseProgramsPage
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.s, "NoChooseProgramsPage", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.s, "NoChooseProgramsPage", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.s, "NoChooseProgramsPage", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -88,7 +88,7 @@ Friend NotInheritable Class NoSupportInfo
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.s, "NoSupportInfo", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.s, "NoSupportInfo", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.s, "NoSupportInfo", 1, 0, RegistryHelper2.RegistryHiveKind.b)

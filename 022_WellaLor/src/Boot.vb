@@ -70,7 +70,7 @@ Friend NotInheritable Class ReportBootOkTweak
         Get
             ' Read through RegistryHelper.GetBoolValue, a different helper from the one the setter
             ' uses.
-            Return RegistryHelper.GetBoolValue(RegistryHelper2.WinlogonKey, "ReportBootOk")
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.WinlogonKey, "ReportBootOk")
         End Get
         Set(ByVal Value As Boolean)
             ' Writes the strings "1" and "0", not numbers.
@@ -99,7 +99,7 @@ Friend NotInheritable Class PowerdownTweak
         Get
             ' As with ReportBootOk, the read uses RegistryHelper while the write uses
             ' RegistryHelper2 with string values.
-            Return RegistryHelper.GetBoolValue(RegistryHelper2.WinlogonKey, "PowerdownAfterShutdown")
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.WinlogonKey, "PowerdownAfterShutdown")
         End Get
         Set(ByVal Value As Boolean)
             RegistryHelper2.SetRegValue(Value, RegistryHelper2.WinlogonKey, "PowerdownAfterShutdown", "1", "0", RegistryHelper2.RegistryHiveKind.Normal)

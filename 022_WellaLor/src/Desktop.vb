@@ -76,7 +76,7 @@ Friend NotInheritable Class NoVisualStyleChoice
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bmn, "NoVisualStyleChoice", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bmn, "NoVisualStyleChoice", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bmn, "NoVisualStyleChoice", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -92,7 +92,7 @@ Friend NotInheritable Class NoColorChoice
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bmn, "NoColorChoice", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bmn, "NoColorChoice", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bmn, "NoColorChoice", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -108,7 +108,7 @@ Friend NotInheritable Class NoSizeChoice
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bmn, "NoSizeChoice", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bmn, "NoSizeChoice", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bmn, "NoSizeChoice", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -128,7 +128,7 @@ Friend NotInheritable Class NoChangeAnimation
     ''' </summary>
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bml, "NoChangeAnimation", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bml, "NoChangeAnimation", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bml, "NoChangeAnimation", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -144,7 +144,7 @@ Friend NotInheritable Class NoChangeKeyboardNavigationIndicators
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bml, "NoChangeKeyboardNavigationIndicators", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bml, "NoChangeKeyboardNavigationIndicators", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bml, "NoChangeKeyboardNavigationIndicators", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -168,7 +168,7 @@ Friend NotInheritable Class NoDispCpl
     ''' </summary>
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bmn, "NoDispCPL", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bmn, "NoDispCPL", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bmn, "NoDispCPL", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -184,7 +184,7 @@ Friend NotInheritable Class NoDispSettingsPage
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bmn, "NoDispSettingsPage", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bmn, "NoDispSettingsPage", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bmn, "NoDispSettingsPage", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -197,7 +197,7 @@ Friend NotInheritable Class NoDispBackgroundPage
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bmn, "NoDispBackgroundPage", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bmn, "NoDispBackgroundPage", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bmn, "NoDispBackgroundPage", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -210,7 +210,7 @@ Friend NotInheritable Class NoDispScrSavPage
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bmn, "NoDispScrSavPage", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bmn, "NoDispScrSavPage", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bmn, "NoDispScrSavPage", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -223,7 +223,7 @@ Friend NotInheritable Class NoDispAppearancePage
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bmn, "NoDispAppearancePage", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bmn, "NoDispAppearancePage", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bmn, "NoDispAppearancePage", 1, 0, RegistryHelper2.RegistryHiveKind.b)

@@ -386,7 +386,7 @@ Partial Friend NotInheritable Class DesktopPanel
 
 		Try
 
-			Dim favorites = RegistryHelper.GetValue(Of String())("HKEY_CURRENT_USER\Software\VELDEDEX\WellaLor\FileType", "Favorites", Nothing)
+			Dim favorites = RegistryHelper.GetValue(Of String())("HKEY_CURRENT_USER\Software\SampleVendor\WellaLor\FileType", "Favorites", Nothing)
 			' With no stored favorites the favorites list stays empty.
 			If favorites Is Nothing OrElse favorites.Length = 0 Then Return
 			For Each item As ListViewItem In FileTypeList.Items
@@ -600,7 +600,7 @@ Partial Friend NotInheritable Class DesktopPanel
 
 			' A String() value is written as a multi-string; an empty favorites list writes an
 			' empty array.
-			Registry.SetValue("HKEY_CURRENT_USER\Software\VELDEDEX\WellaLor\FileType", "Favorites", .ToArray)
+			Registry.SetValue("HKEY_CURRENT_USER\Software\SampleVendor\WellaLor\FileType", "Favorites", .ToArray)
 
 		End With
 	End Sub

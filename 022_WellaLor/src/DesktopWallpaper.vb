@@ -27,7 +27,7 @@ Friend NotInheritable Class WallpaperStyleTweak
     Public Overrides Property Value As Integer
         Get
             ' Reads through RegistryHelper, while the setter writes through RegistryHelper2.
-            Return RegistryHelper.a(RegistryHelper2.bme & "Software\Microsoft\Windows\CurrentVersion\Policies\System", "WallpaperStyle", -1)
+            Return Shell.RegistryHelper.GetIntValue(RegistryHelper2.bme & "Software\Microsoft\Windows\CurrentVersion\Policies\System", "WallpaperStyle", -1)
         End Get
         Set(value As Integer)
             ' The style is passed as decimal text, so 2 is written as "2".

@@ -10,7 +10,7 @@ Friend NotInheritable Class NoNetConnectDisconnect
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bml, "NoNetConnectDisconnect", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bml, "NoNetConnectDisconnect", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bml, "NoNetConnectDisconnect", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -28,7 +28,7 @@ Friend NotInheritable Class UndockWithoutLogon
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bmn, "UndockWithoutLogon", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bmn, "UndockWithoutLogon", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bmn, "UndockWithoutLogon", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -47,7 +47,7 @@ Friend NotInheritable Class DisallowRun
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bml, "DisallowRun", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bml, "DisallowRun", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bml, "DisallowRun", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -60,7 +60,7 @@ Friend NotInheritable Class RestrictRun
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bml, "RestrictRun", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bml, "RestrictRun", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bml, "RestrictRun", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -81,7 +81,7 @@ Friend NotInheritable Class DisableLocalMachineRun
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bml, "DisableLocalMachineRun", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bml, "DisableLocalMachineRun", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bml, "DisableLocalMachineRun", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -94,7 +94,7 @@ Friend NotInheritable Class DisableLocalMachineRunOnce
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bml, "DisableLocalMachineRunOnce", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bml, "DisableLocalMachineRunOnce", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bml, "DisableLocalMachineRunOnce", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -107,7 +107,7 @@ Friend NotInheritable Class DisableCurrentUserRun
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bml, "DisableCurrentUserRun", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bml, "DisableCurrentUserRun", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bml, "DisableCurrentUserRun", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -120,7 +120,7 @@ Friend NotInheritable Class DisableCurrentUserRunOnce
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bml, "DisableCurrentUserRunOnce", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bml, "DisableCurrentUserRunOnce", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bml, "DisableCurrentUserRunOnce", 1, 0, RegistryHelper2.RegistryHiveKind.b)

@@ -37,6 +37,7 @@ Friend NotInheritable Class CompleteRegistrationTweak
 End Class
 
 
+#If False Then
 ''' <summary>
 ''' The DirectDraw tweaks below share one pattern. True means the named value is nonzero, so for the
 ''' Disable* names, checking the box switches the feature off.
@@ -56,6 +57,7 @@ Friend NotInheritable Class DisableMmxTweak
     End Property
 
 End Class
+#End If
 
 Friend NotInheritable Class AgpSupportTweak
     Inherits Tweak(Of Boolean)
@@ -127,6 +129,7 @@ Friend NotInheritable Class FrameRateTweak
 
 End Class
 
+#If False Then
 ''' <summary>
 ''' DisableNoSysLock and ForceNoSysLock are separate values; setting one leaves the other unchanged.
 ''' </summary>
@@ -143,6 +146,7 @@ Friend NotInheritable Class DisableNoSysLockTweak
     End Property
 
 End Class
+#End If
 
 Friend NotInheritable Class ForceNoSysLockTweak
     Inherits Tweak(Of Boolean)

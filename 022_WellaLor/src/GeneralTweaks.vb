@@ -1,5 +1,6 @@
 Imports WellaLor.Tweaks
 
+#If False Then
 Friend NotInheritable Class CdfsCacheSizeTweak
     Inherits Tweak(Of Integer)
 
@@ -28,6 +29,7 @@ Friend NotInheritable Class CdfsPrefetchTweak
         End Set
     End Property
 End Class
+#End If
 
 Friend NotInheritable Class SecondLevelCacheTweak
     Inherits Tweak(Of Integer)
@@ -43,6 +45,7 @@ Friend NotInheritable Class SecondLevelCacheTweak
     End Property
 End Class
 
+#If False Then
 Friend NotInheritable Class IoPageLockLimitTweak
     Inherits Tweak(Of Integer)
 
@@ -72,6 +75,7 @@ Friend NotInheritable Class SeparateVdmTweak
         End Set
     End Property
 End Class
+#End If
 
 Friend NotInheritable Class AutoLayoutTweak
     Inherits Tweak(Of Boolean)

@@ -12,9 +12,9 @@ Friend NotInheritable Class CdromAutoRunTweak
             Return CBool(RegistryHelper2.GetRegValue(RegistryHelper2.CurrentControlSetKey & "Services\Cdrom", "AutoRun", 1))
         End Get
         Set(ByVal value As Boolean)
-            ' The Boolean goes through AppSettings.BoolToInt and the plain setter, not the
+            ' The Boolean goes through SystemHelper.BoolToInt and the plain setter, not the
             ' on/off-pair overload used elsewhere.
-            RegistryHelper2.SetRegValue(RegistryHelper2.CurrentControlSetKey & "Services\Cdrom", "AutoRun", AppSettings.BoolToInt(value), False, Nothing)
+            RegistryHelper2.SetRegValue(RegistryHelper2.CurrentControlSetKey & "Services\Cdrom", "AutoRun", App.SystemHelper.BoolToInt(value), False, Nothing)
         End Set
     End Property
 End Class
@@ -28,7 +28,7 @@ Friend NotInheritable Class UsbAutoRunTweak
             Return CBool(RegistryHelper2.GetRegValue(RegistryHelper2.CurrentControlSetKey & "Services\usbstor", "AutoRun", 0))
         End Get
         Set(ByVal value As Boolean)
-            RegistryHelper2.SetRegValue(RegistryHelper2.CurrentControlSetKey & "Services\usbstor", "AutoRun", AppSettings.BoolToInt(value), False, Nothing)
+            RegistryHelper2.SetRegValue(RegistryHelper2.CurrentControlSetKey & "Services\usbstor", "AutoRun", App.SystemHelper.BoolToInt(value), False, Nothing)
         End Set
     End Property
 

@@ -7,7 +7,7 @@ Friend NotInheritable Class NoAddFromCdOrFloppy
         Get
             ' The string keeps the policy spelling NoAddFromCDorFloppy rather than the class name.
             ' Registry value names ignore case, but the text must otherwise match exactly.
-            Return RegistryHelper.b(RegistryHelper2.s, "NoAddFromCDorFloppy", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.s, "NoAddFromCDorFloppy", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.s, "NoAddFromCDorFloppy", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -23,7 +23,7 @@ Friend NotInheritable Class NoAddFromNetwork
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.s, "NoAddFromNetwork", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.s, "NoAddFromNetwork", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.s, "NoAddFromNetwork", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -36,7 +36,7 @@ Friend NotInheritable Class NoAddFromInternet
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.s, "NoAddFromInternet", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.s, "NoAddFromInternet", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.s, "NoAddFromInternet", 1, 0, RegistryHelper2.RegistryHiveKind.b)

@@ -39,7 +39,7 @@ Friend NotInheritable Class ShutdownWithoutLogonTweak
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.GetDwordAsBool(RegistryHelper2.logonkey, "ShutdownWithoutLogon", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.logonkey, "ShutdownWithoutLogon", False)
         End Get
         Set(ByVal value As Boolean)
             ' Written as DWORD 1 or 0 with DeleteWhenOff. The getter treats an absent value as
@@ -60,7 +60,7 @@ Friend NotInheritable Class HideLastUserNameTweak
         Get
             ' Registry value names are case-insensitive, so this lower-case name reads the same
             ' value the setter writes as "DontDisplayLastUserName".
-            Return RegistryHelper.GetDwordAsBool(RegistryHelper2.softwarekey & "Microsoft\Windows\CurrentVersion\policies\system", "dontdisplaylastusername", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.softwarekey & "Microsoft\Windows\CurrentVersion\policies\system", "dontdisplaylastusername", False)
         End Get
         Set(ByVal value As Boolean)
             RegistryHelper2.SmartSetvalue(value, RegistryHelper2.softwarekey & "Microsoft\Windows\CurrentVersion\policies\system", "DontDisplayLastUserName", 1, 0, RegistryHelper2.RegistryHiveKind.DeleteWhenOff)
@@ -81,7 +81,7 @@ Friend NotInheritable Class AutoAdminLogonTweak
             ' The setter writes the strings "1" and "0", so the read has to accept a string as
             ' well as a DWORD equal to 1. A DWORD-only check would report False after this tool's
             ' own write.
-            Return RegistryHelper.IsDwordOrSZEqualTo1(RegistryHelper2.logonkey, "AutoAdminLogon")
+            Return Shell.RegistryHelper.GetFlagValue(RegistryHelper2.logonkey, "AutoAdminLogon", True)
         End Get
         Set(ByVal value As Boolean)
             ' Stored as the strings "1" and "0", not as numbers, unlike the DWORD switches
@@ -137,7 +137,7 @@ Friend NotInheritable Class ForceAutoLogonTweak
         Get
             ' Same string-or-DWORD rule as AutoAdminLogon, since the setter below also writes "1"
             ' and "0".
-            Return RegistryHelper.IsDwordOrSZEqualTo1(RegistryHelper2.logonkey, "ForceAutoLogon")
+            Return Shell.RegistryHelper.GetFlagValue(RegistryHelper2.logonkey, "ForceAutoLogon", True)
         End Get
         Set(ByVal value As Boolean)
             RegistryHelper2.SmartSetvalue(value, RegistryHelper2.logonkey, "ForceAutoLogon", "1", "0", RegistryHelper2.RegistryHiveKind.DeleteWhenOff)
@@ -150,7 +150,7 @@ Friend NotInheritable Class IgnoreShiftOverrideTweak
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.IsDwordOrSZEqualTo1(RegistryHelper2.logonkey, "IgnoreShiftOverride")
+            Return Shell.RegistryHelper.GetFlagValue(RegistryHelper2.logonkey, "IgnoreShiftOverride", True)
         End Get
         Set(ByVal value As Boolean)
             RegistryHelper2.SmartSetvalue(value, RegistryHelper2.logonkey, "IgnoreShiftOverride", "1", "0", RegistryHelper2.RegistryHiveKind.DeleteWhenOff)
@@ -250,7 +250,7 @@ Friend NotInheritable Class ShutdownReasonUiTweak
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.Getboolvalue(RegistryHelper2.softwarekey & "Microsoft\Windows\CurrentVersion\Reliability", "ShutdownReasonUI", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.softwarekey & "Microsoft\Windows\CurrentVersion\Reliability", "ShutdownReasonUI", False)
         End Get
         Set(ByVal value As Boolean)
             RegistryHelper2.SmartSetvalue(value, RegistryHelper2.softwarekey & "Microsoft\Windows\CurrentVersion\Reliability", "ShutdownReasonUI", 1, 0, RegistryHelper2.RegistryHiveKind.WriteBoth)
@@ -291,8 +291,8 @@ Friend NotInheritable Class StatusMessagesTweak
     ''' </summary>
     Public Overrides Property Value As Int32
         Get
-            Dim is_verbose As Boolean = RegistryHelper.Getboolvalue(RegistryHelper2.softwarekey & "Microsoft\Windows\CurrentVersion\Policies\System", "VerboseStatus", False)
-            Dim is_Disabled As Boolean = RegistryHelper.Getboolvalue(RegistryHelper2.softwarekey & "Microsoft\Windows\CurrentVersion\Policies\System", "DisableStatusMessages", False)
+            Dim is_verbose As Boolean = Shell.RegistryHelper.GetBoolValue(RegistryHelper2.softwarekey & "Microsoft\Windows\CurrentVersion\Policies\System", "VerboseStatus", False)
+            Dim is_Disabled As Boolean = Shell.RegistryHelper.GetBoolValue(RegistryHelper2.softwarekey & "Microsoft\Windows\CurrentVersion\Policies\System", "DisableStatusMessages", False)
 
             ' The disabled flag is checked before the verbose one, so it wins when both are set: a
             ' key holding both reads as 0, not 2.
@@ -682,10 +682,10 @@ Friend NotInheritable Class ConsoleFullScreenTweak
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.Getboolvalue(RegistryHelper2.currentuserkey & "Console", "FullScreen")
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.currentuserkey & "Console", "FullScreen")
         End Get
         Set(ByVal value As Boolean)
-            RegistryHelper2.SmartSetvalue(RegistryHelper2.currentuserkey & "Console", "FullScreen", AppSettings.ToNumber(value), False, Nothing)
+            RegistryHelper2.SmartSetvalue(RegistryHelper2.currentuserkey & "Console", "FullScreen", App.SystemHelper.BoolToInt(value), False, Nothing)
         End Set
     End Property
 End Class 'ConsoleFullScreenTweak
@@ -701,7 +701,7 @@ Friend NotInheritable Class RecoveryConsoleTweak
             Return RegistryHelper2.SmartGetvalue(RegistryHelper2.softwarekey & "Microsoft\Windows NT\CurrentVersion\Setup\RecoveryConsole", "SetCommand", 0) > 0
         End Get
         Set(ByVal value As Boolean)
-            RegistryHelper2.SmartSetvalue(RegistryHelper2.softwarekey & "Microsoft\Windows NT\CurrentVersion\Setup\RecoveryConsole", "SetCommand", AppSettings.ToNumber(value), False, Nothing)
+            RegistryHelper2.SmartSetvalue(RegistryHelper2.softwarekey & "Microsoft\Windows NT\CurrentVersion\Setup\RecoveryConsole", "SetCommand", App.SystemHelper.BoolToInt(value), False, Nothing)
         End Set
     End Property
 End Class 'RecoveryConsoleTweak
@@ -711,6 +711,7 @@ End Class 'RecoveryConsoleTweak
 
 Partial Friend NotInheritable Class FontSmoothingTweak
     Inherits Tweak(Of Boolean)
+    Private Const SpiSetFontSmoothing As Integer = 75
 
     Public Overrides Property Value As Boolean
         Get
@@ -735,7 +736,7 @@ Partial Friend NotInheritable Class FontSmoothingTweak
             Else
                 ' Outside livingonpe the change goes through the system-parameter call, not the
                 ' registry key read above.
-                SystemParameterNative.SetParameter(SpiSetFontSmoothing, value)
+                App.Imaging.SystemParameters.SetBoolParameter(SpiSetFontSmoothing, value)
             End If
         End Set
     End Property
@@ -743,6 +744,7 @@ End Class 'FontSmoothingTweak
 
 Partial Friend NotInheritable Class FontSmoothingTypeTweak
     Inherits Tweak(Of Int32)
+    Private Const SpiSetFontSmoothingType As Integer = 8203
 
     Public Overrides Property Value As Int32
         Get
@@ -761,7 +763,7 @@ Partial Friend NotInheritable Class FontSmoothingTypeTweak
             If RegistryHelper2.livingonpe Then
                 RegistryHelper2.SmartSetvalue(RegistryHelper2.currentuserkey & "Control Panel\Desktop", "FontSmoothingType", value, False, Nothing)
             Else
-                SystemParameterNative.SetParameter(SpiSetFontSmoothingType, value)
+                App.Imaging.SystemParameters.SetIntParameter(SpiSetFontSmoothingType, value)
             End If
         End Set
     End Property
@@ -769,6 +771,7 @@ End Class 'FontSmoothingTypeTweak
 
 Partial Friend NotInheritable Class FontSmoothingGammaTweak
     Inherits Tweak(Of Int32)
+    Private Const SpiSetFontSmoothingContrast As Integer = 8205
 
     Public Overrides Property Value As Int32
         Get
@@ -789,7 +792,7 @@ Partial Friend NotInheritable Class FontSmoothingGammaTweak
             If RegistryHelper2.livingonpe Then
                 RegistryHelper2.SmartSetvalue(RegistryHelper2.currentuserkey & "Control Panel\Desktop", "FontSmoothingGamma", value, False, Nothing)
             Else
-                SystemParameterNative.SetParameter(SpiSetFontSmoothingContrast, value)
+                App.Imaging.SystemParameters.SetIntParameter(SpiSetFontSmoothingContrast, value)
             End If
         End Set
     End Property
@@ -798,6 +801,7 @@ End Class 'FontSmoothingGammaTweak
 
 Partial Friend NotInheritable Class FontSmoothingOrientationTweak
     Inherits Tweak(Of Boolean)
+    Private Const SpiSetFontSmoothingOrientation As Integer = 8211
 
     Public Overrides Property Value As Boolean
         Get
@@ -806,15 +810,15 @@ Partial Friend NotInheritable Class FontSmoothingOrientationTweak
                 ' as on.
                 Return RegistryHelper2.SmartGetvalue(RegistryHelper2.currentuserkey & "Control Panel\Desktop", "FontSmoothingOrientation", 1) > 0
             End If
-            Return SystemParameterNative.GetParameter(8210)
+            Return App.Imaging.SystemParameters.QueryBoolParameter(8210)
         End Get
         Set(ByVal value As Boolean)
             If RegistryHelper2.livingonpe Then
-                ' The registry path stores a number from AppSettings.ToNumber, while the other
+                ' The registry path stores a number from SystemHelper.BoolToInt, while the other
                 ' branch passes the Boolean straight to SetParameter.
-                RegistryHelper2.SmartSetvalue(RegistryHelper2.currentuserkey & "Control Panel\Desktop", "FontSmoothingOrientation", AppSettings.ToNumber(value), False, Nothing)
+                RegistryHelper2.SmartSetvalue(RegistryHelper2.currentuserkey & "Control Panel\Desktop", "FontSmoothingOrientation", App.SystemHelper.BoolToInt(value), False, Nothing)
             Else
-                SystemParameterNative.SetParameter(SpiSetFontSmoothingOrientation, value)
+                App.Imaging.SystemParameters.SetBoolParameter(SpiSetFontSmoothingOrientation, value)
             End If
         End Set
     End Property
@@ -828,7 +832,7 @@ Friend NotInheritable Class EnableLuaTweak
     Public Overrides Property Value As Boolean
         Get
             ' An absent EnableLUA reads as False.
-            Return RegistryHelper.Getboolvalue(RegistryHelper2.softwarekey & "Microsoft\Windows\CurrentVersion\Policies\System", "EnableLUA", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.softwarekey & "Microsoft\Windows\CurrentVersion\Policies\System", "EnableLUA", False)
         End Get
         Set(ByVal value As Boolean)
             RegistryHelper2.SmartSetvalue(value, RegistryHelper2.softwarekey & "Microsoft\Windows\CurrentVersion\Policies\System", "EnableLUA", 1, 0, RegistryHelper2.RegistryHiveKind.WriteBoth)
@@ -955,7 +959,7 @@ Friend NotInheritable Class ForceCopyAclWithFileTweak
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.Getboolvalue(RegistryHelper2.ntfskey, "ForceCopyACLWithFile", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.ntfskey, "ForceCopyACLWithFile", False)
         End Get
         Set(ByVal value As Boolean)
             RegistryHelper2.SmartSetvalue(value, RegistryHelper2.ntfskey, "ForceCopyACLWithFile", 1, 0, RegistryHelper2.RegistryHiveKind.DeleteWhenOff)
@@ -969,7 +973,7 @@ Friend NotInheritable Class NoHardwareTabTweak
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.Getboolvalue(RegistryHelper2.ntfskey, "NoHardwareTab", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.ntfskey, "NoHardwareTab", False)
         End Get
         Set(ByVal value As Boolean)
             RegistryHelper2.SmartSetvalue(value, RegistryHelper2.ntfskey, "NoHardwareTab", 1, 0, RegistryHelper2.RegistryHiveKind.DeleteWhenOff)

@@ -32,7 +32,7 @@ Friend NotInheritable Class ToolbarCustomizeLock
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bml, "NoToolbarCustomize", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bml, "NoToolbarCustomize", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bml, "NoToolbarCustomize", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -45,7 +45,7 @@ Friend NotInheritable Class BandCustomizeLock
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bml, "NoBandCustomize", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bml, "NoBandCustomize", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bml, "NoBandCustomize", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -79,7 +79,7 @@ Friend NotInheritable Class FileMenuHidden
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bml, "NoFileMenu", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bml, "NoFileMenu", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bml, "NoFileMenu", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -106,7 +106,7 @@ Friend NotInheritable Class ClassicShellToggle
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bml, "ClassicShell", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bml, "ClassicShell", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bml, "ClassicShell", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -119,7 +119,7 @@ Friend NotInheritable Class SaveSettingsDisabled
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bml, "NoSaveSettings", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bml, "NoSaveSettings", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bml, "NoSaveSettings", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -226,39 +226,42 @@ End Class
 
 Partial Friend NotInheritable Class ActiveWindowTracking
     Inherits Tweak(Of Boolean)
+    Private Const b As Integer = &H1001
 
     Public Overrides Property Value As Boolean
         Get
             Return SystemInformation.IsActiveWindowTrackingEnabled
         End Get
         Set(value As Boolean)
-            SystemParameterNative.a(b, value)
+            App.Imaging.SystemParameters.SetBoolParameter(b, value)
         End Set
     End Property
 End Class
 
 Partial Friend NotInheritable Class WindowTrackingOption
     Inherits Tweak(Of Boolean)
+    Private Const b As Integer = &H100D
 
     Public Overrides Property Value As Boolean
         Get
-            Return SystemParameterNative.a(&H100C)
+            Return App.Imaging.SystemParameters.QueryBoolParameter(&H100C)
         End Get
         Set(value As Boolean)
-            SystemParameterNative.a(b, value)
+            App.Imaging.SystemParameters.SetBoolParameter(b, value)
         End Set
     End Property
 End Class
 
 Partial Friend NotInheritable Class ActiveWindowTrackingDelay2
     Inherits Tweak(Of Integer)
+    Private Const b As Integer = &H2003
 
     Public Overrides Property Value As Integer
         Get
             Return SystemInformation.ActiveWindowTrackingDelay
         End Get
         Set(value As Integer)
-            SystemParameterNative.a(b, value)
+            App.Imaging.SystemParameters.SetIntParameter(b, value)
         End Set
     End Property
 End Class
@@ -284,7 +287,7 @@ Friend NotInheritable Class ResolveSearchDisabled
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bml, "NoResolveSearch", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bml, "NoResolveSearch", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bml, "NoResolveSearch", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -368,15 +371,15 @@ Friend NotInheritable Class AltSelectionColor
         Get
             Dim keyPath As String = RegistryHelper2.bme & "Software\Microsoft\Windows\CurrentVersion\Explorer"
             ' When AltColor is absent, this default is returned without opening the key.
-            If Not RegistryHelper.c(keyPath, "AltColor") Then
+            If Not Shell.RegistryHelper.ValueExists(keyPath, "AltColor") Then
                 Return &HFF0000
             End If
             Dim color As Integer
             ' The registry value kind decides how the colour is decoded. Binary data and DWord
             ' data are read through different APIs.
-            Select Case RegistryHelper.a(keyPath, False).GetValueKind("AltColor")
+            Select Case Shell.RegistryHelper.OpenKeyWithAccess(keyPath, False).GetValueKind("AltColor")
                 Case RegistryValueKind.Binary
-                    Dim bytes As Byte() = CType(RegistryHelper.a(keyPath, False).GetValue("AltColor"), Byte())
+                    Dim bytes As Byte() = CType(Shell.RegistryHelper.OpenKeyWithAccess(keyPath, False).GetValue("AltColor"), Byte())
                     Try
                         ' The first three bytes are packed with byte 0 lowest. For example, {&H00,
                         ' &H00, &HFF} gives &HFF0000. Any bytes after the third are ignored.
@@ -411,15 +414,15 @@ Friend NotInheritable Class AltEncryptionColor
         Get
             Dim keyPath As String = RegistryHelper2.bme & "Software\Microsoft\Windows\CurrentVersion\Explorer"
             ' When AltEncryptionColor is absent, &H8040 is returned without opening the key.
-            If Not RegistryHelper.c(keyPath, "AltEncryptionColor") Then
+            If Not Shell.RegistryHelper.ValueExists(keyPath, "AltEncryptionColor") Then
                 Return &H8040
             End If
             Dim color As Integer
             ' Only Binary and DWord are decoded here. A QWord value, unlike with AltColor, falls
             ' to Case Else and gives the default.
-            Select Case RegistryHelper.a(keyPath, False).GetValueKind("AltEncryptionColor")
+            Select Case Shell.RegistryHelper.OpenKeyWithAccess(keyPath, False).GetValueKind("AltEncryptionColor")
                 Case RegistryValueKind.Binary
-                    Dim bytes As Byte() = CType(RegistryHelper.a(keyPath, False).GetValue("AltEncryptionColor"), Byte())
+                    Dim bytes As Byte() = CType(Shell.RegistryHelper.OpenKeyWithAccess(keyPath, False).GetValue("AltEncryptionColor"), Byte())
                     Try
                         ' The byte layout is the same as for AltColor. For example, {&H40, &H80,
                         ' &H00} gives &H8040.
@@ -491,7 +494,7 @@ Friend NotInheritable Class ViewContextMenuHidden
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bml, "NoViewContextMenu", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bml, "NoViewContextMenu", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bml, "NoViewContextMenu", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -504,7 +507,7 @@ Friend NotInheritable Class ManageComputerVerbHidden
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bml, "NoManageMyComputerVerb", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bml, "NoManageMyComputerVerb", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bml, "NoManageMyComputerVerb", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -517,7 +520,7 @@ Friend NotInheritable Class MyDocumentsPropertiesHidden
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bml, "NoPropertiesMyDocuments", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bml, "NoPropertiesMyDocuments", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bml, "NoPropertiesMyDocuments", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -530,7 +533,7 @@ Friend NotInheritable Class RecycleBinPropertiesHidden
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bml, "NoPropertiesRecycleBin", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bml, "NoPropertiesRecycleBin", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bml, "NoPropertiesRecycleBin", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -543,7 +546,7 @@ Friend NotInheritable Class RunAsVerbHidden
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bml, "HideRunAsVerb", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bml, "HideRunAsVerb", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bml, "HideRunAsVerb", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -551,6 +554,7 @@ Friend NotInheritable Class RunAsVerbHidden
     End Property
 End Class
 
+#If False Then
 Friend NotInheritable Class SendToMenuHandler
     Inherits Tweak(Of Boolean)
 
@@ -595,6 +599,7 @@ Friend NotInheritable Class MoveToMenuHandler
         End Set
     End Property
 End Class
+#End If
 
 Friend NotInheritable Class EncryptionContextMenu
     Inherits Tweak(Of Boolean)
@@ -602,7 +607,7 @@ Friend NotInheritable Class EncryptionContextMenu
     Public Overrides Property Value As Boolean
         Get
             ' A missing value reads as True here, unlike the other flags, which default to False.
-            Return RegistryHelper.a(RegistryHelper2.q, "EncryptionContextMenu", True)
+            Return Shell.RegistryHelper.GetIntValue(RegistryHelper2.q, "EncryptionContextMenu", True)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.q, "EncryptionContextMenu", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -618,9 +623,9 @@ Friend NotInheritable Class ShellRegHandlers
             ' The getter returns True only when all three reg verb keys exist. One missing class
             ' makes the whole setting read False.
             Return _
-                RegistryHelper.a(RegistryHelper2.bmf & "Classes\dllfile\shell\reg") AndAlso _
-                    RegistryHelper.a(RegistryHelper2.bmf & "Classes\ocxfile\shell\reg") AndAlso _
-                        RegistryHelper.a(RegistryHelper2.bmf & "Classes\.ax\shell\reg")
+                Shell.RegistryHelper.KeyExists(RegistryHelper2.bmf & "Classes\dllfile\shell\reg") AndAlso _
+                    Shell.RegistryHelper.KeyExists(RegistryHelper2.bmf & "Classes\ocxfile\shell\reg") AndAlso _
+                        Shell.RegistryHelper.KeyExists(RegistryHelper2.bmf & "Classes\.ax\shell\reg")
         End Get
         Set(value As Boolean)
             ' The same value is applied to dllfile, ocxfile and .ax so that the getter's three-way
@@ -639,7 +644,7 @@ Friend NotInheritable Class HighPriorityShellCommand
         Get
             ' Registry key names ignore case, so "shell" here and "Shell" in the setter refer to
             ' the same key.
-            Return RegistryHelper.a(RegistryHelper2.bmf & "Classes\exefile\shell\RThp")
+            Return Shell.RegistryHelper.KeyExists(RegistryHelper2.bmf & "Classes\exefile\shell\RThp")
         End Get
         Set(value As Boolean)
             If value Then
@@ -664,7 +669,7 @@ Friend NotInheritable Class LowPriorityShellCommand
         Get
             ' Registry key names ignore case, so "shell" here and "Shell" in the setter refer to
             ' the same key.
-            Return RegistryHelper.a(RegistryHelper2.bmf & "Classes\exefile\shell\RTlp")
+            Return Shell.RegistryHelper.KeyExists(RegistryHelper2.bmf & "Classes\exefile\shell\RTlp")
         End Get
         Set(value As Boolean)
             If value Then
@@ -684,7 +689,7 @@ Friend NotInheritable Class InternetOpenWithHidden
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bmf & "Microsoft\Windows\CurrentVersion\Policies\System", "NoInternetOpenWith", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bmf & "Microsoft\Windows\CurrentVersion\Policies\System", "NoInternetOpenWith", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bmf & "Microsoft\Windows\CurrentVersion\Policies\System", "NoInternetOpenWith", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -692,6 +697,7 @@ Friend NotInheritable Class InternetOpenWithHidden
     End Property
 End Class
 
+#If False Then
 Friend NotInheritable Class NewMenuHandler
     Inherits Tweak(Of Boolean)
 
@@ -718,13 +724,14 @@ Friend NotInheritable Class NewMenuHandler
         End Set
     End Property
 End Class
+#End If
 
 Friend NotInheritable Class CommandPromptShellVerb
     Inherits Tweak(Of Boolean)
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.a(RegistryHelper2.bmf & "Classes\Folder\shell\CMD")
+            Return Shell.RegistryHelper.KeyExists(RegistryHelper2.bmf & "Classes\Folder\shell\CMD")
         End Get
         Set(value As Boolean)
             If value Then
@@ -739,6 +746,7 @@ Friend NotInheritable Class CommandPromptShellVerb
     End Property
 End Class
 
+#If False Then
 Friend NotInheritable Class MenuShowDelay
     Inherits Tweak(Of Integer)
 
@@ -753,13 +761,14 @@ Friend NotInheritable Class MenuShowDelay
         End Set
     End Property
 End Class
+#End If
 
 Friend NotInheritable Class SimpleStartMenuHidden
     Inherits Tweak(Of Boolean)
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bml, "NoSimpleStartMenu", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bml, "NoSimpleStartMenu", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bml, "NoSimpleStartMenu", 1, 0, RegistryHelper2.RegistryHiveKind.b)

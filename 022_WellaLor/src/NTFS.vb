@@ -1,5 +1,6 @@
 Imports WellaLor.Tweaks
 
+#If False Then
 Friend NotInheritable Class NtfsMftZoneTweak
     Inherits Tweak(Of Integer)
 
@@ -14,6 +15,7 @@ Friend NotInheritable Class NtfsMftZoneTweak
     End Property
 
 End Class
+#End If
 
 Friend NotInheritable Class Ntfs8dot3Tweak
     Inherits Tweak(Of Boolean)
@@ -30,6 +32,7 @@ Friend NotInheritable Class Ntfs8dot3Tweak
 
 End Class
 
+#If False Then
 Friend NotInheritable Class NtfsLastAccessTweak
     Inherits Tweak(Of Boolean)
 
@@ -58,7 +61,9 @@ Friend NotInheritable Class NtfsCompressionTweak
     End Property
 
 End Class
+#End If
 
+#If False Then
 ''' <summary>
 ''' The NTFS Disable* tweaks are inverted: checked means the feature is turned off.
 ''' </summary>
@@ -75,6 +80,7 @@ Friend NotInheritable Class NtfsEncryptionTweak
     End Property
 
 End Class
+#End If
 
 ''' <summary>
 ''' Unlike the Disable* tweaks above, checked means the paging file is encrypted.

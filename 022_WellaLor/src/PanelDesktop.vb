@@ -355,7 +355,7 @@ Partial Friend NotInheritable Class PanelDesktop
         Try
             ' Nothing comes back when the key or value is absent. A value stored with a type other
             ' than a string array makes the DirectCast throw, and the favourites stay empty.
-            favorites = DirectCast(Microsoft.Win32.Registry.GetValue("HKEY_CURRENT_USER\Software\KN\WellaLor\FileType", "Favorites", Nothing), String())
+            favorites = DirectCast(Microsoft.Win32.Registry.GetValue("HKEY_CURRENT_USER\Software\SampleVendor\WellaLor\FileType", "Favorites", Nothing), String())
         Catch
             Return
         End Try
@@ -679,7 +679,7 @@ Partial Friend NotInheritable Class PanelDesktop
 
         ' A String() is written as a multi-string value, which is the only type the read in
         ' RefreshList accepts.
-        Microsoft.Win32.Registry.SetValue("HKEY_CURRENT_USER\Software\KN\WellaLor\FileType", "Favorites", favorites.ToArray)
+        Microsoft.Win32.Registry.SetValue("HKEY_CURRENT_USER\Software\SampleVendor\WellaLor\FileType", "Favorites", favorites.ToArray)
     End Sub
 
     Private Sub ClearPlaceholder(ByVal sender As Object, ByVal e As System.EventArgs)

@@ -98,7 +98,7 @@ Partial Friend Class PanelLogon
         If RegistryHelper2.IsLiveMode = False Then
             ' The account list is cached in HKCU. WMI is only queried when no cache exists, and
             ' the result is stored even if it is empty or the query failed partway.
-            strUserDisabled = CType(Microsoft.Win32.Registry.GetValue("HKEY_CURRENT_USER\Software\VELDEDEX\WellaLor\CachedSettings", "UserAccounts", Nothing), String())
+            strUserDisabled = CType(Microsoft.Win32.Registry.GetValue("HKEY_CURRENT_USER\Software\SampleVendor\WellaLor\CachedSettings", "UserAccounts", Nothing), String())
             If strUserDisabled Is Nothing Then
                 Dim strl As New List(Of String)
                 Try
@@ -119,7 +119,7 @@ Partial Friend Class PanelLogon
                     MessageBox.Show(ex.Message, "Error in getting UserAccounts")
                 End Try
                 strUserDisabled = strl.ToArray
-                Microsoft.Win32.Registry.SetValue("HKEY_CURRENT_USER\Software\VELDEDEX\WellaLor\CachedSettings", "UserAccounts", strUserDisabled)
+                Microsoft.Win32.Registry.SetValue("HKEY_CURRENT_USER\Software\SampleVendor\WellaLor\CachedSettings", "UserAccounts", strUserDisabled)
 
             End If
 

@@ -64,7 +64,7 @@ Partial Friend NotInheritable Class PanelOption
     End Sub
 
     Private Sub LLbResetCache_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles LLbResetCache.Click
-        RegistryHelper2.DeleteKey("HKEY_CURRENT_USER\Software\KN\WellaLor\CachedSettings")
+        RegistryHelper2.DeleteKey("HKEY_CURRENT_USER\Software\SampleVendor\WellaLor\CachedSettings")
     End Sub
 
     Private Sub CBForceSetChange(ByVal sender As Object, ByVal e As System.EventArgs) Handles CBForceSet.CheckedChanged

@@ -34,7 +34,7 @@ Friend NotInheritable Class NoCdBurning
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bml, "NoCDBurning", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bml, "NoCDBurning", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bml, "NoCDBurning", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -73,7 +73,7 @@ Friend NotInheritable Class NoWindowsUpdate
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bml, "NoWindowsUpdate", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bml, "NoWindowsUpdate", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bml, "NoWindowsUpdate", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -140,7 +140,7 @@ Friend NotInheritable Class NoActiveDesktop
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bml, "NoActiveDesktop", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bml, "NoActiveDesktop", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bml, "NoActiveDesktop", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -160,7 +160,7 @@ Friend NotInheritable Class ForceActiveDesktopOn
     ''' </summary>
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bml, "ForceActiveDesktopOn", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bml, "ForceActiveDesktopOn", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bml, "ForceActiveDesktopOn", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -176,7 +176,7 @@ Friend NotInheritable Class NoActiveDesktopChanges
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bml, "NoActiveDesktopChanges", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bml, "NoActiveDesktopChanges", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bml, "NoActiveDesktopChanges", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -217,7 +217,7 @@ Friend NotInheritable Class NoRecentDocsHistory
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bml, "NoRecentDocsHistory", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bml, "NoRecentDocsHistory", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bml, "NoRecentDocsHistory", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -237,7 +237,7 @@ Friend NotInheritable Class ClearRecentDocsOnExit
     ''' </summary>
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bml, "ClearRecentDocsOnExit", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bml, "ClearRecentDocsOnExit", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bml, "ClearRecentDocsOnExit", 1, 0, RegistryHelper2.RegistryHiveKind.b)

@@ -43,7 +43,7 @@ Partial Class StartupShutdownPanel
 
     Private Function GetBootPartition() As String
         Dim cache As String = _
-      RegistryPaths.GetValue("HKEY_CURRENT_USER\Software\KN\WellaLor\CachedSettings", "BootPartition", String.Empty)
+      RegistryPaths.GetValue("HKEY_CURRENT_USER\Software\SampleVendor\WellaLor\CachedSettings", "BootPartition", String.Empty)
 
         ' Any non-empty cached value is returned as is, without checking it against the disk.
         If cache.Length = 0 Then
@@ -60,7 +60,7 @@ Partial Class StartupShutdownPanel
                     If CBool(disk("BootPartition")) Then
                         Dim logical As ManagementObject
                         For Each logical In disk.GetRelated("Win32_LogicalDisk")
-                            Microsoft.Win32.Registry.SetValue("HKEY_CURRENT_USER\Software\KN\WellaLor\CachedSettings", "BootPartition", logical("Caption") & "\")
+                            Microsoft.Win32.Registry.SetValue("HKEY_CURRENT_USER\Software\SampleVendor\WellaLor\CachedSettings", "BootPartition", logical("Caption") & "\")
                             str = logical("Caption") & "\"
                             ' Exit Try skips the "C:\" fallback below, so only the first logical
                             ' disk of the first boot partition is used and cached.
@@ -78,7 +78,7 @@ Partial Class StartupShutdownPanel
                 MessageBox.Show(e.Message, "Error in getting boot partition")
                 ' On failure the fallback is cached, so later calls return "C:\" without retrying
                 ' WMI while that registry value stays.
-                Microsoft.Win32.Registry.SetValue("HKEY_CURRENT_USER\Software\KN\WellaLor\CachedSettings", "BootPartition", "C:\")
+                Microsoft.Win32.Registry.SetValue("HKEY_CURRENT_USER\Software\SampleVendor\WellaLor\CachedSettings", "BootPartition", "C:\")
                 str = "C:\"
             End Try
             Return str

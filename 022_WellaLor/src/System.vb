@@ -1,5 +1,6 @@
 Imports WellaLor.Tweaks
 
+#If False Then
 Friend NotInheritable Class AutoRebootTweak
     Inherits Tweak(Of Boolean)
 
@@ -15,6 +16,7 @@ Friend NotInheritable Class AutoRebootTweak
     End Property
 
 End Class
+#End If
 
 Friend NotInheritable Class CtrlScrollCrashTweak
     Inherits Tweak(Of Boolean)

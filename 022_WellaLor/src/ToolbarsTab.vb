@@ -9,7 +9,7 @@ Friend NotInheritable Class NoSetTaskbar
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bml, "NoSetTaskbar", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bml, "NoSetTaskbar", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bml, "NoSetTaskbar", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -24,7 +24,7 @@ Friend NotInheritable Class NoThemesTab
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bml, "NoThemesTab", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bml, "NoThemesTab", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bml, "NoThemesTab", 1, 0, RegistryHelper2.RegistryHiveKind.b)

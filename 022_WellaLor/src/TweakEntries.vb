@@ -10,7 +10,7 @@ Imports WellaLor.Tweaks
 Friend NotInheritable Class NoChangeStartMenuPolicy : Inherits Tweak(Of Boolean)
     Public Overrides Property Value() As Boolean
         Get
-            Return RegistryHelper.ReadDwordBoolean(RegistryHelper2.PoliciesExplorerKey, "NoChangeStartMenu", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.PoliciesExplorerKey, "NoChangeStartMenu", False)
         End Get
         Set(ByVal value As Boolean)
             RegistryHelper2.WriteDwordValue(value, RegistryHelper2.PoliciesExplorerKey, "NoChangeStartMenu", 1, 0, RegistryHelper2.RegistryHiveKind.DWord)
@@ -21,7 +21,7 @@ End Class
 Friend NotInheritable Class NoUserNameInStartMenuPolicy : Inherits Tweak(Of Boolean)
     Public Overrides Property Value() As Boolean
         Get
-            Return RegistryHelper.ReadDwordBoolean(RegistryHelper2.PoliciesExplorerKey, "NoUserNameInStartMenu", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.PoliciesExplorerKey, "NoUserNameInStartMenu", False)
         End Get
         Set(ByVal value As Boolean)
             RegistryHelper2.WriteDwordValue(value, RegistryHelper2.PoliciesExplorerKey, "NoUserNameInStartMenu", 1, 0, RegistryHelper2.RegistryHiveKind.DWord)
@@ -32,7 +32,7 @@ End Class
 Friend NotInheritable Class NoStartMenuMoreProgramsPolicy : Inherits Tweak(Of Boolean)
     Public Overrides Property Value() As Boolean
         Get
-            Return RegistryHelper.ReadDwordBoolean(RegistryHelper2.PoliciesExplorerKey, "NoStartMenuMorePrograms", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.PoliciesExplorerKey, "NoStartMenuMorePrograms", False)
         End Get
         Set(ByVal value As Boolean)
             RegistryHelper2.WriteDwordValue(value, RegistryHelper2.PoliciesExplorerKey, "NoStartMenuMorePrograms", 1, 0, RegistryHelper2.RegistryHiveKind.DWord)
@@ -40,6 +40,7 @@ Friend NotInheritable Class NoStartMenuMoreProgramsPolicy : Inherits Tweak(Of Bo
     End Property
 End Class
 
+#If False Then
 Friend NotInheritable Class StartMenuLogoffPolicy : Inherits Tweak(Of Boolean)
     Public Overrides Property Value() As Boolean
         Get
@@ -50,11 +51,12 @@ Friend NotInheritable Class StartMenuLogoffPolicy : Inherits Tweak(Of Boolean)
         End Set
     End Property
 End Class
+#End If
 
 Friend NotInheritable Class NoClosePolicy : Inherits Tweak(Of Boolean)
     Public Overrides Property Value() As Boolean
         Get
-            Return RegistryHelper.ReadDwordBoolean(RegistryHelper2.PoliciesExplorerKey, "NoClose", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.PoliciesExplorerKey, "NoClose", False)
         End Get
         Set(ByVal value As Boolean)
             RegistryHelper2.WriteDwordValue(value, RegistryHelper2.PoliciesExplorerKey, "NoClose", 1, 0, RegistryHelper2.RegistryHiveKind.DWord)
@@ -68,7 +70,7 @@ Friend NotInheritable Class NoSmHelpPolicy : Inherits Tweak(Of Boolean)
             ' No default is passed here, unlike the neighbours that pass False, so the helper's
             ' own default decides what an absent value reads as. The same holds for every policy
             ' below that omits the third argument.
-            Return RegistryHelper.ReadDwordBoolean(RegistryHelper2.PoliciesExplorerKey, "NoSMHelp")
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.PoliciesExplorerKey, "NoSMHelp")
         End Get
         Set(ByVal value As Boolean)
             RegistryHelper2.WriteDwordValue(value, RegistryHelper2.PoliciesExplorerKey, "NoSMHelp", 1, 0, RegistryHelper2.RegistryHiveKind.DWord)
@@ -79,7 +81,7 @@ End Class
 Friend NotInheritable Class NoFindPolicy : Inherits Tweak(Of Boolean)
     Public Overrides Property Value() As Boolean
         Get
-            Return RegistryHelper.ReadDwordBoolean(RegistryHelper2.PoliciesExplorerKey, "NoFind")
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.PoliciesExplorerKey, "NoFind")
         End Get
         Set(ByVal value As Boolean)
             RegistryHelper2.WriteDwordValue(value, RegistryHelper2.PoliciesExplorerKey, "NoFind", 1, 0, RegistryHelper2.RegistryHiveKind.DWord)
@@ -90,7 +92,7 @@ End Class
 Friend NotInheritable Class NoRunPolicy : Inherits Tweak(Of Boolean)
     Public Overrides Property Value() As Boolean
         Get
-            Return RegistryHelper.ReadDwordBoolean(RegistryHelper2.PoliciesExplorerKey, "NoRun")
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.PoliciesExplorerKey, "NoRun")
         End Get
         Set(ByVal value As Boolean)
             RegistryHelper2.WriteDwordValue(value, RegistryHelper2.PoliciesExplorerKey, "NoRun", 1, 0, RegistryHelper2.RegistryHiveKind.DWord)
@@ -101,7 +103,7 @@ End Class
 Friend NotInheritable Class NoStartMenuPinnedListPolicy : Inherits Tweak(Of Boolean)
     Public Overrides Property Value() As Boolean
         Get
-            Return RegistryHelper.ReadDwordBoolean(RegistryHelper2.PoliciesExplorerKey, "NoStartMenuPinnedList", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.PoliciesExplorerKey, "NoStartMenuPinnedList", False)
         End Get
         Set(ByVal value As Boolean)
             RegistryHelper2.WriteDwordValue(value, RegistryHelper2.PoliciesExplorerKey, "NoStartMenuPinnedList", 1, 0, RegistryHelper2.RegistryHiveKind.DWord)
@@ -112,7 +114,7 @@ End Class
 Friend NotInheritable Class NoStartMenuMfuProgramsListPolicy : Inherits Tweak(Of Boolean)
     Public Overrides Property Value() As Boolean
         Get
-            Return RegistryHelper.ReadDwordBoolean(RegistryHelper2.PoliciesExplorerKey, "NoStartMenuMFUprogramsList", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.PoliciesExplorerKey, "NoStartMenuMFUprogramsList", False)
         End Get
         Set(ByVal value As Boolean)
             RegistryHelper2.WriteDwordValue(value, RegistryHelper2.PoliciesExplorerKey, "NoStartMenuMFUprogramsList", 1, 0, RegistryHelper2.RegistryHiveKind.DWord)
@@ -123,7 +125,7 @@ End Class
 Friend NotInheritable Class NoCommonGroupsPolicy : Inherits Tweak(Of Boolean)
     Public Overrides Property Value() As Boolean
         Get
-            Return RegistryHelper.ReadDwordBoolean(RegistryHelper2.PoliciesExplorerKey, "NoCommonGroups", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.PoliciesExplorerKey, "NoCommonGroups", False)
         End Get
         Set(ByVal value As Boolean)
             RegistryHelper2.WriteDwordValue(value, RegistryHelper2.PoliciesExplorerKey, "NoCommonGroups", 1, 0, RegistryHelper2.RegistryHiveKind.DWord)
@@ -134,7 +136,7 @@ End Class
 Friend NotInheritable Class NoStartMenuSubFoldersPolicy : Inherits Tweak(Of Boolean)
     Public Overrides Property Value() As Boolean
         Get
-            Return RegistryHelper.ReadDwordBoolean(RegistryHelper2.PoliciesExplorerKey, "NoStartMenuSubFolders", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.PoliciesExplorerKey, "NoStartMenuSubFolders", False)
         End Get
         Set(ByVal value As Boolean)
             RegistryHelper2.WriteDwordValue(value, RegistryHelper2.PoliciesExplorerKey, "NoStartMenuSubFolders", 1, 0, RegistryHelper2.RegistryHiveKind.DWord)
@@ -145,7 +147,7 @@ End Class
 Friend NotInheritable Class NoSmMyDocsPolicy : Inherits Tweak(Of Boolean)
     Public Overrides Property Value() As Boolean
         Get
-            Return RegistryHelper.ReadDwordBoolean(RegistryHelper2.PoliciesExplorerKey, "NoSMMyDocs")
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.PoliciesExplorerKey, "NoSMMyDocs")
         End Get
         Set(ByVal value As Boolean)
             RegistryHelper2.WriteDwordValue(value, RegistryHelper2.PoliciesExplorerKey, "NoSMMyDocs", 1, 0, RegistryHelper2.RegistryHiveKind.DWord)
@@ -156,7 +158,7 @@ End Class
 Friend NotInheritable Class NoSmMyPicturesPolicy : Inherits Tweak(Of Boolean)
     Public Overrides Property Value() As Boolean
         Get
-            Return RegistryHelper.ReadDwordBoolean(RegistryHelper2.PoliciesExplorerKey, "NoSMMyPictures")
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.PoliciesExplorerKey, "NoSMMyPictures")
         End Get
         Set(ByVal value As Boolean)
             RegistryHelper2.WriteDwordValue(value, RegistryHelper2.PoliciesExplorerKey, "NoSMMyPictures", 1, 0, RegistryHelper2.RegistryHiveKind.DWord)
@@ -167,7 +169,7 @@ End Class
 Friend NotInheritable Class NoStartMenuMyMusicPolicy : Inherits Tweak(Of Boolean)
     Public Overrides Property Value() As Boolean
         Get
-            Return RegistryHelper.ReadDwordBoolean(RegistryHelper2.PoliciesExplorerKey, "NoStartMenuMyMusic")
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.PoliciesExplorerKey, "NoStartMenuMyMusic")
         End Get
         Set(ByVal value As Boolean)
             RegistryHelper2.WriteDwordValue(value, RegistryHelper2.PoliciesExplorerKey, "NoStartMenuMyMusic", 1, 0, RegistryHelper2.RegistryHiveKind.DWord)
@@ -178,7 +180,7 @@ End Class
 Friend NotInheritable Class NoRecentDocsMenuPolicy : Inherits Tweak(Of Boolean)
     Public Overrides Property Value() As Boolean
         Get
-            Return RegistryHelper.ReadDwordBoolean(RegistryHelper2.PoliciesExplorerKey, "NoRecentDocsMenu", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.PoliciesExplorerKey, "NoRecentDocsMenu", False)
         End Get
         Set(ByVal value As Boolean)
             RegistryHelper2.WriteDwordValue(value, RegistryHelper2.PoliciesExplorerKey, "NoRecentDocsMenu", 1, 0, RegistryHelper2.RegistryHiveKind.DWord)
@@ -189,7 +191,7 @@ End Class
 Friend NotInheritable Class NoFavoritesMenuPolicy : Inherits Tweak(Of Boolean)
     Public Overrides Property Value() As Boolean
         Get
-            Return RegistryHelper.ReadDwordBoolean(RegistryHelper2.PoliciesExplorerKey, "NoFavoritesMenu")
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.PoliciesExplorerKey, "NoFavoritesMenu")
         End Get
         Set(ByVal value As Boolean)
             RegistryHelper2.WriteDwordValue(value, RegistryHelper2.PoliciesExplorerKey, "NoFavoritesMenu", 1, 0, RegistryHelper2.RegistryHiveKind.DWord)
@@ -218,7 +220,7 @@ End Class
 Friend NotInheritable Class NoStartMenuNetworkPlacesPolicy : Inherits Tweak(Of Boolean)
     Public Overrides Property Value() As Boolean
         Get
-            Return RegistryHelper.ReadDwordBoolean(RegistryHelper2.PoliciesExplorerKey, "NoStartMenuNetworkPlaces")
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.PoliciesExplorerKey, "NoStartMenuNetworkPlaces")
         End Get
         Set(ByVal value As Boolean)
             RegistryHelper2.WriteDwordValue(value, RegistryHelper2.PoliciesExplorerKey, "NoStartMenuNetworkPlaces", 1, 0, RegistryHelper2.RegistryHiveKind.DWord)
@@ -229,7 +231,7 @@ End Class
 Friend NotInheritable Class NoSmConfigureProgramsPolicy : Inherits Tweak(Of Boolean)
     Public Overrides Property Value() As Boolean
         Get
-            Return RegistryHelper.ReadDwordBoolean(RegistryHelper2.PoliciesExplorerKey, "NoSMConfigurePrograms")
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.PoliciesExplorerKey, "NoSMConfigurePrograms")
         End Get
         Set(ByVal value As Boolean)
             RegistryHelper2.WriteDwordValue(value, RegistryHelper2.PoliciesExplorerKey, "NoSMConfigurePrograms", 1, 0, RegistryHelper2.RegistryHiveKind.DWord)
@@ -240,7 +242,7 @@ End Class
 Friend NotInheritable Class NoNetworkConnectionsPolicy : Inherits Tweak(Of Boolean)
     Public Overrides Property Value() As Boolean
         Get
-            Return RegistryHelper.ReadDwordBoolean(RegistryHelper2.PoliciesExplorerKey, "NoNetworkConnections")
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.PoliciesExplorerKey, "NoNetworkConnections")
         End Get
         Set(ByVal value As Boolean)
             RegistryHelper2.WriteDwordValue(value, RegistryHelper2.PoliciesExplorerKey, "NoNetworkConnections", 1, 0, RegistryHelper2.RegistryHiveKind.DWord)
@@ -251,7 +253,7 @@ End Class
 Friend NotInheritable Class NoSetFoldersPolicy : Inherits Tweak(Of Boolean)
     Public Overrides Property Value() As Boolean
         Get
-            Return RegistryHelper.ReadDwordBoolean(RegistryHelper2.PoliciesExplorerKey, "NoSetFolders")
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.PoliciesExplorerKey, "NoSetFolders")
         End Get
         Set(ByVal value As Boolean)
             RegistryHelper2.WriteDwordValue(value, RegistryHelper2.PoliciesExplorerKey, "NoSetFolders", 1, 0, RegistryHelper2.RegistryHiveKind.DWord)
@@ -262,7 +264,7 @@ End Class
 Friend NotInheritable Class MemCheckBoxInRunDialogPolicy : Inherits Tweak(Of Boolean)
     Public Overrides Property Value() As Boolean
         Get
-            Return RegistryHelper.ReadDwordBoolean(RegistryHelper2.PoliciesExplorerKey, "MemCheckBoxInRunDlg")
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.PoliciesExplorerKey, "MemCheckBoxInRunDlg")
         End Get
         Set(ByVal value As Boolean)
             RegistryHelper2.WriteDwordValue(value, RegistryHelper2.PoliciesExplorerKey, "MemCheckBoxInRunDlg", 1, 0, RegistryHelper2.RegistryHiveKind.DWord)
@@ -278,12 +280,12 @@ Friend NotInheritable Class BalloonTipsEnabledSetting : Inherits Tweak(Of Boolea
         Get
             ' Unlike the policy tweaks, this defaults to True, so tips count as enabled while the
             ' value is absent. The key is under CurrentUserKey, so it is per user.
-            Return RegistryHelper.ReadDwordBoolean(RegistryHelper2.CurrentUserKey & "Software\Microsoft\Windows\CurrentVersion\Explorer\Advanced", "EnableBalloonTips", True)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.CurrentUserKey & "Software\Microsoft\Windows\CurrentVersion\Explorer\Advanced", "EnableBalloonTips", True)
         End Get
         Set(ByVal value As Boolean)
             ' Written through WriteValue with BoolToInt, not through WriteDwordValue and its
             ' on/off pair.
-            RegistryHelper2.WriteValue(RegistryHelper2.CurrentUserKey & "Software\Microsoft\Windows\CurrentVersion\Explorer\Advanced", "EnableBalloonTips", AppSettings.BoolToInt(value), False, Nothing)
+            RegistryHelper2.WriteValue(RegistryHelper2.CurrentUserKey & "Software\Microsoft\Windows\CurrentVersion\Explorer\Advanced", "EnableBalloonTips", App.SystemHelper.BoolToInt(value), False, Nothing)
         End Set
     End Property
 End Class
@@ -291,7 +293,7 @@ End Class
 Friend NotInheritable Class NoToolbarsOnTaskbarPolicy : Inherits Tweak(Of Boolean)
     Public Overrides Property Value() As Boolean
         Get
-            Return RegistryHelper.ReadDwordBoolean(RegistryHelper2.PoliciesExplorerKey, "NoToolbarsOnTaskbar", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.PoliciesExplorerKey, "NoToolbarsOnTaskbar", False)
         End Get
         Set(ByVal value As Boolean)
             RegistryHelper2.WriteDwordValue(value, RegistryHelper2.PoliciesExplorerKey, "NoToolbarsOnTaskbar", 1, 0, RegistryHelper2.RegistryHiveKind.DWord)
@@ -302,7 +304,7 @@ End Class
 Friend NotInheritable Class NoTrayItemsDisplayPolicy : Inherits Tweak(Of Boolean)
     Public Overrides Property Value() As Boolean
         Get
-            Return RegistryHelper.ReadDwordBoolean(RegistryHelper2.PoliciesExplorerKey, "NoTrayItemsDisplay", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.PoliciesExplorerKey, "NoTrayItemsDisplay", False)
         End Get
         Set(ByVal value As Boolean)
             RegistryHelper2.WriteDwordValue(value, RegistryHelper2.PoliciesExplorerKey, "NoTrayItemsDisplay", 1, 0, RegistryHelper2.RegistryHiveKind.DWord)
@@ -314,7 +316,7 @@ End Class
 Friend NotInheritable Class LockTaskbarPolicy : Inherits Tweak(Of Boolean)
     Public Overrides Property Value() As Boolean
         Get
-            Return RegistryHelper.ReadDwordBoolean(RegistryHelper2.PoliciesExplorerKey, "LockTaskbar", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.PoliciesExplorerKey, "LockTaskbar", False)
         End Get
         Set(ByVal value As Boolean)
             RegistryHelper2.WriteDwordValue(value, RegistryHelper2.PoliciesExplorerKey, "LockTaskbar", 1, 0, RegistryHelper2.RegistryHiveKind.DWord)
@@ -325,7 +327,7 @@ End Class
 Friend NotInheritable Class NoTrayContextMenuPolicy : Inherits Tweak(Of Boolean)
     Public Overrides Property Value() As Boolean
         Get
-            Return RegistryHelper.ReadDwordBoolean(RegistryHelper2.PoliciesExplorerKey, "NoTrayContextMenu", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.PoliciesExplorerKey, "NoTrayContextMenu", False)
         End Get
         Set(ByVal value As Boolean)
             RegistryHelper2.WriteDwordValue(value, RegistryHelper2.PoliciesExplorerKey, "NoTrayContextMenu", 1, 0, RegistryHelper2.RegistryHiveKind.DWord)
@@ -336,7 +338,7 @@ End Class
 Friend NotInheritable Class HideClockPolicy : Inherits Tweak(Of Boolean)
     Public Overrides Property Value() As Boolean
         Get
-            Return RegistryHelper.ReadDwordBoolean(RegistryHelper2.PoliciesExplorerKey, "HideClock", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.PoliciesExplorerKey, "HideClock", False)
         End Get
         Set(ByVal value As Boolean)
             RegistryHelper2.WriteDwordValue(value, RegistryHelper2.PoliciesExplorerKey, "HideClock", 1, 0, RegistryHelper2.RegistryHiveKind.DWord)
@@ -347,7 +349,7 @@ End Class
 Friend NotInheritable Class NoLowDiskSpaceChecksPolicy : Inherits Tweak(Of Boolean)
     Public Overrides Property Value() As Boolean
         Get
-            Return RegistryHelper.ReadDwordBoolean(RegistryHelper2.PoliciesExplorerKey, "NoLowDiskSpaceChecks", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.PoliciesExplorerKey, "NoLowDiskSpaceChecks", False)
         End Get
         Set(ByVal value As Boolean)
             RegistryHelper2.WriteDwordValue(value, RegistryHelper2.PoliciesExplorerKey, "NoLowDiskSpaceChecks", _
@@ -424,7 +426,7 @@ End Class
 Friend NotInheritable Class NoDesktopPolicy : Inherits Tweak(Of Boolean)
     Public Overrides Property Value() As Boolean
         Get
-            Return RegistryHelper.ReadDwordBoolean(RegistryHelper2.PoliciesExplorerKey, "NoDesktop", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.PoliciesExplorerKey, "NoDesktop", False)
         End Get
         Set(ByVal value As Boolean)
             RegistryHelper2.WriteDwordValue(value, RegistryHelper2.PoliciesExplorerKey, "NoDesktop", _
@@ -438,7 +440,7 @@ Friend NotInheritable Class DesktopWallpaperPaintSetting : Inherits Tweak(Of Boo
         Get
             ' True only for a stored 1. An absent value reads as 0, and any other nonzero number
             ' reads as False.
-            Return RegistryHelper.ReadDwordValue(RegistryHelper2.CurrentUserKey & "Control Panel\Desktop", "PaintDesktopVersion", 0) _
+            Return Shell.RegistryHelper.GetIntValue(RegistryHelper2.CurrentUserKey & "Control Panel\Desktop", "PaintDesktopVersion", 0) _
             = 1
         End Get
         Set(ByVal value As Boolean)
@@ -452,6 +454,7 @@ End Class
 
 #Region "Shortcuts And File Extensions"
 
+#If False Then
 Friend NotInheritable Class ShortcutArrowSetting : Inherits Tweak(Of Boolean)
     Public Overrides Property Value() As Boolean
         Get
@@ -473,13 +476,14 @@ Friend NotInheritable Class ShortcutArrowSetting : Inherits Tweak(Of Boolean)
         End Set
     End Property
 End Class
+#End If
 
 Friend NotInheritable Class LnkFileIsShortcutSetting : Inherits Tweak(Of Boolean)
     Public Overrides Property Value() As Boolean
         Get
             ' True means the IsShortcut value is absent. Its presence reads as False whatever data
             ' it holds.
-            Return Not RegistryHelper.ValueExists(RegistryHelper2.LocalMachineSoftwareKey & "Classes\lnkfile", "IsShortcut")
+            Return Not Shell.RegistryHelper.ValueExists(RegistryHelper2.LocalMachineSoftwareKey & "Classes\lnkfile", "IsShortcut")
         End Get
         Set(ByVal value As Boolean)
             ' This uses a different WriteDwordValue overload from the policy tweaks, with an empty
@@ -490,6 +494,7 @@ Friend NotInheritable Class LnkFileIsShortcutSetting : Inherits Tweak(Of Boolean
 End Class
 
 Friend NotInheritable Class ShellFolderAttributesSetting : Inherits Tweak(Of Boolean)
+    Private ReadOnly lnkAttrDosName As Byte() = {53, 4, 0, 32}, OnBinValue As Byte() = {48, 1, 0, 36}
     Public Overrides Property Value() As Boolean
         Get
             ' Nothing is the read default, so an absent Attributes value returns False before
@@ -499,7 +504,7 @@ Friend NotInheritable Class ShellFolderAttributesSetting : Inherits Tweak(Of Boo
             ' is also 0. A pair where only one of the two matches reads as False.
             If attr Is Nothing Then
                 Return False
-            Else : Return CBool(BinaryFlagReader.ConvHexToInt(attr, Me.OnBinValue)) AndAlso RegistryHelper2.ReadValue(RegistryHelper2.LocalMachineSoftwareKey & "Classes\CLSID\{645FF040-5081-101B-9F08-00AA002F954E}\ShellFolder", _
+            Else : Return attr.SequenceEqual(Me.OnBinValue) AndAlso RegistryHelper2.ReadValue(RegistryHelper2.LocalMachineSoftwareKey & "Classes\CLSID\{645FF040-5081-101B-9F08-00AA002F954E}\ShellFolder", _
                 "CallForAttributes", 0) = 0
             End If
         End Get
@@ -518,6 +523,7 @@ Friend NotInheritable Class ShellFolderAttributesSetting : Inherits Tweak(Of Boo
 End Class
 
 Friend NotInheritable Class ShellSortOrderIndexSetting : Inherits Tweak(Of Integer)
+    Private ReadOnly RegFileExtSortOrderList As Integer() = {0, 10, 1, 2, 3, 4, 5, 6, 7, 9, 24, 25, 26, 14, 15, 16, 17, 27, 28, 18, 19, 20, 21, 22, 8, 11, 23, 29, 12, 13}
     Public Overrides Property Value() As Integer
         Get
             ' The property holds a position in RegFileExtSortOrderList, not the stored number. 72
@@ -558,7 +564,7 @@ Friend NotInheritable Class MaxCachedIconsSetting : Inherits Tweak(Of Integer)
         Get
             ' An absent value reads as 0. The setter stores the number with
             ' RegistryValueKind.String, while this getter goes through ReadDwordValue.
-            Return RegistryHelper.ReadDwordValue(RegistryHelper2.LocalMachineSoftwareKey & "Microsoft\Windows\CurrentVersion\Explorer", "Max Cached Icons", 0)
+            Return Shell.RegistryHelper.GetIntValue(RegistryHelper2.LocalMachineSoftwareKey & "Microsoft\Windows\CurrentVersion\Explorer", "Max Cached Icons", 0)
         End Get
         Set(ByVal value As Integer)
             RegistryHelper2.WriteValue(RegistryHelper2.LocalMachineSoftwareKey & "Microsoft\Windows\CurrentVersion\Explorer", "Max Cached Icons", value, RegistryValueKind.String)
@@ -571,7 +577,7 @@ Friend NotInheritable Class ShellIconSizeSetting : Inherits Tweak(Of Integer)
         Get
             ' An absent value reads as 32. As with MaxCachedIconsSetting, the setter stores the
             ' number with RegistryValueKind.String.
-            Return RegistryHelper.ReadDwordValue(RegistryHelper2.CurrentUserKey & "Control Panel\Desktop\WindowMetrics", "Shell Icon Size", 32)
+            Return Shell.RegistryHelper.GetIntValue(RegistryHelper2.CurrentUserKey & "Control Panel\Desktop\WindowMetrics", "Shell Icon Size", 32)
         End Get
         Set(ByVal value As Integer)
             RegistryHelper2.WriteValue(RegistryHelper2.CurrentUserKey & "Control Panel\Desktop\WindowMetrics", "Shell Icon Size", value, RegistryValueKind.String)

@@ -37,7 +37,7 @@ Partial Class WindowsSettingEditor
         Me.TV = New System.Windows.Forms.TreeView()
         Me.TVI = New System.Windows.Forms.ImageList(Me.components)
         Me.EZ = New OptionsPage()
-        Me.OFD = New BannerControl()
+        Me.OFD = New System.Windows.Forms.OpenFileDialog()
         Me.TC.SuspendLayout()
         Me.TBSetting.SuspendLayout()
         Me.TBAppearance.SuspendLayout()
@@ -71,7 +71,7 @@ Partial Class WindowsSettingEditor
         'ButResetDefault
         '
         Me.ButResetDefault.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.EZ.SetCommonText(Me.ButResetDefault, ResourceKeys.CommonText.DefaultValue)
+        Me.EZ.SetCommonText(Me.ButResetDefault, ResourceKeys.CommonText.Default)
         Me.ButResetDefault.Location = New System.Drawing.Point(112, 439)
         Me.ButResetDefault.Name = "ButResetDefault"
         Me.ButResetDefault.Size = New System.Drawing.Size(100, 24)
@@ -141,7 +141,7 @@ Partial Class WindowsSettingEditor
         '
         Me.ButRun.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.EZ.SetCommonText(Me.ButRun, ResourceKeys.CommonText.Run)
-        Me.EZ.SetApplyText(Me.ButRun, False)
+        Me.EZ.SetShowText(Me.ButRun, False)
         Me.ButRun.Location = New System.Drawing.Point(461, 438)
         Me.ButRun.Name = "ButRun"
         Me.ButRun.Size = New System.Drawing.Size(75, 24)
@@ -189,7 +189,7 @@ Partial Class WindowsSettingEditor
         '
         Me.ButIcon.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
         Me.EZ.SetCommonText(Me.ButIcon, ResourceKeys.CommonText.Browse)
-        Me.EZ.SetApplyText(Me.ButIcon, False)
+        Me.EZ.SetShowText(Me.ButIcon, False)
         Me.ButIcon.Location = New System.Drawing.Point(400, 405)
         Me.ButIcon.Name = "ButIcon"
         Me.ButIcon.Size = New System.Drawing.Size(25, 24)
@@ -204,7 +204,7 @@ Partial Class WindowsSettingEditor
         'ButTextRst
         '
         Me.ButTextRst.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.EZ.SetCommonText(Me.ButTextRst, ResourceKeys.CommonText.Recover)
+        Me.EZ.SetCommonText(Me.ButTextRst, ResourceKeys.CommonText.Restore)
         Me.ButTextRst.Location = New System.Drawing.Point(221, 438)
         Me.ButTextRst.Name = "ButTextRst"
         Me.ButTextRst.Size = New System.Drawing.Size(100, 24)
@@ -302,6 +302,6 @@ Partial Class WindowsSettingEditor
     Private WithEvents TVI As System.Windows.Forms.ImageList
     Private WithEvents EZ As OptionsPage
     Private WithEvents ButResetDefault As ComponentFactory.Krypton.Toolkit.KryptonButton
-    Private WithEvents OFD As BannerControl
+    Private WithEvents OFD As System.Windows.Forms.OpenFileDialog
 
 End Class

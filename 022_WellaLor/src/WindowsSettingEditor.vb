@@ -56,7 +56,7 @@ Partial Friend NotInheritable Class WindowsSettingEditor
         TVS.Nodes.Clear()
 
         'Build nodes and add to tree
-        Dim KeyRoot As RegistryKey = RegistryHelper.OpenKey(RegistryPath, False)
+        Dim KeyRoot As RegistryKey = Shell.RegistryHelper.OpenKeyWithAccess(RegistryPath, False)
         If KeyRoot Is Nothing Then Return
         If FirstLevel Then
             ' With FirstLevel the key at RegistryPath becomes the single root node. Otherwise each
@@ -93,7 +93,7 @@ Partial Friend NotInheritable Class WindowsSettingEditor
             Case "group"
                 Dim CtrlRs As New ToggleTreeView.TreeNodeState
                 CtrlRs.Type = ToggleTreeView.NodeKind.Group
-                Dim Icon As Icon = IconProvider.ExtractFromFile( _
+                Dim Icon As Icon = Shell.ShellHelper.GetIconFromLocation( _
                     RegistryHelper2.NormalizeData(RegistryHelper2.ReadValue(KeyCurrent, "Bitmap", "")), 16, 16)
                 If Icon IsNot Nothing Then
                     CtrlRs.Image = Icon.ToBitmap
@@ -162,7 +162,7 @@ Partial Friend NotInheritable Class WindowsSettingEditor
     Private Sub ButRefresh_Click(ByVal sender As Object, ByVal e As System.EventArgs) _
     Handles ButRefresh.Click
         m_UpdatingTV = True
-        For Each Node As TreeNode In BinaryFlagReader.LoopAllNode(TVS)
+        For Each Node As TreeNode In AllNodes(TVS.Nodes)
             Dim CtrlDraw As ToggleTreeView.TreeNodeState = TVS.GetExtendSource(Node)
             ' Group nodes carry no ToggleSetting in Tag, so they are excluded.
             If CtrlDraw.Enabled And CtrlDraw.Type <> ToggleTreeView.NodeKind.Group Then
@@ -175,7 +175,7 @@ Partial Friend NotInheritable Class WindowsSettingEditor
     Private Sub ButResetDefault_Click(ByVal sender As Object, ByVal e As System.EventArgs) _
     Handles ButResetDefault.Click
         m_UpdatingTV = True
-        For Each Node As TreeNode In BinaryFlagReader.LoopAllNode(TVS)
+        For Each Node As TreeNode In AllNodes(TVS.Nodes)
             Dim CtrlItem As ToggleTreeView.TreeNodeState = TVS.GetExtendSource(Node)
             If CtrlItem.Type <> ToggleTreeView.NodeKind.Group Then
                 If CtrlItem.Enabled Then
@@ -200,7 +200,7 @@ Partial Friend NotInheritable Class WindowsSettingEditor
         m_UpdatingAppearanceTV = True
         TV.Nodes.Clear()
 
-        Dim KeyRoot As RegistryKey = RegistryHelper.OpenKey(RegistryPath, False)
+        Dim KeyRoot As RegistryKey = Shell.RegistryHelper.OpenKeyWithAccess(RegistryPath, False)
         If KeyRoot Is Nothing Then Return
 
         'Removing old image in imagelist and add default image
@@ -255,7 +255,7 @@ Partial Friend NotInheritable Class WindowsSettingEditor
 
         Dim KeyIcon As String = RegistryHelper2.NormalizeData(RegistryHelper2.ReadKey(KeyPath, "Bitmap", ""))
         If KeyIcon.Length > 0 Then
-            Dim Icon As Icon = IconProvider.ExtractFromFile(KeyIcon, 16, 16)
+            Dim Icon As Icon = Shell.ShellHelper.GetIconFromLocation(KeyIcon, 16, 16)
             If Icon IsNot Nothing Then
                 Try
                     ' If the icon cannot be added, the failure is ignored and the node still gets
@@ -313,9 +313,9 @@ Partial Friend NotInheritable Class WindowsSettingEditor
         If Node.Checked Then
             ' Hiding renames "Type" to "Type-" instead of deleting it, so checking the node again
             ' restores the entry unchanged.
-            If RegistryHelper.HasValue(KeyName, "Type-") Then RegistryHelper2.Rename(KeyName, "Type-", "Type")
+            If Shell.RegistryHelper.ValueExists(KeyName, "Type-") Then RegistryHelper2.Rename(KeyName, "Type-", "Type")
         Else
-            If RegistryHelper.HasValue(KeyName, "Type") Then RegistryHelper2.Rename(KeyName, "Type", "Type-")
+            If Shell.RegistryHelper.ValueExists(KeyName, "Type") Then RegistryHelper2.Rename(KeyName, "Type", "Type-")
         End If
     End Sub
     Private Sub ButRst_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButTextRst.Click
@@ -323,12 +323,12 @@ Partial Friend NotInheritable Class WindowsSettingEditor
         If Node Is Nothing Then Exit Sub
         '
         Dim KeyName As String = Node.Tag
-        If RegistryHelper.HasValue(KeyName, "Text-") Then
+        If Shell.RegistryHelper.ValueExists(KeyName, "Text-") Then
             ' "Text-" and "Bitmap-" hold the original values saved by the first edit. Recover
             ' moves them back.
             RegistryHelper2.Rename(KeyName, "Text-", "Text")
         End If
-        If RegistryHelper.HasValue(KeyName, "Bitmap-") Then
+        If Shell.RegistryHelper.ValueExists(KeyName, "Bitmap-") Then
             RegistryHelper2.Rename(KeyName, "Bitmap-", "Bitmap")
         End If
         BuildNodeAppearance(Node)
@@ -342,17 +342,29 @@ Partial Friend NotInheritable Class WindowsSettingEditor
         If TBText.Text <> Node.Text Then
             ' The backup is taken only on the first edit. Later edits keep the original in
             ' "Text-".
-            If Not RegistryHelper.HasValue(KeyName, "Text-") Then RegistryHelper2.Rename(KeyName, "Text", "Text-")
+            If Not Shell.RegistryHelper.ValueExists(KeyName, "Text-") Then RegistryHelper2.Rename(KeyName, "Text", "Text-")
             RegistryHelper2.WriteKey(KeyName, "Text", TBText.Text, False, Nothing)
         End If
         If TBBmp.Text <> Node.ImageKey Then
             ' Same backup rule as for the text: "Bitmap-" keeps the first value.
-            If Not RegistryHelper.HasValue(KeyName, "Bitmap-") Then RegistryHelper2.Rename(KeyName, "Bitmap", "Bitmap-")
+            If Not Shell.RegistryHelper.ValueExists(KeyName, "Bitmap-") Then RegistryHelper2.Rename(KeyName, "Bitmap", "Bitmap-")
             RegistryHelper2.WriteKey(KeyName, "Bitmap", TBBmp.Text, False, Nothing)
         End If
         '
         BuildNodeAppearance(Node)
     End Sub
+
+    ''' <summary>
+    ''' The nodes and all their descendants, each before its children.
+    ''' </summary>
+    Private Shared Iterator Function AllNodes(ByVal nodes As TreeNodeCollection) As IEnumerable(Of TreeNode)
+        For Each Node As TreeNode In nodes
+            Yield Node
+            For Each Child As TreeNode In AllNodes(Node.Nodes)
+                Yield Child
+            Next
+        Next
+    End Function
 
     '
     '   CUSTOM EVENTS
@@ -367,15 +379,15 @@ Partial Friend NotInheritable Class WindowsSettingEditor
     '   [INHERIT] IOptionsPage
     '
     Private Sub Teleportation_RegisterHandler(ByVal State As PanelState) _
-    Implements IOptionsPage.Teleportation_RegisterHandler
+    Implements IOptionsPage.Visit
 
     End Sub
     Private Sub Teleportation_SendData(ByVal State As PanelState) _
-    Implements IOptionsPage.Teleportation_SendData
+    Implements IOptionsPage.Leave
 
     End Sub
     Private Function Teleportation_GetName() As String _
-    Implements IOptionsPage.Teleportation_GetName
+    Implements IOptionsPage.GetName
         ' This name identifies the page to the IOptionsPage host.
         Return "WellaLor.WindowsSettingEditor"
     End Function
@@ -393,9 +405,9 @@ Partial Friend NotInheritable Class WindowsSettingEditor
         '
         Public Sub New(ByVal KeyNode As RegistryKey)
             Dim HKeyRoot As RegistryHive
-            If RegistryHelper.HasKey(KeyNode, "RegPath") AndAlso _
-                RegistryHelper.HasKey(KeyNode, "ValueName") Then
-                If RegistryHelper.HasKey(KeyNode, "HKeyRoot", RegistryValueKind.DWord) Then
+            If Shell.d.a.RegistryKeyChecker.amb(KeyNode, "RegPath", False) AndAlso _
+                Shell.d.a.RegistryKeyChecker.amb(KeyNode, "ValueName", False) Then
+                If Shell.d.a.RegistryKeyChecker.amb(KeyNode, "HKeyRoot", RegistryValueKind.DWord) Then
                     HKeyRoot = CType(KeyNode.GetValue("HKeyRoot"), RegistryHive)
                 End If
                 ' A missing or zero "HKeyRoot" falls back to the current user hive.
@@ -403,7 +415,7 @@ Partial Friend NotInheritable Class WindowsSettingEditor
                     HKeyRoot = RegistryHive.CurrentUser
                 End If
 
-                Dim KeyRoot As RegistryKey = RegistryHelper.OpenRootKey(HKeyRoot)
+                Dim KeyRoot As RegistryKey = Shell.RegistryHelper.GetHiveRootKey(HKeyRoot)
                 If KeyRoot Is Nothing Then Exit Sub
 
                 RegPath = KeyNode.GetValue("RegPath")
@@ -417,8 +429,8 @@ Partial Friend NotInheritable Class WindowsSettingEditor
             Else
                 ' Without a registry path and value name, both SPI actions must exist as DWORDs or
                 ' the entry does not load.
-                If Not RegistryHelper.HasKey(KeyNode, "SPIActionGet", RegistryValueKind.DWord) OrElse _
-                Not RegistryHelper.HasKey(KeyNode, "SPIActionSet", RegistryValueKind.DWord) Then
+                If Not Shell.d.a.RegistryKeyChecker.amb(KeyNode, "SPIActionGet", RegistryValueKind.DWord) OrElse _
+                Not Shell.d.a.RegistryKeyChecker.amb(KeyNode, "SPIActionSet", RegistryValueKind.DWord) Then
                     Exit Sub
                 End If
                 SPIAction = KeyNode.GetValue("SPIActionGet")
@@ -483,7 +495,7 @@ Partial Friend NotInheritable Class WindowsSettingEditor
             If m_UseSPI Then
                 ' Reading uses the Get action and writing the Set action, which are separate
                 ' numbers.
-                Return SystemParameterNative.CheckSPI(SPIAction)
+                Return App.Imaging.SystemParameters.QueryBoolParameter(SPIAction)
             End If
             Dim Value As Object = RegistryHelper2.ReadKey(RegPath, ValueName, Nothing)
             Return CompareCheckingValue(Value, CheckedValue)
@@ -491,7 +503,7 @@ Partial Friend NotInheritable Class WindowsSettingEditor
 
         Public Sub SaveChecked(ByVal Checked As Boolean)
             If m_UseSPI Then
-                SystemParameterNative.SetSPI(SPIActionSet, Checked)
+                App.Imaging.SystemParameters.SetBoolParameter(SPIActionSet, Checked)
             Else
                 Try
                     RegistryHelper2.WriteCheckedValue(Checked, _
@@ -516,7 +528,7 @@ Partial Friend NotInheritable Class WindowsSettingEditor
         Public Sub ResetToDefault()
             If m_UseSPI Then
                 ' A missing DefaultValue converts to False.
-                SystemParameterNative.SetSPI(SPIActionSet, CBool(DefaultValue))
+                App.Imaging.SystemParameters.SetBoolParameter(SPIActionSet, CBool(DefaultValue))
             Else
                 Try
                     RegistryHelper2.WriteKey( _

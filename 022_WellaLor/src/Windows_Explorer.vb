@@ -11,7 +11,7 @@ Friend NotInheritable Class NoRecycleFiles
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bml, "NoRecycleFiles", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bml, "NoRecycleFiles", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bml, "NoRecycleFiles", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -32,7 +32,7 @@ Friend NotInheritable Class NoWinKeys
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bml, "NoWinKeys", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bml, "NoWinKeys", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bml, "NoWinKeys", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -45,6 +45,7 @@ End Class
 ''' </summary>
 Friend NotInheritable Class ScancodeMapPolicy
     Inherits Tweak(Of Boolean)
+    Private ReadOnly cba As Byte() = {0, 0, 0, 0, 0, 0, 0, 0, 3, 0, &H0, &HE0, 0, &HE0, 0, &HE1, 0, &HE1, 0, &H0, 0}
 
     Public Overrides Property Value As Boolean
         Get
@@ -59,7 +60,7 @@ Friend NotInheritable Class ScancodeMapPolicy
             End If
             ' The setter uses the same check to decide on restoring, so both only stay in step
             ' while they compare against cba.
-            Return BinaryFlagReader.a(data, cba)
+            Return data.SequenceEqual(cba)
         End Get
         Set(value As Boolean)
             Dim keyPath As String = RegistryHelper2.bmi & "Control\Keyboard Layout"
@@ -67,14 +68,14 @@ Friend NotInheritable Class ScancodeMapPolicy
             If value Then
                 ' The copy has to happen before cba is written below, or the existing map would be
                 ' overwritten instead of saved.
-                If RegistryHelper.c(keyPath, valueName) Then
-                    RegistryHelper2.a(keyPath, valueName, "Scancode Map-")
+                If Shell.RegistryHelper.ValueExists(keyPath, valueName) Then
+                    Shell.RegistryHelper.RenameValue(keyPath, valueName, "Scancode Map-")
                 End If
                 RegistryHelper2.a(keyPath, valueName, cba, False, Nothing)
             Else
                 ' This runs before the restore, so the restored map is what remains afterwards.
                 RegistryHelper2.b(keyPath, valueName)
-                If RegistryHelper.c(keyPath, "Scancode Map-") Then
+                If Shell.RegistryHelper.ValueExists(keyPath, "Scancode Map-") Then
                     ' Registry.GetValue needs a path that begins with a root key name such as
                     ' HKEY_LOCAL_MACHINE and throws ArgumentException otherwise. This call is
                     ' outside the Try, so such an error reaches the caller.
@@ -82,13 +83,13 @@ Friend NotInheritable Class ScancodeMapPolicy
                     Try
                         ' A backup that the getter's check would report as True is left in place,
                         ' so switching off does not bring the policy back from its own copy.
-                        If Not BinaryFlagReader.a(DirectCast(backup, Byte()), cba) Then
-                            RegistryHelper2.a(keyPath, "Scancode Map-", valueName)
+                        If Not DirectCast(backup, Byte()).SequenceEqual(cba) Then
+                            Shell.RegistryHelper.RenameValue(keyPath, "Scancode Map-", valueName)
                         End If
                     Catch ex As Exception
                         ' Any failure in the check, such as a backup that is not a Byte array,
                         ' falls through to the same restore.
-                        RegistryHelper2.a(keyPath, "Scancode Map-", valueName)
+                        Shell.RegistryHelper.RenameValue(keyPath, "Scancode Map-", valueName)
                     End Try
                 End If
             End If
@@ -105,7 +106,7 @@ Friend NotInheritable Class NoSharedDocuments
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bml, "NoSharedDocuments", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bml, "NoSharedDocuments", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bml, "NoSharedDocuments", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -120,7 +121,7 @@ Friend NotInheritable Class DisablePersonalDirChange
         Get
             ' Passes no fallback, unlike its siblings, so it relies on the optional default of the
             ' third parameter.
-            Return RegistryHelper.b(RegistryHelper2.bml, "DisablePersonalDirChange")
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bml, "DisablePersonalDirChange")
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bml, "DisablePersonalDirChange", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -133,7 +134,7 @@ Friend NotInheritable Class EnforceShellExtensionSecurity
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bml, "EnforceShellExtensionSecurity", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bml, "EnforceShellExtensionSecurity", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bml, "EnforceShellExtensionSecurity", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -146,7 +147,7 @@ Friend NotInheritable Class NoPropertiesMyComputer
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bml, "NoPropertiesMyComputer", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bml, "NoPropertiesMyComputer", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bml, "NoPropertiesMyComputer", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -159,7 +160,7 @@ Friend NotInheritable Class NoFolderOptions
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bml, "NoFolderOptions", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bml, "NoFolderOptions", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bml, "NoFolderOptions", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -172,7 +173,7 @@ Friend NotInheritable Class NoFileAssociate
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bml, "NoFileAssociate", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bml, "NoFileAssociate", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bml, "NoFileAssociate", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -189,7 +190,7 @@ Friend NotInheritable Class NoControlPanel
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bml, "NoControlPanel", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bml, "NoControlPanel", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bml, "NoControlPanel", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -207,8 +208,8 @@ Friend NotInheritable Class ForceClassicControlPanel
         Get
             ' There are three outcomes: 1 when both checks pass, 0 when only the outer one does,
             ' and 2 when the outer one fails. 2 is the not-set state from the summary.
-            If RegistryHelper.c(RegistryHelper2.bml, "ForceClassicControlPanel") Then
-                If RegistryHelper.b(RegistryHelper2.bml, "ForceClassicControlPanel", False) Then
+            If Shell.RegistryHelper.ValueExists(RegistryHelper2.bml, "ForceClassicControlPanel") Then
+                If Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bml, "ForceClassicControlPanel", False) Then
                     Return 1
                 End If
                 Return 0
@@ -231,7 +232,7 @@ Friend NotInheritable Class NoAddPrinter
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bml, "NoAddPrinter", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bml, "NoAddPrinter", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bml, "NoAddPrinter", 1, 0, RegistryHelper2.RegistryHiveKind.b)
@@ -244,7 +245,7 @@ Friend NotInheritable Class NoDeletePrinter
 
     Public Overrides Property Value As Boolean
         Get
-            Return RegistryHelper.b(RegistryHelper2.bml, "NoDeletePrinter", False)
+            Return Shell.RegistryHelper.GetBoolValue(RegistryHelper2.bml, "NoDeletePrinter", False)
         End Get
         Set(value As Boolean)
             RegistryHelper2.a(value, RegistryHelper2.bml, "NoDeletePrinter", 1, 0, RegistryHelper2.RegistryHiveKind.b)

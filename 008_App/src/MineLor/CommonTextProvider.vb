@@ -79,9 +79,15 @@ Namespace MineLor
         End Sub
 
         ''' <summary>
+        ''' False keeps every control's own text: ApplyTexts writes none.
+        ''' </summary>
+        Public Property Enabled As Boolean = True
+
+        ''' <summary>
         ''' Writes the loaded texts to their controls.
         ''' </summary>
         Public Sub ApplyTexts()
+            If Not Enabled Then Return
             If _loaded Is Nothing Then LoadTexts()
             For Each pair As KeyValuePair(Of Object, CommonText) In _texts
                 If Not _hidden.Contains(pair.Key) Then pair.Key.Text = _loaded(pair.Value)

@@ -169,11 +169,11 @@ Namespace App
 
 				' The shell cache location depends on the OS generation. Any other generation
 				' skips this lookup and goes on to load from the module.
-				Select Case AppPaths.CurrentOs
-					Case OsGeneration.Windows2000, OsGeneration.WindowsXP, OsGeneration.WindowsVista
+				Select Case Global.Shell.SystemInfo.CurrentWindowsVersion
+					Case Global.Shell.WindowsVersion.Windows2000, Global.Shell.WindowsVersion.WindowsXP, Global.Shell.WindowsVersion.WindowsVista
 						_cache = CStr(ReadValueFromPath(CurrentUserRoot & "Software\Microsoft\Windows\ShellNoRoam\MUICache", value, Nothing))
 
-					Case OsGeneration.Windows7
+					Case Global.Shell.WindowsVersion.Windows7
 						_cache = CStr(ReadValueFromPath(CurrentUserRoot & "Software\Classes\Local Settings\Software\Microsoft\Windows\Shell\MuiCache", value, Nothing))
 				End Select
 
@@ -191,8 +191,8 @@ Namespace App
 				' Substring(1, index - 1) drops the leading "@". For "@shell32.dll,-1", index is
 				' 12 and the module is "shell32.dll". The id starts at index + 2, which skips the
 				' character after the comma, expecting a minus sign, so "-1" loads string 1.
-				Using [lib] As New ModuleResourceReader(ExpandPathVariables(value.Substring(1, index - 1)))
-					Dim _result As String = [lib].LoadString(CInt(value.Substring(index + 2)))
+				Using [lib] As New Global.Shell.Interop.IconResource(ExpandPathVariables(value.Substring(1, index - 1)))
+					Dim _result As String = [lib].GetString(CInt(value.Substring(index + 2)))
 
 					' An empty result is neither cached nor returned; the raw input is returned
 					' instead.
@@ -230,8 +230,8 @@ Namespace App
 
 
 			SystemDirectoryPath = Environment.SystemDirectory
-			WindowsFolderPath = SettingFileActions.GetSpecialFolderPath(Localization.Interop.Enums.CSIDL.CSIDL_WINDOWS)
-			ProgramFilesFolderPath = SettingFileActions.GetSpecialFolderPath(Localization.Interop.Enums.CSIDL.CSIDL_PROGRAM_FILES)
+			WindowsFolderPath = Global.Shell.ShellOperations.GetSpecialFolderPath(Global.MineLor.Interop.Enums.CSIDL.CSIDL_WINDOWS)
+			ProgramFilesFolderPath = Global.Shell.ShellOperations.GetSpecialFolderPath(Global.MineLor.Interop.Enums.CSIDL.CSIDL_PROGRAM_FILES)
 
 
 			ClassesClsidKey = LocalMachineSoftware & "Classes\CLSID"
@@ -311,9 +311,8 @@ Namespace App
 		Public Shared Sub ApplyMachineScope(ByVal value As Boolean, ByVal reload As Boolean)
 			SetMachineScope(value)
 			If reload Then
-				' Reload assumes the main form is a NotifierHost and its current panel a
-				' SettingsPanel. Any other type makes CType throw.
-				CType(CType(MainForm.GetInstance(), NotifierHost).GetCurrentPanel(), SettingsPanel).Reload(True)
+				' The main window reads every panel again.
+				Global.WellaLor.Main.detect()
 			End If
 		End Sub
 
@@ -324,21 +323,21 @@ Namespace App
 
 			If key IsNot Nothing Then
 				key.Close()
-				RegistryHelper.RemoveSubKeyTree(RegistryHive.LocalMachine, "SOFTWARE_RT")
+				Global.Shell.RegistryHelper.GetHiveRootKey(RegistryHive.LocalMachine).DeleteSubKeyTree("SOFTWARE_RT")
 			End If
 
 			key = Registry.LocalMachine.OpenSubKey("SYSTEM_RT")
 
 			If key IsNot Nothing Then
 				key.Close()
-				RegistryHelper.RemoveSubKeyTree(RegistryHive.LocalMachine, "SYSTEM_RT")
+				Global.Shell.RegistryHelper.GetHiveRootKey(RegistryHive.LocalMachine).DeleteSubKeyTree("SYSTEM_RT")
 			End If
 
 			key = Registry.Users.OpenSubKey("RT")
 
 			If key IsNot Nothing Then
 				key.Close()
-				RegistryHelper.RemoveSubKeyTree(RegistryHive.Users, "RT")
+				Global.Shell.RegistryHelper.GetHiveRootKey(RegistryHive.Users).DeleteSubKeyTree("RT")
 			End If
 		End Sub
 
@@ -474,7 +473,7 @@ Namespace App
 		Public Shared Sub WriteValueAutoKind(ByVal regClient As RegistryKey, ByVal name As String,
 		                                     ByVal value As Object)
 
-			WriteValueWithRedirect(regClient, name, value, RegistryHelper.GetKind(value))
+			WriteValueWithRedirect(regClient, name, value, Global.Shell.RegistryHelper.GetValueKindOf(value))
 		End Sub
 
 		Public Shared Sub WriteValueToPath(ByVal fullKeyPath As String, ByVal valueName As String,
@@ -506,14 +505,14 @@ Namespace App
 			If eqaccess AndAlso PreserveDefaults = False AndAlso value = compare_value Then
 				DeleteValue(fullKeyPath, valueName)
 			Else
-				WriteValueToPath(fullKeyPath, valueName, value, RegistryHelper.GetKind(value))
+				WriteValueToPath(fullKeyPath, valueName, value, Global.Shell.RegistryHelper.GetValueKindOf(value))
 			End If
 		End Sub
 
 		Public Shared Sub WriteKeySubValue(ByVal regClient As RegistryKey, ByVal subKey As String,
 		                                   ByVal ValueName As String, ByVal value As Object)
 
-			WriteValueToPath(regClient.Name & "\" & subKey, ValueName, value, RegistryHelper.GetKind(value))
+			WriteValueToPath(regClient.Name & "\" & subKey, ValueName, value, Global.Shell.RegistryHelper.GetValueKindOf(value))
 		End Sub
 
 		Public Shared Sub WriteValueUnlessEqual(ByVal fullKeyPath As String, ByVal ValueName As String,
@@ -522,7 +521,7 @@ Namespace App
 			If value = compare_value Then
 				DeleteValue(fullKeyPath, ValueName)
 			Else
-				WriteValueToPath(fullKeyPath, ValueName, value, RegistryHelper.GetKind(value))
+				WriteValueToPath(fullKeyPath, ValueName, value, Global.Shell.RegistryHelper.GetValueKindOf(value))
 			End If
 		End Sub
 
@@ -532,7 +531,7 @@ Namespace App
 			If value = compare_value Then
 				DeleteValueFromKey(regClient, ValueName)
 			Else
-				WriteValueWithRedirect(regClient, ValueName, value, RegistryHelper.GetKind(value))
+				WriteValueWithRedirect(regClient, ValueName, value, Global.Shell.RegistryHelper.GetValueKindOf(value))
 			End If
 		End Sub
 
@@ -547,12 +546,12 @@ Namespace App
 				If PreserveDefaults = False AndAlso (ignoreError And DefaultValueAction.DeleteWhenTrue) <> 0 Then
 					DeleteValue(fullKeyPath, ValueName)
 				Else
-					WriteValueToPath(fullKeyPath, ValueName, value, RegistryHelper.GetKind(value))
+					WriteValueToPath(fullKeyPath, ValueName, value, Global.Shell.RegistryHelper.GetValueKindOf(value))
 				End If
 			ElseIf PreserveDefaults = False AndAlso (ignoreError And DefaultValueAction.DeleteWhenFalse) <> 0 Then
 				DeleteValue(fullKeyPath, ValueName)
 			Else
-				WriteValueToPath(fullKeyPath, ValueName, compare_disabled_value, RegistryHelper.GetKind(compare_disabled_value))
+				WriteValueToPath(fullKeyPath, ValueName, compare_disabled_value, Global.Shell.RegistryHelper.GetValueKindOf(compare_disabled_value))
 			End If
 		End Sub
 
@@ -566,7 +565,7 @@ Namespace App
 			If (compareAccess And Not eqaccess) Or (Not compareAccess And eqaccess) Then
 				DeleteValue(fullKeyPath, ValueName)
 			Else
-				WriteValueToPath(fullKeyPath, ValueName, value, RegistryHelper.GetKind(value))
+				WriteValueToPath(fullKeyPath, ValueName, value, Global.Shell.RegistryHelper.GetValueKindOf(value))
 			End If
 		End Sub
 
@@ -574,7 +573,7 @@ Namespace App
 			If RaiseEvents Then
 				RaiseEvent ValueDeleted(New RegistryValueDeletedArgs(fullKeyPath, ValueName))
 			End If
-			RegistryHelper.DeleteValue(fullKeyPath, New String() {ValueName})
+			Global.Shell.RegistryHelper.DeleteValues(fullKeyPath, New String() {ValueName})
 		End Sub
 
 		Public Shared Sub DeleteValues(ByVal fullKeyPath As String, ByVal valuename As String())
@@ -584,7 +583,7 @@ Namespace App
 					RaiseEvent ValueDeleted(New RegistryValueDeletedArgs(fullKeyPath, s))
 				Next
 			End If
-			RegistryHelper.DeleteValue(fullKeyPath, valuename)
+			Global.Shell.RegistryHelper.DeleteValues(fullKeyPath, valuename)
 		End Sub
 
 		Public Shared Sub DeleteValueFromKey(ByVal regClient As RegistryKey, ByVal name As String)
@@ -605,7 +604,7 @@ Namespace App
 			If RaiseEvents And [event] Then
 				RaiseEvent KeyCreated(New RegistryKeyCreatedArgs(fullKeyPath))
 			End If
-			Return RegistryHelper.CreateSubKey(fullKeyPath)
+			Return Global.Shell.RegistryHelper.CreateKey(fullKeyPath)
 		End Function
 
 		Public Shared Sub DeleteKeyTree(ByVal regClient As RegistryKey)
@@ -619,7 +618,7 @@ Namespace App
 			If RaiseEvents Then
 				RaiseEvent KeyDeleted(New RegistryKeyDeletedArgs(fullKeyPath))
 			End If
-			RegistryHelper.DeleteSubKeyTree(fullKeyPath)
+			Global.Shell.RegistryHelper.DeleteKey(fullKeyPath)
 		End Sub
 
 		Public Shared Sub DeleteSubKeyByName(ByVal regclient As RegistryKey, ByVal name As String)
@@ -631,7 +630,7 @@ Namespace App
 			If RaiseEvents Then
 				RaiseEvent KeyMoved(New RegistryKeyMovedArgs(path, key))
 			End If
-			RegistryHelper.MoveKey(path, key)
+			Global.Shell.RegistryHelper.MoveKey(path, key)
 		End Sub
 
 		''' <summary>
@@ -660,7 +659,7 @@ Namespace App
 		End Function
 
 		Public Shared Function ReadValueFromPath(ByVal fullKeyPath As String, ByVal name As String, ByVal value_if_missing As Object) As Object
-			Dim regclient As RegistryKey = RegistryHelper.OpenSubKey(fullKeyPath, False)
+			Dim regclient As RegistryKey = Global.Shell.RegistryHelper.OpenKeyWithAccess(fullKeyPath, False)
 			If regclient Is Nothing Then
 				Return value_if_missing
 			End If
@@ -697,7 +696,7 @@ Namespace App
 		                                           ByVal value_if_missing As Object,
 		                                           ByVal expectedKind As RegistryValueKind) As Object
 
-			Dim regclient As RegistryKey = RegistryHelper.OpenSubKey(fullKeyPath, False)
+			Dim regclient As RegistryKey = Global.Shell.RegistryHelper.OpenKeyWithAccess(fullKeyPath, False)
 			If regclient Is Nothing Then
 				Return value_if_missing
 			End If
@@ -779,9 +778,9 @@ Namespace App
 			' be Nothing.
 			If UseSystemRootReplacement Then
 				If value.ToString.ToLower.Contains("%systemroot%") Then
-					Return ControlBinder.Replace(value, "%SystemRoot%", WindowsFolderPath, True)
+					Return Strings.Replace(value, "%SystemRoot%", WindowsFolderPath, Compare:=CompareMethod.Text)
 				ElseIf value.ToString.ToLower.Contains("%programfiles%") Then
-					Return ControlBinder.Replace(value, "%ProgramFiles%", ProgramFilesFolderPath, True)
+					Return Strings.Replace(value, "%ProgramFiles%", ProgramFilesFolderPath, Compare:=CompareMethod.Text)
 				End If
 			Else
 				' With replacement off, every environment variable is expanded.

@@ -65,7 +65,9 @@ Namespace App
         Public NoSaveSettingsSetting As New NoSaveSettingsSetting
         Public ClearPageFileAtShutdownSetting As New ClearPageFileAtShutdownSetting
         Public PowerdownAfterShutdownSetting As New PowerdownAfterShutdownSetting
+#If False Then
         Public DelaySetting As New DelaySetting
+#End If
         Public BackBitmapShellSetting As New BackBitmapShellSetting
         Public LinksFolderNameSetting As New LinksFolderNameSetting
         Public NoToolbarCustomizeSetting As New NoToolbarCustomizeSetting
@@ -79,9 +81,11 @@ Namespace App
         Public ThumbnailSizeSetting As New ThumbnailSizeSetting
         Public DisableThumbnailCacheSetting As New DisableThumbnailCacheSetting
         Public BagMruSizeSetting As New BagMruSizeSetting
+#If False Then
         Public ExtraTweak01 As New ExtraTweak01
         Public ExtraTweak02 As New ExtraTweak02
         Public ExtraTweak03 As New ExtraTweak03
+#End If
         Public ActiveWindowTrackingSetting As New ActiveWindowTrackingSetting
         Public SystemFlagSetting As New SystemFlagSetting
         Public ActiveWindowTrackingDelaySetting As New ActiveWindowTrackingDelaySetting
@@ -136,8 +140,10 @@ Namespace App
         Public ConfigureProgramsPolicy As New ConfigureProgramsPolicy
         Public NetworkConnectionsPolicy As New NetworkConnectionsPolicy
         Public SettingsFoldersPolicy As New SettingsFoldersPolicy
+#If False Then
         Public ExtraTweak04 As New ExtraTweak04
         Public ExtraTweak05 As New ExtraTweak05
+#End If
         Public RunDialogCheckBoxPolicy As New RunDialogCheckBoxPolicy
         Public BalloonTipsSetting As New BalloonTipsSetting
         Public TaskbarToolbarsPolicy As New TaskbarToolbarsPolicy
@@ -158,15 +164,17 @@ Namespace App
         Public SortOrderSetting As New SortOrderSetting
         Public MaxCachedIconsSetting As New MaxCachedIconsSetting
         Public ShellIconSizeSetting As New ShellIconSizeSetting
+#If False Then
         Public ExtraTweak06 As New ExtraTweak06
         Public ExtraTweak07 As New ExtraTweak07
         Public ExtraTweak08 As New ExtraTweak08
         Public ExtraTweak09 As New ExtraTweak09
         Public CheckBinding As New CheckBinding
-        Public DefaultColorizationAlphaSetting As New DefaultColorizationAlphaSetting
-        Public DefaultColorizationRedSetting As New DefaultColorizationRedSetting
-        Public DefaultColorizationGreenSetting As New DefaultColorizationGreenSetting
-        Public DefaultColorizationBlueSetting As New DefaultColorizationBlueSetting
+#End If
+        Public DefaultColorizationAlphaSetting As New ColorizationAlphaSetting
+        Public DefaultColorizationRedSetting As New ColorizationRedSetting
+        Public DefaultColorizationGreenSetting As New ColorizationGreenSetting
+        Public DefaultColorizationBlueSetting As New ColorizationBlueSetting
         Public RegisteredOwnerSetting As New RegisteredOwnerSetting
         Public RegisteredOrganizationSetting As New RegisteredOrganizationSetting
         Public ProductIdSetting As New ProductIdSetting
@@ -175,43 +183,45 @@ Namespace App
         Public OemSupportUrlSetting As New OemSupportUrlSetting
         Public OemSupportHoursSetting As New OemSupportHoursSetting
         Public OemSupportPhoneSetting As New OemSupportPhoneSetting
-        Public OemLogoSetting As New OemLogoSetting
+        Public OemLogoSetting As New OemLogoTweak
+#If False Then
         Public ExtraTweak10 As New ExtraTweak10
-        Public ShutdownWithoutLogonSetting As New ShutdownWithoutLogonSetting
-        Public DontDisplayLastUserNameSetting As New DontDisplayLastUserNameSetting
-        Public AutoAdminLogonSetting As New AutoAdminLogonSetting
-        Public DefaultUserNameSetting As New DefaultUserNameSetting
-        Public DefaultPasswordSetting As New DefaultPasswordSetting
-        Public DefaultDomainNameSetting As New DefaultDomainNameSetting
-        Public ForceAutoLogonSetting As New ForceAutoLogonSetting
-        Public IgnoreShiftOverrideSetting As New IgnoreShiftOverrideSetting
-        Public AutoLogonCountSetting As New AutoLogonCountSetting
-        Public AllowMultipleTsSessionsSetting As New AllowMultipleTsSessionsSetting
-        Public LogonTypeSetting As New LogonTypeSetting
-        Public WelcomeSetting As New WelcomeSetting
-        Public LogonPromptSetting As New LogonPromptSetting
-        Public ShutdownReasonUiSetting As New ShutdownReasonUiSetting
-        Public WallpaperPathSetting As New WallpaperPathSetting
-        Public StatusMessageLevelSetting As New StatusMessageLevelSetting
-        Public LegalNoticeCaptionSetting As New LegalNoticeCaptionSetting
-        Public LegalNoticeTextSetting As New LegalNoticeTextSetting
-        Public SetupSourcePathSetting As New SetupSourcePathSetting
-        Public SfcDisableSetting As New SfcDisableSetting
-        Public SfcDllCacheDirSetting As New SfcDllCacheDirSetting
-        Public SfcShowProgressSetting As New SfcShowProgressSetting
-        Public SfcScanSetting As New SfcScanSetting
-        Public SfcQuotaSetting As New SfcQuotaSetting
-        Public TempMachineSetting As New TempMachineSetting
-        Public TmpMachineSetting As New TmpMachineSetting
-        Public TempUserSetting As New TempUserSetting
-        Public TmpUserSetting As New TmpUserSetting
-        Public ProgramFilesDirSetting As New ProgramFilesDirSetting
-        Public CommonFilesDirSetting As New CommonFilesDirSetting
-        Public ShellSetting As New ShellSetting
-        Public UiHostSetting As New UiHostSetting
-        Public GinaDllSetting As New GinaDllSetting
-        Public FullScreenConsoleSetting As New FullScreenConsoleSetting
-        Public RecoveryConsoleSetCommandSetting As New RecoveryConsoleSetCommandSetting
+#End If
+        Public ShutdownWithoutLogonSetting As New ShutdownWithoutLogonTweak
+        Public DontDisplayLastUserNameSetting As New HideLastUserNameTweak
+        Public AutoAdminLogonSetting As New AutoAdminLogonTweak
+        Public DefaultUserNameSetting As New DefaultUserNameTweak
+        Public DefaultPasswordSetting As New DefaultPasswordTweak
+        Public DefaultDomainNameSetting As New DefaultDomainTweak
+        Public ForceAutoLogonSetting As New ForceAutoLogonTweak
+        Public IgnoreShiftOverrideSetting As New IgnoreShiftOverrideTweak
+        Public AutoLogonCountSetting As New AutoLogonCountTweak
+        Public AllowMultipleTsSessionsSetting As New AllowMultipleTsSessionsTweak
+        Public LogonTypeSetting As New LogonTypeTweak
+        Public WelcomeSetting As New WelcomeTweak
+        Public LogonPromptSetting As New LogonPromptTweak
+        Public ShutdownReasonUiSetting As New ShutdownReasonUiTweak
+        Public WallpaperPathSetting As New DefaultWallpaperTweak
+        Public StatusMessageLevelSetting As New StatusMessagesTweak
+        Public LegalNoticeCaptionSetting As New LegalNoticeCaptionTweak
+        Public LegalNoticeTextSetting As New LegalNoticeTextTweak
+        Public SetupSourcePathSetting As New SetupSourcePathTweak
+        Public SfcDisableSetting As New SfcDisableTweak
+        Public SfcDllCacheDirSetting As New SfcDllCacheDirTweak
+        Public SfcShowProgressSetting As New SfcShowProgressTweak
+        Public SfcScanSetting As New SfcScanTweak
+        Public SfcQuotaSetting As New SfcQuotaTweak
+        Public TempMachineSetting As New TempMachineTweak
+        Public TmpMachineSetting As New TmpMachineTweak
+        Public TempUserSetting As New TempUserTweak
+        Public TmpUserSetting As New TmpUserTweak
+        Public ProgramFilesDirSetting As New ProgramFilesDirTweak
+        Public CommonFilesDirSetting As New CommonFilesDirTweak
+        Public ShellSetting As New ShellTweak
+        Public UiHostSetting As New UiHostTweak
+        Public GinaDllSetting As New GinaDllTweak
+        Public FullScreenConsoleSetting As New ConsoleFullScreenTweak
+        Public RecoveryConsoleSetCommandSetting As New RecoveryConsoleTweak
         Public FontSmoothingEnabledPolicy As New FontSmoothingEnabledPolicy
         Public FontSmoothingTypePolicy As New FontSmoothingTypePolicy
         Public FontSmoothingContrastPolicy As New FontSmoothingContrastPolicy
@@ -222,14 +232,18 @@ Namespace App
         Public TaskManagerDisabledPolicy As New TaskManagerDisabledPolicy
         Public SystemRestoreDisabledPolicy As New SystemRestoreDisabledPolicy
         Public SystemRestoreConfigDisabledPolicy As New SystemRestoreConfigDisabledPolicy
+#If False Then
         Public ExtraTweak11 As New ExtraTweak11
+#End If
         Public ForceGuestAccessPolicy As New ForceGuestAccessPolicy
         Public SecurityTabHiddenPolicy As New SecurityTabHiddenPolicy
         Public ForceCopyAclWithFilePolicy As New ForceCopyAclWithFilePolicy
         Public HardwareTabHiddenPolicy As New HardwareTabHiddenPolicy
         Public WriteProtectRemovableStoragePolicy As New WriteProtectRemovableStoragePolicy
         Public CdBurningDisabledPolicy As New CdBurningDisabledPolicy
+#If False Then
         Public ExtraTweak12 As New ExtraTweak12
+#End If
         Public CommandPromptDisabledPolicy As New CommandPromptDisabledPolicy
         Public WindowsInstallerDisabledPolicy As New WindowsInstallerDisabledPolicy
         Public UndockWithoutLogonPolicy As New UndockWithoutLogonPolicy
@@ -295,6 +309,7 @@ Namespace App
         Public HtmlWallpaperPolicy As New HtmlWallpaperPolicy
         Public WallpaperPolicy As New WallpaperPolicy
         Public WallpaperStylePolicy As New WallpaperStylePolicy
+#If False Then
         Public ExtraTweak13 As New ExtraTweak13
         Public ExtraTweak14 As New ExtraTweak14
         Public ExtraTweak15 As New ExtraTweak15
@@ -332,11 +347,12 @@ Namespace App
         Public ExtraTweak47 As New ExtraTweak47
         Public ExtraTweak48 As New ExtraTweak48
         Public ExtraTweak49 As New ExtraTweak49
+#End If
 
         ''' <summary>
         ''' Shared, so it is read once when the type is first used, not per instance.
         ''' </summary>
-        Public Shared CurrentOsGeneration As c.OsGeneration = c.AppPaths.OsGeneration
+        Public Shared CurrentOsGeneration As Global.Shell.WindowsVersion = Global.Shell.SystemInfo.CurrentWindowsVersion
 
         ''' <summary>
         ''' The order of these Adds is the order used by ApplyAll, by each apply pass and by export.
@@ -394,7 +410,9 @@ Namespace App
             Add(NoSaveSettingsSetting)
             Add(ClearPageFileAtShutdownSetting)
             Add(PowerdownAfterShutdownSetting)
+#If False Then
             Add(DelaySetting)
+#End If
             Add(BackBitmapShellSetting)
             Add(LinksFolderNameSetting)
             Add(NoToolbarCustomizeSetting)
@@ -408,9 +426,11 @@ Namespace App
             Add(ThumbnailSizeSetting)
             Add(DisableThumbnailCacheSetting)
             Add(BagMruSizeSetting)
+#If False Then
             Add(ExtraTweak01)
             Add(ExtraTweak02)
             Add(ExtraTweak03)
+#End If
             Add(ActiveWindowTrackingSetting)
             Add(SystemFlagSetting)
             Add(ActiveWindowTrackingDelaySetting)
@@ -465,8 +485,10 @@ Namespace App
             Add(ConfigureProgramsPolicy)
             Add(NetworkConnectionsPolicy)
             Add(SettingsFoldersPolicy)
+#If False Then
             Add(ExtraTweak04)
             Add(ExtraTweak05)
+#End If
             Add(RunDialogCheckBoxPolicy)
             Add(BalloonTipsSetting)
             Add(TaskbarToolbarsPolicy)
@@ -487,11 +509,13 @@ Namespace App
             Add(SortOrderSetting)
             Add(MaxCachedIconsSetting)
             Add(ShellIconSizeSetting)
+#If False Then
             Add(ExtraTweak06)
             Add(ExtraTweak07)
             Add(ExtraTweak08)
             Add(ExtraTweak09)
             Add(CheckBinding)
+#End If
             Add(DefaultColorizationAlphaSetting)
             Add(DefaultColorizationRedSetting)
             Add(DefaultColorizationGreenSetting)
@@ -505,7 +529,9 @@ Namespace App
             Add(OemSupportHoursSetting)
             Add(OemSupportPhoneSetting)
             Add(OemLogoSetting)
+#If False Then
             Add(ExtraTweak10)
+#End If
             Add(ShutdownWithoutLogonSetting)
             Add(DontDisplayLastUserNameSetting)
             Add(AutoAdminLogonSetting)
@@ -551,14 +577,18 @@ Namespace App
             Add(TaskManagerDisabledPolicy)
             Add(SystemRestoreDisabledPolicy)
             Add(SystemRestoreConfigDisabledPolicy)
+#If False Then
             Add(ExtraTweak11)
+#End If
             Add(ForceGuestAccessPolicy)
             Add(SecurityTabHiddenPolicy)
             Add(ForceCopyAclWithFilePolicy)
             Add(HardwareTabHiddenPolicy)
             Add(WriteProtectRemovableStoragePolicy)
             Add(CdBurningDisabledPolicy)
+#If False Then
             Add(ExtraTweak12)
+#End If
             Add(CommandPromptDisabledPolicy)
             Add(WindowsInstallerDisabledPolicy)
             Add(UndockWithoutLogonPolicy)
@@ -624,6 +654,7 @@ Namespace App
             Add(HtmlWallpaperPolicy)
             Add(WallpaperPolicy)
             Add(WallpaperStylePolicy)
+#If False Then
             Add(ExtraTweak13)
             Add(ExtraTweak14)
             Add(ExtraTweak15)
@@ -661,6 +692,7 @@ Namespace App
             Add(ExtraTweak47)
             Add(ExtraTweak48)
             Add(ExtraTweak49)
+#End If
         End Sub
 
         ''' <summary>
@@ -797,7 +829,7 @@ Namespace App
                 ' This is the type's short name, such as Int32, String or Boolean. Import compares
                 ' it as text, so if a tweak's value type changes, older backups no longer import
                 ' it.
-                writer.WriteAttributeString("ValueType", I.GetValueType().Name)
+                writer.WriteAttributeString("ValueType", I.ValueType.Name)
                 ' Describe must return a value, since calling ToString on Nothing throws.
                 writer.WriteAttributeString("Value", I.Describe().ToString)
                 writer.WriteEndElement()
@@ -843,7 +875,7 @@ Namespace App
                         ' Each item element must carry both ValueType and Value attributes.
                         ' Attributes.Item returns Nothing for a missing one, and reading Value
                         ' from it throws, which stops the rest of the import.
-                        If item.IsActive AndAlso item.IsEnabledForMode AndAlso item.GetValueType().Name = Keynode.Attributes.Item("ValueType").Value Then
+                        If item.IsActive AndAlso item.IsEnabledForMode AndAlso item.ValueType.Name = Keynode.Attributes.Item("ValueType").Value Then
                             item.ApplyValue(Keynode.Attributes.Item("Value").Value)
                         End If
                     End If
@@ -1063,6 +1095,24 @@ Namespace App
             ' The index is stored, not the item text, so the order of the combo's items is the
             ' value mapping. With no selection, -1 is passed on.
             tweak.SetValue(CboBox.SelectedIndex)
+        End Sub
+
+        ''' <summary>
+        ''' The handlers of the controls that write at each change: the tweak is the control's Tag.
+        ''' </summary>
+        Private Shared Sub CheckBox_CheckedChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+            Dim chk As ComponentFactory.Krypton.Toolkit.KryptonCheckBox = CType(sender, ComponentFactory.Krypton.Toolkit.KryptonCheckBox)
+            CType(chk.Tag, ValueTweak(Of Boolean)).SetValue(chk.Checked)
+        End Sub
+
+        Private Shared Sub ComboBox_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+            Dim CboBox As ComponentFactory.Krypton.Toolkit.KryptonComboBox = CType(sender, ComponentFactory.Krypton.Toolkit.KryptonComboBox)
+            CType(CboBox.Tag, ValueTweak(Of Integer)).SetValue(CboBox.SelectedIndex)
+        End Sub
+
+        Private Shared Sub NumericUpDown_ValueChanged(ByVal sender As Object, ByVal e As System.EventArgs)
+            Dim NumUpDown As NumericUpDown = CType(sender, NumericUpDown)
+            CType(NumUpDown.Tag, ValueTweak(Of Integer)).SetValue(Convert.ToInt32(NumUpDown.Value))
         End Sub
 
         Public Shared Sub BindComboBoxAutoApply(ByVal tweak As ValueTweak(Of Integer), _

@@ -24,21 +24,21 @@ Friend NotInheritable Class ShellClass
 		' With bRootKey, the extension's default value is followed only when a key of that name
 		' exists. Otherwise the extension key itself is used.
 		If bRootKey Then
-			hkRoot = RegistryHelper.OpenKey(RegistryRedirector.LocalMachineSoftware & "Classes", False)
+			hkRoot = Global.Shell.RegistryHelper.OpenKeyWithAccess(RegistryRedirector.LocalMachineSoftware & "Classes", False)
 			If bUseDefaultForSKey Then
 				sKey = CStr(RegistryRedirector.ReadValueFromPath(RegistryRedirector.LocalMachineSoftware & "Classes\" & sExtension, "", ""))
 				If sKey.Length > 0 Then
-					If Not RegistryHelper.KeyExists(RegistryRedirector.LocalMachineSoftware & "Classes\" & sKey) Then sKey = sExtension
+					If Not Global.Shell.RegistryHelper.KeyExists(RegistryRedirector.LocalMachineSoftware & "Classes\" & sKey) Then sKey = sExtension
 				Else
 					sKey = sExtension
 				End If
 			End If
 		Else
-			hkRoot = RegistryHelper.OpenKey(RegistryRedirector.LocalMachineSoftware & "Classes\CLSID", False)
+			hkRoot = Global.Shell.RegistryHelper.OpenKeyWithAccess(RegistryRedirector.LocalMachineSoftware & "Classes\CLSID", False)
 		End If
 
 		KeyPath = hkRoot.Name & "\" & sKey
-		hkParentKey = RegistryHelper.TryOpenKey(KeyPath, bItemCanBeWritten)
+		hkParentKey = Global.Shell.RegistryHelper.TryOpenKey(KeyPath, bItemCanBeWritten)
 		IsMissing = hkParentKey Is Nothing
 		' Per-user display name and icon overrides live here, keyed by sKey. The nonenum,
 		' hide-icon and namespace settings below are keyed by ClassId instead.
@@ -69,7 +69,8 @@ Friend NotInheritable Class ShellClass
 	''' </summary>
 	Private Sub BackupValue(ByVal sKeyPath As String, ByVal sValueName As String)
 		Try
-			RegistryHelper.CopyValue(sKeyPath, sValueName, sValueName & "-")
+			Dim key As Microsoft.Win32.RegistryKey = Global.Shell.RegistryHelper.OpenKeyWithAccess(sKeyPath, True)
+			key.SetValue(sValueName & "-", key.GetValue(sValueName, Nothing, Microsoft.Win32.RegistryValueOptions.DoNotExpandEnvironmentNames), key.GetValueKind(sValueName))
 		Catch
 		End Try
 	End Sub
@@ -80,7 +81,8 @@ Friend NotInheritable Class ShellClass
 	''' </summary>
 	Private Sub RestoreValue(ByVal sKeyPath As String, ByVal sValueName As String)
 		Try
-			RegistryHelper.CopyValue(sKeyPath, sValueName & "-", sValueName, True)
+			Dim key As Microsoft.Win32.RegistryKey = Global.Shell.RegistryHelper.OpenKeyWithAccess(sKeyPath, True)
+			key.SetValue(sValueName, key.GetValue(sValueName & "-", Nothing, Microsoft.Win32.RegistryValueOptions.DoNotExpandEnvironmentNames), key.GetValueKind(sValueName & "-"))
 		Catch
 		End Try
 	End Sub
@@ -201,7 +203,7 @@ Friend NotInheritable Class ShellClass
 
 	Public Property IsShortcut() As Boolean
 		Get
-			Return RegistryKeyExtensions.ValueExists(hkParentKey, "IsShortcut")
+			Return Global.Shell.d.a.RegistryKeyChecker.amb(hkParentKey, "IsShortcut", False)
 		End Get
 		Set(ByVal Value As Boolean)
 			SetCommon("IsShortcut", Value)
@@ -210,7 +212,7 @@ Friend NotInheritable Class ShellClass
 
 	Public Property NeverShowExt() As Boolean
 		Get
-			Return RegistryKeyExtensions.ValueExists(hkParentKey, "NeverShowExt")
+			Return Global.Shell.d.a.RegistryKeyChecker.amb(hkParentKey, "NeverShowExt", False)
 		End Get
 		Set(ByVal Value As Boolean)
 			SetCommon("NeverShowExt", Value)
@@ -219,7 +221,7 @@ Friend NotInheritable Class ShellClass
 
 	Public Property AlwaysShowExt() As Boolean
 		Get
-			Return RegistryKeyExtensions.ValueExists(hkParentKey, "AlwaysShowExt")
+			Return Global.Shell.d.a.RegistryKeyChecker.amb(hkParentKey, "AlwaysShowExt", False)
 		End Get
 		Set(ByVal Value As Boolean)
 			SetCommon("AlwaysShowExt", Value)
@@ -307,7 +309,7 @@ Friend NotInheritable Class ShellClass
 			Dim hkNewHandlers As Microsoft.Win32.RegistryKey = hkParentKey.OpenSubKey("shellex\ContextMenuHandlers")
 			Handlers = New List(Of ShellVerb)
 			If hkNewHandlers Is Nothing Then Return Handlers
-			hkCLSID = RegistryHelper.OpenKey(RegistryRedirector.LocalMachineSoftware & "Classes\CLSID", False)
+			hkCLSID = Global.Shell.RegistryHelper.OpenKeyWithAccess(RegistryRedirector.LocalMachineSoftware & "Classes\CLSID", False)
 			Dim hFinalInProcServer32 As String
 			Dim sNewHandlerName As String
 			Dim fcmiCmt As ShellVerb
@@ -371,7 +373,7 @@ Friend NotInheritable Class ShellClass
 
 	Public Sub Delete()
 		If IsMissing Or Not bItemCanBeWritten Then Exit Sub
-		RegistryKeyExtensions.DeleteTree(hkParentKey)
+		Global.Shell.d.a.RegistryKeyChecker.amb(hkParentKey)
 		DeleteExplorerKey()
 		' Marking the item missing makes later getters return empty results and the guarded
 		' setters do nothing.
@@ -382,7 +384,7 @@ Friend NotInheritable Class ShellClass
 		Get
 			' A value named after ClassId under the policies nonenum key marks the item as
 			' non-enumerated.
-			Return RegistryHelper.ReadFlag(RegistryRedirector.PoliciesKey & "\nonenum", ClassId, False)
+			Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PoliciesKey & "\nonenum", ClassId, False)
 		End Get
 	End Property
 
@@ -395,7 +397,7 @@ Friend NotInheritable Class ShellClass
 	Public ReadOnly Property IsDesktopIconHidden() As Boolean
 		Get
 			' Only the presence of a value named ClassId counts as hidden. Its data is not read.
-			Return RegistryHelper.ValueExists(RegistryRedirector.ExplorerKey & "\HideDesktopIcons\NewStartPanel", ClassId)
+			Return Global.Shell.RegistryHelper.ValueExists(RegistryRedirector.ExplorerKey & "\HideDesktopIcons\NewStartPanel", ClassId)
 		End Get
 	End Property
 
@@ -407,7 +409,7 @@ Friend NotInheritable Class ShellClass
 
 	Public ReadOnly Property IsComputerIconHidden() As Boolean
 		Get
-			Return RegistryHelper.ValueExists(RegistryRedirector.ExplorerKey & "\HideMyComputerIcons", ClassId)
+			Return Global.Shell.RegistryHelper.ValueExists(RegistryRedirector.ExplorerKey & "\HideMyComputerIcons", ClassId)
 		End Get
 	End Property
 
@@ -419,7 +421,7 @@ Friend NotInheritable Class ShellClass
 
 	Public Property CreatedWithWellaLor() As Boolean
 		Get
-			Return RegistryKeyExtensions.ValueExists(hkParentKey, "CreatedWithWellaLor")
+			Return Global.Shell.d.a.RegistryKeyChecker.amb(hkParentKey, "CreatedWithWellaLor", False)
 		End Get
 		Set(ByVal Value As Boolean)
 			RegistryRedirector.WriteValueIfFlagDiffers(Value, KeyPath, "CreatedWithWellaLor", "", True)
@@ -453,8 +455,8 @@ Friend NotInheritable Class ShellClass
 			Dim sFolder As String = GetFolderKeyName(enItem)
 			sTemp = RegistryRedirector.CurrentUserRoot & "Software\Microsoft\Windows\CurrentVersion\Explorer\" & sFolder & "\NameSpace\" & ClassId
 			sTemp2 = RegistryRedirector.LocalMachineSoftware & "Microsoft\Windows\CurrentVersion\Explorer\" & sFolder & "\NameSpace\" & ClassId
-			bTemp = RegistryHelper.KeyExists(sTemp)
-			bTemp2 = RegistryHelper.KeyExists(sTemp2)
+			bTemp = Global.Shell.RegistryHelper.KeyExists(sTemp)
+			bTemp2 = Global.Shell.RegistryHelper.KeyExists(sTemp2)
 			' Presence of the NameSpace key is all that counts, checked separately for the current
 			' user and the local machine.
 			If bTemp And bTemp2 Then
@@ -509,7 +511,7 @@ Friend NotInheritable Class ShellClass
 		End If
 
 		For I As Integer = 0 To 1
-			hkTempHandle = RegistryHelper.OpenKey(psKeyArray(I), False)
+			hkTempHandle = Global.Shell.RegistryHelper.OpenKeyWithAccess(psKeyArray(I), False)
 			If hkTempHandle Is Nothing Then Continue For
 			' Per-user entries come before machine entries. A CLSID registered in both places is
 			' listed twice, and entries with no class key are dropped.
@@ -523,7 +525,7 @@ Friend NotInheritable Class ShellClass
 	Public Shared Function GetNonEnumerated() As ShellClass()
 		Dim ncHandle As Microsoft.Win32.RegistryKey
 		Dim FI As New List(Of ShellClass)
-		ncHandle = RegistryHelper.OpenKey(RegistryRedirector.PoliciesKey & "\nonenum", False)
+		ncHandle = Global.Shell.RegistryHelper.OpenKeyWithAccess(RegistryRedirector.PoliciesKey & "\nonenum", False)
 
 		If ncHandle IsNot Nothing Then
 			Dim fInfo As ShellClass

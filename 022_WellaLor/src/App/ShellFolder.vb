@@ -4,8 +4,8 @@ Namespace App
         Public NoPermissionMessage As String = "Bạn không có quyền hạn để thay đổi giá trị này"
         Public UnknownErrorMessage As String = "1 lỗi đã xảy ra , làm ơn gởi tui tập tin 'bugs.txt' trong thư mục của chương trình"
         
-        Public ConfigStore As New Global.c.c.ConfigFile
-        Public ReadOnly ResourceCache As New Global.c.c.ResourceStore
+        Public ConfigStore As New WellaLor.BrowseIcon
+        Public ReadOnly ResourceCache As New Global.c.c.ErrorNotifier
 
         ''' <summary>
         ''' Member names double as registry value names. GetShellFolderPath turns underscores into
@@ -81,7 +81,7 @@ Namespace App
             Else
                 
 
-                Global.c.ControlBinder.LogError(SystemHelper.LogPath, ex)
+                Global.WellaLor.MD.reportbug(SystemHelper.LogPath, ex)
                 MessageBox.Show(SystemHelper.UnknownErrorMessage & vbNewLine & ex.Message, "Error", MessageBoxButtons.OK, MessageBoxIcon.Error)
             End If
         End Sub
@@ -91,7 +91,9 @@ Namespace App
             
 
             If e.Button = MouseButtons.Right Then
-                TweakContextMenu.GetInstance().ShowFor(key, control.Text)
+                Global.WellaLor.Main.NI.BalloonTipTitle = control.Text
+                Global.WellaLor.Main.NI.BalloonTipText = Tweaks(key).Describe()
+                Global.WellaLor.Main.NI.ShowBalloonTip(20000)
             End If
         End Sub
 
@@ -99,10 +101,10 @@ Namespace App
             Get
                 ' Registry.SetValue stores a Boolean as the string "True" or "False", which CBool
                 ' reads back. A missing value reads as False.
-                Return CBool(RegistryRedirector.ReadValueFromPath(ProgramContext.GetInstance().GetSettings().GetKeyPath(), "ForceSetValue", "False"))
+                Return CBool(RegistryRedirector.ReadValueFromPath(Global.Shell.AppDataPaths.GetSettingsKey().Name, "ForceSetValue", "False"))
             End Get
             Set(ByVal value As Boolean)
-                Microsoft.Win32.Registry.SetValue(ProgramContext.GetInstance().GetSettings().GetKeyPath(), "ForceSetValue", value)
+                Microsoft.Win32.Registry.SetValue(Global.Shell.AppDataPaths.GetSettingsKey().Name, "ForceSetValue", value)
                 ' The value is also pushed into RegistryRedirector, so the change takes effect
                 ' without reading the registry again.
                 RegistryRedirector.PreserveDefaults = value
@@ -112,10 +114,10 @@ Namespace App
 
         Public Property RecScriptType() As Integer
             Get
-                Return CInt(RegistryRedirector.ReadValueFromPath(ProgramContext.GetInstance().GetSettings().GetKeyPath(), "RecScriptType", 0))
+                Return CInt(RegistryRedirector.ReadValueFromPath(Global.Shell.AppDataPaths.GetSettingsKey().Name, "RecScriptType", 0))
             End Get
             Set(ByVal value As Integer)
-                Microsoft.Win32.Registry.SetValue(ProgramContext.GetInstance().GetSettings().GetKeyPath(), "RecScriptType", value)
+                Microsoft.Win32.Registry.SetValue(Global.Shell.AppDataPaths.GetSettingsKey().Name, "RecScriptType", value)
             End Set
         End Property
 
@@ -123,10 +125,10 @@ Namespace App
         Public Property ConvertToExpandableString() As Boolean
             Get
                 ' A missing value reads as True, so this option stays on until it is switched off.
-                Return CBool(RegistryRedirector.ReadValueFromPath(ProgramContext.GetInstance().GetSettings().GetKeyPath(), "ConvertToExpandableString", "True"))
+                Return CBool(RegistryRedirector.ReadValueFromPath(Global.Shell.AppDataPaths.GetSettingsKey().Name, "ConvertToExpandableString", "True"))
             End Get
             Set(ByVal value As Boolean)
-                Microsoft.Win32.Registry.SetValue(ProgramContext.GetInstance().GetSettings().GetKeyPath(), "ConvertToExpandableString", value)
+                Microsoft.Win32.Registry.SetValue(Global.Shell.AppDataPaths.GetSettingsKey().Name, "ConvertToExpandableString", value)
                 RegistryRedirector.ExpandSystemRoot = value
             End Set
         End Property
@@ -134,13 +136,13 @@ Namespace App
 
         Public Property IngoreWindowsVersion() As Boolean
             Get
-                Return CBool(RegistryRedirector.ReadValueFromPath(ProgramContext.GetInstance().GetSettings().GetKeyPath(), "IngoreWindowsVersion", "False"))
+                Return CBool(RegistryRedirector.ReadValueFromPath(Global.Shell.AppDataPaths.GetSettingsKey().Name, "IngoreWindowsVersion", "False"))
             End Get
             Set(ByVal value As Boolean)
-                Microsoft.Win32.Registry.SetValue(ProgramContext.GetInstance().GetSettings().GetKeyPath(), "IngoreWindowsVersion", value)
+                Microsoft.Win32.Registry.SetValue(Global.Shell.AppDataPaths.GetSettingsKey().Name, "IngoreWindowsVersion", value)
                 ' Changing this re-evaluates every tweak, so Tweaks must be assigned before the
                 ' setter runs.
-                Tweaks.RefreshAll(value)
+                Tweaks.LastbMultiConfig = value
             End Set
         End Property
 
@@ -149,14 +151,14 @@ Namespace App
         ''' the two in step. Any other generation gives False.
         ''' </summary>
         Public Function IsFlagSetForMode(ByVal flags As ExplorerPolicies.PolicyFlags) As Boolean
-            Select Case Global.c.AppPaths.CurrentOsGeneration
-                Case Global.c.OsGeneration.WinXP
+            Select Case Global.Shell.SystemInfo.CurrentWindowsVersion
+                Case Global.Shell.WindowsVersion.WindowsXP
                     Return (flags And ExplorerPolicies.PolicyFlags.Value1) <> 0
-                Case Global.c.OsGeneration.WinVista
+                Case Global.Shell.WindowsVersion.WindowsVista
                     Return (flags And ExplorerPolicies.PolicyFlags.Value2) <> 0
-                Case Global.c.OsGeneration.Win7
+                Case Global.Shell.WindowsVersion.Windows7
                     Return (flags And ExplorerPolicies.PolicyFlags.Value4) <> 0
-                Case Global.c.OsGeneration.Win8
+                Case Is > Global.Shell.WindowsVersion.Windows7
                     Return (flags And ExplorerPolicies.PolicyFlags.Value8) <> 0
                 Case Else
                     Return False

@@ -53,8 +53,8 @@ Partial Class ShellInfoTipSelectorForm
         Dim ListViewItem120 As System.Windows.Forms.ListViewItem = New System.Windows.Forms.ListViewItem("WhenTaken")
         Dim ListViewItem121 As System.Windows.Forms.ListViewItem = New System.Windows.Forms.ListViewItem("Write")
         Dim ListViewItem122 As System.Windows.Forms.ListViewItem = New System.Windows.Forms.ListViewItem("Year")
-        Me.LV1 = New c.c.SettingsListView()
-        Me.DetailList = New c.c.SettingsListView()
+        Me.LV1 = New Controls.ColumnListView()
+        Me.DetailList = New Controls.ColumnListView()
         Me.CH2 = New System.Windows.Forms.ColumnHeader()
         Me.TS = New System.Windows.Forms.ToolStrip()
         Me.ButOK = New System.Windows.Forms.ToolStripButton()
@@ -65,7 +65,7 @@ Partial Class ShellInfoTipSelectorForm
         Me.Separator2 = New System.Windows.Forms.ToolStripSeparator()
         Me.UpButton = New System.Windows.Forms.ToolStripButton()
         Me.DownButton = New System.Windows.Forms.ToolStripButton()
-        Me.KCTC1 = New c.c.ContainerPanel()
+        Me.KCTC1 = New MineLor.CommonTextProvider()
         Me.TS.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -137,14 +137,14 @@ Partial Class ShellInfoTipSelectorForm
         Me.TS.Name = "TS"
         Me.TS.Size = New System.Drawing.Size(404, 25)
         Me.TS.TabIndex = 4
-        Me.KCTC1.a(Me.ButOK, Localization.CommonText.OK)
+        Me.KCTC1.SetCommonText(Me.ButOK, Localization.CommonText.OK)
         '
         'ButOK
         '
         Me.ButOK.Name = "ButOK"
         Me.ButOK.Size = New System.Drawing.Size(69, 22)
         Me.ButOK.Text = "Chấp nhận"
-        Me.KCTC1.a(Me.ButCancel, Localization.CommonText.Cancel)
+        Me.KCTC1.SetCommonText(Me.ButCancel, Localization.CommonText.Cancel)
         '
         'ButCancel
         '
@@ -156,14 +156,14 @@ Partial Class ShellInfoTipSelectorForm
         '
         Me.Separator1.Name = "ToolStripSeparator1"
         Me.Separator1.Size = New System.Drawing.Size(6, 25)
-        Me.KCTC1.a(Me.ButAdd, Localization.CommonText.Add)
+        Me.KCTC1.SetCommonText(Me.ButAdd, Localization.CommonText.Add)
         '
         'ButAdd
         '
         Me.ButAdd.Name = "ButAdd"
         Me.ButAdd.Size = New System.Drawing.Size(42, 22)
         Me.ButAdd.Text = "Thêm"
-        Me.KCTC1.a(Me.ButDel, Localization.CommonText.Delete)
+        Me.KCTC1.SetCommonText(Me.ButDel, Localization.CommonText.Delete)
         '
         'ButDel
         '
@@ -175,14 +175,14 @@ Partial Class ShellInfoTipSelectorForm
         '
         Me.Separator2.Name = "ToolStripSeparator2"
         Me.Separator2.Size = New System.Drawing.Size(6, 25)
-        Me.KCTC1.a(Me.UpButton, Localization.CommonText.Up)
+        Me.KCTC1.SetCommonText(Me.UpButton, Localization.CommonText.Up)
         '
         'UpButton
         '
         Me.UpButton.Name = "ButUp"
         Me.UpButton.Size = New System.Drawing.Size(30, 22)
         Me.UpButton.Text = "Lên"
-        Me.KCTC1.a(Me.DownButton, Localization.CommonText.Down)
+        Me.KCTC1.SetCommonText(Me.DownButton, Localization.CommonText.Down)
         '
         'DownButton
         '
@@ -211,8 +211,8 @@ Partial Class ShellInfoTipSelectorForm
         Me.PerformLayout()
 
     End Sub
-    Private WithEvents LV1 As c.c.SettingsListView
-    Public WithEvents DetailList As c.c.SettingsListView
+    Private WithEvents LV1 As Controls.ColumnListView
+    Public WithEvents DetailList As Controls.ColumnListView
     Private WithEvents TS As ToolStrip
     Private WithEvents ButOK As ToolStripButton
     Private WithEvents ButCancel As ToolStripButton
@@ -223,6 +223,6 @@ Partial Class ShellInfoTipSelectorForm
     Public WithEvents Separator2 As ToolStripSeparator
     Public WithEvents UpButton As ToolStripButton
     Public WithEvents DownButton As ToolStripButton
-    Private WithEvents KCTC1 As c.c.ContainerPanel
+    Private WithEvents KCTC1 As MineLor.CommonTextProvider
 End Class
 End Namespace

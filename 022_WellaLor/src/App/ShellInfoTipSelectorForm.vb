@@ -2,7 +2,7 @@ Imports System.Text
 
 Namespace App
 Friend NotInheritable Class ShellInfoTipSelectorForm
-    Implements c.IPanelHost
+    Implements IPanelHost
 
 #Region "Singleton"
     Public Shared ReadOnly Property Instance As ShellInfoTipSelectorForm
@@ -22,11 +22,11 @@ Friend NotInheritable Class ShellInfoTipSelectorForm
         'This call is required by the Windows Form Designer.
         InitializeComponent()
 
-        KCTC1.d()
-        KCTC1.c()
+        KCTC1.LoadTexts()
+        KCTC1.ApplyTexts()
 
-        c.HelpRegistry.c(Me)
-        c.HelpRegistry.b(Me)
+        Global.Shell.FormRegistry.RegisterVisitor(Me)
+        Global.Shell.FormRegistry.FormProcessing(Me)
 
     End Sub
 
@@ -38,7 +38,7 @@ Friend NotInheritable Class ShellInfoTipSelectorForm
         DetailList.Items.Clear()
         ' Without the "prop:" prefix the list stays empty; 5 is the prefix length.
         If s.StartsWith("prop:", System.StringComparison.CurrentCultureIgnoreCase) Then
-            Dim l As String() = c.ControlBinder.b(s.Substring(5), ";"c)
+            Dim l As String() = Global.Shell.ListViewHelper.Split(s.Substring(5), ";"c)
             For Each item As String In l
                 If Not checklv(item) Then
                     DetailList.Items.Add(item).ForeColor = Color.Red
@@ -101,20 +101,20 @@ Friend NotInheritable Class ShellInfoTipSelectorForm
 
 
     Private Sub KCTC1_Down(sender As Object, e As EventArgs) Handles DownButton.Click
-        c.ControlBinder.a(DetailList, c.MoveDirection.Down)
+        c.ListItemMover.MoveFirstSelectedItemUpOrDownInAListView(DetailList, c.MoveDirection.Down)
     End Sub
 
     Private Sub KCTC1_Up(sender As Object, e As EventArgs) Handles UpButton.Click
-        c.ControlBinder.a(DetailList, c.MoveDirection.Up)
+        c.ListItemMover.MoveFirstSelectedItemUpOrDownInAListView(DetailList, c.MoveDirection.Up)
     End Sub
 
-    Private Sub languhChanged(lang As c.PanelState) Implements c.IPanelHost.b
+    Private Sub languhChanged(lang As PanelState) Implements IPanelHost.Leave
     End Sub
 
-    Private Sub beforelanguhChanged(lang As c.PanelState) Implements c.IPanelHost.a
+    Private Sub beforelanguhChanged(lang As PanelState) Implements IPanelHost.Visit
     End Sub
 
-    Private Function getFormId() As String Implements c.IPanelHost.a
+    Private Function getFormId() As String Implements IPanelHost.GetName
         Return "WellaLor.ShellInfoTipSelectorForm"
     End Function
 End Class

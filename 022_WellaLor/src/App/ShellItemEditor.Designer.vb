@@ -30,7 +30,7 @@ Partial Class ShellItemEditor
         Me.Lb = New System.Windows.Forms.Label
         Me.Buticon = New ComponentFactory.Krypton.Toolkit.KryptonButton
         Me.Butcmd = New ComponentFactory.Krypton.Toolkit.KryptonButton
-        Me.KryptonLanguageManager1 = New c.c.ContainerPanel
+        Me.KryptonLanguageManager1 = New MineLor.CommonTextProvider
         Me.SuspendLayout()
         '
         'NameBox
@@ -76,8 +76,8 @@ Partial Class ShellItemEditor
         '
         'Buticon
         '
-        Me.KryptonLanguageManager1.a(Me.Buticon, CType(42, Localization.CommonText))
-        Me.KryptonLanguageManager1.b(Me.Buticon, False)
+        Me.KryptonLanguageManager1.SetCommonText(Me.Buticon, CType(42, Localization.CommonText))
+        Me.KryptonLanguageManager1.SetShowText(Me.Buticon, False)
         Me.Buticon.Location = New System.Drawing.Point(398, 51)
         Me.Buticon.Name = "Buticon"
         Me.Buticon.Size = New System.Drawing.Size(24, 24)
@@ -91,8 +91,8 @@ Partial Class ShellItemEditor
         '
         'Butcmd
         '
-        Me.KryptonLanguageManager1.a(Me.Butcmd, CType(42, Localization.CommonText))
-        Me.KryptonLanguageManager1.b(Me.Butcmd, False)
+        Me.KryptonLanguageManager1.SetCommonText(Me.Butcmd, CType(42, Localization.CommonText))
+        Me.KryptonLanguageManager1.SetShowText(Me.Butcmd, False)
         Me.Butcmd.Location = New System.Drawing.Point(398, 77)
         Me.Butcmd.Name = "Butcmd"
         Me.Butcmd.Size = New System.Drawing.Size(24, 24)
@@ -129,7 +129,7 @@ Partial Class ShellItemEditor
     Private WithEvents FolderBrowserDialog1 As System.Windows.Forms.FolderBrowserDialog
     Private WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
     Private WithEvents Lb As System.Windows.Forms.Label
-    Private WithEvents KryptonLanguageManager1 As c.c.ContainerPanel
+    Private WithEvents KryptonLanguageManager1 As MineLor.CommonTextProvider
 
 End Class
 End Namespace

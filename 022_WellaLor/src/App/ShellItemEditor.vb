@@ -4,13 +4,13 @@ Namespace App
 ''' <summary>
 ''' Each property reads or writes its text box directly, with no checks or trimming.
 ''' </summary>
-Friend NotInheritable Class ShellItemEditor : Implements c.IPanelHost
+Friend NotInheritable Class ShellItemEditor : Implements IPanelHost
     Dim inichecbox As Boolean = False
     Public Sub New()
 
         InitializeComponent()
 
-        NameBox.d()
+        KryptonLanguageManager1.LoadTexts()
 
     End Sub
     Public Property NameText() As String
@@ -60,17 +60,17 @@ Friend NotInheritable Class ShellItemEditor : Implements c.IPanelHost
         If SystemHelper.ConfigStore.ShowDialog() = Windows.Forms.DialogResult.OK Then
             ' The icon path is read back from the shared ConfigStore after OK; a cancelled picker
             ' leaves TBicon unchanged.
-            TBicon.Text = SystemHelper.ConfigStore.value
+            TBicon.Text = SystemHelper.ConfigStore.filename
         End If
     End Sub
 
-    Private Sub Init(ByVal a As c.PanelState) Implements c.IPanelHost.Init
+    Private Sub Init(ByVal a As PanelState) Implements IPanelHost.Visit
     End Sub
 
-    Private Sub OnLanguage(ByVal a As c.PanelState) Implements c.IPanelHost.OnLanguage
+    Private Sub OnLanguage(ByVal a As PanelState) Implements IPanelHost.Leave
     End Sub
 
-    Private Function PackageName() As String Implements c.IPanelHost.PackageName
+    Private Function PackageName() As String Implements IPanelHost.GetName
         Return "WellaLor.ShellItemEditor"
     End Function
 

@@ -46,7 +46,7 @@ Friend NotInheritable Class ShellNewEntry
 	''' </summary>
 	Private Sub GetValueName()
 		If String.Compare(sTypeSecondary, sType, True) <> 0 Then
-			ShellNewKey = RegistryHelper.TryOpenKey(RegistryRedirector.LocalMachineSoftware & "Classes\" & sType & "\" & sTypeSecondary & "\ShellNew", bCanWriteParentKey)
+			ShellNewKey = Global.Shell.RegistryHelper.TryOpenKey(RegistryRedirector.LocalMachineSoftware & "Classes\" & sType & "\" & sTypeSecondary & "\ShellNew", bCanWriteParentKey)
 			If ShellNewKey IsNot Nothing Then
 				' A key that exists but holds none of the four value names still ends the search.
 				' ShellNewKey stays on it, and the later locations are not tried.
@@ -56,14 +56,14 @@ Friend NotInheritable Class ShellNewEntry
 			End If
 		End If
 
-		ShellNewKey = RegistryHelper.TryOpenKey(RegistryRedirector.LocalMachineSoftware & "Classes\" & sType & "\ShellNew", bCanWriteParentKey)
+		ShellNewKey = Global.Shell.RegistryHelper.TryOpenKey(RegistryRedirector.LocalMachineSoftware & "Classes\" & sType & "\ShellNew", bCanWriteParentKey)
 		If ShellNewKey IsNot Nothing Then
 			If CheckValueNames() Then enTypeSecondary = ShellNewLocation.Primary
 			Exit Sub
 		End If
 
 		If String.Compare(sTypeSecondary, sType, True) <> 0 Then
-			ShellNewKey = RegistryHelper.TryOpenKey(RegistryRedirector.LocalMachineSoftware & "Classes\" & sType & "\" & sTypeSecondary & "\ShellNew-", bCanWriteParentKey)
+			ShellNewKey = Global.Shell.RegistryHelper.TryOpenKey(RegistryRedirector.LocalMachineSoftware & "Classes\" & sType & "\" & sTypeSecondary & "\ShellNew-", bCanWriteParentKey)
 			If ShellNewKey IsNot Nothing Then
 				If Not CheckValueNames() Then Exit Sub
 				enTypeSecondary = ShellNewLocation.Secondary
@@ -71,7 +71,7 @@ Friend NotInheritable Class ShellNewEntry
 			End If
 		End If
 
-		ShellNewKey = RegistryHelper.TryOpenKey(RegistryRedirector.LocalMachineSoftware & "Classes\" & sType & "\ShellNew-", bCanWriteParentKey)
+		ShellNewKey = Global.Shell.RegistryHelper.TryOpenKey(RegistryRedirector.LocalMachineSoftware & "Classes\" & sType & "\ShellNew-", bCanWriteParentKey)
 		If ShellNewKey IsNot Nothing Then
 			If CheckValueNames() Then enTypeSecondary = ShellNewLocation.Secondary
 			Exit Sub
@@ -83,16 +83,16 @@ Friend NotInheritable Class ShellNewEntry
 	''' Command, Data, NullFile.
 	''' </summary>
 	Private Function CheckValueNames() As Boolean
-		If RegistryKeyExtensions.ValueExists(ShellNewKey, "FileName") Then
+		If Global.Shell.d.a.RegistryKeyChecker.amb(ShellNewKey, "FileName", False) Then
 			enType = NewDataKind.FileName
 			Return True
-		ElseIf RegistryKeyExtensions.ValueExists(ShellNewKey, "Command") Then
+		ElseIf Global.Shell.d.a.RegistryKeyChecker.amb(ShellNewKey, "Command", False) Then
 			enType = NewDataKind.Command
 			Return True
-		ElseIf RegistryKeyExtensions.ValueExists(ShellNewKey, "Data") Then
+		ElseIf Global.Shell.d.a.RegistryKeyChecker.amb(ShellNewKey, "Data", False) Then
 			enType = NewDataKind.Data
 			Return True
-		ElseIf RegistryKeyExtensions.ValueExists(ShellNewKey, "NullFile") Then
+		ElseIf Global.Shell.d.a.RegistryKeyChecker.amb(ShellNewKey, "NullFile", False) Then
 			enType = NewDataKind.NullFile
 			Return True
 		Else
@@ -188,7 +188,7 @@ Friend NotInheritable Class ShellNewEntry
 	End Property
 
 	Public Sub DeleteKey()
-		RegistryKeyExtensions.DeleteTree(ShellNewKey)
+		Global.Shell.d.a.RegistryKeyChecker.amb(ShellNewKey)
 	End Sub
 
 	Public Sub WriteValue(ByVal Value As NewDataKind, ByVal sData As String)

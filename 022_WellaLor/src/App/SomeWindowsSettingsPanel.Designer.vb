@@ -119,7 +119,7 @@ Partial Class SomeWindowsSettingsPanel
         Me.TC.SelectedIndex = 0
         Me.TC.Size = New System.Drawing.Size(575, 530)
         Me.TC.TabIndex = 7
-        Me.TC.SetToolCaption(Me.ButGnr, Localization.CommonText.OtherOptionsToolBox)
+        Me.TC.SetToolCaption(Me.ButGnr, Localization.CommonText.General)
         '
         'ButGnr
         '

@@ -44,7 +44,7 @@ Friend NotInheritable Class SomeWindowsSettingsPanel
     Public Sub WriteValue(ByVal value As Boolean) Implements IPolicy.WriteValue
     End Sub
     ''' <summary>
-    ''' The flag is set before DetectSettings runs, so a tab is read at most once until
+    ''' The flag is set before LoadEntries runs, so a tab is read at most once until
     ''' ResetDetectionFlags, even if the read fails. The general tab has no branch and reads
     ''' nothing.
     ''' </summary>
@@ -54,76 +54,76 @@ Friend NotInheritable Class SomeWindowsSettingsPanel
                 DetectedFolderOptions = True
                 ' LogPath is set before each read so its entries are filed under that tab's name.
                 SystemHelper.LogPath = "DetectFolderOptions"
-                WSEFO.DetectSettings(RegistryRedirector.LocalMachineSoftware & "Microsoft\Windows\CurrentVersion\explorer\Advanced\Folder", True)
+                WSEFO.LoadEntries(RegistryRedirector.LocalMachineSoftware & "Microsoft\Windows\CurrentVersion\explorer\Advanced\Folder", True)
             End If
         ElseIf Me.TC.SelectedTab Is ButSP Then
             If DetectedStartPanel = False Then
                 DetectedStartPanel = True
                 SystemHelper.LogPath = "DetectStartPanel"
-                WSESP.DetectSettings(RegistryRedirector.LocalMachineSoftware & "Microsoft\Windows\CurrentVersion\explorer\StartMenu\StartPanel", False)
+                WSESP.LoadEntries(RegistryRedirector.LocalMachineSoftware & "Microsoft\Windows\CurrentVersion\explorer\StartMenu\StartPanel", False)
             End If
         ElseIf Me.TC.SelectedTab Is ButSM Then
             If DetectedStartMenu = False Then
                 DetectedStartMenu = True
                 SystemHelper.LogPath = "DetectStartMenu"
-                WSESM.DetectSettings(RegistryRedirector.LocalMachineSoftware & "Microsoft\Windows\CurrentVersion\explorer\StartMenu\StartMenu", False)
+                WSESM.LoadEntries(RegistryRedirector.LocalMachineSoftware & "Microsoft\Windows\CurrentVersion\explorer\StartMenu\StartMenu", False)
             End If
         ElseIf Me.TC.SelectedTab Is ButVE Then
             If DetectedVisualEffects = False Then
                 DetectedVisualEffects = True
                 SystemHelper.LogPath = "DetectVisualEffects"
-                WSEVE.DetectSettings(RegistryRedirector.LocalMachineSoftware & "Microsoft\Windows\CurrentVersion\explorer\VisualEffects", False)
+                WSEVE.LoadEntries(RegistryRedirector.LocalMachineSoftware & "Microsoft\Windows\CurrentVersion\explorer\VisualEffects", False)
             End If
         ElseIf Me.TC.SelectedTab Is ButIEAO AndAlso DetectedIEAO = False Then
             DetectedIEAO = True
             SystemHelper.LogPath = "DetectedIEAO"
-            WSEIEAO.DetectSettings(RegistryRedirector.LocalMachineSoftware & "Microsoft\Internet Explorer\AdvancedOptions", False)
+            WSEIEAO.LoadEntries(RegistryRedirector.LocalMachineSoftware & "Microsoft\Internet Explorer\AdvancedOptions", False)
         End If
     End Sub
 
 #Region "Method"
-    Private Sub ToFolderOptions() Handles WSEFO.ChangeRequested
-        ShellNative.ShellExecute(IntPtr.Zero, Nothing, "::{21EC2020-3AEA-1069-A2DD-08002B30309D}\::{6DFD7C5C-2451-11d3-A299-00C04F8EF6AF}", Nothing, Nothing, ShowWindowStyle.ShowNormal)
+    Private Sub ToFolderOptions() Handles WSEFO.Run
+        Global.Shell.ShellHelper.StartProcess(Nothing, "::{21EC2020-3AEA-1069-A2DD-08002B30309D}\::{6DFD7C5C-2451-11d3-A299-00C04F8EF6AF}", Nothing, Global.Shell.a.a.ProcessPriority.Normal, ProcessPriorityClass.Normal)
     End Sub
 
     ''' <summary>
     ''' Start Menu and classic Start Menu requests open the same shell target.
     ''' </summary>
-    Private Sub ToStartPanel() Handles WSESP.ChangeRequested
-        ShellNative.ShellExecute(IntPtr.Zero, Nothing, "::{21EC2020-3AEA-1069-A2DD-08002B30309D}\::{0DF44EAA-FF21-4412-828E-260A8728E7F1}", Nothing, Nothing, ShowWindowStyle.ShowNormal)
+    Private Sub ToStartPanel() Handles WSESP.Run
+        Global.Shell.ShellHelper.StartProcess(Nothing, "::{21EC2020-3AEA-1069-A2DD-08002B30309D}\::{0DF44EAA-FF21-4412-828E-260A8728E7F1}", Nothing, Global.Shell.a.a.ProcessPriority.Normal, ProcessPriorityClass.Normal)
     End Sub
 
-    Private Sub ToStartMenu() Handles WSESM.ChangeRequested
-        ShellNative.ShellExecute(IntPtr.Zero, Nothing, "::{21EC2020-3AEA-1069-A2DD-08002B30309D}\::{0DF44EAA-FF21-4412-828E-260A8728E7F1}", Nothing, Nothing, ShowWindowStyle.ShowNormal)
+    Private Sub ToStartMenu() Handles WSESM.Run
+        Global.Shell.ShellHelper.StartProcess(Nothing, "::{21EC2020-3AEA-1069-A2DD-08002B30309D}\::{0DF44EAA-FF21-4412-828E-260A8728E7F1}", Nothing, Global.Shell.a.a.ProcessPriority.Normal, ProcessPriorityClass.Normal)
     End Sub
 
-    Private Sub ToVisualEffects() Handles WSEVE.ChangeRequested
+    Private Sub ToVisualEffects() Handles WSEVE.Run
         ' Below generation 4, System Properties opens on tab 3. After 500 ms the "s" key goes to
         ' whichever window has focus then.
-        Select Case AppPaths.WindowsGeneration
+        Select Case Global.Shell.SystemInfo.CurrentWindowsVersion
             Case Is < 4
-                Shell("rundll32.exe shell32.dll,Control_RunDLL sysdm.cpl,,3", AppWinStyle.NormalFocus)
+                Interaction.Shell("rundll32.exe shell32.dll,Control_RunDLL sysdm.cpl,,3", AppWinStyle.NormalFocus)
                 Threading.Thread.Sleep(500)
                 SendKeys.Send("s")
             Case Is >= 4
-                Shell("SystemPropertiesPerformance.exe", AppWinStyle.NormalFocus)
+                Interaction.Shell("SystemPropertiesPerformance.exe", AppWinStyle.NormalFocus)
         End Select
     End Sub
 
-    Private Sub ToIEAO() Handles WSEIEAO.ChangeRequested
+    Private Sub ToIEAO() Handles WSEIEAO.Run
         System.Diagnostics.Process.Start("inetcpl.cpl")
     End Sub
 
 #End Region
-    Private Sub LoadPanel(ByVal state As PanelState) Implements IPanelHost.LoadPanel
+    Private Sub LoadPanel(ByVal state As PanelState) Implements IPanelHost.Leave
         TBIntro.Text = TBIntro.Text.Replace("{0}", "http://downloads.example/download.html")
 
     End Sub
 
-    Private Sub UnloadPanel(ByVal state As PanelState) Implements IPanelHost.UnloadPanel
+    Private Sub UnloadPanel(ByVal state As PanelState) Implements IPanelHost.Visit
     End Sub
 
-    Private Function GetTitle() As String Implements IPanelHost.GetTitle
+    Private Function GetTitle() As String Implements IPanelHost.GetName
         Return "WellaLor.PanelSomeWindowsSettings"
     End Function
 End Class

@@ -17,7 +17,7 @@ Public Class BrowseIcon
     End Sub
 
     Private Sub Butok_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Butok.Click
-        Me.Close()
+        DialogResult = Windows.Forms.DialogResult.OK
     End Sub
     Public ReadOnly Property filename()
         Get

@@ -12,7 +12,7 @@ Friend NotInheritable Class RemovePagePolicy
     ''' value has to read back as False here.
     ''' </summary>
     Public Overrides Function ApplyOff() As Boolean
-        Return Global.c.RegistryHelper.b(RegistryRedirector.UninstallPolicyKey, "NoRemovePage", False)
+        Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.UninstallPolicyKey, "NoRemovePage", False)
     End Function
 
     Public Overrides Sub SetValue(value As Boolean)
@@ -28,7 +28,7 @@ Friend NotInheritable Class AddPagePolicy
     Inherits ValueTweak(Of Boolean)
 
     Public Overrides Function ApplyOff() As Boolean
-        Return Global.c.RegistryHelper.b(RegistryRedirector.UninstallPolicyKey, "NoAddPage", False)
+        Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.UninstallPolicyKey, "NoAddPage", False)
     End Function
 
     Public Overrides Sub SetValue(value As Boolean)
@@ -39,7 +39,7 @@ Friend NotInheritable Class WindowsSetupPagePolicy
     Inherits ValueTweak(Of Boolean)
 
     Public Overrides Function ApplyOff() As Boolean
-        Return Global.c.RegistryHelper.b(RegistryRedirector.UninstallPolicyKey, "NoWindowsSetupPage", False)
+        Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.UninstallPolicyKey, "NoWindowsSetupPage", False)
     End Function
 
     'NoWindowsSetupPage
@@ -54,7 +54,7 @@ Friend NotInheritable Class AddFromCdFloppyPolicy
     Inherits ValueTweak(Of Boolean)
 
     Public Overrides Function ApplyOff() As Boolean
-        Return Global.c.RegistryHelper.b(RegistryRedirector.UninstallPolicyKey, "NoAddFromCDorFloppy", False)
+        Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.UninstallPolicyKey, "NoAddFromCDorFloppy", False)
     End Function
 
     Public Overrides Sub SetValue(value As Boolean)
@@ -65,7 +65,7 @@ Friend NotInheritable Class AddFromNetworkPolicy
     Inherits ValueTweak(Of Boolean)
 
     Public Overrides Function ApplyOff() As Boolean
-        Return Global.c.RegistryHelper.b(RegistryRedirector.UninstallPolicyKey, "NoAddFromNetwork", False)
+        Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.UninstallPolicyKey, "NoAddFromNetwork", False)
     End Function
 
     Public Overrides Sub SetValue(value As Boolean)
@@ -79,7 +79,7 @@ Friend NotInheritable Class ChooseProgramsPagePolicy
     Inherits ValueTweak(Of Boolean)
 
     Public Overrides Function ApplyOff() As Boolean
-        Return Global.c.RegistryHelper.b(RegistryRedirector.UninstallPolicyKey, "NoChooseProgramsPage", False)
+        Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.UninstallPolicyKey, "NoChooseProgramsPage", False)
     End Function
 
     Public Overrides Sub SetValue(value As Boolean)
@@ -90,7 +90,7 @@ Friend NotInheritable Class AddFromInternetPolicy
     Inherits ValueTweak(Of Boolean)
 
     Public Overrides Function ApplyOff() As Boolean
-        Return Global.c.RegistryHelper.b(RegistryRedirector.UninstallPolicyKey, "NoAddFromInternet", False)
+        Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.UninstallPolicyKey, "NoAddFromInternet", False)
     End Function
 
     Public Overrides Sub SetValue(value As Boolean)
@@ -104,7 +104,7 @@ Friend NotInheritable Class SupportInfoPolicy
     Inherits ValueTweak(Of Boolean)
 
     Public Overrides Function ApplyOff() As Boolean
-        Return Global.c.RegistryHelper.b(RegistryRedirector.UninstallPolicyKey, "NoSupportInfo", False)
+        Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.UninstallPolicyKey, "NoSupportInfo", False)
     End Function
 
     Public Overrides Sub SetValue(value As Boolean)

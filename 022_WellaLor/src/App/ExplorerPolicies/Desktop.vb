@@ -7,7 +7,7 @@ Friend NotInheritable Class ActiveDesktopPolicy
     Inherits ValueTweak(Of Boolean)
 
     Public Overrides Function ApplyOff() As Boolean
-        Return Global.c.RegistryHelper.b(RegistryRedirector.PolicyExplorerKey, "NoActiveDesktop",  False)                    'DWORD
+        Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "NoActiveDesktop",  False)                    'DWORD
     End Function
 
     Public Overrides Sub SetValue(value As Boolean)
@@ -18,7 +18,7 @@ Friend NotInheritable Class ForceActiveDesktopPolicy
     Inherits ValueTweak(Of Boolean)
 
     Public Overrides Function ApplyOff() As Boolean
-        Return Global.c.RegistryHelper.b(RegistryRedirector.PolicyExplorerKey, "ForceActiveDesktopOn",  False)                    'DWORD
+        Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "ForceActiveDesktopOn",  False)                    'DWORD
     End Function
 
     Public Overrides Sub SetValue(value As Boolean)
@@ -29,7 +29,7 @@ Friend NotInheritable Class ActiveDesktopChangesPolicy
     Inherits ValueTweak(Of Boolean)
 
     Public Overrides Function ApplyOff() As Boolean
-        Return Global.c.RegistryHelper.b(RegistryRedirector.PolicyExplorerKey, "NoActiveDesktopChanges",  False)                    'DWORD
+        Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "NoActiveDesktopChanges",  False)                    'DWORD
     End Function
 
     Public Overrides Sub SetValue(value As Boolean)
@@ -46,7 +46,7 @@ Friend NotInheritable Class ComponentsPolicy
     Public Overrides Function ApplyOff() As Boolean
         ' The same read-path and write-key pairing holds for every component and HTML wallpaper
         ' class below.
-        Return Global.c.RegistryHelper.b(RegistryRedirector.PoliciesKey & "\ActiveDesktop", "NoComponents",  False)                    'DWORD
+        Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PoliciesKey & "\ActiveDesktop", "NoComponents",  False)                    'DWORD
     End Function
 
     Public Overrides Sub SetValue(value As Boolean)
@@ -60,7 +60,7 @@ Friend NotInheritable Class AddingComponentsPolicy
     Inherits ValueTweak(Of Boolean)
 
     Public Overrides Function ApplyOff() As Boolean
-        Return Global.c.RegistryHelper.b(RegistryRedirector.PoliciesKey & "\ActiveDesktop", "NoAddingComponents",  False)                    'DWORD
+        Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PoliciesKey & "\ActiveDesktop", "NoAddingComponents",  False)                    'DWORD
     End Function
 
     Public Overrides Sub SetValue(value As Boolean)
@@ -71,7 +71,7 @@ Friend NotInheritable Class DeletingComponentsPolicy
     Inherits ValueTweak(Of Boolean)
 
     Public Overrides Function ApplyOff() As Boolean
-        Return Global.c.RegistryHelper.b(RegistryRedirector.PoliciesKey & "\ActiveDesktop", "NoDeletingComponents",  False)                    'DWORD
+        Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PoliciesKey & "\ActiveDesktop", "NoDeletingComponents",  False)                    'DWORD
     End Function
 
     Public Overrides Sub SetValue(value As Boolean)
@@ -82,7 +82,7 @@ Friend NotInheritable Class EditingComponentsPolicy
     Inherits ValueTweak(Of Boolean)
 
     Public Overrides Function ApplyOff() As Boolean
-        Return Global.c.RegistryHelper.b(RegistryRedirector.PoliciesKey & "\ActiveDesktop", "NoEditingComponents",  False)                    'DWORD
+        Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PoliciesKey & "\ActiveDesktop", "NoEditingComponents",  False)                    'DWORD
     End Function
 
     Public Overrides Sub SetValue(value As Boolean)
@@ -93,7 +93,7 @@ Friend NotInheritable Class ClosingComponentsPolicy
     Inherits ValueTweak(Of Boolean)
 
     Public Overrides Function ApplyOff() As Boolean
-        Return Global.c.RegistryHelper.b(RegistryRedirector.PoliciesKey & "\ActiveDesktop", "NoClosingComponents",  False)                    'DWORD
+        Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PoliciesKey & "\ActiveDesktop", "NoClosingComponents",  False)                    'DWORD
     End Function
 
     Public Overrides Sub SetValue(value As Boolean)
@@ -108,7 +108,7 @@ Friend NotInheritable Class HtmlWallpaperPolicy
     Inherits ValueTweak(Of Boolean)
 
     Public Overrides Function ApplyOff() As Boolean
-        Return Global.c.RegistryHelper.b(RegistryRedirector.PoliciesKey & "\ActiveDesktop", "NoHTMLWallPaper",  False)                    'DWORD
+        Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PoliciesKey & "\ActiveDesktop", "NoHTMLWallPaper",  False)                    'DWORD
     End Function
 
     Public Overrides Sub SetValue(value As Boolean)
@@ -138,7 +138,7 @@ Friend NotInheritable Class WallpaperStylePolicy
     Inherits ValueTweak(Of Integer)
 
     Public Overrides Function ApplyOff() As Integer
-        Return Global.c.RegistryHelper.a(RegistryRedirector.CurrentUserRoot & "Software\Microsoft\Windows\CurrentVersion\Policies\System", "WallpaperStyle", -1)
+        Return Global.Shell.RegistryHelper.GetIntValue(RegistryRedirector.CurrentUserRoot & "Software\Microsoft\Windows\CurrentVersion\Policies\System", "WallpaperStyle", -1)
     End Function
 
     Public Overrides Sub SetValue(value As Integer)

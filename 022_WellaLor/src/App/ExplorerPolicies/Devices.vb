@@ -7,7 +7,7 @@ Friend NotInheritable Class AddPrinterPolicy
     Inherits ValueTweak(Of Boolean)
 
     Public Overrides Function ApplyOff() As Boolean
-        Return Global.c.RegistryHelper.b(RegistryRedirector.PolicyExplorerKey, "NoAddPrinter",  False)                    'DWORD
+        Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "NoAddPrinter",  False)                    'DWORD
     End Function
 
     Public Overrides Sub SetValue(value As Boolean)
@@ -21,7 +21,7 @@ Friend NotInheritable Class DeletePrinterPolicy
     Inherits ValueTweak(Of Boolean)
 
     Public Overrides Function ApplyOff() As Boolean
-        Return Global.c.RegistryHelper.b(RegistryRedirector.PolicyExplorerKey, "NoDeletePrinter",  False)                    'DWORD
+        Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "NoDeletePrinter",  False)                    'DWORD
     End Function
 
     Public Overrides Sub SetValue(value As Boolean)

@@ -7,7 +7,7 @@ Friend NotInheritable Class DisallowRunPolicy
     Inherits ValueTweak(Of Boolean)
 
     Public Overrides Function ApplyOff() As Boolean
-        Return Global.c.RegistryHelper.b(RegistryRedirector.PolicyExplorerKey, "DisallowRun",  False)
+        Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "DisallowRun",  False)
     End Function
 
     Public Overrides Sub SetValue(value As Boolean)
@@ -21,7 +21,7 @@ Friend NotInheritable Class RestrictRunPolicy
     Inherits ValueTweak(Of Boolean)
 
     Public Overrides Function ApplyOff() As Boolean
-        Return Global.c.RegistryHelper.b(RegistryRedirector.PolicyExplorerKey, "RestrictRun",  False)
+        Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "RestrictRun",  False)
     End Function
 
     Public Overrides Sub SetValue(value As Boolean)

@@ -13,7 +13,7 @@ Namespace App.ExplorerPolicies
     ''' </summary>
     Friend NotInheritable Class RecycleBinPropertiesPolicy : Inherits ValueTweak(Of Boolean)
         Public Overrides Function ApplyOff() As Boolean
-            Return RegistryHelper.b(RegistryRedirector.PolicyExplorerKey, "NoPropertiesRecycleBin", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "NoPropertiesRecycleBin", False)
         End Function
         Public Overrides Sub SetValue(ByVal value As Boolean)
             RegistryRedirector.WriteConditionalValue(value, RegistryRedirector.PolicyExplorerKey, "NoPropertiesRecycleBin", 1I, 0I, RegistryRedirector.DefaultValueAction.DeleteWhenFalse)
@@ -22,7 +22,7 @@ Namespace App.ExplorerPolicies
 
     Friend NotInheritable Class RunAsVerbPolicy : Inherits ValueTweak(Of Boolean)
         Public Overrides Function ApplyOff() As Boolean
-            Return RegistryHelper.b(RegistryRedirector.PolicyExplorerKey, "HideRunAsVerb", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "HideRunAsVerb", False)
         End Function
         Public Overrides Sub SetValue(ByVal value As Boolean)
             RegistryRedirector.WriteConditionalValue(value, RegistryRedirector.PolicyExplorerKey, "HideRunAsVerb", 1I, 0I, RegistryRedirector.DefaultValueAction.DeleteWhenFalse)
@@ -66,7 +66,7 @@ Namespace App.ExplorerPolicies
         Public Overrides Function ApplyOff() As Boolean
             ' The fallback here is True where the policy tweaks pass False, so a missing value
             ' reads as on.
-            Return RegistryHelper.a(RegistryRedirector.AdvancedExplorerKey, "EncryptionContextMenu", True)
+            Return Global.Shell.RegistryHelper.GetIntValue(RegistryRedirector.AdvancedExplorerKey, "EncryptionContextMenu", True)
         End Function
         Public Overrides Sub SetValue(ByVal value As Boolean)
             ' The write still passes DeleteWhenFalse. Switching off therefore leaves a state that
@@ -79,7 +79,7 @@ Namespace App.ExplorerPolicies
         Public Overrides Function ApplyOff() As Boolean
             ' The setting is on only when all three reg keys are present. If one class lacks its
             ' verb, the whole setting reads off.
-            Return RegistryHelper.a(RegistryRedirector.LocalMachineSoftware + "Classes\dllfile\shell\reg") AndAlso RegistryHelper.a(RegistryRedirector.LocalMachineSoftware + "Classes\ocxfile\shell\reg") AndAlso RegistryHelper.a(RegistryRedirector.LocalMachineSoftware + "Classes\.ax\shell\reg")
+            Return Global.Shell.RegistryHelper.KeyExists(RegistryRedirector.LocalMachineSoftware + "Classes\dllfile\shell\reg") AndAlso Global.Shell.RegistryHelper.KeyExists(RegistryRedirector.LocalMachineSoftware + "Classes\ocxfile\shell\reg") AndAlso Global.Shell.RegistryHelper.KeyExists(RegistryRedirector.LocalMachineSoftware + "Classes\.ax\shell\reg")
         End Function
         Public Overrides Sub SetValue(ByVal value As Boolean)
             ' SetValue always applies to all three classes together, so toggling repairs a partial
@@ -96,7 +96,7 @@ Namespace App.ExplorerPolicies
         Public Overrides Function ApplyOff() As Boolean
             ' Registry key names are case-insensitive, so "shell" here and "Shell" in SetValue
             ' name the same key.
-            Return RegistryHelper.a(RegistryRedirector.LocalMachineSoftware + "Classes\exefile\shell\RThp")
+            Return Global.Shell.RegistryHelper.KeyExists(RegistryRedirector.LocalMachineSoftware + "Classes\exefile\shell\RThp")
         End Function
         Public Overrides Sub SetValue(ByVal value As Boolean)
             If value Then
@@ -115,7 +115,7 @@ Namespace App.ExplorerPolicies
         Public Overrides Function ApplyOff() As Boolean
             ' ApplyOff tests only the RTlp key path, so this name must match the one SetValue
             ' writes and deletes.
-            Return RegistryHelper.a(RegistryRedirector.LocalMachineSoftware + "Classes\exefile\shell\RTlp")
+            Return Global.Shell.RegistryHelper.KeyExists(RegistryRedirector.LocalMachineSoftware + "Classes\exefile\shell\RTlp")
         End Function
         Public Overrides Sub SetValue(ByVal value As Boolean)
             If value Then
@@ -132,7 +132,7 @@ Namespace App.ExplorerPolicies
         Public Overrides Function ApplyOff() As Boolean
             ' This value lives under the machine-wide Policies\System key rather than
             ' PolicyExplorerKey. The write pattern is the same.
-            Return RegistryHelper.b(RegistryRedirector.LocalMachineSoftware + "Microsoft\Windows\CurrentVersion\Policies\System", "NoInternetOpenWith", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.LocalMachineSoftware + "Microsoft\Windows\CurrentVersion\Policies\System", "NoInternetOpenWith", False)
         End Function
         Public Overrides Sub SetValue(ByVal value As Boolean)
             RegistryRedirector.WriteConditionalValue(value, RegistryRedirector.LocalMachineSoftware + "Microsoft\Windows\CurrentVersion\Policies\System", "NoInternetOpenWith", 1I, 0I, RegistryRedirector.DefaultValueAction.DeleteWhenFalse)
@@ -148,7 +148,7 @@ Namespace App.ExplorerPolicies
             ' Either registration form counts as on. One is the New key's default value holding
             ' the CLSID, compared after ToUpper so lower-case text also matches. The other is a
             ' subkey named by the CLSID. A missing default value reads as "" and does not match.
-            Return CStr(RegistryRedirector.ReadValueFromPath(RegistryRedirector.LocalMachineSoftware + "Classes\Directory\Background\shellex\ContextMenuHandlers\New", "", "")).ToUpper = "{D969A300-E7FF-11D0-A93B-00A0C90F2719}" OrElse RegistryHelper.a(RegistryRedirector.LocalMachineSoftware + "Classes\Directory\Background\shellex\ContextMenuHandlers\{D969A300-E7FF-11D0-A93B-00A0C90F2719}")
+            Return CStr(RegistryRedirector.ReadValueFromPath(RegistryRedirector.LocalMachineSoftware + "Classes\Directory\Background\shellex\ContextMenuHandlers\New", "", "")).ToUpper = "{D969A300-E7FF-11D0-A93B-00A0C90F2719}" OrElse Global.Shell.RegistryHelper.KeyExists(RegistryRedirector.LocalMachineSoftware + "Classes\Directory\Background\shellex\ContextMenuHandlers\{D969A300-E7FF-11D0-A93B-00A0C90F2719}")
         End Function
         Public Overrides Sub SetValue(ByVal value As Boolean)
             If value Then
@@ -165,7 +165,7 @@ Namespace App.ExplorerPolicies
     Friend NotInheritable Class CommandPromptVerb : Inherits ValueTweak(Of Boolean)
         Public Overrides Function ApplyOff() As Boolean
             ' ApplyOff tests only the CMD key path, not the command text stored under it.
-            Return RegistryHelper.a(RegistryRedirector.LocalMachineSoftware + "Classes\Folder\shell\CMD")
+            Return Global.Shell.RegistryHelper.KeyExists(RegistryRedirector.LocalMachineSoftware + "Classes\Folder\shell\CMD")
         End Function
         Public Overrides Sub SetValue(ByVal value As Boolean)
             If value Then
@@ -205,7 +205,7 @@ Namespace App.ExplorerPolicies
     ''' </summary>
     Friend NotInheritable Class SimpleStartMenuPolicy : Inherits ValueTweak(Of Boolean)
         Public Overrides Function ApplyOff() As Boolean
-            Return RegistryHelper.b(RegistryRedirector.PolicyExplorerKey, "NoSimpleStartMenu", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "NoSimpleStartMenu", False)
         End Function
         Public Overrides Sub SetValue(ByVal value As Boolean)
             RegistryRedirector.WriteConditionalValue(value, RegistryRedirector.PolicyExplorerKey, "NoSimpleStartMenu", 1I, 0I, RegistryRedirector.DefaultValueAction.DeleteWhenFalse)
@@ -214,7 +214,7 @@ Namespace App.ExplorerPolicies
 
     Friend NotInheritable Class ChangeStartMenuPolicy : Inherits ValueTweak(Of Boolean)
         Public Overrides Function ApplyOff() As Boolean
-            Return RegistryHelper.b(RegistryRedirector.PolicyExplorerKey, "NoChangeStartMenu", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "NoChangeStartMenu", False)
         End Function
         Public Overrides Sub SetValue(ByVal value As Boolean)
             RegistryRedirector.WriteConditionalValue(value, RegistryRedirector.PolicyExplorerKey, "NoChangeStartMenu", 1I, 0I, RegistryRedirector.DefaultValueAction.DeleteWhenFalse)
@@ -223,7 +223,7 @@ Namespace App.ExplorerPolicies
 
     Friend NotInheritable Class UserNameInStartMenuPolicy : Inherits ValueTweak(Of Boolean)
         Public Overrides Function ApplyOff() As Boolean
-            Return RegistryHelper.b(RegistryRedirector.PolicyExplorerKey, "NoUserNameInStartMenu", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "NoUserNameInStartMenu", False)
         End Function
         Public Overrides Sub SetValue(ByVal value As Boolean)
             RegistryRedirector.WriteConditionalValue(value, RegistryRedirector.PolicyExplorerKey, "NoUserNameInStartMenu", 1I, 0I, RegistryRedirector.DefaultValueAction.DeleteWhenFalse)
@@ -232,7 +232,7 @@ Namespace App.ExplorerPolicies
 
     Friend NotInheritable Class MorePogramsPolicy : Inherits ValueTweak(Of Boolean)
         Public Overrides Function ApplyOff() As Boolean
-            Return RegistryHelper.b(RegistryRedirector.PolicyExplorerKey, "NoStartMenuMorePrograms", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "NoStartMenuMorePrograms", False)
         End Function
         Public Overrides Sub SetValue(ByVal value As Boolean)
             RegistryRedirector.WriteConditionalValue(value, RegistryRedirector.PolicyExplorerKey, "NoStartMenuMorePrograms", 1I, 0I, RegistryRedirector.DefaultValueAction.DeleteWhenFalse)
@@ -241,7 +241,7 @@ Namespace App.ExplorerPolicies
 
     Friend NotInheritable Class StartMenuLogoffPolicy : Inherits ValueTweak(Of Boolean)
         Public Overrides Function ApplyOff() As Boolean
-            Return RegistryHelper.b(RegistryRedirector.PolicyExplorerKey, "StartMenuLogoff", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "StartMenuLogoff", False)
         End Function
         Public Overrides Sub SetValue(ByVal value As Boolean)
             RegistryRedirector.WriteConditionalValue(value, RegistryRedirector.PolicyExplorerKey, "StartMenuLogoff", 1I, 0I, RegistryRedirector.DefaultValueAction.DeleteWhenFalse)
@@ -250,7 +250,7 @@ Namespace App.ExplorerPolicies
 
     Friend NotInheritable Class CloseMenuPolicy : Inherits ValueTweak(Of Boolean)
         Public Overrides Function ApplyOff() As Boolean
-            Return RegistryHelper.b(RegistryRedirector.PolicyExplorerKey, "NoClose", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "NoClose", False)
         End Function
         Public Overrides Sub SetValue(ByVal value As Boolean)
             RegistryRedirector.WriteConditionalValue(value, RegistryRedirector.PolicyExplorerKey, "NoClose", 1I, 0I, RegistryRedirector.DefaultValueAction.DeleteWhenFalse)
@@ -263,7 +263,7 @@ Namespace App.ExplorerPolicies
     ''' </summary>
     Friend NotInheritable Class StartMenuHelpPolicy : Inherits ValueTweak(Of Boolean)
         Public Overrides Function ApplyOff() As Boolean
-            Return RegistryHelper.b(RegistryRedirector.PolicyExplorerKey, "NoSMHelp")
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "NoSMHelp")
         End Function
         Public Overrides Sub SetValue(ByVal value As Boolean)
             RegistryRedirector.WriteConditionalValue(value, RegistryRedirector.PolicyExplorerKey, "NoSMHelp", 1I, 0I, RegistryRedirector.DefaultValueAction.DeleteWhenFalse)
@@ -272,7 +272,7 @@ Namespace App.ExplorerPolicies
 
     Friend NotInheritable Class FindPolicy : Inherits ValueTweak(Of Boolean)
         Public Overrides Function ApplyOff() As Boolean
-            Return RegistryHelper.b(RegistryRedirector.PolicyExplorerKey, "NoFind")
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "NoFind")
         End Function
         Public Overrides Sub SetValue(ByVal value As Boolean)
             RegistryRedirector.WriteConditionalValue(value, RegistryRedirector.PolicyExplorerKey, "NoFind", 1I, 0I, RegistryRedirector.DefaultValueAction.DeleteWhenFalse)
@@ -281,7 +281,7 @@ Namespace App.ExplorerPolicies
 
     Friend NotInheritable Class RunPolicy : Inherits ValueTweak(Of Boolean)
         Public Overrides Function ApplyOff() As Boolean
-            Return RegistryHelper.b(RegistryRedirector.PolicyExplorerKey, "NoRun")
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "NoRun")
         End Function
         Public Overrides Sub SetValue(ByVal value As Boolean)
             RegistryRedirector.WriteConditionalValue(value, RegistryRedirector.PolicyExplorerKey, "NoRun", 1I, 0I, RegistryRedirector.DefaultValueAction.DeleteWhenFalse)
@@ -290,7 +290,7 @@ Namespace App.ExplorerPolicies
 
     Friend NotInheritable Class PinnedListPolicy : Inherits ValueTweak(Of Boolean)
         Public Overrides Function ApplyOff() As Boolean
-            Return RegistryHelper.b(RegistryRedirector.PolicyExplorerKey, "NoStartMenuPinnedList", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "NoStartMenuPinnedList", False)
         End Function
         Public Overrides Sub SetValue(ByVal value As Boolean)
             RegistryRedirector.WriteConditionalValue(value, RegistryRedirector.PolicyExplorerKey, "NoStartMenuPinnedList", 1I, 0I, RegistryRedirector.DefaultValueAction.DeleteWhenFalse)
@@ -299,7 +299,7 @@ Namespace App.ExplorerPolicies
 
     Friend NotInheritable Class RecentProgramsListPolicy : Inherits ValueTweak(Of Boolean)
         Public Overrides Function ApplyOff() As Boolean
-            Return RegistryHelper.b(RegistryRedirector.PolicyExplorerKey, "NoStartMenuMFUprogramsList", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "NoStartMenuMFUprogramsList", False)
         End Function
         Public Overrides Sub SetValue(ByVal value As Boolean)
             RegistryRedirector.WriteConditionalValue(value, RegistryRedirector.PolicyExplorerKey, "NoStartMenuMFUprogramsList", 1I, 0I, RegistryRedirector.DefaultValueAction.DeleteWhenFalse)
@@ -308,7 +308,7 @@ Namespace App.ExplorerPolicies
 
     Friend NotInheritable Class CommonGroupsPolicy : Inherits ValueTweak(Of Boolean)
         Public Overrides Function ApplyOff() As Boolean
-            Return RegistryHelper.b(RegistryRedirector.PolicyExplorerKey, "NoCommonGroups", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "NoCommonGroups", False)
         End Function
         Public Overrides Sub SetValue(ByVal value As Boolean)
             RegistryRedirector.WriteConditionalValue(value, RegistryRedirector.PolicyExplorerKey, "NoCommonGroups", 1I, 0I, RegistryRedirector.DefaultValueAction.DeleteWhenFalse)
@@ -317,7 +317,7 @@ Namespace App.ExplorerPolicies
 
     Friend NotInheritable Class StartMenuSubFoldersPolicy : Inherits ValueTweak(Of Boolean)
         Public Overrides Function ApplyOff() As Boolean
-            Return RegistryHelper.b(RegistryRedirector.PolicyExplorerKey, "NoStartMenuSubFolders", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "NoStartMenuSubFolders", False)
         End Function
         Public Overrides Sub SetValue(ByVal value As Boolean)
             RegistryRedirector.WriteConditionalValue(value, RegistryRedirector.PolicyExplorerKey, "NoStartMenuSubFolders", 1I, 0I, RegistryRedirector.DefaultValueAction.DeleteWhenFalse)
@@ -326,7 +326,7 @@ Namespace App.ExplorerPolicies
 
     Friend NotInheritable Class MyDocumentsPolicy : Inherits ValueTweak(Of Boolean)
         Public Overrides Function ApplyOff() As Boolean
-            Return RegistryHelper.b(RegistryRedirector.PolicyExplorerKey, "NoSMMyDocs")
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "NoSMMyDocs")
         End Function
         Public Overrides Sub SetValue(ByVal value As Boolean)
             RegistryRedirector.WriteConditionalValue(value, RegistryRedirector.PolicyExplorerKey, "NoSMMyDocs", 1I, 0I, RegistryRedirector.DefaultValueAction.DeleteWhenFalse)
@@ -335,7 +335,7 @@ Namespace App.ExplorerPolicies
 
     Friend NotInheritable Class MyPicturesPolicy : Inherits ValueTweak(Of Boolean)
         Public Overrides Function ApplyOff() As Boolean
-            Return RegistryHelper.b(RegistryRedirector.PolicyExplorerKey, "NoSMMyPictures")
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "NoSMMyPictures")
         End Function
         Public Overrides Sub SetValue(ByVal value As Boolean)
             RegistryRedirector.WriteConditionalValue(value, RegistryRedirector.PolicyExplorerKey, "NoSMMyPictures", 1I, 0I, RegistryRedirector.DefaultValueAction.DeleteWhenFalse)
@@ -344,7 +344,7 @@ Namespace App.ExplorerPolicies
 
     Friend NotInheritable Class MyMusicPolicy : Inherits ValueTweak(Of Boolean)
         Public Overrides Function ApplyOff() As Boolean
-            Return RegistryHelper.b(RegistryRedirector.PolicyExplorerKey, "NoStartMenuMyMusic")
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "NoStartMenuMyMusic")
         End Function
         Public Overrides Sub SetValue(ByVal value As Boolean)
             RegistryRedirector.WriteConditionalValue(value, RegistryRedirector.PolicyExplorerKey, "NoStartMenuMyMusic", 1I, 0I, RegistryRedirector.DefaultValueAction.DeleteWhenFalse)
@@ -353,7 +353,7 @@ Namespace App.ExplorerPolicies
 
     Friend NotInheritable Class RecentDocsMenuPolicy : Inherits ValueTweak(Of Boolean)
         Public Overrides Function ApplyOff() As Boolean
-            Return RegistryHelper.b(RegistryRedirector.PolicyExplorerKey, "NoRecentDocsMenu", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "NoRecentDocsMenu", False)
         End Function
         Public Overrides Sub SetValue(ByVal value As Boolean)
             RegistryRedirector.WriteConditionalValue(value, RegistryRedirector.PolicyExplorerKey, "NoRecentDocsMenu", 1I, 0I, RegistryRedirector.DefaultValueAction.DeleteWhenFalse)
@@ -362,7 +362,7 @@ Namespace App.ExplorerPolicies
 
     Friend NotInheritable Class FavoritesMenuPolicy : Inherits ValueTweak(Of Boolean)
         Public Overrides Function ApplyOff() As Boolean
-            Return RegistryHelper.b(RegistryRedirector.PolicyExplorerKey, "NoFavoritesMenu")
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "NoFavoritesMenu")
         End Function
         Public Overrides Sub SetValue(ByVal value As Boolean)
             RegistryRedirector.WriteConditionalValue(value, RegistryRedirector.PolicyExplorerKey, "NoFavoritesMenu", 1I, 0I, RegistryRedirector.DefaultValueAction.DeleteWhenFalse)
@@ -384,7 +384,7 @@ Namespace App.ExplorerPolicies
 
     Friend NotInheritable Class NetworkPlacesPolicy : Inherits ValueTweak(Of Boolean)
         Public Overrides Function ApplyOff() As Boolean
-            Return RegistryHelper.b(RegistryRedirector.PolicyExplorerKey, "NoStartMenuNetworkPlaces")
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "NoStartMenuNetworkPlaces")
         End Function
         Public Overrides Sub SetValue(ByVal value As Boolean)
             RegistryRedirector.WriteConditionalValue(value, RegistryRedirector.PolicyExplorerKey, "NoStartMenuNetworkPlaces", 1I, 0I, RegistryRedirector.DefaultValueAction.DeleteWhenFalse)
@@ -393,7 +393,7 @@ Namespace App.ExplorerPolicies
 
     Friend NotInheritable Class ConfigureProgramsPolicy : Inherits ValueTweak(Of Boolean)
         Public Overrides Function ApplyOff() As Boolean
-            Return RegistryHelper.b(RegistryRedirector.PolicyExplorerKey, "NoSMConfigurePrograms")
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "NoSMConfigurePrograms")
         End Function
         Public Overrides Sub SetValue(ByVal value As Boolean)
             RegistryRedirector.WriteConditionalValue(value, RegistryRedirector.PolicyExplorerKey, "NoSMConfigurePrograms", 1I, 0I, RegistryRedirector.DefaultValueAction.DeleteWhenFalse)
@@ -402,7 +402,7 @@ Namespace App.ExplorerPolicies
 
     Friend NotInheritable Class NetworkConnectionsPolicy : Inherits ValueTweak(Of Boolean)
         Public Overrides Function ApplyOff() As Boolean
-            Return RegistryHelper.b(RegistryRedirector.PolicyExplorerKey, "NoNetworkConnections")
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "NoNetworkConnections")
         End Function
         Public Overrides Sub SetValue(ByVal value As Boolean)
             RegistryRedirector.WriteConditionalValue(value, RegistryRedirector.PolicyExplorerKey, "NoNetworkConnections", 1I, 0I, RegistryRedirector.DefaultValueAction.DeleteWhenFalse)
@@ -411,7 +411,7 @@ Namespace App.ExplorerPolicies
 
     Friend NotInheritable Class SettingsFoldersPolicy : Inherits ValueTweak(Of Boolean)
         Public Overrides Function ApplyOff() As Boolean
-            Return RegistryHelper.b(RegistryRedirector.PolicyExplorerKey, "NoSetFolders")
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "NoSetFolders")
         End Function
         Public Overrides Sub SetValue(ByVal value As Boolean)
             RegistryRedirector.WriteConditionalValue(value, RegistryRedirector.PolicyExplorerKey, "NoSetFolders", 1I, 0I, RegistryRedirector.DefaultValueAction.DeleteWhenFalse)
@@ -420,7 +420,7 @@ Namespace App.ExplorerPolicies
 
     Friend NotInheritable Class RunDialogCheckBoxPolicy : Inherits ValueTweak(Of Boolean)
         Public Overrides Function ApplyOff() As Boolean
-            Return RegistryHelper.b(RegistryRedirector.PolicyExplorerKey, "MemCheckBoxInRunDlg")
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "MemCheckBoxInRunDlg")
         End Function
         Public Overrides Sub SetValue(ByVal value As Boolean)
             RegistryRedirector.WriteConditionalValue(value, RegistryRedirector.PolicyExplorerKey, "MemCheckBoxInRunDlg", 1I, 0I, RegistryRedirector.DefaultValueAction.DeleteWhenFalse)
@@ -434,7 +434,7 @@ Namespace App.ExplorerPolicies
     Friend NotInheritable Class BalloonTipsSetting : Inherits ValueTweak(Of Boolean)
         Public Overrides Function ApplyOff() As Boolean
             ' The fallback is True, so a missing value reads as on, unlike the policy tweaks.
-            Return RegistryHelper.b(RegistryRedirector.CurrentUserRoot + "Software\Microsoft\Windows\CurrentVersion\Explorer\Advanced", "EnableBalloonTips", True)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.CurrentUserRoot + "Software\Microsoft\Windows\CurrentVersion\Explorer\Advanced", "EnableBalloonTips", True)
         End Function
         Public Overrides Sub SetValue(ByVal value As Boolean)
             ' This writes 0 or 1 in both directions instead of deleting. Switching off leaves an
@@ -445,7 +445,7 @@ Namespace App.ExplorerPolicies
 
     Friend NotInheritable Class TaskbarToolbarsPolicy : Inherits ValueTweak(Of Boolean)
         Public Overrides Function ApplyOff() As Boolean
-            Return RegistryHelper.b(RegistryRedirector.PolicyExplorerKey, "NoToolbarsOnTaskbar", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "NoToolbarsOnTaskbar", False)
         End Function
         Public Overrides Sub SetValue(ByVal value As Boolean)
             RegistryRedirector.WriteConditionalValue(value, RegistryRedirector.PolicyExplorerKey, "NoToolbarsOnTaskbar", 1I, 0I, RegistryRedirector.DefaultValueAction.DeleteWhenFalse)
@@ -454,7 +454,7 @@ Namespace App.ExplorerPolicies
 
     Friend NotInheritable Class TrayItemsPolicy : Inherits ValueTweak(Of Boolean)
         Public Overrides Function ApplyOff() As Boolean
-            Return RegistryHelper.b(RegistryRedirector.PolicyExplorerKey, "NoTrayItemsDisplay", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "NoTrayItemsDisplay", False)
         End Function
         Public Overrides Sub SetValue(ByVal value As Boolean)
             RegistryRedirector.WriteConditionalValue(value, RegistryRedirector.PolicyExplorerKey, "NoTrayItemsDisplay", 1I, 0I, RegistryRedirector.DefaultValueAction.DeleteWhenFalse)
@@ -463,7 +463,7 @@ Namespace App.ExplorerPolicies
 
     Friend NotInheritable Class TaskbarLockPolicy : Inherits ValueTweak(Of Boolean)
         Public Overrides Function ApplyOff() As Boolean
-            Return RegistryHelper.b(RegistryRedirector.PolicyExplorerKey, "LockTaskbar", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "LockTaskbar", False)
         End Function
         Public Overrides Sub SetValue(ByVal value As Boolean)
             RegistryRedirector.WriteConditionalValue(value, RegistryRedirector.PolicyExplorerKey, "LockTaskbar", 1I, 0I, RegistryRedirector.DefaultValueAction.DeleteWhenFalse)
@@ -472,7 +472,7 @@ Namespace App.ExplorerPolicies
 
     Friend NotInheritable Class TrayContextMenuPolicy : Inherits ValueTweak(Of Boolean)
         Public Overrides Function ApplyOff() As Boolean
-            Return RegistryHelper.b(RegistryRedirector.PolicyExplorerKey, "NoTrayContextMenu", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "NoTrayContextMenu", False)
         End Function
         Public Overrides Sub SetValue(ByVal value As Boolean)
             RegistryRedirector.WriteConditionalValue(value, RegistryRedirector.PolicyExplorerKey, "NoTrayContextMenu", 1I, 0I, RegistryRedirector.DefaultValueAction.DeleteWhenFalse)
@@ -481,7 +481,7 @@ Namespace App.ExplorerPolicies
 
     Friend NotInheritable Class ClockPolicy : Inherits ValueTweak(Of Boolean)
         Public Overrides Function ApplyOff() As Boolean
-            Return RegistryHelper.b(RegistryRedirector.PolicyExplorerKey, "HideClock", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "HideClock", False)
         End Function
         Public Overrides Sub SetValue(ByVal value As Boolean)
             RegistryRedirector.WriteConditionalValue(value, RegistryRedirector.PolicyExplorerKey, "HideClock", 1I, 0I, RegistryRedirector.DefaultValueAction.DeleteWhenFalse)
@@ -490,7 +490,7 @@ Namespace App.ExplorerPolicies
 
     Friend NotInheritable Class LowDiskSpaceCheckPolicy : Inherits ValueTweak(Of Boolean)
         Public Overrides Function ApplyOff() As Boolean
-            Return RegistryHelper.b(RegistryRedirector.PolicyExplorerKey, "NoLowDiskSpaceChecks", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "NoLowDiskSpaceChecks", False)
         End Function
         Public Overrides Sub SetValue(ByVal value As Boolean)
             RegistryRedirector.WriteConditionalValue(value, RegistryRedirector.PolicyExplorerKey, "NoLowDiskSpaceChecks", 1I, 0I, RegistryRedirector.DefaultValueAction.DeleteWhenFalse)
@@ -550,7 +550,7 @@ Namespace App.ExplorerPolicies
         Public Overrides Function ApplyOff() As Boolean
             ' This uses the same False fallback and delete-on-off pattern as the other policy
             ' tweaks.
-            Return RegistryHelper.b(RegistryRedirector.PolicyExplorerKey, "NoDesktop", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "NoDesktop", False)
         End Function
         Public Overrides Sub SetValue(ByVal value As Boolean)
             RegistryRedirector.WriteConditionalValue(value, RegistryRedirector.PolicyExplorerKey, "NoDesktop", 1I, 0I, RegistryRedirector.DefaultValueAction.DeleteWhenFalse)
@@ -560,7 +560,7 @@ Namespace App.ExplorerPolicies
     Friend NotInheritable Class DesktopVersionPaintSetting : Inherits ValueTweak(Of Boolean)
         Public Overrides Function ApplyOff() As Boolean
             ' The setting is on only when the stored value equals 1. The fallback is 0.
-            Return RegistryHelper.a(RegistryRedirector.CurrentUserRoot + "Control Panel\Desktop", "PaintDesktopVersion", 0I) = 1
+            Return Global.Shell.RegistryHelper.GetIntValue(RegistryRedirector.CurrentUserRoot + "Control Panel\Desktop", "PaintDesktopVersion", 0I) = 1
         End Function
         Public Overrides Sub SetValue(ByVal value As Boolean)
             ' The on value 1 matches the equality test in ApplyOff.
@@ -593,7 +593,7 @@ Namespace App.ExplorerPolicies
         Public Overrides Function ApplyOff() As Boolean
             ' The sense is reversed: the setting is on when RegistryHelper.c returns False for
             ' IsShortcut.
-            Return Not RegistryHelper.c(RegistryRedirector.LocalMachineSoftware + "Classes\lnkfile", "IsShortcut")
+            Return Not Global.Shell.RegistryHelper.ValueExists(RegistryRedirector.LocalMachineSoftware + "Classes\lnkfile", "IsShortcut")
         End Function
         Public Overrides Sub SetValue(ByVal value As Boolean)
             ' This passes "" and False for the same IsShortcut name that ApplyOff checks.
@@ -607,11 +607,11 @@ Namespace App.ExplorerPolicies
             Dim _Value As Byte() = CType(RegistryRedirector.ReadValueFromPath(RegistryRedirector.LocalMachineSoftware + "Classes\CLSID\{645FF040-5081-101B-9F08-00AA002F954E}\ShellFolder", "Attributes", Nothing), Byte())
             ' A missing Attributes value counts as off before anything else is checked.
             If _Value Is Nothing Then Return False
-            ' The setting is on only when ControlBinder.a is true for the stored bytes against
+            ' The setting is on only when the stored bytes equal
             ' modifiedAttributes and CallForAttributes reads 0. A missing CallForAttributes falls
             ' back to 0. SetValue(True) writes exactly this pair, so the two must be changed
             ' together.
-            Return If(Not CBool(ControlBinder.a(_Value, modifiedAttributes)) OrElse Not CBool(RegistryRedirector.ReadValueFromPath(RegistryRedirector.LocalMachineSoftware + "Classes\CLSID\{645FF040-5081-101B-9F08-00AA002F954E}\ShellFolder", "CallForAttributes", 0I) = 0I), False, True)
+            Return If(Not _Value.SequenceEqual(modifiedAttributes) OrElse Not CBool(RegistryRedirector.ReadValueFromPath(RegistryRedirector.LocalMachineSoftware + "Classes\CLSID\{645FF040-5081-101B-9F08-00AA002F954E}\ShellFolder", "CallForAttributes", 0I) = 0I), False, True)
         End Function
         Public Overrides Sub SetValue(ByVal value As Boolean)
             If value Then

@@ -38,7 +38,7 @@ Namespace App.ExplorerPolicies
                 ' the restriction policies below.
                 RegistryRedirector.WriteConditionalValue(value, RegistryRedirector.CurrentUserRoot & "Control Panel\Desktop", "FontSmoothing", "2", "0", RegistryRedirector.DefaultValueAction.None)
             Else
-                Global.NativeMethods.SystemParameters.SetParameter(SpiSetFontSmoothing, value)
+                Global.App.Imaging.SystemParameters.SetBoolParameter(SpiSetFontSmoothing, value)
             End If
         End Sub
     End Class
@@ -74,7 +74,7 @@ Namespace App.ExplorerPolicies
                 ' paired.
                 RegistryRedirector.WriteValueUnlessDefault(RegistryRedirector.CurrentUserRoot & "Control Panel\Desktop", "FontSmoothingType", value, False, Nothing)
             Else
-                Global.NativeMethods.SystemParameters.SetParameter(SpiSetFontSmoothingType, value)
+                Global.App.Imaging.SystemParameters.SetIntParameter(SpiSetFontSmoothingType, value)
             End If
         End Sub
     End Class
@@ -111,7 +111,7 @@ Namespace App.ExplorerPolicies
                 ' contrast.
                 RegistryRedirector.WriteValueUnlessDefault(RegistryRedirector.CurrentUserRoot & "Control Panel\Desktop", "FontSmoothingGamma", value, False, Nothing)
             Else
-                Global.NativeMethods.SystemParameters.SetParameter(SpiSetFontSmoothingContrast, value)
+                Global.App.Imaging.SystemParameters.SetIntParameter(SpiSetFontSmoothingContrast, value)
             End If
         End Sub
     End Class
@@ -130,7 +130,7 @@ Namespace App.ExplorerPolicies
                 Return RegistryRedirector.ReadValueFromPath(RegistryRedirector.CurrentUserRoot & "Control Panel\Desktop", "FontSmoothingOrientation", 1) > 0
             End If
             ' The live query here has no Try around it, unlike the type and contrast reads.
-            Return Global.NativeMethods.SystemParameters.GetFlag(SpiGetFontSmoothingOrientation)
+            Return Global.App.Imaging.SystemParameters.QueryBoolParameter(SpiGetFontSmoothingOrientation)
         End Function
 
         Public Overrides Sub SetValue(value As Boolean)
@@ -138,7 +138,7 @@ Namespace App.ExplorerPolicies
                 ' BoolToInt turns the flag into the integer that ApplyOff compares with > 0.
                 RegistryRedirector.WriteValueUnlessDefault(RegistryRedirector.CurrentUserRoot & "Control Panel\Desktop", "FontSmoothingOrientation", SystemHelper.BoolToInt(value), False, Nothing)
             Else
-                Global.NativeMethods.SystemParameters.SetParameter(SpiSetFontSmoothingOrientation, value)
+                Global.App.Imaging.SystemParameters.SetBoolParameter(SpiSetFontSmoothingOrientation, value)
             End If
         End Sub
     End Class
@@ -149,7 +149,7 @@ Namespace App.ExplorerPolicies
 
         Public Overrides Function ApplyOff() As Boolean
             ' A missing EnableLUA reads as False through the default passed to GetBool.
-            Return Global.c.RegistryHelper.GetBool(RegistryRedirector.LocalMachineSoftware & "Microsoft\Windows\CurrentVersion\Policies\System", "EnableLUA", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.LocalMachineSoftware & "Microsoft\Windows\CurrentVersion\Policies\System", "EnableLUA", False)
         End Function
 
         Public Overrides Sub SetValue(ByVal value As Boolean)
@@ -273,7 +273,7 @@ Namespace App.ExplorerPolicies
         Public Overrides Function ApplyOff() As Boolean
             ' Like most restriction policies below, this reads with GetBool defaulting to False
             ' and writes 1 or 0 passing DeleteWhenFalse. A missing value therefore reads as off.
-            Return Global.c.RegistryHelper.GetBool(RegistryRedirector.PolicyExplorerKey, "ForceCopyACLWithFile", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "ForceCopyACLWithFile", False)
         End Function
 
         Public Overrides Sub SetValue(ByVal value As Boolean)
@@ -286,7 +286,7 @@ Namespace App.ExplorerPolicies
         Inherits ValueTweak(Of Boolean)
 
         Public Overrides Function ApplyOff() As Boolean
-            Return Global.c.RegistryHelper.GetBool(RegistryRedirector.PolicyExplorerKey, "NoHardwareTab", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "NoHardwareTab", False)
         End Function
 
         Public Overrides Sub SetValue(ByVal value As Boolean)
@@ -312,7 +312,7 @@ Namespace App.ExplorerPolicies
         Inherits ValueTweak(Of Boolean)
 
         Public Overrides Function ApplyOff() As Boolean
-            Return Global.c.RegistryHelper.GetBool(RegistryRedirector.PolicyExplorerKey, "NoCDBurning", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "NoCDBurning", False)
         End Function
 
         Public Overrides Sub SetValue(ByVal value As Boolean)
@@ -355,7 +355,7 @@ Namespace App.ExplorerPolicies
         Inherits ValueTweak(Of Boolean)
 
         Public Overrides Function ApplyOff() As Boolean
-            Return Global.c.RegistryHelper.GetBool(RegistryRedirector.PolicySystemKey, "UndockWithoutLogon", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicySystemKey, "UndockWithoutLogon", False)
         End Function
 
         Public Overrides Sub SetValue(ByVal value As Boolean)
@@ -368,7 +368,7 @@ Namespace App.ExplorerPolicies
         Inherits ValueTweak(Of Boolean)
 
         Public Overrides Function ApplyOff() As Boolean
-            Return Global.c.RegistryHelper.GetBool(RegistryRedirector.PolicyExplorerKey, "NoSharedDocuments", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "NoSharedDocuments", False)
         End Function
 
         Public Overrides Sub SetValue(ByVal value As Boolean)
@@ -381,7 +381,7 @@ Namespace App.ExplorerPolicies
         Inherits ValueTweak(Of Boolean)
 
         Public Overrides Function ApplyOff() As Boolean
-            Return Global.c.RegistryHelper.GetBool(RegistryRedirector.PolicyExplorerKey, "NoRecycleFiles", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "NoRecycleFiles", False)
         End Function
 
         Public Overrides Sub SetValue(ByVal value As Boolean)
@@ -394,7 +394,7 @@ Namespace App.ExplorerPolicies
         Inherits ValueTweak(Of Boolean)
 
         Public Overrides Function ApplyOff() As Boolean
-            Return Global.c.RegistryHelper.GetBool(RegistryRedirector.PolicyExplorerKey, "NoWinKeys", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "NoWinKeys", False)
         End Function
 
         Public Overrides Sub SetValue(ByVal value As Boolean)
@@ -432,7 +432,7 @@ Namespace App.ExplorerPolicies
             If currentValue Is Nothing Then
                 Return False
             End If
-            Return Global.c.ControlBinder.ByteArraysEqual(currentValue, Disabled_Value)
+            Return currentValue.SequenceEqual(Disabled_Value)
         End Function
 
         ''' <summary>
@@ -448,8 +448,8 @@ Namespace App.ExplorerPolicies
                 ' existing map and there would be nothing left to restore. If the live value is
                 ' already Disabled_Value, as after enabling twice, that copy becomes the backup,
                 ' and the restore branch below has to allow for it.
-                If Global.c.RegistryHelper.HasValue(KeyPath, ValueName) Then
-                    Global.c.RegistryHelper.RenameValue(KeyPath, ValueName, "Scancode Map-")
+                If Global.Shell.RegistryHelper.ValueExists(KeyPath, ValueName) Then
+                    Global.Shell.RegistryHelper.RenameValue(KeyPath, ValueName, "Scancode Map-")
                 End If
                 RegistryRedirector.WriteValueUnlessDefault(KeyPath, ValueName, Disabled_Value, False, Nothing)
             Else
@@ -457,7 +457,7 @@ Namespace App.ExplorerPolicies
                 RegistryRedirector.DeleteValue(KeyPath, ValueName)
 
                 ' With no saved copy, the key is left with no Scancode Map at all.
-                If Not Global.c.RegistryHelper.HasValue(KeyPath, "Scancode Map-") Then
+                If Not Global.Shell.RegistryHelper.ValueExists(KeyPath, "Scancode Map-") Then
                     Return
                 End If
 
@@ -466,14 +466,14 @@ Namespace App.ExplorerPolicies
                     ' A saved copy equal to Disabled_Value can only come from enabling while
                     ' already enabled. Restoring it would leave the keys disabled, so it stays
                     ' under "Scancode Map-" instead.
-                    If Not Global.c.ControlBinder.ByteArraysEqual(CType(valueToImport, Byte()), Disabled_Value) Then
-                        Global.c.RegistryHelper.RenameValue(KeyPath, "Scancode Map-", ValueName)
+                    If Not CType(valueToImport, Byte()).SequenceEqual(Disabled_Value) Then
+                        Global.Shell.RegistryHelper.RenameValue(KeyPath, "Scancode Map-", ValueName)
                     End If
                 Catch
                     ' If the saved copy cannot be compared as a byte array, for example because
                     ' CType throws on another stored type, it is restored anyway so the earlier
                     ' value is not lost.
-                    Global.c.RegistryHelper.RenameValue(KeyPath, "Scancode Map-", ValueName)
+                    Global.Shell.RegistryHelper.RenameValue(KeyPath, "Scancode Map-", ValueName)
                 End Try
             End If
         End Sub
@@ -484,7 +484,7 @@ Namespace App.ExplorerPolicies
         Inherits ValueTweak(Of Boolean)
 
         Public Overrides Function ApplyOff() As Boolean
-            Return Global.c.RegistryHelper.GetBool(RegistryRedirector.PolicyExplorerKey, "NoWindowsUpdate", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "NoWindowsUpdate", False)
         End Function
 
         Public Overrides Sub SetValue(ByVal value As Boolean)
@@ -499,7 +499,7 @@ Namespace App.ExplorerPolicies
         Public Overrides Function ApplyOff() As Boolean
             ' GetBool is called here without a default argument, unlike the other GetBool reads in
             ' this file.
-            Return Global.c.RegistryHelper.GetBool(RegistryRedirector.PolicyExplorerKey, "DisablePersonalDirChange")
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "DisablePersonalDirChange")
         End Function
 
         Public Overrides Sub SetValue(ByVal value As Boolean)
@@ -541,7 +541,7 @@ Namespace App.ExplorerPolicies
         Inherits ValueTweak(Of Boolean)
 
         Public Overrides Function ApplyOff() As Boolean
-            Return Global.c.RegistryHelper.GetBool(RegistryRedirector.PolicyExplorerKey, "NoRecentDocsHistory", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "NoRecentDocsHistory", False)
         End Function
 
         Public Overrides Sub SetValue(ByVal value As Boolean)
@@ -557,7 +557,7 @@ Namespace App.ExplorerPolicies
         Inherits ValueTweak(Of Boolean)
 
         Public Overrides Function ApplyOff() As Boolean
-            Return Global.c.RegistryHelper.GetBool(RegistryRedirector.PolicyExplorerKey, "ClearRecentDocsOnExit", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "ClearRecentDocsOnExit", False)
         End Function
 
         Public Overrides Sub SetValue(ByVal value As Boolean)
@@ -570,7 +570,7 @@ Namespace App.ExplorerPolicies
         Inherits ValueTweak(Of Boolean)
 
         Public Overrides Function ApplyOff() As Boolean
-            Return Global.c.RegistryHelper.GetBool(RegistryRedirector.PolicyExplorerKey, "NoNetConnectDisconnect", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "NoNetConnectDisconnect", False)
         End Function
 
         Public Overrides Sub SetValue(ByVal value As Boolean)
@@ -583,7 +583,7 @@ Namespace App.ExplorerPolicies
         Inherits ValueTweak(Of Boolean)
 
         Public Overrides Function ApplyOff() As Boolean
-            Return Global.c.RegistryHelper.GetBool(RegistryRedirector.PolicyExplorerKey, "EnforceShellExtensionSecurity", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "EnforceShellExtensionSecurity", False)
         End Function
 
         Public Overrides Sub SetValue(ByVal value As Boolean)
@@ -599,7 +599,7 @@ Namespace App.ExplorerPolicies
         Inherits ValueTweak(Of Boolean)
 
         Public Overrides Function ApplyOff() As Boolean
-            Return Global.c.RegistryHelper.GetBool(RegistryRedirector.PolicyExplorerKey, "DisableLocalMachineRun", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "DisableLocalMachineRun", False)
         End Function
 
         Public Overrides Sub SetValue(ByVal value As Boolean)
@@ -611,7 +611,7 @@ Namespace App.ExplorerPolicies
         Inherits ValueTweak(Of Boolean)
 
         Public Overrides Function ApplyOff() As Boolean
-            Return Global.c.RegistryHelper.GetBool(RegistryRedirector.PolicyExplorerKey, "DisableLocalMachineRunOnce", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "DisableLocalMachineRunOnce", False)
         End Function
 
         Public Overrides Sub SetValue(ByVal value As Boolean)
@@ -623,7 +623,7 @@ Namespace App.ExplorerPolicies
         Inherits ValueTweak(Of Boolean)
 
         Public Overrides Function ApplyOff() As Boolean
-            Return Global.c.RegistryHelper.GetBool(RegistryRedirector.PolicyExplorerKey, "DisableCurrentUserRun", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "DisableCurrentUserRun", False)
         End Function
 
         Public Overrides Sub SetValue(ByVal value As Boolean)
@@ -635,7 +635,7 @@ Namespace App.ExplorerPolicies
         Inherits ValueTweak(Of Boolean)
 
         Public Overrides Function ApplyOff() As Boolean
-            Return Global.c.RegistryHelper.GetBool(RegistryRedirector.PolicyExplorerKey, "DisableCurrentUserRunOnce", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "DisableCurrentUserRunOnce", False)
         End Function
 
         Public Overrides Sub SetValue(ByVal value As Boolean)
@@ -648,7 +648,7 @@ Namespace App.ExplorerPolicies
         Inherits ValueTweak(Of Boolean)
 
         Public Overrides Function ApplyOff() As Boolean
-            Return Global.c.RegistryHelper.GetBool(RegistryRedirector.PolicyExplorerKey, "NoControlPanel", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "NoControlPanel", False)
         End Function
 
         Public Overrides Sub SetValue(ByVal value As Boolean)
@@ -662,8 +662,8 @@ Namespace App.ExplorerPolicies
 
         Public Overrides Function ApplyOff() As Integer
             ' Three states: 2 when the value is absent, otherwise 1 or 0 from the stored flag.
-            If Global.c.RegistryHelper.HasValue(RegistryRedirector.PolicyExplorerKey, "ForceClassicControlPanel") Then
-                Return If(Global.c.RegistryHelper.GetBool(RegistryRedirector.PolicyExplorerKey, "ForceClassicControlPanel", False), 1, 0)
+            If Global.Shell.RegistryHelper.ValueExists(RegistryRedirector.PolicyExplorerKey, "ForceClassicControlPanel") Then
+                Return If(Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "ForceClassicControlPanel", False), 1, 0)
             End If
             ' 2 stands for no stored value, not a third setting that is written.
             Return 2
@@ -684,7 +684,7 @@ Namespace App.ExplorerPolicies
         Inherits ValueTweak(Of Boolean)
 
         Public Overrides Function ApplyOff() As Boolean
-            Return Global.c.RegistryHelper.GetBool(RegistryRedirector.PolicyExplorerKey, "NoPropertiesMyComputer", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "NoPropertiesMyComputer", False)
         End Function
 
         Public Overrides Sub SetValue(ByVal value As Boolean)
@@ -697,7 +697,7 @@ Namespace App.ExplorerPolicies
         Inherits ValueTweak(Of Boolean)
 
         Public Overrides Function ApplyOff() As Boolean
-            Return Global.c.RegistryHelper.GetBool(RegistryRedirector.PolicyExplorerKey, "NoFolderOptions", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "NoFolderOptions", False)
         End Function
 
         Public Overrides Sub SetValue(ByVal value As Boolean)
@@ -710,7 +710,7 @@ Namespace App.ExplorerPolicies
         Inherits ValueTweak(Of Boolean)
 
         Public Overrides Function ApplyOff() As Boolean
-            Return Global.c.RegistryHelper.GetBool(RegistryRedirector.PolicyExplorerKey, "NoFileAssociate", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "NoFileAssociate", False)
         End Function
 
         Public Overrides Sub SetValue(ByVal value As Boolean)
@@ -723,7 +723,7 @@ Namespace App.ExplorerPolicies
         Inherits ValueTweak(Of Boolean)
 
         Public Overrides Function ApplyOff() As Boolean
-            Return Global.c.RegistryHelper.GetBool(RegistryRedirector.PolicyExplorerKey, "NoSetTaskbar", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "NoSetTaskbar", False)
         End Function
 
         Public Overrides Sub SetValue(ByVal value As Boolean)
@@ -737,7 +737,7 @@ Namespace App.ExplorerPolicies
 
         Public Overrides Function ApplyOff() As Boolean
             ' This and the display page policies below use PolicySystemKey, not PolicyExplorerKey.
-            Return Global.c.RegistryHelper.GetBool(RegistryRedirector.PolicySystemKey, "NoDispCPL", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicySystemKey, "NoDispCPL", False)
         End Function
 
         Public Overrides Sub SetValue(ByVal value As Boolean)
@@ -750,7 +750,7 @@ Namespace App.ExplorerPolicies
         Inherits ValueTweak(Of Boolean)
 
         Public Overrides Function ApplyOff() As Boolean
-            Return Global.c.RegistryHelper.GetBool(RegistryRedirector.PolicySystemKey, "NoDispSettingsPage", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicySystemKey, "NoDispSettingsPage", False)
         End Function
 
         Public Overrides Sub SetValue(ByVal value As Boolean)
@@ -763,7 +763,7 @@ Namespace App.ExplorerPolicies
         Inherits ValueTweak(Of Boolean)
 
         Public Overrides Function ApplyOff() As Boolean
-            Return Global.c.RegistryHelper.GetBool(RegistryRedirector.PolicySystemKey, "NoDispBackgroundPage", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicySystemKey, "NoDispBackgroundPage", False)
         End Function
 
         Public Overrides Sub SetValue(ByVal value As Boolean)
@@ -776,7 +776,7 @@ Namespace App.ExplorerPolicies
         Inherits ValueTweak(Of Boolean)
 
         Public Overrides Function ApplyOff() As Boolean
-            Return Global.c.RegistryHelper.GetBool(RegistryRedirector.PolicySystemKey, "NoDispScrSavPage", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicySystemKey, "NoDispScrSavPage", False)
         End Function
 
         Public Overrides Sub SetValue(ByVal value As Boolean)
@@ -791,7 +791,7 @@ Namespace App.ExplorerPolicies
         Inherits ValueTweak(Of Boolean)
 
         Public Overrides Function ApplyOff() As Boolean
-            Return Global.c.RegistryHelper.GetBool(RegistryRedirector.PolicySystemKey, "NoDispAppearancePage", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicySystemKey, "NoDispAppearancePage", False)
         End Function
 
         Public Overrides Sub SetValue(ByVal value As Boolean)
@@ -804,7 +804,7 @@ Namespace App.ExplorerPolicies
         Inherits ValueTweak(Of Boolean)
 
         Public Overrides Function ApplyOff() As Boolean
-            Return Global.c.RegistryHelper.GetBool(RegistryRedirector.PolicyExplorerKey, "NoThemesTab", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "NoThemesTab", False)
         End Function
 
         Public Overrides Sub SetValue(ByVal value As Boolean)
@@ -869,7 +869,7 @@ Namespace App.ExplorerPolicies
         Inherits ValueTweak(Of Boolean)
 
         Public Overrides Function ApplyOff() As Boolean
-            Return Global.c.RegistryHelper.GetBool(RegistryRedirector.PolicySystemKey, "NoVisualStyleChoice", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicySystemKey, "NoVisualStyleChoice", False)
         End Function
 
         Public Overrides Sub SetValue(ByVal value As Boolean)
@@ -884,7 +884,7 @@ Namespace App.ExplorerPolicies
         Inherits ValueTweak(Of Boolean)
 
         Public Overrides Function ApplyOff() As Boolean
-            Return Global.c.RegistryHelper.GetBool(RegistryRedirector.PolicySystemKey, "NoColorChoice", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicySystemKey, "NoColorChoice", False)
         End Function
 
         Public Overrides Sub SetValue(ByVal value As Boolean)
@@ -899,7 +899,7 @@ Namespace App.ExplorerPolicies
         Inherits ValueTweak(Of Boolean)
 
         Public Overrides Function ApplyOff() As Boolean
-            Return Global.c.RegistryHelper.GetBool(RegistryRedirector.PolicySystemKey, "NoSizeChoice", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicySystemKey, "NoSizeChoice", False)
         End Function
 
         Public Overrides Sub SetValue(ByVal value As Boolean)
@@ -912,7 +912,7 @@ Namespace App.ExplorerPolicies
         Inherits ValueTweak(Of Boolean)
 
         Public Overrides Function ApplyOff() As Boolean
-            Return Global.c.RegistryHelper.GetBool(RegistryRedirector.PolicyExplorerKey, "NoChangeAnimation", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "NoChangeAnimation", False)
         End Function
 
         Public Overrides Sub SetValue(ByVal value As Boolean)
@@ -925,7 +925,7 @@ Namespace App.ExplorerPolicies
         Inherits ValueTweak(Of Boolean)
 
         Public Overrides Function ApplyOff() As Boolean
-            Return Global.c.RegistryHelper.GetBool(RegistryRedirector.PolicyExplorerKey, "NoChangeKeyboardNavigationIndicators", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.PolicyExplorerKey, "NoChangeKeyboardNavigationIndicators", False)
         End Function
 
         Public Overrides Sub SetValue(ByVal value As Boolean)
@@ -940,7 +940,7 @@ Namespace App.ExplorerPolicies
         Inherits ValueTweak(Of Boolean)
 
         Public Overrides Function ApplyOff() As Boolean
-            Return Global.c.RegistryHelper.GetBool(RegistryRedirector.UninstallPolicyKey, "NoAddRemovePrograms", False)
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.UninstallPolicyKey, "NoAddRemovePrograms", False)
         End Function
 
         Public Overrides Sub SetValue(ByVal value As Boolean)

@@ -2,7 +2,7 @@ Imports ComponentFactory.Krypton.Toolkit
 
 Namespace App.ExplorerPolicies
     ''' <summary>
-    ''' One registry setting as shown on screen. Apply writes the enable value, ApplyOff writes the
+    ''' One registry setting as shown on screen. Apply writes the enable value, ApplyDisabledValue writes the
     ''' disable value, and ReadControl takes the value from the first bound control.
     ''' </summary>
     Friend MustInherit Class TweakBase
@@ -25,7 +25,7 @@ Namespace App.ExplorerPolicies
         Public Flags As PolicyFlags
         Public Kind As PolicyOption
         ''' <summary>
-        ''' Set only by RefreshFlags. While it is False, Apply, ApplyOff and ReadControl do nothing.
+        ''' Set only by RefreshFlags. While it is False, Apply, ApplyDisabledValue and ReadControl do nothing.
         ''' </summary>
         Public IsEnabledForMode As Boolean
         Public HasKind As Boolean
@@ -44,7 +44,7 @@ Namespace App.ExplorerPolicies
         Public MustOverride Sub Apply(Optional ByVal withDescription As Boolean = True)
         Public MustOverride Sub ReadControl()
         Public MustOverride Sub ApplyValue(ByVal value As Object)
-        Public MustOverride Sub ApplyOff()
+        Public MustOverride Sub ApplyDisabledValue()
         Public MustOverride Function Describe() As String
         Public MustOverride ReadOnly Property ValueType As Type
 
@@ -55,13 +55,13 @@ Namespace App.ExplorerPolicies
         ''' </summary>
         Public Sub RefreshFlags()
             Select Case SettingsCollection.CurrentOsGeneration
-                Case Global.c.OsGeneration.WinXP
+                Case Global.Shell.WindowsVersion.WindowsXP
                     IsEnabledForMode = (Flags And PolicyFlags.Value1) <> 0
-                Case Global.c.OsGeneration.WinVista
+                Case Global.Shell.WindowsVersion.WindowsVista
                     IsEnabledForMode = (Flags And PolicyFlags.Value2) <> 0
-                Case Global.c.OsGeneration.Win7
+                Case Global.Shell.WindowsVersion.Windows7
                     IsEnabledForMode = (Flags And PolicyFlags.Value4) <> 0
-                Case Global.c.OsGeneration.Win8
+                Case Is > Global.Shell.WindowsVersion.Windows7
                     IsEnabledForMode = (Flags And PolicyFlags.Value8) <> 0
             End Select
 
@@ -71,14 +71,14 @@ Namespace App.ExplorerPolicies
     End Class
 
     ''' <summary>
-    ''' A tweak with a typed value. The SetValue getter reads the live registry each time, and the
+    ''' A tweak with a typed value. The Value getter reads the live registry each time, and the
     ''' setter writes it, so no value is cached here.
     ''' </summary>
     Friend MustInherit Class ValueTweak(Of T0)
         Inherits TweakBase
 
         ''' <summary>
-        ''' Apply writes OnValue only when HasEnableValue is set. ApplyOff writes OffValue only when
+        ''' Apply writes OnValue only when HasEnableValue is set. ApplyDisabledValue writes OffValue only when
         ''' HasDisableValue is set.
         ''' </summary>
         Public OnValue As T0,
@@ -87,12 +87,31 @@ Namespace App.ExplorerPolicies
 
         Public HasChanged As Boolean
 
-        Public MustOverride Property SetValue As T0
+        ''' <summary>
+        ''' The value in the registry. The classes of Tweak.vb override this property; the others
+        ''' read it in ApplyOff and write it in SetValue, which their callers use.
+        ''' </summary>
+        Public Overridable Property Value As T0
+            Get
+                Return ApplyOff()
+            End Get
+            Set(ByVal value As T0)
+                SetValue(value)
+            End Set
+        End Property
+
+        Public Overridable Function ApplyOff() As T0
+            Return Value
+        End Function
+
+        Public Overridable Sub SetValue(ByVal value As T0)
+            Me.Value = value
+        End Sub
 
         Public Overrides Sub Apply(Optional ByVal withDescription As Boolean = True)
             ' A tweak that does not apply to this OS, or has no enable value, is skipped silently.
             If IsEnabledForMode AndAlso HasEnableValue Then
-                SetValue = OnValue
+                Value = OnValue
 
                 If withDescription Then
                     Describe()
@@ -100,9 +119,9 @@ Namespace App.ExplorerPolicies
             End If
         End Sub
 
-        Public Overrides Sub ApplyOff()
+        Public Overrides Sub ApplyDisabledValue()
             If IsEnabledForMode AndAlso HasDisableValue Then
-                SetValue = OffValue
+                Value = OffValue
                 ' Unlike Apply, this step has no switch to skip the description.
                 Describe()
             End If
@@ -144,12 +163,12 @@ Namespace App.ExplorerPolicies
 
             ' If ControlKind matched no case above, value is still Nothing and converts to the
             ' default of T0, which is False or 0.
-            SetValue = CType(value, T0)
+            Me.Value = CType(value, T0)
         End Sub
 
         Public Overrides Sub ApplyValue(ByVal value As Object)
-            ' Unlike Apply and ApplyOff, this writes without checking IsEnabledForMode.
-            SetValue = CType(value, T0)
+            ' Unlike Apply and ApplyDisabledValue, this writes without checking IsEnabledForMode.
+            Me.Value = CType(value, T0)
             Describe()
         End Sub
 
@@ -159,7 +178,7 @@ Namespace App.ExplorerPolicies
         ''' Comment leaves out its section and rule.
         ''' </summary>
         Public Overrides Function Describe() As String
-            Dim sb As New Text.StringBuilder
+            Dim sb As New System.Text.StringBuilder
 
             If Title IsNot Nothing AndAlso Title.Length > 0 Then
                 sb.AppendLine(Title)
@@ -223,7 +242,7 @@ Namespace App.ExplorerPolicies
 
 
     ''' <summary>
-    ''' Holds the key path, value name and binding for a Boolean tweak. SetValue is still left to
+    ''' Holds the key path, value name and binding for a Boolean tweak. Value is still left to
     ''' each subclass.
     ''' </summary>
     Friend MustInherit Class FlagTweak
@@ -263,7 +282,7 @@ Namespace App.ExplorerPolicies
         Inherits ValueTweak(Of Boolean)
 
 
-        Public Overrides Property SetValue As Boolean
+        Public Overrides Property Value As Boolean
             Get
                 Return CBool(RegistryRedirector.ReadValueFromPath(RegistryRedirector.CurrentControlSetRoot + "Control\Session Manager\Memory Management",
                                      "DisablePagingExecutive", 0))
@@ -278,7 +297,7 @@ Namespace App.ExplorerPolicies
     Friend NotInheritable Class AeDebugAutoTweak
         Inherits ValueTweak(Of Boolean)
 
-        Public Overrides Property SetValue As Boolean
+        Public Overrides Property Value As Boolean
             Get
                 ' This reading is inverted: True means Auto equals "0". A missing value defaults
                 ' to "1" and so reads as False. Note that the setter passes "0" before "1" to
@@ -294,9 +313,9 @@ Namespace App.ExplorerPolicies
     Friend NotInheritable Class AutoEndTasksTweak
         Inherits ValueTweak(Of Boolean)
 
-        Public Overrides Property SetValue As Boolean
+        Public Overrides Property Value As Boolean
             Get
-                Return Global.c.RegistryHelper.ReadFlag(RegistryRedirector.CurrentUserRoot + "Control Panel\Desktop", "AutoEndTasks")
+                Return Global.Shell.RegistryHelper.IsValueTrue(RegistryRedirector.CurrentUserRoot + "Control Panel\Desktop", "AutoEndTasks")
             End Get
             Set(ByVal value As Boolean)
                 ' Unlike most tweaks here, this passes DeleteWhenFalse rather than None.
@@ -309,7 +328,7 @@ Namespace App.ExplorerPolicies
     Friend NotInheritable Class AutoRebootTweak
         Inherits ValueTweak(Of Boolean)
 
-        Public Overrides Property SetValue As Boolean
+        Public Overrides Property Value As Boolean
             Get
                 ' Any value above zero reads as True. A missing value reads as 0.
                 Return RegistryRedirector.ReadValueFromPath(RegistryRedirector.CurrentControlSetRoot + "Control\CrashControl", "AutoReboot", 0) > 0
@@ -324,7 +343,7 @@ Namespace App.ExplorerPolicies
     Friend NotInheritable Class AutoRestartShellTweak
         Inherits ValueTweak(Of Boolean)
 
-        Public Overrides Property SetValue As Boolean
+        Public Overrides Property Value As Boolean
             Get
                 Return RegistryRedirector.ReadValueFromPath(RegistryRedirector.WinlogonKey, "AutoRestartShell", 0) > 0
             End Get
@@ -338,11 +357,11 @@ Namespace App.ExplorerPolicies
     Friend NotInheritable Class AlwaysUnloadDllTweak
         Inherits ValueTweak(Of Boolean)
 
-        Public Overrides Property SetValue As Boolean
+        Public Overrides Property Value As Boolean
             Get
                 ' The setting is the existence of the key itself, not a value inside it. True
                 ' opens the key with the second argument True, and False deletes the key.
-                Return Global.c.RegistryHelper.KeyExists(RegistryRedirector.LocalMachineSoftware + "Microsoft\Windows\CurrentVersion\Explorer\AlwaysUnloadDll")
+                Return Global.Shell.RegistryHelper.KeyExists(RegistryRedirector.LocalMachineSoftware + "Microsoft\Windows\CurrentVersion\Explorer\AlwaysUnloadDll")
             End Get
             Set(ByVal value As Boolean)
                 If value Then
@@ -357,7 +376,7 @@ Namespace App.ExplorerPolicies
     Friend NotInheritable Class BootOptimizeTweak
         Inherits ValueTweak(Of Boolean)
 
-        Public Overrides Property SetValue As Boolean
+        Public Overrides Property Value As Boolean
             Get
                 ' The comparison ignores case through ToUpper, so "y" also reads as True. A
                 ' missing value defaults to "N".
@@ -373,7 +392,7 @@ Namespace App.ExplorerPolicies
     Friend NotInheritable Class CrashOnCtrlScrollTweak
         Inherits ValueTweak(Of Boolean)
 
-        Public Overrides Property SetValue As Boolean
+        Public Overrides Property Value As Boolean
             Get
                 Return RegistryRedirector.ReadValueFromPath(RegistryRedirector.CurrentControlSetRoot + "Services\i8042prt\Parameters", "CrashOnCtrlScroll", 0) > 0
             End Get
@@ -387,7 +406,7 @@ Namespace App.ExplorerPolicies
         Inherits ValueTweak(Of Integer)
 
 
-        Public Overrides Property SetValue As Integer
+        Public Overrides Property Value As Integer
             Get
                 ' The raw integer is stored, not a Boolean. When the control is a combo box,
                 ' FormatValue shows the matching item text for it.
@@ -406,7 +425,7 @@ Namespace App.ExplorerPolicies
         Inherits ValueTweak(Of Boolean)
 
 
-        Public Overrides Property SetValue As Boolean
+        Public Overrides Property Value As Boolean
             Get
                 Return RegistryRedirector.ReadValueFromPath(RegistryRedirector.CurrentControlSetRoot + "Control\FileSystem",
                                      "NtfsDisable8dot3NameCreation", 0) > 0
@@ -422,7 +441,7 @@ Namespace App.ExplorerPolicies
     Friend NotInheritable Class NtfsLastAccessTweak
         Inherits ValueTweak(Of Boolean)
 
-        Public Overrides Property SetValue As Boolean
+        Public Overrides Property Value As Boolean
             Get
                 Return RegistryRedirector.ReadValueFromPath(RegistryRedirector.CurrentControlSetRoot + "Control\FileSystem",
                                      "NtfsDisableLastAccessUpdate", 0) > 0
@@ -437,7 +456,7 @@ Namespace App.ExplorerPolicies
     Friend NotInheritable Class NtfsCompressionTweak
         Inherits ValueTweak(Of Boolean)
 
-        Public Overrides Property SetValue As Boolean
+        Public Overrides Property Value As Boolean
             Get
                 Return RegistryRedirector.ReadValueFromPath(RegistryRedirector.CurrentControlSetRoot + "Control\FileSystem",
                                      "NtfsDisableCompression", 0) > 0
@@ -453,7 +472,7 @@ Namespace App.ExplorerPolicies
     Friend NotInheritable Class NtfsEncryptionTweak
         Inherits ValueTweak(Of Boolean)
 
-        Public Overrides Property SetValue As Boolean
+        Public Overrides Property Value As Boolean
             Get
                 Return RegistryRedirector.ReadValueFromPath(RegistryRedirector.CurrentControlSetRoot + "Control\FileSystem",
                                      "NtfsDisableEncryption", 0) > 0
@@ -469,7 +488,7 @@ Namespace App.ExplorerPolicies
     Friend NotInheritable Class NtfsEncryptPagingFileTweak
         Inherits ValueTweak(Of Boolean)
 
-        Public Overrides Property SetValue As Boolean
+        Public Overrides Property Value As Boolean
             Get
                 Return RegistryRedirector.ReadValueFromPath(RegistryRedirector.CurrentControlSetRoot + "Control\FileSystem",
                                      "NtfsEncryptPagingFile", 0) > 0
@@ -484,7 +503,7 @@ Namespace App.ExplorerPolicies
 
     Friend NotInheritable Class PrefetcherTweak
         Inherits ValueTweak(Of Integer)
-        Public Overrides Property SetValue As Integer
+        Public Overrides Property Value As Integer
             Get
                 Return RegistryRedirector.ReadIntClamped(RegistryRedirector.CurrentControlSetRoot +
                                                "Control\Session Manager\Memory Management\PrefetchParameters",
@@ -501,7 +520,7 @@ Namespace App.ExplorerPolicies
         Inherits ValueTweak(Of Integer)
 
 
-        Public Overrides Property SetValue As Integer
+        Public Overrides Property Value As Integer
             Get
                 Return RegistryRedirector.ReadIntClamped(RegistryRedirector.CurrentControlSetRoot +
                                                "Control\Session Manager\Memory Management\PrefetchParameters",
@@ -517,7 +536,7 @@ Namespace App.ExplorerPolicies
     Friend NotInheritable Class LargeSystemCacheTweak
         Inherits ValueTweak(Of Boolean)
 
-        Public Overrides Property SetValue As Boolean
+        Public Overrides Property Value As Boolean
             Get
                 Return RegistryRedirector.ReadValueFromPath(RegistryRedirector.CurrentControlSetRoot + "Control\Session Manager\Memory Management",
                                      "LargeSystemCache", 0) > 0
@@ -534,7 +553,7 @@ Namespace App.ExplorerPolicies
         Inherits ValueTweak(Of Boolean)
 
 
-        Public Overrides Property SetValue As Boolean
+        Public Overrides Property Value As Boolean
             Get
                 ' The path ends in the 0000 subkey, so only that one instance under the class key
                 ' is read or written.
@@ -553,7 +572,7 @@ Namespace App.ExplorerPolicies
         Inherits ValueTweak(Of Boolean)
 
 
-        Public Overrides Property SetValue As Boolean
+        Public Overrides Property Value As Boolean
             Get
                 ' Unlike most tweaks here, a missing value defaults to 1 and so reads as True.
                 Return RegistryRedirector.ReadValueFromPath(RegistryRedirector.LocalMachineSoftware + "Microsoft\Windows\CurrentVersion\OptimalLayout",
@@ -570,7 +589,7 @@ Namespace App.ExplorerPolicies
     Friend NotInheritable Class SeparateVdmTweak
         Inherits ValueTweak(Of Boolean)
 
-        Public Overrides Property SetValue As Boolean
+        Public Overrides Property Value As Boolean
             Get
                 ' The comparison with "yes" ignores case. A missing value defaults to "no", which
                 ' reads as False.
@@ -588,7 +607,7 @@ Namespace App.ExplorerPolicies
 
         Public ReadOnly Presets As Integer()
 
-        Public Overrides Property SetValue As Integer
+        Public Overrides Property Value As Integer
             Get
                 ' Like IoPageLockLimit and the CDFS tweaks, this passes Integer.MaxValue and True
                 ' to ReadIntClamped, whereas the prefetch and MFT zone tweaks pass 3 or 4 and
@@ -607,7 +626,7 @@ Namespace App.ExplorerPolicies
     Friend NotInheritable Class IoPageLockLimitTweak
         Inherits ValueTweak(Of Integer)
 
-        Public Overrides Property SetValue As Integer
+        Public Overrides Property Value As Integer
             Get
                 Return RegistryRedirector.ReadIntClamped(RegistryRedirector.CurrentControlSetRoot + "Control\Session Manager\Memory Management",
                                "IoPageLockLimit", 0, 0, Integer.MaxValue, True)
@@ -624,7 +643,7 @@ Namespace App.ExplorerPolicies
     Friend NotInheritable Class CdfsCacheSizeTweak
         Inherits ValueTweak(Of Integer)
 
-        Public Overrides Property SetValue As Integer
+        Public Overrides Property Value As Integer
             Get
                 Return RegistryRedirector.ReadIntClamped(RegistryRedirector.CurrentControlSetRoot + "Control\FileSystem\CDFS",
                                "CacheSize", 0, 0, Integer.MaxValue, True)
@@ -640,7 +659,7 @@ Namespace App.ExplorerPolicies
     Friend NotInheritable Class CdfsPrefetchTweak
         Inherits ValueTweak(Of Integer)
 
-        Public Overrides Property SetValue As Integer
+        Public Overrides Property Value As Integer
             Get
                 Return RegistryRedirector.ReadIntClamped(RegistryRedirector.CurrentControlSetRoot + "Control\FileSystem\CDFS",
                                "Prefetch", 0, 0, Integer.MaxValue, True)
@@ -655,7 +674,7 @@ Namespace App.ExplorerPolicies
     Friend NotInheritable Class NvidiaCoolBitsTweak
         Inherits ValueTweak(Of Boolean)
 
-        Public Overrides Property SetValue As Boolean
+        Public Overrides Property Value As Boolean
             Get
                 ' Only exactly 3 reads as True; any other nonzero value reads as False. The setter
                 ' passes 3 and 0 to match.
@@ -673,7 +692,7 @@ Namespace App.ExplorerPolicies
         Inherits ValueTweak(Of Boolean)
 
 
-        Public Overrides Property SetValue As Boolean
+        Public Overrides Property Value As Boolean
             Get
 
                 ' Only exactly 1 reads as True.
@@ -693,7 +712,7 @@ Namespace App.ExplorerPolicies
         Inherits ValueTweak(Of Boolean)
 
 
-        Public Overrides Property SetValue As Boolean
+        Public Overrides Property Value As Boolean
             Get
                 Return CBool(RegistryRedirector.ReadValueFromPath(RegistryRedirector.DirectDrawKey, "DisableMMX", 0))
             End Get
@@ -707,7 +726,7 @@ Namespace App.ExplorerPolicies
         Inherits ValueTweak(Of Boolean)
 
 
-        Public Overrides Property SetValue As Boolean
+        Public Overrides Property Value As Boolean
             Get
                 Return CBool(RegistryRedirector.ReadValueFromPath(RegistryRedirector.DirectDrawKey, "DisableAGPSupport", 0))
             End Get
@@ -720,7 +739,7 @@ Namespace App.ExplorerPolicies
     Friend NotInheritable Class DisableWiderSurfacesTweak
         Inherits ValueTweak(Of Boolean)
 
-        Public Overrides Property SetValue As Boolean
+        Public Overrides Property Value As Boolean
             Get
                 Return CBool(RegistryRedirector.ReadValueFromPath(RegistryRedirector.DirectDrawKey, "DisableWiderSurfaces", 0))
             End Get
@@ -733,7 +752,7 @@ Namespace App.ExplorerPolicies
     Friend NotInheritable Class DisableInactivateTweak
         Inherits ValueTweak(Of Boolean)
 
-        Public Overrides Property SetValue As Boolean
+        Public Overrides Property Value As Boolean
             Get
                 Return CBool(RegistryRedirector.ReadValueFromPath(RegistryRedirector.DirectDrawKey, "DisableInactivate", 0))
             End Get
@@ -747,7 +766,7 @@ Namespace App.ExplorerPolicies
     Friend NotInheritable Class EnablePrintScreenTweak
         Inherits ValueTweak(Of Boolean)
 
-        Public Overrides Property SetValue As Boolean
+        Public Overrides Property Value As Boolean
             Get
                 Return CBool(RegistryRedirector.ReadValueFromPath(RegistryRedirector.DirectDrawKey, "EnablePrintScreen", 0))
             End Get
@@ -761,7 +780,7 @@ Namespace App.ExplorerPolicies
     Friend NotInheritable Class ShowFrameRateTweak
         Inherits ValueTweak(Of Boolean)
 
-        Public Overrides Property SetValue As Boolean
+        Public Overrides Property Value As Boolean
             Get
                 Return CBool(RegistryRedirector.ReadValueFromPath(RegistryRedirector.DirectDrawKey, "ShowFrameRate", 0))
             End Get
@@ -775,7 +794,7 @@ Namespace App.ExplorerPolicies
     Friend NotInheritable Class DisableNoSysLockTweak
         Inherits ValueTweak(Of Boolean)
 
-        Public Overrides Property SetValue As Boolean
+        Public Overrides Property Value As Boolean
             Get
                 Return CBool(RegistryRedirector.ReadValueFromPath(RegistryRedirector.DirectDrawKey, "DisableNoSysLock", 0))
             End Get

@@ -195,7 +195,7 @@ Namespace App.ExplorerPolicies
         Public Overrides Function ApplyOff() As Boolean
             ' Reads through GetBool because SetValue stores the strings "1" and "0" rather than
             ' numbers.
-            Return Global.c.RegistryHelper.GetBool(RegistryRedirector.WinlogonKey, "ReportBootOk")
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.WinlogonKey, "ReportBootOk")
         End Function
 
         Public Overrides Sub SetValue(ByVal value As Boolean)
@@ -275,7 +275,7 @@ Namespace App.ExplorerPolicies
         Inherits ValueTweak(Of Boolean)
 
         Public Overrides Function ApplyOff() As Boolean
-            Return Global.c.RegistryHelper.GetBool(RegistryRedirector.WinlogonKey, "PowerdownAfterShutdown")
+            Return Global.Shell.RegistryHelper.GetBoolValue(RegistryRedirector.WinlogonKey, "PowerdownAfterShutdown")
         End Function
 
         Public Overrides Sub SetValue(ByVal value As Boolean)
@@ -318,7 +318,7 @@ Namespace App.ExplorerPolicies
         Public Overrides Function ApplyOff() As Boolean
             ' A missing policy value reads as False, which pairs with DeleteWhenFalse in SetValue,
             ' so the off state is the same as no policy at all.
-            Return Global.c.RegistryHelper.GetFlag(RegistryRedirector.PolicyExplorerKey, "NoToolbarCustomize", False)
+            Return Global.Shell.RegistryHelper.GetFlagValue(RegistryRedirector.PolicyExplorerKey, "NoToolbarCustomize", False)
         End Function
 
         Public Overrides Sub SetValue(ByVal value As Boolean)
@@ -331,7 +331,7 @@ Namespace App.ExplorerPolicies
         Inherits ValueTweak(Of Boolean)
 
         Public Overrides Function ApplyOff() As Boolean
-            Return Global.c.RegistryHelper.GetFlag(RegistryRedirector.PolicyExplorerKey, "NoBandCustomize", False)
+            Return Global.Shell.RegistryHelper.GetFlagValue(RegistryRedirector.PolicyExplorerKey, "NoBandCustomize", False)
         End Function
 
         Public Overrides Sub SetValue(ByVal value As Boolean)
@@ -366,7 +366,7 @@ Namespace App.ExplorerPolicies
         Inherits ValueTweak(Of Boolean)
 
         Public Overrides Function ApplyOff() As Boolean
-            Return Global.c.RegistryHelper.GetFlag(RegistryRedirector.PolicyExplorerKey, "NoFileMenu", False)
+            Return Global.Shell.RegistryHelper.GetFlagValue(RegistryRedirector.PolicyExplorerKey, "NoFileMenu", False)
         End Function
 
         Public Overrides Sub SetValue(ByVal value As Boolean)
@@ -395,7 +395,7 @@ Namespace App.ExplorerPolicies
         Inherits ValueTweak(Of Boolean)
 
         Public Overrides Function ApplyOff() As Boolean
-            Return Global.c.RegistryHelper.GetFlag(RegistryRedirector.PolicyExplorerKey, "ClassicShell", False)
+            Return Global.Shell.RegistryHelper.GetFlagValue(RegistryRedirector.PolicyExplorerKey, "ClassicShell", False)
         End Function
 
         Public Overrides Sub SetValue(ByVal value As Boolean)
@@ -408,7 +408,7 @@ Namespace App.ExplorerPolicies
         Inherits ValueTweak(Of Boolean)
 
         Public Overrides Function ApplyOff() As Boolean
-            Return Global.c.RegistryHelper.GetFlag(RegistryRedirector.PolicyExplorerKey, "NoSaveSettings", False)
+            Return Global.Shell.RegistryHelper.GetFlagValue(RegistryRedirector.PolicyExplorerKey, "NoSaveSettings", False)
         End Function
 
         Public Overrides Sub SetValue(ByVal value As Boolean)
@@ -532,7 +532,7 @@ Namespace App.ExplorerPolicies
         End Function
 
         Public Overrides Sub SetValue(ByVal value As Boolean)
-            Global.z.SystemParams.SetParameter(ActiveWindowTrackingSetting.SetTracking, value)
+            Global.App.Imaging.SystemParameters.SetBoolParameter(ActiveWindowTrackingSetting.SetTracking, value)
         End Sub
 
     End Class
@@ -545,11 +545,11 @@ Namespace App.ExplorerPolicies
 
         Public Overrides Function ApplyOff() As Boolean
             ' Reads and writes through the paired GetZOrder and SetZOrder codes.
-            Return Global.z.SystemParams.GetParameter(GetZOrder)
+            Return Global.App.Imaging.SystemParameters.QueryBoolParameter(GetZOrder)
         End Function
 
         Public Overrides Sub SetValue(ByVal value As Boolean)
-            Global.z.SystemParams.SetParameter(SystemFlagSetting.SetZOrder, value)
+            Global.App.Imaging.SystemParameters.SetBoolParameter(SystemFlagSetting.SetZOrder, value)
         End Sub
 
     End Class
@@ -567,7 +567,7 @@ Namespace App.ExplorerPolicies
         End Function
 
         Public Overrides Sub SetValue(ByVal value As Integer)
-            Global.z.SystemParams.SetParameter(ActiveWindowTrackingDelaySetting.SetTrackingDelay, value)
+            Global.App.Imaging.SystemParameters.SetIntParameter(ActiveWindowTrackingDelaySetting.SetTrackingDelay, value)
         End Sub
 
     End Class
@@ -592,7 +592,7 @@ Namespace App.ExplorerPolicies
         Inherits ValueTweak(Of Boolean)
 
         Public Overrides Function ApplyOff() As Boolean
-            Return Global.c.RegistryHelper.GetFlag(RegistryRedirector.PolicyExplorerKey, "NoResolveSearch", False)
+            Return Global.Shell.RegistryHelper.GetFlagValue(RegistryRedirector.PolicyExplorerKey, "NoResolveSearch", False)
         End Function
 
         Public Overrides Sub SetValue(ByVal value As Boolean)
@@ -678,13 +678,13 @@ Namespace App.ExplorerPolicies
         Public Overrides Function ApplyOff() As Integer
             Dim path As String = RegistryRedirector.CurrentUserRoot & "Software\Microsoft\Windows\CurrentVersion\Explorer"
             ' A missing value returns 16711680 straight away, without checking the value kind.
-            If Not Global.c.RegistryHelper.ValueExists(path, "AltColor") Then
+            If Not Global.Shell.RegistryHelper.ValueExists(path, "AltColor") Then
                 Return 16711680
             End If
             Dim color As Integer
-            Select Case Global.c.RegistryHelper.OpenKey(path, False).GetValueKind("AltColor")
+            Select Case Global.Shell.RegistryHelper.OpenKeyWithAccess(path, False).GetValueKind("AltColor")
                 Case RegistryValueKind.Binary
-                    Dim bytes As Byte() = CType(Global.c.RegistryHelper.OpenKey(path, False).GetValue("AltColor"), Byte())
+                    Dim bytes As Byte() = CType(Global.Shell.RegistryHelper.OpenKeyWithAccess(path, False).GetValue("AltColor"), Byte())
                     Try
                         ' Only the first three bytes are used, low byte first. For example, {16,
                         ' 32, 48} gives 16 + 32*256 + 48*65536 = 3153936. Bytes past the third are
@@ -719,15 +719,15 @@ Namespace App.ExplorerPolicies
 
         Public Overrides Function ApplyOff() As Integer
             Dim path As String = RegistryRedirector.CurrentUserRoot & "Software\Microsoft\Windows\CurrentVersion\Explorer"
-            If Not Global.c.RegistryHelper.ValueExists(path, "AltEncryptionColor") Then
+            If Not Global.Shell.RegistryHelper.ValueExists(path, "AltEncryptionColor") Then
                 Return 32832
             End If
             Dim color As Integer
             ' Only Binary and DWord are decoded here. A QWord or any other kind returns 32832, the
             ' same number used when the value is missing or the bytes are too short.
-            Select Case Global.c.RegistryHelper.OpenKey(path, False).GetValueKind("AltEncryptionColor")
+            Select Case Global.Shell.RegistryHelper.OpenKeyWithAccess(path, False).GetValueKind("AltEncryptionColor")
                 Case RegistryValueKind.Binary
-                    Dim bytes As Byte() = CType(Global.c.RegistryHelper.OpenKey(path, False).GetValue("AltEncryptionColor"), Byte())
+                    Dim bytes As Byte() = CType(Global.Shell.RegistryHelper.OpenKeyWithAccess(path, False).GetValue("AltEncryptionColor"), Byte())
                     Try
                         ' Same three-byte, low-byte-first assembly as AltColor; {16, 32, 48} again
                         ' gives 3153936.
@@ -801,7 +801,7 @@ Namespace App.ExplorerPolicies
         Inherits ValueTweak(Of Boolean)
 
         Public Overrides Function ApplyOff() As Boolean
-            Return Global.c.RegistryHelper.GetFlag(RegistryRedirector.PolicyExplorerKey, "NoViewContextMenu", False)
+            Return Global.Shell.RegistryHelper.GetFlagValue(RegistryRedirector.PolicyExplorerKey, "NoViewContextMenu", False)
         End Function
 
         Public Overrides Sub SetValue(ByVal value As Boolean)
@@ -814,7 +814,7 @@ Namespace App.ExplorerPolicies
         Inherits ValueTweak(Of Boolean)
 
         Public Overrides Function ApplyOff() As Boolean
-            Return Global.c.RegistryHelper.GetFlag(RegistryRedirector.PolicyExplorerKey, "NoManageMyComputerVerb", False)
+            Return Global.Shell.RegistryHelper.GetFlagValue(RegistryRedirector.PolicyExplorerKey, "NoManageMyComputerVerb", False)
         End Function
 
         Public Overrides Sub SetValue(ByVal value As Boolean)
@@ -827,7 +827,7 @@ Namespace App.ExplorerPolicies
         Inherits ValueTweak(Of Boolean)
 
         Public Overrides Function ApplyOff() As Boolean
-            Return Global.c.RegistryHelper.GetFlag(RegistryRedirector.PolicyExplorerKey, "NoPropertiesMyDocuments", False)
+            Return Global.Shell.RegistryHelper.GetFlagValue(RegistryRedirector.PolicyExplorerKey, "NoPropertiesMyDocuments", False)
         End Function
 
         Public Overrides Sub SetValue(ByVal value As Boolean)

@@ -5,7 +5,7 @@ Namespace WellaLor.Tweaks
     ''' </summary>
     ''' <remarks></remarks>
     Friend MustInherit Class Tweak(Of T)
-        Inherits TweakBase
+        Inherits App.ExplorerPolicies.TweakBase
 
         ''' <summary>
         ''' The value used when the tweak is enabled.
@@ -26,6 +26,46 @@ Namespace WellaLor.Tweaks
         Public IsApplying As Boolean
 
         ''' <summary>
+        ''' What the root tree's tweak classes tell about their setting: where it lives, what a
+        ''' change needs and how it is shown. SettingName is the tweak's Name and Description its
+        ''' Comment.
+        ''' </summary>
+        Public Scope As RegistryScope, Target As RegistryTarget, Action As ActionKind
+        Public LocalizationKey, GroupName, DefaultText As String
+        Public VisibleOnVistaOrHigher, VisibleOnServer, IsHidden, RequiresRestart, RequiresLogoff As Boolean
+        Public CanRevert As Boolean = True
+
+        Public Property SettingName As String
+            Get
+                Return Name
+            End Get
+            Set(ByVal value As String)
+                Name = value
+            End Set
+        End Property
+
+        Public Property Description As String
+            Get
+                Return Comment
+            End Get
+            Set(ByVal value As String)
+                Comment = value
+            End Set
+        End Property
+
+        ''' <summary>
+        ''' Run last in a constructor, once the descriptions are set (Init and Initialize are the
+        ''' two files' names for it).
+        ''' </summary>
+        Protected Sub Init()
+            RefreshFlags()
+        End Sub
+
+        Protected Sub Initialize()
+            RefreshFlags()
+        End Sub
+
+        ''' <summary>
         ''' Gets or sets the value of the Tweak.
         ''' </summary>
         ''' <value>The value.</value>
@@ -36,11 +76,11 @@ Namespace WellaLor.Tweaks
         ''' Switches this instance to the enabled value.
         ''' </summary>
         ''' <remarks></remarks>
-        Public Overrides Sub ApplyEnabledValue(Optional ByVal applyValues As Boolean = True)
-            ' Does nothing when read/write or OnValues_Enabled is off. With applyValues False,
+        Public Overrides Sub Apply(Optional ByVal applyValues As Boolean = True)
+            ' Does nothing when IsEnabledForMode or HasEnableValue is off. With applyValues False,
             ' only Value changes and the controls keep showing the old value.
-            If Me.ReadWrite_Enabled = False Then Return
-            If Me.OnValues_Enabled = False Then Return
+            If Me.IsEnabledForMode = False Then Return
+            If Me.HasEnableValue = False Then Return
             Me.Value = Me.EnabledValue
             If applyValues = False Then Return
             Me.ApplyValuesToUI()
@@ -51,10 +91,10 @@ Namespace WellaLor.Tweaks
         ''' </summary>
         ''' <remarks></remarks>
         Public Overrides Sub ApplyDisabledValue()
-            ' This path checks UseOnValue_Enabled, the same flag DescribeState uses for the
+            ' This path checks HasDisableValue, the same flag Describe uses for the
             ' disabled line, and it always pushes the value to the controls.
-            If Me.ReadWrite_Enabled = False Then Return
-            If Me.UseOnValue_Enabled = False Then Return
+            If Me.IsEnabledForMode = False Then Return
+            If Me.HasDisableValue = False Then Return
             Me.Value = Me.DisabledValue
             Me.ApplyValuesToUI()
         End Sub
@@ -63,10 +103,10 @@ Namespace WellaLor.Tweaks
         ''' Applies the value of the tweak to the controls.
         ''' </summary>
         ''' <remarks></remarks>
-        Public Overrides Sub ApplyValuesToUI()
+        Public Sub ApplyValuesToUI()
 
-            If Me.ReadWrite_Enabled = False Then Exit Sub
-            If Me.UI_Type = ControlKind.None Then Exit Sub
+            If Me.IsEnabledForMode = False Then Exit Sub
+            If Me.ControlKind = PolicyState.Value0 Then Exit Sub
 
             ' IsApplying stays True only while the controls are being written, so code reacting to
             ' those controls can tell these writes from user edits.
@@ -75,26 +115,26 @@ Namespace WellaLor.Tweaks
             ' Boxing lets CBool, CInt, CDec and CStr convert the value whatever T is.
             Dim currentValue As Object = Me.Value
 
-            Select Case Me.UI_Type
-                Case ControlKind.CheckBox
-                    Dim ctrl As ComponentFactory.Krypton.Toolkit.KryptonCheckBox = CType(Me.TweakControls(0), ComponentFactory.Krypton.Toolkit.KryptonCheckBox)
+            Select Case Me.ControlKind
+                Case PolicyState.Value1
+                    Dim ctrl As ComponentFactory.Krypton.Toolkit.KryptonCheckBox = CType(Me.Controls(0), ComponentFactory.Krypton.Toolkit.KryptonCheckBox)
                     ctrl.Checked = CBool(currentValue)
 
-                Case ControlKind.ComboBox
-                    Dim ctrl As ComponentFactory.Krypton.Toolkit.KryptonComboBox = CType(Me.TweakControls(0), ComponentFactory.Krypton.Toolkit.KryptonComboBox)
+                Case PolicyState.Value2
+                    Dim ctrl As ComponentFactory.Krypton.Toolkit.KryptonComboBox = CType(Me.Controls(0), ComponentFactory.Krypton.Toolkit.KryptonComboBox)
                     ' A SelectedIndex of -1 clears the selection.
                     ctrl.SelectedIndex = CInt(currentValue)
 
-                Case ControlKind.NumericUpDown
-                    Dim ctrl As NumericUpDown = CType(Me.TweakControls(0), NumericUpDown)
+                Case PolicyState.Value3
+                    Dim ctrl As NumericUpDown = CType(Me.Controls(0), NumericUpDown)
                     ' NumericUpDown.Value throws when the number lies outside Minimum and Maximum;
                     ' the empty Catch then leaves the control showing its previous number.
                     Try
                         ctrl.Value = CDec(currentValue)
                     Catch : End Try
 
-                Case ControlKind.TextBox
-                    Dim ctrl As ComponentFactory.Krypton.Toolkit.KryptonTextBox = CType(Me.TweakControls(0), ComponentFactory.Krypton.Toolkit.KryptonTextBox)
+                Case PolicyState.Value4
+                    Dim ctrl As ComponentFactory.Krypton.Toolkit.KryptonTextBox = CType(Me.Controls(0), ComponentFactory.Krypton.Toolkit.KryptonTextBox)
                     ctrl.Text = CStr(currentValue)
 
             End Select
@@ -107,39 +147,39 @@ Namespace WellaLor.Tweaks
         ''' Gets the value from the controls.
         ''' </summary>
         ''' <remarks></remarks>
-        Public Overrides Sub PullFromControl()
+        Public Overrides Sub ReadControl()
 
-            If Me.ReadWrite_Enabled = False Then Exit Sub
-            If Me.UI_Type = ControlKind.None Then Exit Sub
+            If Me.IsEnabledForMode = False Then Exit Sub
+            If Me.ControlKind = PolicyState.Value0 Then Exit Sub
             ' No control means there is nothing to read, so Value is left unchanged.
-            If Me.TweakControls Is Nothing Then Exit Sub
-            If Me.TweakControls.Count = 0 Then Exit Sub
+            If Me.Controls Is Nothing Then Exit Sub
+            If Me.Controls.Count = 0 Then Exit Sub
 
             Dim _value As Object
             _value = Nothing
 
-            Select Case Me.UI_Type
-                Case ControlKind.CheckBox
-                    Dim ctrl As ComponentFactory.Krypton.Toolkit.KryptonCheckBox = CType(Me.TweakControls(0), ComponentFactory.Krypton.Toolkit.KryptonCheckBox)
+            Select Case Me.ControlKind
+                Case PolicyState.Value1
+                    Dim ctrl As ComponentFactory.Krypton.Toolkit.KryptonCheckBox = CType(Me.Controls(0), ComponentFactory.Krypton.Toolkit.KryptonCheckBox)
                     _value = ctrl.Checked
 
-                Case ControlKind.ComboBox
-                    Dim ctrl As ComponentFactory.Krypton.Toolkit.KryptonComboBox = CType(Me.TweakControls(0), ComponentFactory.Krypton.Toolkit.KryptonComboBox)
+                Case PolicyState.Value2
+                    Dim ctrl As ComponentFactory.Krypton.Toolkit.KryptonComboBox = CType(Me.Controls(0), ComponentFactory.Krypton.Toolkit.KryptonComboBox)
                     _value = ctrl.SelectedIndex
 
-                Case ControlKind.NumericUpDown
-                    Dim ctrl As NumericUpDown = CType(Me.TweakControls(0), NumericUpDown)
+                Case PolicyState.Value3
+                    Dim ctrl As NumericUpDown = CType(Me.Controls(0), NumericUpDown)
                     _value = ctrl.Value
 
-                Case ControlKind.TextBox
-                    Dim ctrl As ComponentFactory.Krypton.Toolkit.KryptonTextBox = CType(Me.TweakControls(0), ComponentFactory.Krypton.Toolkit.KryptonTextBox)
+                Case PolicyState.Value4
+                    Dim ctrl As ComponentFactory.Krypton.Toolkit.KryptonTextBox = CType(Me.Controls(0), ComponentFactory.Krypton.Toolkit.KryptonTextBox)
                     _value = ctrl.Text
 
             End Select
 
             ' The boxed type depends on the control: Boolean for CheckBox, Integer for ComboBox,
             ' Decimal for NumericUpDown and String for TextBox, so T must accept that conversion.
-            ' A UI_Type matching no case leaves _value as Nothing.
+            ' A ControlKind matching no case leaves _value as Nothing.
             Me.Value = CType(_value, T)
 
         End Sub
@@ -148,7 +188,7 @@ Namespace WellaLor.Tweaks
         ''' Gets the value of the tweak as an object.
         ''' </summary>
         ''' <remarks></remarks>
-        Public Overrides Function GetValueObject() As Object
+        Public Function GetValueObject() As Object
             Return Me.Value
         End Function
 
@@ -156,7 +196,7 @@ Namespace WellaLor.Tweaks
         ''' Sets the value of the tweak and applies it to the controls.
         ''' </summary>
         ''' <remarks></remarks>
-        Public Overrides Sub SetValueObject(ByVal newValue As Object)
+        Public Overrides Sub ApplyValue(ByVal newValue As Object)
             ' The controls are always refreshed after the new value is stored.
             Me.Value = CType(newValue, T)
             Me.ApplyValuesToUI()
@@ -164,7 +204,7 @@ Namespace WellaLor.Tweaks
 
 #Region " Preview "
 
-        Public Overrides Function DescribeState() As String
+        Public Overrides Function Describe() As String
 
             Dim builder As New Text.StringBuilder
 
@@ -184,14 +224,14 @@ Namespace WellaLor.Tweaks
                 End If
             End If
 
-            If Me.OnValues_Enabled = True Then
-                ' PreviewLabels(0) and (1) label the enabled and disabled lines, while (2) and (3)
+            If Me.HasEnableValue = True Then
+                ' Labels(0) and (1) label the enabled and disabled lines, while (2) and (3)
                 ' stand for Boolean True and False.
-                builder.AppendLine(Preview_GetFormattedStuff(TweakBase.PreviewLabels(0), Me.EnabledValue))
+                builder.AppendLine(Preview_GetFormattedStuff(Labels(0), Me.EnabledValue))
             End If
 
-            If Me.UseOnValue_Enabled = True Then
-                builder.AppendLine(Preview_GetFormattedStuff(TweakBase.PreviewLabels(1), Me.DisabledValue))
+            If Me.HasDisableValue = True Then
+                builder.AppendLine(Preview_GetFormattedStuff(Labels(1), Me.DisabledValue))
             End If
 
             Return builder.ToString
@@ -212,9 +252,9 @@ Namespace WellaLor.Tweaks
         Private Function Preview_GetFormattedStuff(ByVal name As String, ByVal value As T) As String
 
             If Me.ValueType Is GetType(Int32) Then
-                If Me.UI_Type = ControlKind.ComboBox Then
+                If Me.ControlKind = PolicyState.Value2 Then
                     Dim ctrl As ComponentFactory.Krypton.Toolkit.KryptonComboBox
-                    ctrl = CType(Me.TweakControls(0), ComponentFactory.Krypton.Toolkit.KryptonComboBox)
+                    ctrl = CType(Me.Controls(0), ComponentFactory.Krypton.Toolkit.KryptonComboBox)
 
                     ' T has no constraint, so the value is boxed with CObj before CInt or CBool
                     ' can convert it; ValueType has already confirmed the actual type.
@@ -233,9 +273,9 @@ Namespace WellaLor.Tweaks
                 End If
             ElseIf Me.ValueType Is GetType(Boolean) Then
                 If CBool(CObj(value)) = True Then
-                    Return Preview_GetFormattedStuff(name, TweakBase.PreviewLabels(2))
+                    Return Preview_GetFormattedStuff(name, Labels(2))
                 Else
-                    Return Preview_GetFormattedStuff(name, TweakBase.PreviewLabels(3))
+                    Return Preview_GetFormattedStuff(name, Labels(3))
                 End If
             Else
                 Return Preview_GetFormattedStuff(name, value.ToString)
@@ -251,4 +291,29 @@ Namespace WellaLor.Tweaks
 #End Region
 
     End Class
+
+    Friend Enum RegistryScope
+        User
+        Machine
+        Logon
+        LocalMachine
+    End Enum
+
+    Friend Enum RegistryTarget
+        Standard
+        Extended
+        Registry
+    End Enum
+
+    ''' <summary>
+    ''' What a change of the setting needs before it shows.
+    ''' </summary>
+    Friend Enum ActionKind
+        Immediate
+        LogOff
+        Restart
+        IconCache
+        Registration
+        OemInfo
+    End Enum
 End Namespace
