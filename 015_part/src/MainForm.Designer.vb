@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class MainForm
+Partial Class MiscForm
 	Inherits BaseForm
 	
 	'Form overrides dispose to clean up the component list.
@@ -57,7 +57,7 @@ Partial Class MainForm
 		'
 		'ColumnHeader1
 		'
-		Me.ContextHelper1.SetCommonText(Me.ColumnHeader1, MineLor.CommonText.Name_)
+		Me.ContextHelper1.SetCommonText(Me.ColumnHeader1, MineLor.CommonText.Name)
 		Me.ColumnHeader1.Text = "Tên"
 		Me.ColumnHeader1.Width = 200
 		'

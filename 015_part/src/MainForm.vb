@@ -1,13 +1,13 @@
-Partial Friend NotInheritable Class MainForm : Implements ISearchView
+Partial Friend NotInheritable Class MiscForm : Implements IMenuVisitor
 	Public Sub New()
 		' This call is required by the Windows Form Designer.
 		InitializeComponent()
 
 		' Add any initialization after the InitializeComponent() call.
-		ContextHelper1.UseFontToForm()
-		ContextHelper1.EmbedEvents()
-		FormRegistry.RegisterView(Me)
-		FormRegistry.RegisterForm(Me)
+		ContextHelper1.LoadTexts()
+		ContextHelper1.ApplyTexts()
+		FormRegistry.RegisterVisitor(Me)
+		FormRegistry.FormProcessing(Me)
 		' Item text must match the names tested in RunForm and becomes the shortcut file name; the
 		' second column is the switch passed to the shortcut.
 		LV.Items.Add("Registry Search & Replace").SubItems.Add("/RSR")
@@ -63,13 +63,13 @@ Partial Friend NotInheritable Class MainForm : Implements ISearchView
         Next
     End Sub
 
-    Private Sub ReceiveArgs(ByVal args As FormArgs) Implements ISearchView.ReceiveArgs
+    Private Sub ReceiveArgs(ByVal args As ConfigNode) Implements IMenuVisitor.Visit
     End Sub
 
-    Private Sub ApplyArgs(ByVal args As FormArgs) Implements ISearchView.ApplyArgs
+    Private Sub ApplyArgs(ByVal args As ConfigNode) Implements IMenuVisitor.Leave
     End Sub
 
-    Private Function FullForm() As String Implements ISearchView.FullForm
+    Private Function FullForm() As String Implements IMenuVisitor.GetName
         Return "MiscTools.MainForm"
     End Function
 End Class

@@ -68,7 +68,7 @@ Partial Class MainForm
         '
         'ButOK
         '
-        Me.GVMainFormTT.SetToolTip(Me.ButOK, CommonText.OK)
+        Me.GVMainFormTT.SetCommonText(Me.ButOK, CommonText.OK)
         Me.ButOK.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.ButOK.Location = New System.Drawing.Point(59, 63)
         Me.ButOK.Name = "ButOK"
@@ -79,7 +79,7 @@ Partial Class MainForm
         '
         'ButCancel
         '
-        Me.GVMainFormTT.SetToolTip(Me.ButCancel, CommonText.Cancel)
+        Me.GVMainFormTT.SetCommonText(Me.ButCancel, CommonText.Cancel)
         Me.ButCancel.DialogResult = System.Windows.Forms.DialogResult.Cancel
         Me.ButCancel.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.ButCancel.Location = New System.Drawing.Point(165, 63)
@@ -91,9 +91,9 @@ Partial Class MainForm
         '
         'BClipboard
         '
-        Me.GVMainFormTT.SetToolTip(Me.BClipboard, CommonText.Clipboard)
+        Me.GVMainFormTT.SetCommonText(Me.BClipboard, CommonText.Clipboard)
         Me.BClipboard.DialogResult = System.Windows.Forms.DialogResult.Cancel
-        Me.GVMainFormTT.SetAutoText(Me.BClipboard, False)
+        Me.GVMainFormTT.SetShowText(Me.BClipboard, False)
         Me.BClipboard.ImageAlign = System.Drawing.ContentAlignment.MiddleRight
         Me.BClipboard.Location = New System.Drawing.Point(352, 64)
         Me.BClipboard.Name = "BClipboard"
@@ -104,15 +104,15 @@ Partial Class MainForm
         '
         'TSMIClipboard
         '
-        Me.GVMainFormTT.SetToolTip(Me.TSMIClipboard, CommonText.Clipboard)
-        Me.GVMainFormTT.SetAutoText(Me.TSMIClipboard, False)
+        Me.GVMainFormTT.SetCommonText(Me.TSMIClipboard, CommonText.Clipboard)
+        Me.GVMainFormTT.SetShowText(Me.TSMIClipboard, False)
         Me.TSMIClipboard.Name = "TSMIClipboard"
         Me.TSMIClipboard.Size = New System.Drawing.Size(211, 22)
         Me.TSMIClipboard.Text = "Clipboard ( Middle-Click )"
         '
         'TSMIExit
         '
-        Me.GVMainFormTT.SetToolTip(Me.TSMIExit, CommonText.Quit)
+        Me.GVMainFormTT.SetCommonText(Me.TSMIExit, CommonText.Quit)
         Me.TSMIExit.Name = "TSMIExit"
         Me.TSMIExit.Size = New System.Drawing.Size(211, 22)
         Me.TSMIExit.Text = "Nghỉ"
@@ -160,7 +160,7 @@ Partial Class MainForm
         Me.Controls.Add(Me.TB2)
         Me.Controls.Add(Me.Label1)
         Me.FormBorderStyle = System.Windows.Forms.FormBorderStyle.FixedSingle
-        Me.FormInterface.Enabled = True
+        Me.FormSettings.Enabled = True
         Me.MaximizeBox = False
         Me.MaximumSize = New System.Drawing.Size(480, 135)
         Me.MinimumSize = New System.Drawing.Size(480, 135)

@@ -10,15 +10,12 @@ Friend NotInheritable Class MainForm
         ' Cần khai báo Component Initialize.
         InitializeComponent()
 
-        '   Gán Class Gadget cho Gadget FirstInstance.
-        AppInstance = Program.GetRunner().FirstInstance
-
         ' Sẽ set trước những việc cần đụng tới Component INTERFACEL.
         ' Thủ tục INTERFACE đơn giản hóa cơ bản chỉ để sử dụng Component cơ bản từ Base Form ( INTERFACEL/INIT ) để Base Form tự khởi tạo Objet.
         ' Lưu ý !!! 2 thủ tục INTERFACEL/INIT tự động tìm kiếm đối tượng Control để khởi tạo và Load trước cho Form.
         ' Nó sẽ BỎ QUA toàn bộ Objet nếu gán Handles cho Objet ở Sub khác hoặc khai báo Events cho Objet hoặc khởi tạo Objet trước mà tự ý tìm kiếm thuộc Controlloop.
-        FormInterface.InterfaceL()
-        FormInterface.Init()
+        GVMainFormTT.LoadTexts()
+        GVMainFormTT.ApplyTexts()
 
         '   Các thuộc tính Form.
         NfIcon.Text = Text
@@ -32,14 +29,14 @@ Friend NotInheritable Class MainForm
             .Image = Icon.ToBitmap
         End With
         '   Cho phép show ContextMenuOfForm.
-        IsActive = True
+        ContextMenuEnabled = True
     End Sub
     ''' <summary>
     ''' The combo text is the key and the text box is the value, passed as typed.
     ''' </summary>
     Private Sub ButOK_Click(sender As Object, e As EventArgs) Handles ButOK.Click
         ' Call Second Instances.
-        RegistryJumper.SetRegeditKey(KCbB.Text, TB2.Text)
+        RegistryHelper.JumpRegedit(KCbB.Text, TB2.Text)
     End Sub
     ''' <summary>
     ''' This button is also the form's CancelButton, so Escape closes the form too.
@@ -48,10 +45,10 @@ Friend NotInheritable Class MainForm
         Close()
     End Sub
     Private Sub BClipboard_Click(sender As Object, e As EventArgs) Handles BClipboard.Click
-        RegistryJumper.SetRegeditKey(Clipboard.GetText)
+        RegistryHelper.JumpRegedit(Clipboard.GetText)
     End Sub
     Private Sub TSMIClipboard_Click(sender As Object, e As EventArgs) Handles TSMIClipboard.Click
-        RegistryJumper.SetRegeditKey(Clipboard.GetText)
+        RegistryHelper.JumpRegedit(Clipboard.GetText)
     End Sub
     Private Sub TSMIExit_Click(sender As Object, e As EventArgs) Handles TSMIExit.Click
         Close()
@@ -60,7 +57,7 @@ Friend NotInheritable Class MainForm
     ''' Only the middle button jumps; the right button is left to show CMS.
     ''' </summary>
     Private Sub NfIcon_MouseClick(sender As Object, e As MouseEventArgs) Handles NfIcon.MouseClick
-        If e.Button = MouseButtons.Middle Then RegistryJumper.SetRegeditKey(Clipboard.GetText)
+        If e.Button = MouseButtons.Middle Then RegistryHelper.JumpRegedit(Clipboard.GetText)
     End Sub
     Private Sub NfIcon_MouseDoubleClick(sender As Object, e As MouseEventArgs) Handles NfIcon.MouseDoubleClick
         Show()

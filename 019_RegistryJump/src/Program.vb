@@ -21,12 +21,12 @@ Friend Class Program
                 Case 1
                     If String.Compare(Args(0), "/Minimize", True) = 0 Then
                     ElseIf String.Compare(Args(0), "/C", True) = 0 Then
-                        RegistryJumper.SetRegeditKey(Clipboard.GetText) : Exit Sub
+                        RegistryHelper.JumpRegedit(Clipboard.GetText) : Exit Sub
                     Else
-                        RegistryJumper.SetRegeditKey(Args(0)) : Exit Sub
+                        RegistryHelper.JumpRegedit(Args(0)) : Exit Sub
                     End If
                 ' Two arguments are the key, then the value.
-                Case 2 : RegistryJumper.SetRegeditKey(Args(0), Args(1)) : Exit Sub
+                Case 2 : RegistryHelper.JumpRegedit(Args(0), Args(1)) : Exit Sub
             End Select
         End If
 
@@ -34,7 +34,7 @@ Friend Class Program
 
         ' Call Fisrt Instance
         _runner = New ApplicationRunner(Args, GetType(MainForm), ApplicationName.RegeditJump)
-        DirectCast(_runner, IApplicationRunner).StartApplication()
+        DirectCast(_runner, IApplicationRunner).Run()
 
     End Sub
 End Class

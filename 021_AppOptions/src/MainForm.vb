@@ -1,6 +1,6 @@
 Partial Friend NotInheritable Class RegistrySearchForm
-    Inherits FormBase
-    Implements IComponentHost
+    Inherits BaseForm
+    Implements IMenuVisitor
 
     Private BackupLog As LogWriter
     Private _logEnabled As Boolean
@@ -64,7 +64,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
 
         If written Then
             _changeCount += 1UI
-            ChangeCountLabel.Text = CStr(_changeCount)
+            SilentCountLabel.Text = CStr(_changeCount)
             Return True
         End If
         Return result
@@ -74,19 +74,19 @@ Partial Friend NotInheritable Class RegistrySearchForm
     ''' Returneaza un string ce identifica in mod unic un formular
     ''' </summary>
     ''' <returns>numele formularului</returns>
-    Private Function GetFormName() As String Implements IComponentHost.GetFormName
+    Private Function GetFormName() As String Implements IMenuVisitor.GetName
         Return "RegistrySearchReplace.MainForm"
     End Function
 
 
 #Region "EventHandler"
-    Private Sub OnFormLoaded(ByVal e As FormEventArgs) Implements IComponentHost.OnFormLoaded
+    Private Sub OnFormLoaded(ByVal e As ConfigNode) Implements IMenuVisitor.Visit
         ControlHelper.Link(MainListView, SecondListView)
         ControlHelper.Link(MainListView, ThirdListView)
-        ControlHelper.Link(InfoLabel, New Control() {ThirdListView, DepthUpDown})
+        ControlHelper.Link(SearchCountCaptionLabel, New Control() {ReplaceCountCaptionLabel, DeleteCountCaptionLabel})
     End Sub
 
-    Private Sub OnFormClosed(ByVal e As FormEventArgs) Implements IComponentHost.OnFormClosed
+    Private Overloads Sub OnFormClosed(ByVal e As ConfigNode) Implements IMenuVisitor.Leave
 
     End Sub
 #End Region
@@ -191,7 +191,6 @@ Partial Friend NotInheritable Class RegistrySearchForm
                         ' FindText and ReplaceWith are matched against that text, not against
                         ' bytes.
                         Case Microsoft.Win32.RegistryValueKind.Binary
-                            MessageBox.Show(SearchEngine.FindText & "," & SearchEngine.ReplaceWith)
                             Return DataText.Replace(SearchEngine.FindText, SearchEngine.ReplaceWith)
                     End Select
             End Select
@@ -210,14 +209,14 @@ Partial Friend NotInheritable Class RegistrySearchForm
                         logger.WriteLine("-" & SearchEngine.ReplaceTail(KeyPath, NewName))
                     End If
                     Try
-                        RegistryHelper.RenameKey(KeyPath, SearchEngine.ReplaceMatches(NewName), SearchEngine.CreateMissingKeys)
+                        RegistryHelper.RenameKeyPathOverwrite(KeyPath, SearchEngine.ReplaceMatches(NewName), SearchEngine.CreateMissingKeys)
                         Return True
                     Catch
                     End Try
                 Case ChangeKind.DeleteValue
                     If logger IsNot Nothing Then logger.BackupValue(KeyPath, ValueName, True)
                     Try
-                        RegistryHelper.RenameValue(KeyPath, ValueName, SearchEngine.ReplaceMatches(ValueName), SearchEngine.CreateMissingValues)
+                        RegistryHelper.RenameValueOverwrite(KeyPath, ValueName, SearchEngine.ReplaceMatches(ValueName), SearchEngine.CreateMissingValues)
                         Return True
                     Catch
 

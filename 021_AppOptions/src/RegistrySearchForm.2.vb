@@ -1,7 +1,7 @@
 Imports ComponentFactory.Krypton.Toolkit
 Imports Microsoft.Win32
 
-Partial Friend NotInheritable Class RegistrySearchForm : Inherits Global.c.c.FormBase : Implements Global.c.IComponentHost
+Partial Friend NotInheritable Class RegistrySearchForm : Inherits BaseForm : Implements IMenuVisitor
     Private WithEvents FindButton As KryptonButton
     Private WithEvents ReplaceButton As KryptonButton
     Private WithEvents DeleteButton As KryptonButton
@@ -9,39 +9,39 @@ Partial Friend NotInheritable Class RegistrySearchForm : Inherits Global.c.c.For
     Private WithEvents DepthUpDown As NumericUpDown
     Private WithEvents IncludeSubKeysCheck As KryptonCheckBox
     Private WithEvents IgnoreCaseCheck As KryptonCheckBox
-    Private WithEvents _shortcutsTab As TabPage
-    Private WithEvents _logTab As TabPage
-    Private WithEvents _logLevelColumn As ColumnHeader
-    Private WithEvents _logClearButton As KryptonButton
-    Private WithEvents _logExportButton As KryptonButton
-    Private WithEvents _logPathText As KryptonTextBox
-    Private WithEvents _logList As Global.c.c.CheckableListView
-    Private WithEvents _logTimeColumn As ColumnHeader
-    Private WithEvents _logVerboseRadio As KryptonRadioButton
-    Private WithEvents _logQuietRadio As KryptonRadioButton
-    Private WithEvents _logOpenButton As KryptonButton
-    Private WithEvents _versionLabel As KryptonLabel
-    Private WithEvents _licenseLabel As KryptonLabel
-    Private WithEvents _authorLabel As KryptonLabel
-    Private WithEvents _websiteLabel As KryptonLabel
-    Private WithEvents _copyrightLabel As KryptonLabel
-    Private WithEvents _keyActionColumn As ColumnHeader
-    Private WithEvents _keyComboColumn As ColumnHeader
-    Private WithEvents _okButton As KryptonButton
-    Private WithEvents _cancelButton As KryptonButton
-    Private WithEvents _previewCheck As KryptonCheckBox
-    Private WithEvents _applyImmediateCheck As KryptonCheckBox
-    Private WithEvents _statusLabel As KryptonLabel
-    Private WithEvents _hintLabel As KryptonLabel
-    Private WithEvents _displayGroup As KryptonHeaderGroup
-    Private WithEvents _advancedGroup As KryptonHeaderGroup
-    Private WithEvents _colorPicker As Global.c.c.MainTabControl
-    Private WithEvents _fontPicker As Global.c.c.MainStatusBar
-    Private WithEvents _previewPanel As KryptonPanel
-    Private WithEvents _previewLabel As Label
-    Private WithEvents _footerPanel As KryptonPanel
-    Private WithEvents _footerLabel As Label
-    Private WithEvents _messageLabel As KryptonLabel
+    Private WithEvents FourthTabPage As TabPage
+    Private WithEvents SearchTabPage As TabPage
+    Private WithEvents ReplaceValueNameColumnHeader As ColumnHeader
+    Private WithEvents ApplyReplaceButton As KryptonButton
+    Private WithEvents AddIgnoredKeyButton As KryptonButton
+    Private WithEvents FindStringTextBox As KryptonTextBox
+    Private WithEvents BackupListView As ColumnListView
+    Private WithEvents IgnoredKeyColumnHeader As ColumnHeader
+    Private WithEvents DeleteValueRadioButton As KryptonRadioButton
+    Private WithEvents SilentDeleteRadioButton As KryptonRadioButton
+    Private WithEvents StartSearchButton As KryptonButton
+    Private WithEvents SilentTipLabel As KryptonLabel
+    Private WithEvents ReplaceCountLabel As KryptonLabel
+    Private WithEvents FindCountLabel As KryptonLabel
+    Private WithEvents ReplaceCountCaptionLabel As KryptonLabel
+    Private WithEvents DeleteHintLabel As KryptonLabel
+    Private WithEvents SearchTypeColumnHeader As ColumnHeader
+    Private WithEvents DeleteDataColumnHeader As ColumnHeader
+    Private WithEvents ReplaceKeyWarningButton As KryptonButton
+    Private WithEvents DeleteBackupButton As KryptonButton
+    Private WithEvents OverrideValueCheckBox As KryptonCheckBox
+    Private WithEvents MatchWholeCheckBox As KryptonCheckBox
+    Private WithEvents SearchCountCaptionLabel As KryptonLabel
+    Private WithEvents DeleteCountCaptionLabel As KryptonLabel
+    Private WithEvents FindWhatHeaderGroup As KryptonHeaderGroup
+    Private WithEvents IgnoredKeyHeaderGroup As KryptonHeaderGroup
+    Private WithEvents TextLocalizer As MineLor.CommonTextProvider
+    Private WithEvents LayoutExtender As GroupArranger
+    Private WithEvents SilentModePanel As KryptonPanel
+    Private WithEvents BackupIntroLabel As Label
+    Private WithEvents BackupIntroPanel As KryptonPanel
+    Private WithEvents SilentModeLabel As Label
+    Private WithEvents SilentCountCaptionLabel As KryptonLabel
 
     Private Shared MessageTexts As String() = {"Có gì đó không đúng ở phần 'Lựa chọn tìm' , bạn coi lại đi"}
     Private Shared FontNames As String() = {"1. Khóa", "2. Tên Value", "3. Dữ liệu"}
@@ -49,30 +49,27 @@ Partial Friend NotInheritable Class RegistrySearchForm : Inherits Global.c.c.For
 #Region " Public Verbs "
     Protected Overrides Sub OnFormClosed(ByVal e As FormClosedEventArgs)
         ' Lưu các giá trị vào registry.
-        With RegistryProvider.a().a().b()
-            .SetValue("IncludeSubKeys", IncudeSubkeysCheckBox.Checked)
+        With New c.f.ApplicationSettings(MineLor.WellaLor.ApplicationName.RegistrySearchReplace).Key
+            .SetValue("IncludeSubKeys", EighthColumnHeader.Checked)
             ' IgnoreCase is stored as the inverse of this checkbox, so load and save must both
             ' invert it. The stored default True leaves the box unchecked.
-            .SetValue("IgnoreCase", Not IgnoreCase_CheckBox.Checked)
+            .SetValue("IgnoreCase", Not TenthCheckBox.Checked)
             .SetValue("MatchWhole", MatchWholeCheckBox.Checked)
-            .SetValue("SearchKey", Search_Key_CheckBox.Checked)
-            .SetValue("SearchValue", SearchValominesCheckbox.Checked)
-            .SetValue("SearchData", SearchDataCheckbox.Checked)
-            .SetValue("SearchSz", SearchSzCheckbox.Checked)
-            .SetValue("SearchExSz", SearchExszCheckbox.Checked)
-            .SetValue("SearchMtSz", SearchMtszCheckbox.Checked)
-            .SetValue("SearchDw", SearchDwCheckBox.Checked)
-            .SetValue("SearchQw", SearchQwCheckbox.Checked)
-            .SetValue("SearchBin", SearchBinCheckbox.Checked)
-            .SetValue("AutoBackup", _AutoReplaceCheckbox.Checked)
+            .SetValue("SearchKey", SeventhCheckBox.Checked)
+            .SetValue("SearchValue", EighthCheckBox.Checked)
+            .SetValue("SearchData", NinthCheckBox.Checked)
+            .SetValue("SearchSz", FirstCheckBox.Checked)
+            .SetValue("SearchExSz", SecondCheckBox.Checked)
+            .SetValue("SearchMtSz", ThirdCheckBox.Checked)
+            .SetValue("SearchDw", FifthCheckBox.Checked)
+            .SetValue("SearchQw", IncludeSubKeysCheck.Checked)
+            .SetValue("SearchBin", IgnoreCaseCheck.Checked)
+            .SetValue("AutoBackup", FourteenthCheckBox.Checked)
             ' LoadSettings accepts IgnoredKey only as a MultiString value.
-            .SetValue("IgnoredKey", Global.c.ControlHelper.a(_logList))
-            .SetValue("OverrideKey", _applyImmediateCheck.Checked)
-            .SetValue("OverrideValue", _previewCheck.Checked)
+            .SetValue("IgnoredKey", ListViewHelper.GetItemTexts(IgnoredKeyListView))
+            .SetValue("OverrideKey", OverrideKeyCheckBox.Checked)
+            .SetValue("OverrideValue", OverrideValueCheckBox.Checked)
         End With
-        ' These are the same shared arrays that the constructor fills from string resources.
-        Global.c.StringResources.a(MessageTexts)
-        Global.c.StringResources.a(FontNames)
         MyBase.OnFormClosed(e)
     End Sub
 #End Region
@@ -80,24 +77,24 @@ Partial Friend NotInheritable Class RegistrySearchForm : Inherits Global.c.c.For
     Public Sub New()
         Me.RootNodes = New List(Of TreeNode)
         Me.ErrorIndicator = New Global.c.c.ErrorNotifier
-        Me.BackupFolder = RegistryProvider.a().a().d()
+        Me.BackupFolder = IO.Directory.CreateDirectory(IO.Path.Combine(AppDataPaths.DataFolder, "RegSearchReplaceBackup")).FullName
 
         ' This call is required by the designer.
         Me.InitializeComponent()
         ' Add any initialization after the InitializeComponent() call.
 
-        Me._colorPicker.d()
-        Me._fontPicker.c()
-        Global.c.StringResources.a(MessageTexts, "MiscTools.RegistrySearchReplace.Strings")
-        Global.c.StringResources.a(FontNames, "MiscTools.RegistrySearchReplace.LookAtStrings")
-        Global.c.StringResources.c(Me)
-        Global.c.StringResources.a()
+        Me.TextLocalizer.ApplyTexts()
+        Me.LayoutExtender.Arrange()
+        FormRegistry.RegisterStrings(MessageTexts, "MiscTools.RegistrySearchReplace.Strings")
+        FormRegistry.RegisterStrings(FontNames, "MiscTools.RegistrySearchReplace.LookAtStrings")
+        FormRegistry.RegisterVisitor(Me)
+        FormRegistry.FormProcessing(Me)
         Me.PrimaryComboBox.SelectedIndex = 0
         Me.SecondaryComboBox.SelectedIndex = 0
         Me.CheckableTreeView.b()
-        Global.c.ListViewStyler.a(Me.MainListView)
-        Global.c.ListViewStyler.a(Me._logList)
-        Global.c.ListViewStyler.a(Me.SecondListView, Global.c.ListViewStyler.ListViewGroupOption.FullRowSelect, Global.c.ListViewStyler.ListViewGroupOption.ShowGroups)
+        Me.MainListView.InitializeStyle()
+        Me.IgnoredKeyListView.InitializeStyle()
+        Me.SecondListView.InitializeStyle()
         ' The add order fixes the image indices 0 to 3 that list items use, so new images go after
         ' these.
         Me.ListImages.Images.Add(My.Resources.lstimgRegKeys)
@@ -107,7 +104,7 @@ Partial Friend NotInheritable Class RegistrySearchForm : Inherits Global.c.c.For
         ' If the icon lookup fails, the list keeps only the four images above and no "Reg" entry
         ' exists.
         Try
-            Me.ListImages.Images.Add("Reg", Global.c.IconLoader.b(".reg", True))
+            Me.ListImages.Images.Add("Reg", ShellHelper.GetIconForExtension(".reg", True))
         Catch ex As System.Exception
         End Try
         ' This must run after InitializeComponent because it sets the controls created there.
@@ -117,34 +114,34 @@ Partial Friend NotInheritable Class RegistrySearchForm : Inherits Global.c.c.For
 #End Region
 
     Private Sub LoadSettings()
-        Dim key As RegistryKey = RegistryProvider.a().a().b()
-        IncudeSubkeysCheckBox.Checked = Global.c.d.a.RegistryValueReader.a(Of Boolean)(key, "IncludeSubKeys", True)
-        IgnoreCase_CheckBox.Checked = Not Global.c.d.a.RegistryValueReader.a(Of Boolean)(key, "IgnoreCase", True)
-        MatchWholeCheckBox.Checked = Global.c.d.a.RegistryValueReader.a(Of Boolean)(key, "MatchWhole", False)
-        Search_Key_CheckBox.Checked = Global.c.d.a.RegistryValueReader.a(Of Boolean)(key, "SearchKey", True)
-        SearchValominesCheckbox.Checked = Global.c.d.a.RegistryValueReader.a(Of Boolean)(key, "SearchValue", True)
-        SearchDataCheckbox.Checked = Global.c.d.a.RegistryValueReader.a(Of Boolean)(key, "SearchData", True)
-        SearchSzCheckbox.Checked = Global.c.d.a.RegistryValueReader.a(Of Boolean)(key, "SearchSz", True)
-        SearchExszCheckbox.Checked = Global.c.d.a.RegistryValueReader.a(Of Boolean)(key, "SearchExSz", True)
-        SearchMtszCheckbox.Checked = Global.c.d.a.RegistryValueReader.a(Of Boolean)(key, "SearchMtSz", True)
-        SearchDwCheckBox.Checked = Global.c.d.a.RegistryValueReader.a(Of Boolean)(key, "SearchDw", True)
-        SearchQwCheckbox.Checked = Global.c.d.a.RegistryValueReader.a(Of Boolean)(key, "SearchQw", True)
-        SearchBinCheckbox.Checked = Global.c.d.a.RegistryValueReader.a(Of Boolean)(key, "SearchBin", True)
-        _AutoReplaceCheckbox.Checked = Global.c.d.a.RegistryValueReader.a(Of Boolean)(key, "AutoBackup", True)
-        _applyImmediateCheck.Checked = Global.c.d.a.RegistryValueReader.a(Of Boolean)(key, "OverrideKey", False)
-        _previewCheck.Checked = Global.c.d.a.RegistryValueReader.a(Of Boolean)(key, "OverrideValue", False)
-        ' The list is read only when this MultiString check passes. Otherwise _logList stays empty
+        Dim key As RegistryKey = New c.f.ApplicationSettings(MineLor.WellaLor.ApplicationName.RegistrySearchReplace).Key
+        EighthColumnHeader.Checked = RegistryHelper.GetValue(Of Boolean)(key, "IncludeSubKeys", True)
+        TenthCheckBox.Checked = Not RegistryHelper.GetValue(Of Boolean)(key, "IgnoreCase", True)
+        MatchWholeCheckBox.Checked = RegistryHelper.GetValue(Of Boolean)(key, "MatchWhole", False)
+        SeventhCheckBox.Checked = RegistryHelper.GetValue(Of Boolean)(key, "SearchKey", True)
+        EighthCheckBox.Checked = RegistryHelper.GetValue(Of Boolean)(key, "SearchValue", True)
+        NinthCheckBox.Checked = RegistryHelper.GetValue(Of Boolean)(key, "SearchData", True)
+        FirstCheckBox.Checked = RegistryHelper.GetValue(Of Boolean)(key, "SearchSz", True)
+        SecondCheckBox.Checked = RegistryHelper.GetValue(Of Boolean)(key, "SearchExSz", True)
+        ThirdCheckBox.Checked = RegistryHelper.GetValue(Of Boolean)(key, "SearchMtSz", True)
+        FifthCheckBox.Checked = RegistryHelper.GetValue(Of Boolean)(key, "SearchDw", True)
+        IncludeSubKeysCheck.Checked = RegistryHelper.GetValue(Of Boolean)(key, "SearchQw", True)
+        IgnoreCaseCheck.Checked = RegistryHelper.GetValue(Of Boolean)(key, "SearchBin", True)
+        FourteenthCheckBox.Checked = RegistryHelper.GetValue(Of Boolean)(key, "AutoBackup", True)
+        OverrideKeyCheckBox.Checked = RegistryHelper.GetValue(Of Boolean)(key, "OverrideKey", False)
+        OverrideValueCheckBox.Checked = RegistryHelper.GetValue(Of Boolean)(key, "OverrideValue", False)
+        ' The list is read only when this MultiString check passes. Otherwise the list stays empty
         ' and SearchEngine.AllNames is left as it was.
-        If Global.c.d.a.RegistryValueReader.a(key, "IgnoredKey", RegistryValueKind.MultiString) Then
-            SearchEngine.AllNames = Global.c.d.a.RegistryValueReader.a(Of String())(key, "IgnoredKey", New String() {})
+        If Global.Shell.d.a.RegistryKeyChecker.amb(key, "IgnoredKey", RegistryValueKind.MultiString) Then
+            SearchEngine.AllNames = RegistryHelper.GetValue(Of String())(key, "IgnoredKey", New String() {})
             For Each name As String In SearchEngine.AllNames
-                _logList.Items.Add(name).ImageIndex = 0
+                IgnoredKeyListView.Items.Add(name).ImageIndex = 0
             Next
         End If
         key = Nothing
     End Sub
 
-    Private Sub OnModeChanged(sender As Object, e As EventArgs)
+    Private Sub OnModeChanged(sender As Object, e As EventArgs) Handles PrimaryComboBox.SelectedIndexChanged
         ' The combo item order must match the SearchMode values. Index -1 matches no Case below,
         ' so the enabled states stay as they were.
         SearchEngine.Mode = CType(PrimaryComboBox.SelectedIndex, SearchMode)
@@ -152,7 +149,7 @@ Partial Friend NotInheritable Class RegistrySearchForm : Inherits Global.c.c.For
         UpdateScopeControls()
     End Sub
 
-    Private Sub OnSearchChanged(sender As Object, e As EventArgs)
+    Private Sub OnSearchChanged(sender As Object, e As EventArgs) Handles NinthCheckBox.CheckedChanged
         UpdateSearchOptions()
     End Sub
 
@@ -161,7 +158,7 @@ Partial Friend NotInheritable Class RegistrySearchForm : Inherits Global.c.c.For
     ''' binary.
     ''' </summary>
     Private Sub UpdateSearchOptions()
-        If SearchDataCheckbox.Checked Then
+        If NinthCheckBox.Checked Then
             Select Case SearchEngine.Mode
                 Case SearchMode.Plain
                     SetSearchEnabled(True, True, True, True, True, True, False, False, False)
@@ -169,7 +166,7 @@ Partial Friend NotInheritable Class RegistrySearchForm : Inherits Global.c.c.For
                     SetSearchEnabled(False, False, True, False, False, False, True, True, False)
                     ' DWORD holds only 32 bits. So 4294967295 enables it and 4294967296 disables
                     ' it, overriding the False passed just above.
-                    SearchDwCheckBox.Enabled = ValueSource.Value <= UInteger.MaxValue
+                    FifthCheckBox.Enabled = DepthUpDown.Value <= UInteger.MaxValue
                 Case SearchMode.Regex
                     SetSearchEnabled(False, False, True, False, False, False, False, False, True)
             End Select
@@ -186,15 +183,15 @@ Partial Friend NotInheritable Class RegistrySearchForm : Inherits Global.c.c.For
     End Sub
 
     Private Sub SetSearchEnabled(searchKey As Boolean, searchValue As Boolean, searchData As Boolean, searchSz As Boolean, searchExSz As Boolean, searchMtSz As Boolean, searchDw As Boolean, searchQw As Boolean, searchBin As Boolean)
-        Search_Key_CheckBox.Enabled = searchKey
-        SearchValominesCheckbox.Enabled = searchValue
-        SearchDataCheckbox.Enabled = searchData
-        SearchSzCheckbox.Enabled = searchSz
-        SearchExszCheckbox.Enabled = searchExSz
-        SearchMtszCheckbox.Enabled = searchMtSz
-        SearchDwCheckBox.Enabled = searchDw
-        SearchQwCheckbox.Enabled = searchQw
-        SearchBinCheckbox.Enabled = searchBin
+        SeventhCheckBox.Enabled = searchKey
+        EighthCheckBox.Enabled = searchValue
+        NinthCheckBox.Enabled = searchData
+        FirstCheckBox.Enabled = searchSz
+        SecondCheckBox.Enabled = searchExSz
+        ThirdCheckBox.Enabled = searchMtSz
+        FifthCheckBox.Enabled = searchDw
+        IncludeSubKeysCheck.Enabled = searchQw
+        IgnoreCaseCheck.Enabled = searchBin
     End Sub
 
     ''' <summary>
@@ -214,44 +211,44 @@ Partial Friend NotInheritable Class RegistrySearchForm : Inherits Global.c.c.For
     Private Sub SetScopeEnabled(textEnabled As Boolean, numericEnabled As Boolean, binaryEnabled As Boolean)
         ContentPanel.Enabled = textEnabled
         FourthTextBox.Enabled = textEnabled
-        ValueSource.Enabled = numericEnabled
         DepthUpDown.Enabled = numericEnabled
+        ReplaceNumberUpDown.Enabled = numericEnabled
         PrimaryTextBox.Enabled = binaryEnabled
         ThirdTextBox.Enabled = binaryEnabled
     End Sub
 
-    Private Sub InsertText(sender As Object, value As String, offset As Integer)
+    Private Sub InsertText(sender As Object, value As String, offset As Integer) Handles ValueSource.ExpressionSeleted
         If offset > -1 Then
             ' The start is taken before the insert because setting SelectedText moves the caret to
             ' the end of the new text.
-            Dim start As Integer = FourthTextBox.SelectionStart
-            FourthTextBox.SelectedText = value
+            Dim start As Integer = FindStringTextBox.SelectionStart
+            FindStringTextBox.SelectedText = value
             ' The caret goes offset characters into the inserted text. Inserting "()" with offset
             ' 1 leaves it between the brackets.
-            FourthTextBox.SelectionStart = start + offset
+            FindStringTextBox.SelectionStart = start + offset
         Else
-            FourthTextBox.SelectedText = value
+            FindStringTextBox.SelectedText = value
         End If
-        FourthTextBox.Select()
-        FourthTextBox.Focus()
+        FindStringTextBox.Select()
+        FindStringTextBox.Focus()
     End Sub
 
-    Private Sub OnUseDefaultChanged(sender As Object, e As EventArgs)
+    Private Sub OnUseDefaultChanged(sender As Object, e As EventArgs) Handles TwelfthCheckBox.CheckedChanged
         ' Both controls follow TwelfthCheckBox and stay disabled while it is unchecked.
-        _applyImmediateCheck.Enabled = TwelfthCheckBox.Checked
-        _logQuietRadio.Enabled = TwelfthCheckBox.Checked
+        SecondaryComboBox.Enabled = TwelfthCheckBox.Checked
+        ValueSource.Enabled = TwelfthCheckBox.Checked
     End Sub
 
-    Private Sub OnViewChanged(sender As Object, e As EventArgs)
-        ValueSource.a(CType(SecondaryComboBox.SelectedIndex, Global.c.c.ValueEditor.ViewMode))
+    Private Sub OnViewChanged(sender As Object, e As EventArgs) Handles SecondaryComboBox.SelectedIndexChanged
+        ValueSource.SetMode(CType(SecondaryComboBox.SelectedIndex, PatternInsertButton.PatternMode))
     End Sub
 
     ''' <summary>
     ''' When subkeys are included, a checked node under another checked node is already covered by
     ''' the upper node's search, so the lower one is unchecked.
     ''' </summary>
-    Private Sub OnIncludeSubKeysChanged(sender As Object, e As EventArgs)
-        SearchEngine.IncludeKeys = IncudeSubkeysCheckBox.Checked
+    Private Sub OnIncludeSubKeysChanged(sender As Object, e As EventArgs) Handles EighthColumnHeader.CheckedChanged
+        SearchEngine.IncludeKeys = EighthColumnHeader.Checked
         If SearchEngine.IncludeKeys Then
             ' With zero or one checked node there is nothing to nest.
             If RootNodes.Count <= 1 Then
@@ -291,7 +288,7 @@ Partial Friend NotInheritable Class RegistrySearchForm : Inherits Global.c.c.For
         End If
     End Sub
 
-    Private Sub OnNodeChecked(sender As Object, e As TreeViewEventArgs)
+    Private Sub OnNodeChecked(sender As Object, e As TreeViewEventArgs) Handles CheckableTreeView.AfterCheck
         Dim node As TreeNode = e.Node
         If node.Checked Then
             If SearchEngine.IncludeKeys Then
@@ -323,7 +320,7 @@ Partial Friend NotInheritable Class RegistrySearchForm : Inherits Global.c.c.For
     ''' This filter lets through only hex digits, commas and backspace (8). Lower-case letters are
     ''' raised.
     ''' </summary>
-    Private Sub OnKeyPressFilter(sender As Object, e As KeyPressEventArgs)
+    Private Sub OnKeyPressFilter(sender As Object, e As KeyPressEventArgs) Handles PrimaryTextBox.KeyPress, ThirdTextBox.KeyPress
         Dim keyChar As Char = e.KeyChar
         If CStr(keyChar) <> "," Then
             If Convert.ToInt32(keyChar) = 8 Then
@@ -345,11 +342,11 @@ Partial Friend NotInheritable Class RegistrySearchForm : Inherits Global.c.c.For
         End If
     End Sub
 
-    Private Sub OnNumericChanged(sender As Object, e As EventArgs)
-        If SearchDataCheckbox.Checked Then
+    Private Sub OnNumericChanged(sender As Object, e As EventArgs) Handles DepthUpDown.ValueChanged
+        If NinthCheckBox.Checked Then
             ' This repeats the DWORD rule from UpdateSearchOptions so the two stay in step when
             ' the number changes.
-            SearchDwCheckBox.Enabled = ValueSource.Value <= UInteger.MaxValue
+            FifthCheckBox.Enabled = DepthUpDown.Value <= UInteger.MaxValue
         End If
     End Sub
 End Class

@@ -5,31 +5,31 @@ Imports c.c
 Imports c.d.c
 
 Partial Friend NotInheritable Class RegistrySearchForm
-    Inherits FormBase
-    Implements IComponentHost
+    Inherits BaseForm
+    Implements IMenuVisitor
 
-    Private Sub OnResultSelectionChanged(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub OnResultSelectionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles MainListView.DoubleClick, SecondListView.DoubleClick, ThirdListView.DoubleClick
         Dim lv As ListView = CType(sender, ListView)
         If lv.SelectedItems.Count = 1 Then
             Dim ls As ListViewItem = lv.SelectedItems(0)
-            MessageHelper.OpenKeyValue(ls.SubItems(1).Text, ls.SubItems(2).Text)
+            RegistryHelper.JumpRegedit(ls.SubItems(1).Text, ls.SubItems(2).Text)
         End If
     End Sub
 
 #Region " Check List View "
 
-    Private Sub UpdateSearchCountsOnCheck(ByVal sender As Object, ByVal e As ItemCheckedEventArgs)
+    Private Sub UpdateSearchCountsOnCheck(ByVal sender As Object, ByVal e As ItemCheckedEventArgs) Handles MainListView.ItemChecked
         ' Every item added during a scan raises ItemChecked, so counting is skipped while the
         ' search thread runs.
         If SearchThread IsNot Nothing AndAlso SearchThread.IsAlive Then Exit Sub
         If ControlHelper.CheckStateChanged(e.Item) Then ' Checked 유무에 따라 목록 수가 변할 경우에만
-            FifthTabPage.Text = MainListView.Items.Count & vbCrLf & MainListView.CheckedItems.Count
+            FindCountLabel.Text = MainListView.Items.Count & vbCrLf & MainListView.CheckedItems.Count
         End If
     End Sub
 
-    Private Sub HandleDeleteKeyPressed(ByVal sender As Object, ByVal e As PreviewKeyDownEventArgs)
+    Private Sub HandleDeleteKeyPressed(ByVal sender As Object, ByVal e As PreviewKeyDownEventArgs) Handles MainListView.PreviewKeyDown, ThirdListView.PreviewKeyDown, IgnoredKeyListView.PreviewKeyDown
         If e.KeyCode = Keys.Delete Then
-            For Each li As ListViewItem In CType(sender, ListView).SelectedItems
+            For Each li As ListViewItem In CType(sender, ListView).SelectedItems.Cast(Of ListViewItem).ToArray()
                 li.Remove()
             Next
         End If
@@ -39,49 +39,50 @@ Partial Friend NotInheritable Class RegistrySearchForm
 
 #Region " Replace "
 
-    Private Sub SyncSearchHexadecimal(ByVal sender As Object, ByVal e As EventArgs)
-        txtSearchDword.Hexadecimal = IncludeSubKeysCheck.Checked
+    Private Sub SyncSearchHexadecimal(ByVal sender As Object, ByVal e As EventArgs) Handles HexCheckBox.CheckedChanged
+        DepthUpDown.Hexadecimal = HexCheckBox.Checked
     End Sub
 
-    Private Sub SyncReplaceHexadecimal(ByVal sender As Object, ByVal e As EventArgs)
-        DepthUpDown.Hexadecimal = tsmiReplaceHex2.Checked
+    Private Sub SyncReplaceHexadecimal(ByVal sender As Object, ByVal e As EventArgs) Handles HexReplaceCheckBox.CheckedChanged
+        ReplaceNumberUpDown.Hexadecimal = HexReplaceCheckBox.Checked
     End Sub
 
-    Private Sub ShowSelectedTab(ByVal sender As Object, ByVal e As EventArgs)
-        ktcSearchReplaceDelete.SelectedTab = FifthTabPage
+    Private Sub ShowSelectedTab(ByVal sender As Object, ByVal e As EventArgs) Handles FindKeyWarningButton.Click, ReplaceKeyWarningButton.Click
+        HostedContentView.SelectedTab = FifthTabPage
     End Sub
 
 #End Region
 
-    Private Sub ApplyFirstCheckOption(ByVal sender As Object, ByVal e As EventArgs)
-        SearchEngine.CreateMissingKeys = tsmiOptSearch_Name.Checked
+    Private Sub ApplyFirstCheckOption(ByVal sender As Object, ByVal e As EventArgs) Handles OverrideKeyCheckBox.CheckedChanged
+        SearchEngine.CreateMissingKeys = OverrideKeyCheckBox.Checked
     End Sub
 
-    Private Sub ApplySecondCheckOption(ByVal sender As Object, ByVal e As EventArgs)
-        SearchEngine.CreateMissingValues = tsmiOptSearch_Value.Checked
+    Private Sub ApplySecondCheckOption(ByVal sender As Object, ByVal e As EventArgs) Handles OverrideValueCheckBox.CheckedChanged
+        SearchEngine.CreateMissingValues = OverrideValueCheckBox.Checked
     End Sub
 
-    Private Sub ResetResultsView(ByVal sender As Object, ByVal e As EventArgs)
-        ControlHelper.SetCheckState(lviExcept, ControlHelper.CheckAction.Check)
-        SearchEngine.AllNames = ControlHelper.GetItemTexts(lviExcept)
+    Private Sub ResetResultsView(ByVal sender As Object, ByVal e As EventArgs) Handles RemoveIgnoredKeyButton.Click
+        ListViewHelper.CheckAll(IgnoredKeyListView)
+        SearchEngine.AllNames = ListViewHelper.GetItemTexts(IgnoredKeyListView)
     End Sub
 
-    Private Sub AddSearchValueItem(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub AddSearchValueItem(ByVal sender As Object, ByVal e As EventArgs) Handles AddIgnoredKeyButton.Click
         ErrorIndicator.Clear()
-        If txtExcept.TextLength = 0 Then
-            ErrorIndicator.ShowError(txtExcept, ErrorKind.Empty)
+        If IgnoredKeyTextBox.TextLength = 0 Then
+            ErrorIndicator.ShowError(IgnoredKeyTextBox, ErrorKind.Empty)
         Else
-            lviExcept.Items.Add(RegistryHelper.NormalizeKeyPath(txtExcept.Text)).ImageIndex = 0
-            SearchEngine.AllNames = ControlHelper.GetItemTexts(lviExcept)
+            IgnoredKeyListView.Items.Add(RegistryHelper.ExpandHiveName(IgnoredKeyTextBox.Text)).ImageIndex = 0
+            SearchEngine.AllNames = ListViewHelper.GetItemTexts(IgnoredKeyListView)
         End If
     End Sub
 
 #Region " 백업 "
 
     ''' <summary>
-    ''' LoadBackupList skips the first two lines of a backup file and shows the next three, so
-    ''' the title and timestamp must stay first and the Search and Replace/Delete lines must
-    ''' follow them. Adding or reordering header lines changes what the backup list shows.
+    ''' LoadBackupList skips the first two lines of a backup file (the .reg signature that
+    ''' LogWriter.Save writes first, and the title) and shows the next three: the timestamp, the
+    ''' Search line and the Replace/Delete line. Adding or reordering header lines changes what the
+    ''' backup list shows.
     ''' </summary>
     Private Sub _MakeBackupHeader(ByVal r As LogWriter, ByVal bReplaceDelete As Boolean)
         r.AddLine("WellaLor - Registry Search & Replace / Delete - Backup")
@@ -89,7 +90,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
         Select Case SearchEngine.Mode
             Case SearchMode.Plain
                 r.AddLine("Search : " & SearchEngine.SearchPattern)
-            Case SearchMode.Regex
+            Case SearchMode.Wildcard
                 If SearchEngine.ReplaceInData Then
                     r.AddLine("Search : " & SearchEngine.FindDword)
                 Else
@@ -99,7 +100,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
         If bReplaceDelete Then
             Select Case SearchEngine.Mode
                 Case SearchMode.Plain : r.AddLine("Replace : " & SearchEngine.ReplacePattern)
-                Case SearchMode.Regex
+                Case SearchMode.Wildcard
                     If SearchEngine.ReplaceInData Then
                         r.AddLine("Replace : " & SearchEngine.ReplaceDword)
                     Else
@@ -125,7 +126,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
 
 #Region " 검색 "
 
-    Private Sub StartSearch(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub StartSearch(ByVal sender As Object, ByVal e As EventArgs) Handles StartSearchButton.Click
         ErrorIndicator.Clear()
         If Not ValidateAndLoadOptions() Then
             MessageBox.Show(MessageTexts(0), "!", MessageBoxButtons.OK, MessageBoxIcon.Hand)
@@ -136,7 +137,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
         ThirdListView.Items.Clear()
         ' While the scan runs, the result adders replace this with a running count. The total
         ' and checked count are written once it ends.
-        FifthTabPage.Text = "#"
+        FindCountLabel.Text = "#"
         MainListView.UseWaitCursor = True
         MainListView.BeginUpdate()
         ' EndUpdate and the final counts follow Run, so they rely on Run returning only after
@@ -146,7 +147,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
         mt.Run()
         MainListView.EndUpdate()
         MainListView.UseWaitCursor = False
-        FifthTabPage.Text = MainListView.Items.Count & vbCrLf & MainListView.CheckedItems.Count
+        FindCountLabel.Text = MainListView.Items.Count & vbCrLf & MainListView.CheckedItems.Count
     End Sub
 
     Private Sub SearchRegistryKeys(ByVal sender As Object, ByVal e As EventArgs)
@@ -157,7 +158,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
             If t.Parent Is Nothing Then
                 r = CType(t.Tag, RegistryKey)
             Else
-                Try : r = RegistryHelper.OpenKey(t.FullPath, False) : Catch : End Try
+                Try : r = RegistryHelper.OpenKeyWithAccess(t.FullPath, False) : Catch : End Try
             End If
 
             If r IsNot Nothing Then
@@ -179,7 +180,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
         SearchEngine.SearchValueNames = NinthCheckBox.Checked
         ' The checkbox means case-sensitive, so its state is inverted.
         SearchEngine.IgnoreCase = Not TenthCheckBox.Checked
-        SearchEngine.ExactMatch = EleventhCheckBox.Checked
+        SearchEngine.ExactMatch = MatchWholeCheckBox.Checked
 
         ' SelectedIndex can be only one value, so at most one of UseLikePattern and UseRegex
         ' is True. Both are False when TwelfthCheckBox is unchecked.
@@ -190,16 +191,16 @@ Partial Friend NotInheritable Class RegistrySearchForm
         SearchEngine.ReplaceInKeys = SecondCheckBox.Checked
         SearchEngine.ReplaceInValueNames = ThirdCheckBox.Checked
         SearchEngine.ReplaceInData = FifthCheckBox.Checked
-        SearchEngine.Recursive = tsmiSubKey.Checked
+        SearchEngine.Recursive = IncludeSubKeysCheck.Checked
         SearchEngine.SkipErrors = IgnoreCaseCheck.Checked
 
         Select Case SearchEngine.Mode
             Case SearchMode.Plain
-                If txtSearch.TextLength = 0 Then
-                    ErrorIndicator.ShowError(txtSearch, ErrorKind.Empty)
+                If FindStringTextBox.TextLength = 0 Then
+                    ErrorIndicator.ShowError(FindStringTextBox, ErrorKind.Empty)
                     Return False
                 Else
-                    SearchEngine.SearchPattern = txtSearch.Text
+                    SearchEngine.SearchPattern = FindStringTextBox.Text
                     SearchEngine.LowerSearchPattern = SearchEngine.SearchPattern.ToLower
                 End If
 
@@ -220,7 +221,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
                     ' The hex list is trimmed of edge commas and spaces, inner spaces are
                     ' removed, and the normalized text is written back to the box. For
                     ' example, " 0A, ff ," becomes "0A,ff" before formatting.
-                    PrimaryTextBox.Text = TextFormatter.Format(PrimaryTextBox.Text.Trim(", ".ToCharArray).Replace(" ", ""), ","c)
+                    PrimaryTextBox.Text = TextUtils.CollapseRepeats(PrimaryTextBox.Text.Trim(", ".ToCharArray).Replace(" ", ""), ","c)
                     SearchEngine.FindText = PrimaryTextBox.Text
                     Dim bl As New List(Of Byte)
                     For Each bt As String In ControlHelper.SplitText(PrimaryTextBox.Text, ","c)
@@ -250,7 +251,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
                     Return False
                 End If
 
-                Dim n As Decimal = txtSearchDword.Value ' 32비트 값으로만 변환 가능할 경우에만
+                Dim n As Decimal = DepthUpDown.Value ' 32비트 값으로만 변환 가능할 경우에만
                 ' A value above UInt32.MaxValue cannot be a DWORD. For example, 4294967296
                 ' turns DWORD matching off in both the checkbox and the engine. The check then
                 ' runs again, so QWORD matching must still be on.
@@ -271,7 +272,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
         End Select
 
         If RootNodes.Count = 0 Then
-            ErrorIndicator.ShowError(ktcSearchReplaceDelete, ErrorKind.NothingSelected)
+            ErrorIndicator.ShowError(CheckableTreeView, ErrorKind.NothingSelected)
             Return False
         End If
 
@@ -456,7 +457,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
         li.Checked = True
 
         MainListView.Items.Add(li)
-        FifthTabPage.Text = MainListView.Items.Count
+        FindCountLabel.Text = MainListView.Items.Count
     End Sub
 
     Private Sub AddValueResult(ByVal sKeyPath As String, ByVal vn As String)
@@ -475,7 +476,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
         li.Checked = True
 
         MainListView.Items.Add(li)
-        FifthTabPage.Text = MainListView.Items.Count
+        FindCountLabel.Text = MainListView.Items.Count
     End Sub
 
     Private Sub AddDataResult(ByVal sKeyPath As String, ByVal vn As String, ByVal vk As RegistryValueKind, ByVal sv As Object)
@@ -498,7 +499,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
         li.Checked = True
 
         MainListView.Items.Add(li)
-        FifthTabPage.Text = MainListView.Items.Count
+        FindCountLabel.Text = MainListView.Items.Count
     End Sub
 
 #End Region
@@ -507,12 +508,12 @@ Partial Friend NotInheritable Class RegistrySearchForm
 
 #Region " 백업파일 "
 
-    Private Sub ToggleBackupEnabled(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ToggleBackupEnabled(ByVal sender As Object, ByVal e As EventArgs) Handles FourteenthCheckBox.CheckedChanged
         _logEnabled = FourteenthCheckBox.Checked
     End Sub
 
     Private Sub LoadBackupList()
-        lviBackup.Items.Clear()
+        BackupListView.Items.Clear()
         ' When the backup folder is missing, the list stays empty.
         If Not Directory.Exists(BackupFolder) Then Exit Sub
         For Each s As String In Directory.GetFiles(BackupFolder, "*.reg")
@@ -527,14 +528,14 @@ Partial Friend NotInheritable Class RegistrySearchForm
                 li.SubItems.Add(sr.ReadLine()) ' Add Backup Information
                 sr.Close()
                 li.ImageKey = "Reg"
-                lviBackup.Items.Add(li)
+                BackupListView.Items.Add(li)
             Catch
             End Try
         Next
     End Sub
 
-    Private Sub DeleteSelectedBackups(ByVal sender As Object, ByVal e As EventArgs)
-        For Each li As ListViewItem In lviBackup.SelectedItems
+    Private Sub DeleteSelectedBackups(ByVal sender As Object, ByVal e As EventArgs) Handles DeleteBackupButton.Click
+        For Each li As ListViewItem In BackupListView.SelectedItems.Cast(Of ListViewItem).ToArray()
             Try
                 ' If deleting fails, the file's entry stays in the list.
                 File.Delete(BackupFolder & "\" & li.Text)
@@ -544,10 +545,10 @@ Partial Friend NotInheritable Class RegistrySearchForm
         Next
     End Sub
 
-    Private Sub StartImport(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub StartImport(ByVal sender As Object, ByVal e As EventArgs) Handles ReplaceButton.Click
         ' Importing with reg.exe is started only when the process is elevated. Otherwise the
         ' click does nothing.
-        If ControlHelper.IsElevated() Then
+        If ShellHelper.IsAdministrator() Then
             Dim mt As New BackgroundTask
             mt.SetWork(AddressOf ImportSelectedBackups)
             mt.Run()
@@ -555,14 +556,14 @@ Partial Friend NotInheritable Class RegistrySearchForm
     End Sub
 
     Private Sub ImportSelectedBackups(ByVal sender As Object, ByVal e As EventArgs)
-        For Each li As ListViewItem In lviBackup.SelectedItems
+        For Each li As ListViewItem In BackupListView.SelectedItems
             Try
                 ' The path is quoted so a backup folder that contains spaces still reaches
                 ' reg.exe as one argument.
                 Dim sc As String = "import """ & BackupFolder & "\" & li.Text & """"
-                ControlHelper.RunProcess("reg.exe", sc, ProcessWindowStyle.Hidden, True)
+                Interaction.Shell("reg.exe " & sc, AppWinStyle.Hide, True)
             Catch ex As Exception
-                ControlHelper.ShowError(ex.Message, Text)
+                MessageBox.Show(ex.Message, Text, MessageBoxButtons.OK, MessageBoxIcon.Hand)
             End Try
         Next
     End Sub
@@ -571,8 +572,8 @@ Partial Friend NotInheritable Class RegistrySearchForm
 
 #Region " 교체내역 "
 
-    Private Sub RefreshBackupSelection(ByVal sender As Object, ByVal e As EventArgs)
-        SearchEngine.DeleteWholeKey = TwelfthCheckBox.Checked
+    Private Sub RefreshBackupSelection(ByVal sender As Object, ByVal e As EventArgs) Handles FindButton.Click
+        SearchEngine.DeleteWholeKey = FirstRadioButton.Checked
         ThirdListView.Items.Clear()
         ThirdListView.UseWaitCursor = True
         ThirdListView.BeginUpdate()
@@ -581,13 +582,13 @@ Partial Friend NotInheritable Class RegistrySearchForm
         mt.Run()
         ThirdListView.UseWaitCursor = False
         ThirdListView.EndUpdate()
-        PageReplaced.Text = ThirdListView.Items.Count & vbCrLf & ThirdListView.Items.Count
+        DeleteCountLabel.Text = ThirdListView.Items.Count & vbCrLf & ThirdListView.Items.Count
     End Sub
 
     Private Sub CopyCheckedItemsToBackups(ByVal sender As Object, ByVal e As EventArgs)
         For Each li As ListViewItem In MainListView.CheckedItems
             AddItemWithDuplicateCheck(li)
-            PageReplaced.Text = ThirdListView.Items.Count
+            DeleteCountLabel.Text = ThirdListView.Items.Count
         Next
     End Sub
 
@@ -628,14 +629,14 @@ Partial Friend NotInheritable Class RegistrySearchForm
         End If
     End Sub
 
-    Private Sub ConfirmAndRunCheckedAction(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub ConfirmAndRunCheckedAction(ByVal sender As Object, ByVal e As EventArgs) Handles DeleteValuesButton.Click
         ErrorIndicator.Clear()
         If ThirdListView.CheckedItems.Count = 0 Then
             ErrorIndicator.ShowError(ThirdListView, ErrorKind.NothingSelected)
             Exit Sub
         End If
         ' Cancel is the default button, and choosing it aborts before anything is changed.
-        If MessageBox.Show(Messages.GetAll()(4), "?", MessageBoxButtons.OKCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.Cancel Then Exit Sub
+        If MessageBox.Show(ArrayMath.GetString(Weekday.Thursday), "?", MessageBoxButtons.OKCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = Windows.Forms.DialogResult.Cancel Then Exit Sub
 
         Dim mt As New BackgroundTask With {.WaitForCompletion = True, .IsBackground = True}
         mt.SetWork(AddressOf ProcessCheckedItems)
@@ -658,7 +659,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
         If _logEnabled Then
             BackupLog = New LogWriter
             _MakeBackupHeader(BackupLog, False)
-            For Each li As ListViewItem In ThirdListView.CheckedItems
+            For Each li As ListViewItem In ThirdListView.CheckedItems.Cast(Of ListViewItem).ToArray()
                 Dim dv As ItemTag = CType(li.Tag, ItemTag)
                 ' Only entries whose Revert reports success leave the list. Failed ones remain
                 ' for another attempt.
@@ -667,7 +668,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
                 End If
             Next
         Else
-            For Each li As ListViewItem In ThirdListView.CheckedItems
+            For Each li As ListViewItem In ThirdListView.CheckedItems.Cast(Of ListViewItem).ToArray()
                 Dim dv As ItemTag = CType(li.Tag, ItemTag)
                 If dv.Revert(Nothing) Then
                     li.Remove()
@@ -676,14 +677,14 @@ Partial Friend NotInheritable Class RegistrySearchForm
         End If
     End Sub
 
-    Private Sub UpdateBackupCountsOnCheck(ByVal sender As Object, ByVal e As ItemCheckedEventArgs)
+    Private Sub UpdateBackupCountsOnCheck(ByVal sender As Object, ByVal e As ItemCheckedEventArgs) Handles ThirdListView.ItemChecked
         If CheckThread IsNot Nothing AndAlso CheckThread.IsAlive Then Exit Sub
         If ControlHelper.CheckStateChanged(e.Item) Then
-            PageReplaced.Text = ThirdListView.Items.Count & vbCrLf & ThirdListView.CheckedItems.Count
+            DeleteCountLabel.Text = ThirdListView.Items.Count & vbCrLf & ThirdListView.CheckedItems.Count
         End If
     End Sub
 
-    Private Sub StartNumericSearch(ByVal sender As Object, ByVal e As EventArgs)
+    Private Sub StartNumericSearch(ByVal sender As Object, ByVal e As EventArgs) Handles ReplacePreviewButton.Click
         If Not ValidateInputs() Then Exit Sub
 
         SecondListView.Items.Clear()
@@ -694,7 +695,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
         mt.Run()
         SecondListView.UseWaitCursor = False
         SecondListView.EndUpdate()
-        ThirdTabPage.Text = SecondListView.Items.Count \ 2 & vbCrLf & SecondListView.Items.Count \ 2
+        ReplaceCountLabel.Text = SecondListView.Items.Count \ 2 & vbCrLf & SecondListView.Items.Count \ 2
     End Sub
 
 #End Region

@@ -1,19 +1,19 @@
 Partial Friend NotInheritable Class RegistrySearchForm
-    Inherits Global.c.c.FormBase
+    Inherits BaseForm
 
     <System.Diagnostics.DebuggerStepThrough()>
     Private Sub InitializeComponent()
         Me._components = New System.ComponentModel.Container()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(RegistrySearchForm))
         Me.EighthCheckBox = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox()
-        Me.HostedContentView = New Global.c.c.HostedContent()
+        Me.HostedContentView = New TabControl()
         Me.ThirdTabPage = New System.Windows.Forms.TabPage()
         Me.PrimaryHeaderGroup = New ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup()
         Me.IncludeSubKeysCheck = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox()
         Me.ContentPanel = New System.Windows.Forms.Panel()
         Me.IgnoredKeyTextBox = New ComponentFactory.Krypton.Toolkit.KryptonTextBox()
         Me.HexCheckBox = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox()
-        Me.ValueSource = New Global.c.c.ValueEditor()
+        Me.ValueSource = New PatternInsertButton()
         Me.NinthCheckBox = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox()
         Me.SecondaryComboBox = New ComponentFactory.Krypton.Toolkit.KryptonComboBox()
         Me.SecondCheckBox = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox()
@@ -35,7 +35,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
         Me.OptionsTabPage = New System.Windows.Forms.TabPage()
         Me.DeleteCountLabel = New ComponentFactory.Krypton.Toolkit.KryptonLabel()
         Me.SilentCountLabel = New ComponentFactory.Krypton.Toolkit.KryptonLabel()
-        Me.MainListView = New Global.c.c.CheckableListView()
+        Me.MainListView = New ColumnListView()
         Me.SecondColumnHeader = New System.Windows.Forms.ColumnHeader()
         Me.SeventhColumnHeader = New System.Windows.Forms.ColumnHeader()
         Me.BackupColumnHeader4 = New System.Windows.Forms.ColumnHeader()
@@ -52,7 +52,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
         Me.ReplaceCountLabel = New ComponentFactory.Krypton.Toolkit.KryptonLabel()
         Me.ThirdTextBox = New ComponentFactory.Krypton.Toolkit.KryptonTextBox()
         Me.RemoveIgnoredKeyButton = New ComponentFactory.Krypton.Toolkit.KryptonButton()
-        Me.ThirdListView = New Global.c.c.CheckableListView()
+        Me.ThirdListView = New ColumnListView()
         Me.ThirteenthColumnHeader = New System.Windows.Forms.ColumnHeader()
         Me.FourteenthColumnHeader = New System.Windows.Forms.ColumnHeader()
         Me.BackupColumnHeader2 = New System.Windows.Forms.ColumnHeader()
@@ -67,7 +67,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
         Me.DeleteHintLabel = New ComponentFactory.Krypton.Toolkit.KryptonLabel()
         Me.DeleteButton = New ComponentFactory.Krypton.Toolkit.KryptonButton()
         Me.AddIgnoredKeyButton = New ComponentFactory.Krypton.Toolkit.KryptonButton()
-        Me.IgnoredKeyListView = New Global.c.c.CheckableListView()
+        Me.IgnoredKeyListView = New ColumnListView()
         Me.TenthColumnHeader = New System.Windows.Forms.ColumnHeader()
         Me.EleventhCheckBox = New System.Windows.Forms.ColumnHeader()
         Me.TwelfthColumnHeader = New System.Windows.Forms.ColumnHeader()
@@ -88,14 +88,14 @@ Partial Friend NotInheritable Class RegistrySearchForm
         Me.HexReplaceCheckBox = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox()
         Me.ReplaceButton = New ComponentFactory.Krypton.Toolkit.KryptonButton()
         Me.FindButton = New ComponentFactory.Krypton.Toolkit.KryptonButton()
-        Me.SecondListView = New Global.c.c.CheckableListView()
+        Me.SecondListView = New ColumnListView()
         Me.SixteenthColumnHeader = New System.Windows.Forms.ColumnHeader()
         Me.ReplaceValueNameColumnHeader = New System.Windows.Forms.ColumnHeader()
         Me.IgnoredKeyColumnHeader = New System.Windows.Forms.ColumnHeader()
         Me.SearchTypeColumnHeader = New System.Windows.Forms.ColumnHeader()
         Me.SearchTabPage = New System.Windows.Forms.TabPage()
         Me.FindWhatHeaderGroup = New ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup()
-        Me.BackupListView = New Global.c.c.CheckableListView()
+        Me.BackupListView = New ColumnListView()
         Me.DeleteDataColumnHeader = New System.Windows.Forms.ColumnHeader()
         Me.FindStringTextBox = New ComponentFactory.Krypton.Toolkit.KryptonTextBox()
         Me.ReplaceKeyWarningButton = New ComponentFactory.Krypton.Toolkit.KryptonButton()
@@ -103,8 +103,8 @@ Partial Friend NotInheritable Class RegistrySearchForm
         Me.IgnoredKeyHeaderGroup = New ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup()
         Me.OverrideValueCheckBox = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox()
         Me.MatchWholeCheckBox = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox()
-        Me.TextLocalizer = New Global.c.c.MainTabControl()
-        Me.LayoutExtender = New Global.c.c.MainStatusBar()
+        Me.TextLocalizer = New MineLor.CommonTextProvider()
+        Me.LayoutExtender = New GroupArranger()
         Me.HostedContentView.SuspendLayout()
         Me.FirstTabPage.SuspendLayout()
         CType(Me.FindWhatHeaderGroup, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -252,7 +252,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
         Me.ValueSource.Size = New System.Drawing.Size(24, 24)
         Me.ValueSource.TabIndex = 21
         Me.ValueSource.Text = "..."
-        Me.ValueSource.a = Nothing
+        Me.ValueSource.TextObject = Nothing
         Me.ValueSource.Values.ExtraText = ""
         Me.ValueSource.Values.Image = Nothing
         Me.ValueSource.Values.ImageStates.ImageCheckedNormal = Nothing
@@ -473,7 +473,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
         '
         'SearchTabPage
         '
-        Me.TextLocalizer.a(Me.SearchTabPage, CType(62, MineLor.CommonText))
+        Me.TextLocalizer.SetCommonText(Me.SearchTabPage, CType(62, MineLor.CommonText))
         Me.SearchTabPage.Controls.Add(Me.SearchCountCaptionLabel)
         Me.SearchTabPage.Controls.Add(Me.FindCountLabel)
         Me.SearchTabPage.Controls.Add(Me.MainListView)
@@ -524,7 +524,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
         '
         'FifthColumnHeader
         '
-        Me.TextLocalizer.a(Me.FifthColumnHeader, CType(71, MineLor.CommonText))
+        Me.TextLocalizer.SetCommonText(Me.FifthColumnHeader, CType(71, MineLor.CommonText))
         Me.FifthColumnHeader.Text = "Loại"
         '
         'FirstColumnHeader
@@ -554,7 +554,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
         '
         'StartSearchButton
         '
-        Me.TextLocalizer.a(Me.StartSearchButton, CType(62, MineLor.CommonText))
+        Me.TextLocalizer.SetCommonText(Me.StartSearchButton, CType(62, MineLor.CommonText))
         Me.StartSearchButton.Location = New System.Drawing.Point(8, 12)
         Me.StartSearchButton.Name = "ButStartSearch"
         Me.StartSearchButton.Size = New System.Drawing.Size(125, 24)
@@ -657,7 +657,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
         '
         'ApplyReplaceButton
         '
-        Me.TextLocalizer.a(Me.ApplyReplaceButton, CType(4, MineLor.CommonText))
+        Me.TextLocalizer.SetCommonText(Me.ApplyReplaceButton, CType(4, MineLor.CommonText))
         Me.ApplyReplaceButton.Location = New System.Drawing.Point(414, 41)
         Me.ApplyReplaceButton.Name = "ButReplace"
         Me.ApplyReplaceButton.Size = New System.Drawing.Size(125, 24)
@@ -689,7 +689,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
         '
         'SixthColumnHeader
         '
-        Me.TextLocalizer.a(Me.SixthColumnHeader, CType(71, MineLor.CommonText))
+        Me.TextLocalizer.SetCommonText(Me.SixthColumnHeader, CType(71, MineLor.CommonText))
         Me.SixthColumnHeader.Text = "Loại"
         '
         'SeventhColumnHeader
@@ -713,7 +713,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
         '
         'ReplacePreviewButton
         '
-        Me.TextLocalizer.a(Me.ReplacePreviewButton, CType(48, MineLor.CommonText))
+        Me.TextLocalizer.SetCommonText(Me.ReplacePreviewButton, CType(48, MineLor.CommonText))
         Me.ReplacePreviewButton.Location = New System.Drawing.Point(414, 12)
         Me.ReplacePreviewButton.Name = "ButReplacePreview"
         Me.ReplacePreviewButton.Size = New System.Drawing.Size(125, 24)
@@ -728,7 +728,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
         '
         'FourthTabPage
         '
-        Me.TextLocalizer.a(Me.FourthTabPage, CType(16, MineLor.CommonText))
+        Me.TextLocalizer.SetCommonText(Me.FourthTabPage, CType(16, MineLor.CommonText))
         Me.FourthTabPage.Controls.Add(Me.DeleteHintLabel)
         Me.FourthTabPage.Controls.Add(Me.FirstRadioButton)
         Me.FourthTabPage.Controls.Add(Me.DeleteCountCaptionLabel)
@@ -801,7 +801,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
         '
         'DeleteValuesButton
         '
-        Me.TextLocalizer.a(Me.DeleteValuesButton, CType(53, MineLor.CommonText))
+        Me.TextLocalizer.SetCommonText(Me.DeleteValuesButton, CType(53, MineLor.CommonText))
         Me.DeleteValuesButton.Location = New System.Drawing.Point(414, 44)
         Me.DeleteValuesButton.Name = "ButDelete"
         Me.DeleteValuesButton.Size = New System.Drawing.Size(125, 24)
@@ -816,7 +816,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
         '
         'FindButton
         '
-        Me.TextLocalizer.a(Me.FindButton, CType(48, MineLor.CommonText))
+        Me.TextLocalizer.SetCommonText(Me.FindButton, CType(48, MineLor.CommonText))
         Me.FindButton.Location = New System.Drawing.Point(414, 14)
         Me.FindButton.Name = "ButDeletePreview"
         Me.FindButton.Size = New System.Drawing.Size(125, 24)
@@ -930,8 +930,8 @@ Partial Friend NotInheritable Class RegistrySearchForm
         '
         'SilentCountLabel
         '
-        Me.LayoutExtender.a(Me.SilentCountLabel, 1)
-        Me.LayoutExtender.b(Me.SilentCountLabel, 1)
+        Me.LayoutExtender.SetArrangeGroup(Me.SilentCountLabel, 1)
+        Me.LayoutExtender.SetArrangeGroupIndex(Me.SilentCountLabel, 1)
         Me.SilentCountLabel.Location = New System.Drawing.Point(414, 212)
         Me.SilentCountLabel.Name = "LbSilentCount2"
         Me.SilentCountLabel.Size = New System.Drawing.Size(18, 20)
@@ -943,7 +943,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
         '
         'SilentCountCaptionLabel
         '
-        Me.LayoutExtender.a(Me.SilentCountCaptionLabel, 1)
+        Me.LayoutExtender.SetArrangeGroup(Me.SilentCountCaptionLabel, 1)
         Me.SilentCountCaptionLabel.Location = New System.Drawing.Point(7, 212)
         Me.SilentCountCaptionLabel.Name = "LSilentCount"
         Me.SilentCountCaptionLabel.Size = New System.Drawing.Size(401, 20)
@@ -955,7 +955,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
         '
         'DeleteButton
         '
-        Me.TextLocalizer.a(Me.DeleteButton, CType(67, MineLor.CommonText))
+        Me.TextLocalizer.SetCommonText(Me.DeleteButton, CType(67, MineLor.CommonText))
         Me.DeleteButton.Location = New System.Drawing.Point(8, 179)
         Me.DeleteButton.Name = "ButSilentStart"
         Me.DeleteButton.Size = New System.Drawing.Size(125, 27)
@@ -1029,7 +1029,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
         'DeleteBackupButton
         '
         Me.DeleteBackupButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.TextLocalizer.a(Me.DeleteBackupButton, CType(16, MineLor.CommonText))
+        Me.TextLocalizer.SetCommonText(Me.DeleteBackupButton, CType(16, MineLor.CommonText))
         Me.DeleteBackupButton.Location = New System.Drawing.Point(139, 417)
         Me.DeleteBackupButton.Name = "ButDelBackup"
         Me.DeleteBackupButton.Size = New System.Drawing.Size(125, 24)
@@ -1045,7 +1045,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
         'ReplaceButton
         '
         Me.ReplaceButton.Anchor = CType((System.Windows.Forms.AnchorStyles.Bottom Or System.Windows.Forms.AnchorStyles.Left), System.Windows.Forms.AnchorStyles)
-        Me.TextLocalizer.a(Me.ReplaceButton, CType(56, MineLor.CommonText))
+        Me.TextLocalizer.SetCommonText(Me.ReplaceButton, CType(56, MineLor.CommonText))
         Me.ReplaceButton.Location = New System.Drawing.Point(8, 417)
         Me.ReplaceButton.Name = "ButRestore"
         Me.ReplaceButton.Size = New System.Drawing.Size(125, 24)
@@ -1074,7 +1074,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
         '
         'SixteenthColumnHeader
         '
-        Me.TextLocalizer.a(Me.SixteenthColumnHeader, CType(24, MineLor.CommonText))
+        Me.TextLocalizer.SetCommonText(Me.SixteenthColumnHeader, CType(24, MineLor.CommonText))
         Me.SixteenthColumnHeader.Text = "Tập tin"
         Me.SixteenthColumnHeader.Width = 150
         '
@@ -1095,7 +1095,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
         '
         'OptionsTabPage
         '
-        Me.TextLocalizer.a(Me.OptionsTabPage, CType(43, MineLor.CommonText))
+        Me.TextLocalizer.SetCommonText(Me.OptionsTabPage, CType(43, MineLor.CommonText))
         Me.OptionsTabPage.Controls.Add(Me.IgnoredKeyHeaderGroup)
         Me.OptionsTabPage.Controls.Add(Me.ReplaceOptionsHeaderGroup)
         Me.OptionsTabPage.Location = New System.Drawing.Point(4, 25)
@@ -1149,8 +1149,8 @@ Partial Friend NotInheritable Class RegistrySearchForm
         '
         'RemoveIgnoredKeyButton
         '
-        Me.TextLocalizer.a(Me.RemoveIgnoredKeyButton, CType(53, MineLor.CommonText))
-        Me.TextLocalizer.b(Me.RemoveIgnoredKeyButton, False)
+        Me.TextLocalizer.SetCommonText(Me.RemoveIgnoredKeyButton, CType(53, MineLor.CommonText))
+        Me.TextLocalizer.SetShowText(Me.RemoveIgnoredKeyButton, False)
         Me.RemoveIgnoredKeyButton.Location = New System.Drawing.Point(7, 246)
         Me.RemoveIgnoredKeyButton.Name = "ButIgnoredKeyDel"
         Me.RemoveIgnoredKeyButton.Size = New System.Drawing.Size(25, 25)
@@ -1164,8 +1164,8 @@ Partial Friend NotInheritable Class RegistrySearchForm
         '
         'AddIgnoredKeyButton
         '
-        Me.TextLocalizer.a(Me.AddIgnoredKeyButton, CType(1, MineLor.CommonText))
-        Me.TextLocalizer.b(Me.AddIgnoredKeyButton, False)
+        Me.TextLocalizer.SetCommonText(Me.AddIgnoredKeyButton, CType(1, MineLor.CommonText))
+        Me.TextLocalizer.SetShowText(Me.AddIgnoredKeyButton, False)
         Me.AddIgnoredKeyButton.Location = New System.Drawing.Point(38, 246)
         Me.AddIgnoredKeyButton.Name = "ButIgnoredKeyAdd"
         Me.AddIgnoredKeyButton.Size = New System.Drawing.Size(25, 25)
@@ -1221,7 +1221,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
         '
         'RegistrySearchForm
         '
-        MyBase.a.b = True
+        MyBase.FormSettings.Enabled = True
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(694, 544)

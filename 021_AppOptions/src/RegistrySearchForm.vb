@@ -7,14 +7,14 @@ Imports ComponentFactory.Krypton.Toolkit
 #Region ""
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Friend NotInheritable Partial Class RegistrySearchForm
-    Inherits Global.c.c.FormBase
-    Implements Global.c.IComponentHost
+    Inherits BaseForm
+    Implements IMenuVisitor
 
     'NOTE: The following procedure is required by the Windows Form Designer
     'It can be modified using the Windows Form Designer.  
     'Do not modify it using the code editor.
     <System.Diagnostics.DebuggerNonUserCode()> _
-    Protected Overrides Sub Dispose2(ByVal disposing As Boolean)
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         ' Managed components are released only on an explicit Dispose, never from the finalizer
         ' path. _components stays Nothing when the form holds no container-tracked components,
         ' which is why it is checked first.
@@ -23,7 +23,7 @@ Friend NotInheritable Partial Class RegistrySearchForm
         End If
         ' The base teardown always runs, whatever disposing is, and only after this form's own
         ' components have been released.
-        MyBase.Dispose2(disposing)
+        MyBase.Dispose(disposing)
     End Sub
 
     'Required by the Windows Form Designer
@@ -48,7 +48,7 @@ Friend NotInheritable Partial Class RegistrySearchForm
     Private ErrorIndicator As Global.c.c.ErrorNotifier
 
     ''' <summary>
-    ''' Each thread field holds Nothing until a thread is assigned. Dispose2 above neither reads nor
+    ''' Each thread field holds Nothing until a thread is assigned. Dispose above neither reads nor
     ''' stops these threads, so their lifetime is separate from the component container's.
     ''' </summary>
     Private SearchThread As System.Threading.Thread

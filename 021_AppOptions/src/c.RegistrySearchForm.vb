@@ -5,7 +5,7 @@ Imports c.c
 Imports c.d.c
 
 Partial Friend NotInheritable Class RegistrySearchForm
-    Inherits FormBase
+    Inherits BaseForm
 
 #Region "Start Replace"
 
@@ -24,39 +24,39 @@ Partial Friend NotInheritable Class RegistrySearchForm
                     ' DepthUpDown feeds both numbers. A value such as 4294967296 is rejected when
                     ' DWORDs are replaced, even though a QWORD could hold it. It is accepted when
                     ' only QWORDs are replaced.
-                    If Me.DepthUpDown.Value > UInt32.MaxValue Then
-                        Me.ErrorIndicator.a(Me.DepthUpDown, ErrorKind.Invalid, Me.DepthUpDown.Value.ToString + " > " + UInt32.MaxValue.ToString)
+                    If Me.ReplaceNumberUpDown.Value > UInt32.MaxValue Then
+                        Me.ErrorIndicator.ShowError(Me.ReplaceNumberUpDown, ErrorKind.Invalid, Me.ReplaceNumberUpDown.Value.ToString + " > " + UInt32.MaxValue.ToString)
                         Return False
                     End If
-                    SearchEngine.ReplaceDword = Convert.ToUInt32(Me.DepthUpDown.Value)
+                    SearchEngine.ReplaceDword = Convert.ToUInt32(Me.ReplaceNumberUpDown.Value)
                 End If
                 If SearchEngine.Recursive Then
-                    SearchEngine.ReplaceQword = Convert.ToUInt64(Me.DepthUpDown.Value)
+                    SearchEngine.ReplaceQword = Convert.ToUInt64(Me.ReplaceNumberUpDown.Value)
                 End If
             Case SearchMode.Regex
                 If Me.ThirdTextBox.TextLength = 0 Then
-                    Me.ErrorIndicator.a(Me.ThirdTextBox, ErrorKind.Empty)
+                    Me.ErrorIndicator.ShowError(Me.ThirdTextBox, ErrorKind.Empty)
                     Return False
                 End If
                 ' Spaces are removed and leading or trailing commas are trimmed before the text is
                 ' written back into the box.
-                Me.ThirdTextBox.Text = TextFormatter.a(Me.ThirdTextBox.Text.Trim(","c, " "c).Replace(" ", ""), ","c)
+                Me.ThirdTextBox.Text = TextUtils.CollapseRepeats(Me.ThirdTextBox.Text.Trim(","c, " "c).Replace(" ", ""), ","c)
                 SearchEngine.ReplaceWith = Me.ThirdTextBox.Text
                 Try
                     Dim bytes As New List(Of Byte)
                     ' Each part is read as hex, so "1f,A0" gives the bytes 0x1F and 0xA0. A part
                     ' such as "100" or "zz" makes Convert.ToByte throw, and the input is marked
                     ' Invalid.
-                    For Each part As String In ControlHelper.b(SearchEngine.ReplaceWith, ","c)
+                    For Each part As String In ControlHelper.SplitText(SearchEngine.ReplaceWith, ","c)
                         bytes.Add(Convert.ToByte(part, 16))
                     Next
                     If bytes.Count = 0 Then
-                        Me.ErrorIndicator.a(Me.ThirdTextBox, ErrorKind.Empty)
+                        Me.ErrorIndicator.ShowError(Me.ThirdTextBox, ErrorKind.Empty)
                         Return False
                     End If
                     SearchEngine.ReplaceBinary = bytes.ToArray()
                 Catch
-                    Me.ErrorIndicator.a(Me.ThirdTextBox, ErrorKind.Invalid)
+                    Me.ErrorIndicator.ShowError(Me.ThirdTextBox, ErrorKind.Invalid)
                     Return False
                 End Try
         End Select
@@ -122,10 +122,10 @@ Partial Friend NotInheritable Class RegistrySearchForm
                 shade = Color.White
             End If
             ' Every entry adds two rows, so the text shows the number of pairs.
-            Me.SecondListView.Text = Me.SecondListView.Items.Count \ 2
+            Me.ReplaceCountLabel.Text = Me.SecondListView.Items.Count \ 2
         Next item
     End Sub
-    Private Sub SyncPairedItem(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckedEventArgs)
+    Private Sub SyncPairedItem(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckedEventArgs) Handles SecondListView.ItemChecked
         ' 避免在执行过程中发生自触发事件
         If Not Me._monitorThread Is Nothing AndAlso Me._monitorThread.IsAlive Then Exit Sub
 
@@ -144,18 +144,18 @@ Partial Friend NotInheritable Class RegistrySearchForm
             Me.SecondListView.Items(index - 1).Checked = item.Checked
         End If
         ' For example, 6 rows with 4 of them checked show "3", then "2" on the next line.
-        Me.SecondListView.Text = Me.SecondListView.Items.Count \ 2 & vbNewLine & Me.SecondListView.CheckedItems.Count \ 2
+        Me.ReplaceCountLabel.Text = Me.SecondListView.Items.Count \ 2 & vbNewLine & Me.SecondListView.CheckedItems.Count \ 2
     End Sub
-    Private Sub RunCheckedDelete(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub RunCheckedDelete(ByVal sender As Object, ByVal e As System.EventArgs) Handles ApplyReplaceButton.Click
         Me.ErrorIndicator.Clear()
         If Me.SecondListView.CheckedItems.Count = 0 Then
-            Me.ErrorIndicator.a(Me.SecondListView, ErrorKind.NoneChecked)
+            Me.ErrorIndicator.ShowError(Me.SecondListView, ErrorKind.NothingSelected)
             Exit Sub
         End If
 
 
         ' Button2 makes Cancel the default, so pressing Enter leaves the registry untouched.
-        If MessageBox.Show(Messages.a()(4), "?", MessageBoxButtons.OKCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.Cancel Then
+        If MessageBox.Show(ArrayMath.GetString(Weekday.Thursday), "?", MessageBoxButtons.OKCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.Cancel Then
             Exit Sub
         End If
 
@@ -163,14 +163,14 @@ Partial Friend NotInheritable Class RegistrySearchForm
         ' BeginUpdate must stay paired with the EndUpdate below, after the worker.
         Me.SecondListView.BeginUpdate()
 
-        Dim worker As BackgroundTask = (New BackgroundTask With {.a = True, .b = True})
-        worker.a(New BackgroundTask.ScanCallback(AddressOf Me.CommitChanges))
-        worker.a()
+        Dim worker As BackgroundTask = (New BackgroundTask With {.WaitForCompletion = True, .IsBackground = True})
+        worker.SetWork(New BackgroundTask.ScanCallback(AddressOf Me.CommitChanges))
+        worker.Run()
 
         Me.SecondListView.UseWaitCursor = False
         Me.SecondListView.EndUpdate()
 
-        If Me._logEnabled Then Me.SaveBackupLog(Me.BackupLog)
+        If Me._logEnabled Then Me._MakeBackup(Me.BackupLog)
 
     End Sub
     ''' <summary>
@@ -180,7 +180,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
         ' Each commit with logging on starts a fresh LogWriter, replacing the one from the scan.
         If Me._logEnabled Then
             Me.BackupLog = New LogWriter
-            Me.StartBackupLog(Me.BackupLog, True)
+            Me._MakeBackupHeader(Me.BackupLog, True)
 
 
             ' 方便用于注册表处理
@@ -212,7 +212,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
                         Exit For
                     End If
                 Next I
-                If standalone Then Me.BackupLog.a(path, info.ValueName, True)
+                If standalone Then Me.BackupLog.BackupValue(path, info.ValueName, True)
             Next valueItem
 
             Dim pending As New List(Of ListViewItem)
@@ -231,7 +231,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
                         Exit For
                     End If
                 Next I
-                If outermost Then Me.BackupLog.d(path)
+                If outermost Then Me.BackupLog.BackupKey(path)
                 pending.RemoveAt(0)
             End While
 
@@ -241,7 +241,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
                 If info.Apply(Nothing) Then
                     ' Remove the changed copy at Index + 1 before the original. Once the original
                     ' is removed, its Index no longer points at the pair.
-                    Me.SecondListView.Items(valueItem.Index + 1).Remove()
+                    Me.SecondListView.Items(Me.SecondListView.Items.IndexOf(valueItem) + 1).Remove()
                     valueItem.Remove()
                 End If
             Next valueItem
@@ -254,8 +254,8 @@ Partial Friend NotInheritable Class RegistrySearchForm
                 Dim keyItem As ListViewItem = keyItems(index)
                 Dim info As ItemTag = keyItem.Tag
                 If info.Apply(Nothing) Then
-                    Me.BackupLog.a("-" & SearchEngine.ReplaceTail(info.KeyPath, info.NewName))
-                    Me.SecondListView.Items(keyItem.Index + 1).Remove()
+                    Me.BackupLog.WriteLine("-" & SearchEngine.ReplaceTail(info.KeyPath, info.NewName))
+                    Me.SecondListView.Items(Me.SecondListView.Items.IndexOf(keyItem) + 1).Remove()
                     keyItem.Remove()
                     keyItems.RemoveAt(index)
                 Else
@@ -266,11 +266,11 @@ Partial Friend NotInheritable Class RegistrySearchForm
         Else
 
             ' 处理成功的
-            For Each item As ListViewItem In Me.SecondListView.CheckedItems
-                If item.Index Mod 2 = 0 Then
+            For Each item As ListViewItem In Me.SecondListView.CheckedItems.Cast(Of ListViewItem).ToArray()
+                If Me.SecondListView.Items.IndexOf(item) Mod 2 = 0 Then
                     Dim info As ItemTag = item.Tag
                     If info.Apply(Nothing) Then
-                        Me.SecondListView.Items(item.Index + 1).Remove()
+                        Me.SecondListView.Items(Me.SecondListView.Items.IndexOf(item) + 1).Remove()
                         item.Remove()
                     End If
                 End If
@@ -295,7 +295,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
         End If
         Return True
     End Function
-    Private Sub StartScan(ByVal sender As Object, ByVal e As System.EventArgs)
+    Private Sub StartScan(ByVal sender As Object, ByVal e As System.EventArgs) Handles DeleteButton.Click
         Me.ErrorIndicator.Clear()
         If Not Me.ValidateAndLoadOptions Then
             MessageBox.Show(MessageTexts(0), "!", MessageBoxButtons.OK, MessageBoxIcon.Error)
@@ -304,14 +304,14 @@ Partial Friend NotInheritable Class RegistrySearchForm
 
         ' Search-only runs skip ValidateInputs. On the replace path, a bad input sends the user to
         ' ThirdTabPage.
-        If Me.SearchOnlyRadio.Checked Then
-            SearchEngine.DeleteWholeKey = Me.TwelfthCheckBox.Checked
+        If Me.SilentDeleteRadioButton.Checked Then
+            SearchEngine.DeleteWholeKey = Me.FirstRadioButton.Checked
         ElseIf Not Me.ValidateInputs Then
-            Me.MainTabControl.SelectedTab = Me.ThirdTabPage
+            Me.HostedContentView.SelectedTab = Me.ThirdTabPage
             Exit Sub
         End If
 
-        If Not ControlHelper.a() Then Exit Sub
+        If MessageBox.Show(ArrayMath.GetString(Weekday.Thursday), "?", MessageBoxButtons.OKCancel, MessageBoxIcon.Question, MessageBoxDefaultButton.Button2) = DialogResult.Cancel Then Exit Sub
 
         ' The lists and the counter are reset only after every check has passed, so a rejected run
         ' leaves the previous results in place.
@@ -322,19 +322,19 @@ Partial Friend NotInheritable Class RegistrySearchForm
 
         If Me._logEnabled Then
             Me.BackupLog = New LogWriter
-            Me.StartBackupLog(Me.BackupLog, Me.ThirdCheckBox.Checked)
+            Me._MakeBackupHeader(Me.BackupLog, Me.SilentReplaceRadioButton.Checked)
         End If
 
 
-        Dim worker As BackgroundTask = (New BackgroundTask With {.a = True, .b = True})
-        If Me.SearchOnlyRadio.Checked Then
-            worker.a(New BackgroundTask.ScanCallback(AddressOf Me.ProcessTreeNodes))
+        Dim worker As BackgroundTask = (New BackgroundTask With {.WaitForCompletion = True, .IsBackground = True})
+        If Me.SilentDeleteRadioButton.Checked Then
+            worker.SetWork(New BackgroundTask.ScanCallback(AddressOf Me.ProcessTreeNodes))
         Else
-            worker.a(New BackgroundTask.ScanCallback(AddressOf Me.ProcessTreeNodesRecursive))
+            worker.SetWork(New BackgroundTask.ScanCallback(AddressOf Me.ProcessTreeNodesRecursive))
         End If
-        worker.a()
+        worker.Run()
 
-        If Me._logEnabled Then Me.SaveBackupLog(Me.BackupLog)
+        If Me._logEnabled Then Me._MakeBackup(Me.BackupLog)
 
     End Sub
 
@@ -352,7 +352,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
                 key = node.Tag
             Else
                 Try
-                    key = RegistryHelper.a(node.FullPath, False)
+                    key = RegistryHelper.OpenKeyWithAccess(node.FullPath, False)
                 Catch
                 End Try
             End If
@@ -385,7 +385,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
                 key = node.Tag
             Else
                 Try
-                    key = RegistryHelper.a(node.FullPath, False)
+                    key = RegistryHelper.OpenKeyWithAccess(node.FullPath, False)
                 Catch
                 End Try
             End If
@@ -407,9 +407,9 @@ Partial Friend NotInheritable Class RegistrySearchForm
         Me.ScanKeyValues(key, keyName, SearchEngine.FilterNames(key.Name))
     End Sub
     Private Sub ScanKeyValues(ByVal key As RegistryKey, ByVal keyName As String, ByVal filter As Boolean)
-        ' With filter set, a key for which ControlHelper.a returns True is skipped together with
+        ' With filter set, a key for which ControlHelper.ContainsPath returns True is skipped together with
         ' all its subkeys.
-        If filter AndAlso ControlHelper.a(SearchEngine.MatchedNames, key.Name) Then Exit Sub
+        If filter AndAlso ControlHelper.ContainsPath(SearchEngine.MatchedNames, key.Name) Then Exit Sub
 
         If SearchEngine.IncludeValueNames AndAlso SearchEngine.MatchesText(keyName) Then
             ' Once the key itself has been deleted, nothing below it is read.
@@ -481,19 +481,19 @@ Partial Friend NotInheritable Class RegistrySearchForm
         Me.FindDwordMatchesRecursive(key, SearchEngine.FilterNames(key.Name))
     End Sub
     Private Sub FindDwordMatchesRecursive(ByVal key As RegistryKey, ByVal filter As Boolean)
-        If filter AndAlso ControlHelper.a(SearchEngine.MatchedNames, key.Name) Then Exit Sub
+        If filter AndAlso ControlHelper.ContainsPath(SearchEngine.MatchedNames, key.Name) Then Exit Sub
 
         For Each valueName As String In key.GetValueNames
             Dim kind As RegistryValueKind = key.GetValueKind(valueName)
             If SearchEngine.ReplaceInData AndAlso kind = RegistryValueKind.DWord Then
-                ' GetValue returns a DWORD as Integer, and it goes through ByteConverter.a before
+                ' GetValue returns a DWORD as Integer, and it goes through ByteConverter.ToUnsigned before
                 ' being compared with FindDword.
-                Dim number As UInteger = ByteConverter.a(CInt(key.GetValue(valueName)))
+                Dim number As UInteger = ByteConverter.ToUnsigned(CInt(key.GetValue(valueName)))
                 If number = SearchEngine.FindDword Then
                     Me.DeleteValue(key.Name, valueName)
                 End If
             ElseIf SearchEngine.Recursive AndAlso kind = RegistryValueKind.QWord Then
-                Dim number As ULong = ByteConverter.a(CLng(key.GetValue(valueName)))
+                Dim number As ULong = ByteConverter.ToUnsigned(CLng(key.GetValue(valueName)))
                 If number = SearchEngine.FindQword Then
                     Me.DeleteValue(key.Name, valueName)
                 End If
@@ -512,7 +512,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
         Me.FindBinaryMatchesRecursive(key, SearchEngine.FilterNames(key.Name))
     End Sub
     Private Sub FindBinaryMatchesRecursive(ByVal key As RegistryKey, ByVal filter As Boolean)
-        If filter AndAlso ControlHelper.a(SearchEngine.MatchedNames, key.Name) Then Exit Sub
+        If filter AndAlso ControlHelper.ContainsPath(SearchEngine.MatchedNames, key.Name) Then Exit Sub
 
         For Each valueName As String In key.GetValueNames
             Dim kind As RegistryValueKind = key.GetValueKind(valueName)
@@ -539,11 +539,11 @@ Partial Friend NotInheritable Class RegistrySearchForm
     ''' exception the function falls through and returns False.
     ''' </summary>
     Private Function DeleteKey(ByVal keyPath As String) As Boolean
-        If Me._logEnabled Then Me.BackupLog.d(keyPath)
+        If Me._logEnabled Then Me.BackupLog.BackupKey(keyPath)
         Try
-            RegistryHelper.a(keyPath)
+            RegistryHelper.DeleteKey(keyPath)
             Me._changeCount += 1
-            Me.FourteenthColumnHeader.Text = Me._changeCount
+            Me.SilentCountLabel.Text = Me._changeCount
             Return True
         Catch
         End Try
@@ -553,19 +553,19 @@ Partial Friend NotInheritable Class RegistrySearchForm
     ''' </summary>
     Private Function DeleteValue(ByVal keyPath As String, ByVal valueName As String) As Boolean
         If SearchEngine.DeleteWholeKey Then
-            If Me._logEnabled Then Me.BackupLog.d(keyPath)
+            If Me._logEnabled Then Me.BackupLog.BackupKey(keyPath)
             Try
-                RegistryHelper.a(keyPath)
+                RegistryHelper.DeleteKey(keyPath)
                 Me._changeCount += 1
-                Me.FourteenthColumnHeader.Text = Me._changeCount
+                Me.SilentCountLabel.Text = Me._changeCount
                 Return True
             Catch
             End Try
         Else
-            If Me._logEnabled Then Me.BackupLog.a(keyPath, valueName, True)
-            RegistryHelper.a(keyPath, New String() {valueName})
+            If Me._logEnabled Then Me.BackupLog.BackupValue(keyPath, valueName, True)
+            RegistryHelper.DeleteValues(keyPath, New String() {valueName})
             Me._changeCount += 1
-            Me.FourteenthColumnHeader.Text = Me._changeCount
+            Me.SilentCountLabel.Text = Me._changeCount
             Return True
         End If
     End Function
@@ -578,11 +578,11 @@ Partial Friend NotInheritable Class RegistrySearchForm
     ''' subkeys. A subtree is therefore logged once, at its topmost matching key.
     ''' </summary>
     Private Sub ProcessKeyRecursive(ByVal key As RegistryKey, ByVal keyName As String, ByVal filter As Boolean, ByVal logKey As Boolean)
-        If filter AndAlso ControlHelper.a(SearchEngine.MatchedNames, key.Name) Then Exit Sub
+        If filter AndAlso ControlHelper.ContainsPath(SearchEngine.MatchedNames, key.Name) Then Exit Sub
 
         If SearchEngine.IncludeValueNames And logKey Then
             If SearchEngine.MatchesText(keyName) Then
-                Me.BackupLog.d(key.Name)
+                Me.BackupLog.BackupKey(key.Name)
                 logKey = False
             End If
         End If
@@ -648,17 +648,17 @@ Partial Friend NotInheritable Class RegistrySearchForm
         Me.DeleteDwordValues(key, SearchEngine.FilterNames(key.Name))
     End Sub
     Private Sub DeleteDwordValues(ByVal key As RegistryKey, ByVal filter As Boolean)
-        If filter AndAlso ControlHelper.a(SearchEngine.MatchedNames, key.Name) Then Exit Sub
+        If filter AndAlso ControlHelper.ContainsPath(SearchEngine.MatchedNames, key.Name) Then Exit Sub
 
         For Each valueName As String In key.GetValueNames
             Dim kind As RegistryValueKind = key.GetValueKind(valueName)
             If SearchEngine.ReplaceInData AndAlso kind = RegistryValueKind.DWord Then
-                Dim number As UInteger = ByteConverter.a(CInt(key.GetValue(valueName)))
+                Dim number As UInteger = ByteConverter.ToUnsigned(CInt(key.GetValue(valueName)))
                 If number = SearchEngine.FindDword Then
                     Me.WriteValue(key.Name, valueName, number, kind)
                 End If
             ElseIf SearchEngine.Recursive AndAlso kind = RegistryValueKind.QWord Then
-                Dim number As ULong = ByteConverter.a(CLng(key.GetValue(valueName)))
+                Dim number As ULong = ByteConverter.ToUnsigned(CLng(key.GetValue(valueName)))
                 If number = SearchEngine.FindQword Then
                     Me.WriteValue(key.Name, valueName, number, kind)
                 End If
@@ -681,7 +681,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
     End Sub
     Private Sub DeleteBinaryValues(ByVal key As RegistryKey, ByVal filter As Boolean)
 
-        If filter AndAlso ControlHelper.a(SearchEngine.MatchedNames, key.Name) Then Exit Sub
+        If filter AndAlso ControlHelper.ContainsPath(SearchEngine.MatchedNames, key.Name) Then Exit Sub
 
         For Each valueName As String In key.GetValueNames
             Dim kind As RegistryValueKind = key.GetValueKind(valueName)
@@ -707,20 +707,20 @@ Partial Friend NotInheritable Class RegistrySearchForm
 #Region "Replace String"
     Private Function WriteDefaultValue(ByVal keyPath As String, ByVal keyName As String) As Boolean
         Try
-            RegistryHelper.a(keyPath, SearchEngine.ReplaceMatches(keyName), SearchEngine.CreateMissingKeys)
-            Me._changeCount += 1 : Me.FourteenthColumnHeader.Text = Me._changeCount
+            RegistryHelper.RenameKeyPathOverwrite(keyPath, SearchEngine.ReplaceMatches(keyName), SearchEngine.CreateMissingKeys)
+            Me._changeCount += 1 : Me.SilentCountLabel.Text = Me._changeCount
             ' This log entry is written only after the call above succeeded. WriteValue, by
             ' contrast, logs before writing.
-            If Me._logEnabled Then Me.BackupLog.a("-" & SearchEngine.ReplaceTail(keyPath, keyName))
+            If Me._logEnabled Then Me.BackupLog.WriteLine("-" & SearchEngine.ReplaceTail(keyPath, keyName))
             Return True
         Catch
         End Try
     End Function
     Private Function WriteValue(ByVal keyPath As String, ByVal valueName As String) As Boolean
-        If Me._logEnabled Then Me.BackupLog.a(keyPath, valueName, True)
+        If Me._logEnabled Then Me.BackupLog.BackupValue(keyPath, valueName, True)
         Try
-            RegistryHelper.b(keyPath, valueName, SearchEngine.ReplaceMatches(valueName), SearchEngine.CreateMissingValues)
-            Me._changeCount += 1 : Me.FourteenthColumnHeader.Text = Me._changeCount
+            RegistryHelper.RenameValueOverwrite(keyPath, valueName, SearchEngine.ReplaceMatches(valueName), SearchEngine.CreateMissingValues)
+            Me._changeCount += 1 : Me.SilentCountLabel.Text = Me._changeCount
             Return True
         Catch
         End Try

@@ -48,11 +48,8 @@ Friend Class CommandLineLauncher
                     Return GetType(FastCleanupForm)
                 Case "/FreeMemory"
                     Return GetType(FreeMemoryForm)
-#If MiscTools Then
-                ' MiscForm is 015_part's Misc tools window, which is not in the build yet.
                 Case "/Misc"
                     Return GetType(MiscForm)
-#End If
                 Case "/DeleteOnReboot"
                     Return GetType(DeleteOnRebootForm)
                 Case "/RunEx"
