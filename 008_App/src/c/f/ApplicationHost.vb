@@ -112,12 +112,12 @@ Namespace c.f
         Public Sub Run() Implements IApplicationHost.Run
             If _singleInstance AndAlso Not ClaimInstance() Then Return
             Application.EnableVisualStyles()
-            AddHandler Application.ThreadException, AddressOf OnThreadException
             If Not _singleInstance AndAlso _startupHandlers IsNot Nothing Then
                 Dim e As New StartupEventArgs(_commandLine)
                 _startupHandlers.Invoke(Me, e)
                 If e.Cancel Then Return
             End If
+            AddHandler Application.ThreadException, AddressOf OnThreadException
             _mainForm = DirectCast(Activator.CreateInstance(_mainFormType), Form)
             If Visible Then
                 Application.Run(_mainForm)
@@ -127,6 +127,7 @@ Namespace c.f
                 If shown IsNot Nothing Then Application.Run(shown)
             End If
             If _instanceListener IsNot Nothing Then _instanceListener.Stop()
+            RemoveHandler Application.ThreadException, AddressOf OnThreadException
         End Sub
 
         Private Sub OnThreadException(ByVal sender As Object, ByVal e As ThreadExceptionEventArgs)
