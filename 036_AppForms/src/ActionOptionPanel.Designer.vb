@@ -26,7 +26,7 @@ Partial Class ActionOptionPanel
         Me.CbStartup = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox()
         Me.GroupManual = New ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup()
         Me.CbButton = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox()
-        Me.HotKeyBox = New Global.c.c.HotkeyEditor()
+        Me.HotKeyBox = New HotkeyEditor()
         Me.CbHotKey = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox()
         Me.CbMenu = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox()
         CType(Me.GroupAuto, System.ComponentModel.ISupportInitialize).BeginInit()
@@ -163,7 +163,7 @@ Partial Class ActionOptionPanel
     End Sub
     Friend WithEvents CbStartup As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
     Friend WithEvents CbButton As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
-    Friend WithEvents HotKeyBox As Global.c.c.HotkeyEditor
+    Friend WithEvents HotKeyBox As HotkeyEditor
     Friend WithEvents CbHotKey As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
     Friend WithEvents CbMenu As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
     Friend WithEvents GroupAuto As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup

@@ -23,7 +23,7 @@ Partial Class AlignOptionPanel
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.CbButton = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox()
-        Me.HotKeyBox = New Global.c.c.HotkeyEditor()
+        Me.HotKeyBox = New HotkeyEditor()
         Me.CbHotKey = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox()
         Me.CbMenu = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox()
         Me.DefaultAlignLabel = New ComponentFactory.Krypton.Toolkit.KryptonLabel()
@@ -111,7 +111,7 @@ Partial Class AlignOptionPanel
 
     End Sub
     Friend WithEvents CbButton As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
-    Friend WithEvents HotKeyBox As Global.c.c.HotkeyEditor
+    Friend WithEvents HotKeyBox As HotkeyEditor
     Friend WithEvents CbHotKey As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
     Friend WithEvents CbMenu As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
     Friend WithEvents DefaultAlignLabel As ComponentFactory.Krypton.Toolkit.KryptonLabel

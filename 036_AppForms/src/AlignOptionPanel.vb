@@ -6,6 +6,7 @@ Friend NotInheritable Class AlignOptionPanel
     Public Sub New()
 
         InitializeComponent()
+        DefaultAlignComboBox.Items.AddRange(New Object() {"Top left", "Top center", "Top right", "Middle left", "Center", "Middle right", "Bottom left", "Bottom center", "Bottom right"})
     End Sub
 
 End Class

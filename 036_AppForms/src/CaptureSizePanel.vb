@@ -3,7 +3,7 @@ Imports System.Text
 
 Friend NotInheritable Class CaptureSizePanel
     Inherits UserControl
-    Implements IValueControl, ITypedValue(Of String)
+    Implements IValueSetter, ITypedValue(Of String)
 
     Public Sub New()
         InitializeComponent()
@@ -21,15 +21,17 @@ Friend NotInheritable Class CaptureSizePanel
         CbBHeight.Enabled = CBHeight.Checked
     End Sub
 
-    Private Function _Get() As Object Implements IValueControl.[Get]
-        Return Me.GetSizeText()
-    End Function
+    Private ReadOnly Property _Get() As Object Implements IValueSetter.Value
+        Get
+            Return Me.GetSizeText()
+        End Get
+    End Property
 
-    Private Sub _set(ByVal data As Object) Implements IValueControl.[Set]
+    Private Sub _set(ByVal data As Object) Implements IValueSetter.Accept
         Me.SetSizeText(CType(data, String))
     End Sub
 
-    Private Function _Get_() As System.Type Implements IValueControl.Get_
+    Private Function _Get_() As System.Type
         Return GetType(String)
     End Function
 

@@ -1,5 +1,5 @@
 Friend NotInheritable Class CloseModeSelector
-    Implements c.IValueControl, c.ITypedValue(Of Integer)
+    Implements IValueSetter, c.ITypedValue(Of Integer)
 
 #Region " Methods "
     ''' <summary>
@@ -17,21 +17,23 @@ Friend NotInheritable Class CloseModeSelector
 
 #Region " Interface Implementations "
 
-    Private Function GetValue() As Object Implements c.IValueControl.G
-        Return Me.CloseMode
-    End Function
+    Private ReadOnly Property GetValue() As Object Implements IValueSetter.Value
+        Get
+            Return Me.CloseMode
+        End Get
+    End Property
 
-    Private Sub SetValue(ByVal v As Object) Implements c.IValueControl.Se
+    Private Sub SetValue(ByVal v As Object) Implements IValueSetter.Accept
         Me.SetCloseMode(CInt(v))
     End Sub
 
-    Private Function ReturnType() As Type Implements c.IValueControl.ReturnType
+    Private Function ReturnType() As Type
         Return GetType(Integer)
     End Function
     ''' <summary>
     ''' 0 means off, 1 ignores a Close button left-click, and 2 asks for confirmation.
     ''' </summary>
-    Public Function CloseMode() As Integer Implements c.ITypedValue(Of Integer).R
+    Public Function CloseMode() As Integer Implements c.ITypedValue(Of Integer).[Get]
         If CB.Checked Then
             If RBIgnore.Checked Then
                 Return 1
@@ -42,7 +44,7 @@ Friend NotInheritable Class CloseModeSelector
             Return 0
         End If
     End Function
-    Public Sub SetCloseMode(ByVal v As Integer) Implements c.ITypedValue(Of Integer).Se
+    Public Sub SetCloseMode(ByVal v As Integer) Implements c.ITypedValue(Of Integer).[Set]
         ' CB is set first so its handler's Confirm default is overridden by case 1. Any other
         ' value leaves the control unchanged.
         Select Case CInt(v)

@@ -1,16 +1,18 @@
 Friend NotInheritable Class DelaySelector
-    Implements c.IValueControl
+    Implements IValueSetter
 
-    Function GetValue() As Object Implements c.IValueControl.G
-        Return NUD.Value
-    End Function
+    ReadOnly Property GetValue() As Object Implements IValueSetter.Value
+        Get
+            Return NUD.Value
+        End Get
+    End Property
 
-    Sub SetValue(ByVal v As Object) Implements c.IValueControl.Se
+    Sub SetValue(ByVal v As Object) Implements IValueSetter.Accept
         ' Values outside 0 to Int32.MaxValue make NumericUpDown throw.
         NUD.Value = CDec(v)
     End Sub
 
-    Function ReturnType() As Type Implements c.IValueControl.ReturnType
+    Function ReturnType() As Type
         Return GetType(Integer)
     End Function
 End Class

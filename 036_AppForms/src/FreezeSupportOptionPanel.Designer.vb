@@ -24,7 +24,7 @@ Partial Class FreezeSupportOptionPanel
     Private Sub InitializeComponent()
         Me.CP1 = New ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
         Me.CBButton = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox
-        Me.SHK = New Global.c.c.HotkeyEditor
+        Me.SHK = New HotkeyEditor
         Me.CBHotKey = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox
         Me.CBMenu = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox
         Me.CP2 = New ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
@@ -193,7 +193,7 @@ Partial Class FreezeSupportOptionPanel
     End Sub
     Private WithEvents CP1 As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
     Friend WithEvents CBButton As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
-    Friend WithEvents SHK As Global.c.c.HotkeyEditor
+    Friend WithEvents SHK As HotkeyEditor
     Friend WithEvents CBHotKey As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
     Friend WithEvents CBMenu As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
     Private WithEvents CP2 As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup

@@ -1,16 +1,16 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
 Partial Class HiddenWindowsForm
-    Inherits Global.c.c.WindowFormBase
+    Inherits BaseForm
 
     'Form overrides dispose to clean up the component list.
     <System.Diagnostics.DebuggerNonUserCode()> _
-    Protected Overrides Sub Dispose3(ByVal disposing As Boolean)
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
         Try
             If disposing AndAlso components IsNot Nothing Then
                 components.Dispose()
             End If
         Finally
-            MyBase.Dispose3(disposing)
+            MyBase.Dispose(disposing)
         End Try
     End Sub
 

@@ -1,5 +1,5 @@
 Partial Friend NotInheritable Class HiddenWindowsForm
-    Inherits Global.c.c.WindowFormBase
+    Inherits BaseForm
 
     Sub New()
         InitializeComponent()
@@ -17,13 +17,14 @@ Partial Friend NotInheritable Class HiddenWindowsForm
     Public Sub RefreshProcessList()
         LV.Items.Clear()
         Dim LII As ListViewItem
-        For Each i As Global.c.WindowInfo In ShellWindow._openWindows
-            LII = LV.Items.Add(i.Caption)
-            LII.SubItems.Add(i.Process.MainModule.FileName)
+        For Each i As WindowInfo In ShellWindow._openWindows
+            LII = LV.Items.Add(i.Text)
+            LII.SubItems.Add(Process.GetProcessById(i.ProcessId).MainModule.FileName)
             ' Must equal the key used for the image added to IL below, or the row shows no icon.
             LII.ImageKey = i.Handle.ToString
+            ' A window without an icon shows none.
             Using p = i.GetIcon(True)
-                IL.Images.Add(i.Handle.ToString, p.ToBitmap)
+                If p IsNot Nothing Then IL.Images.Add(i.Handle.ToString, p.ToBitmap)
             End Using
             ' Show and ShowSysMenu read the WindowInfo back from Tag.
             LII.Tag = i
@@ -61,16 +62,16 @@ Partial Friend NotInheritable Class HiddenWindowsForm
     End Sub
 
     Private Sub Show(ByVal LII As ListViewItem)
-        Dim w As Global.c.WindowInfo = CType(LII.Tag, Global.c.WindowInfo)
-        w.Restore()
+        Dim w As WindowInfo = CType(LII.Tag, WindowInfo)
+        w.RestoreWindow()
         ' The row is removed only if restoring made the window visible, so a failed restore can be
         ' retried.
-        If w.IsVisible Then _
+        If w.IsTopLevel Then _
             LII.Remove()
     End Sub
 
     Private Sub ShowSysMenu(ByVal LII As ListViewItem)
-        Dim w As Global.c.WindowInfo = CType(LII.Tag, Global.c.WindowInfo)
+        Dim w As WindowInfo = CType(LII.Tag, WindowInfo)
         Dim tw As ShellWindow = ShellWindow.ActiveWindows.GetWindow(w.Handle)
         ' Nothing happens when the handle is no longer among the active windows.
         If tw IsNot Nothing Then _

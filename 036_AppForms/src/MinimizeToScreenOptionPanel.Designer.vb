@@ -23,7 +23,7 @@ Partial Class MinimizeToScreenOptionPanel
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.TitleButtonCheck = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox()
-        Me.HotkeyHost = New Global.c.c.HotkeyEditor()
+        Me.HotkeyHost = New HotkeyEditor()
         Me.HotkeyCheck = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox()
         Me.MenuCheck = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox()
         Me.PermanentCheck = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox()
@@ -263,7 +263,7 @@ Partial Class MinimizeToScreenOptionPanel
 
     End Sub
     Friend WithEvents TitleButtonCheck As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
-    Friend WithEvents HotkeyHost As Global.c.c.HotkeyEditor
+    Friend WithEvents HotkeyHost As HotkeyEditor
     Friend WithEvents HotkeyCheck As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
     Friend WithEvents MenuCheck As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
     Friend WithEvents PermanentCheck As ComponentFactory.Krypton.Toolkit.KryptonCheckBox

@@ -25,7 +25,7 @@ Partial Class MinimizeToTrayPanel
   <System.Diagnostics.DebuggerStepThrough()>
   Private Sub InitializeComponent()
     Me.EnableTitleButtonCheckBox = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox()
-    Me.SHK = New Global.c.c.HotkeyEditor()
+    Me.SHK = New HotkeyEditor()
     Me.HotkeyCheckBox = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox()
     Me.MenuCheckBox = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox()
     Me.PermanentCheckBox = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox()
@@ -248,7 +248,7 @@ Partial Class MinimizeToTrayPanel
 
   End Sub
   Friend WithEvents EnableTitleButtonCheckBox As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
-  Friend WithEvents SHK As Global.c.c.HotkeyEditor
+  Friend WithEvents SHK As HotkeyEditor
   Friend WithEvents HotkeyCheckBox As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
   Friend WithEvents MenuCheckBox As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
   Friend WithEvents PermanentCheckBox As ComponentFactory.Krypton.Toolkit.KryptonCheckBox

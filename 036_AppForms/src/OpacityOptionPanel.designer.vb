@@ -31,7 +31,7 @@ Partial Class OpacityOptionPanel
         Me.ChangeOnMouseLeaveCheck = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox
         Me.OnlyIfInactiveCheck = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox
         Me.TitleBarDoubleClickCheck = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox
-        Me.TC = New c.c.OptionTabControl
+        Me.TC = New RibbonTabControl
         Me.TP1 = New System.Windows.Forms.TabPage
         Me.ButMenuDown = New ComponentFactory.Krypton.Toolkit.KryptonButton
         Me.ButMenuUp = New ComponentFactory.Krypton.Toolkit.KryptonButton
@@ -39,16 +39,16 @@ Partial Class OpacityOptionPanel
         Me.ButMenuAdd = New ComponentFactory.Krypton.Toolkit.KryptonButton
         Me.ButMenuChange = New ComponentFactory.Krypton.Toolkit.KryptonButton
         Me.ButMenuDelete = New ComponentFactory.Krypton.Toolkit.KryptonButton
-        Me.MenuListView = New c.c.MenuList
+        Me.MenuListView = New ColumnListView
         Me.ColumnHeader1 = New System.Windows.Forms.ColumnHeader
         Me.TitleBarDoubleClickPreview = New OpacitySelector
         Me.DefaultOpacityLabel = New ComponentFactory.Krypton.Toolkit.KryptonLabel
         Me.DefaultOpacityPreview = New OpacitySelector
-        Me.HotKeyBox = New c.c.HotkeyEditor
+        Me.HotKeyBox = New HotkeyEditor
         Me.TP2 = New System.Windows.Forms.TabPage
-        Me.Line3Separator = New c.c.SeparatorLine
-        Me.Line2Separator = New c.c.SeparatorLine
-        Me.Line1Separator = New c.c.SeparatorLine
+        Me.Line3Separator = New GradientLabel
+        Me.Line2Separator = New GradientLabel
+        Me.Line1Separator = New GradientLabel
         Me.MoveResizeCheck = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox
         Me.MoveResizePreview = New OpacitySelector
         Me.MouseLeaveOpacityBox = New DelaySelector
@@ -59,7 +59,7 @@ Partial Class OpacityOptionPanel
         Me.ActivateOpacityBox = New DelaySelector
         Me.StartupPreview = New OpacitySelector
         Me.InactivatePreview = New OpacitySelector
-        Me.Guard = New c.c.ActionComponent
+        Me.Guard = New ActionComponent
         Me.TC.SuspendLayout()
         Me.TP1.SuspendLayout()
         Me.TP2.SuspendLayout()
@@ -202,7 +202,7 @@ Partial Class OpacityOptionPanel
         '
         'ButMenuDown
         '
-        Me.Guard.a(Me.ButMenuDown, UiResources.CommonText.Down)
+        Me.Guard.SetCommonText(Me.ButMenuDown, UiResources.CommonText.Down)
         Me.ButMenuDown.Location = New System.Drawing.Point(180, 191)
         Me.ButMenuDown.Name = "ButMenuDown"
         Me.ButMenuDown.Size = New System.Drawing.Size(100, 24)
@@ -217,7 +217,7 @@ Partial Class OpacityOptionPanel
         '
         'ButMenuUp
         '
-        Me.Guard.a(Me.ButMenuUp, UiResources.CommonText.Up)
+        Me.Guard.SetCommonText(Me.ButMenuUp, UiResources.CommonText.Up)
         Me.ButMenuUp.Location = New System.Drawing.Point(180, 162)
         Me.ButMenuUp.Name = "ButMenuUp"
         Me.ButMenuUp.Size = New System.Drawing.Size(100, 24)
@@ -242,7 +242,7 @@ Partial Class OpacityOptionPanel
         '
         'ButMenuAdd
         '
-        Me.Guard.a(Me.ButMenuAdd, UiResources.CommonText.Add)
+        Me.Guard.SetCommonText(Me.ButMenuAdd, UiResources.CommonText.Add)
         Me.ButMenuAdd.Location = New System.Drawing.Point(180, 104)
         Me.ButMenuAdd.Name = "ButMenuAdd"
         Me.ButMenuAdd.Size = New System.Drawing.Size(100, 24)
@@ -257,7 +257,7 @@ Partial Class OpacityOptionPanel
         '
         'ButMenuChange
         '
-        Me.Guard.a(Me.ButMenuChange, UiResources.CommonText.Change)
+        Me.Guard.SetCommonText(Me.ButMenuChange, UiResources.CommonText.Change)
         Me.ButMenuChange.Location = New System.Drawing.Point(180, 75)
         Me.ButMenuChange.Name = "ButMenuChange"
         Me.ButMenuChange.Size = New System.Drawing.Size(100, 24)
@@ -272,7 +272,7 @@ Partial Class OpacityOptionPanel
         '
         'ButMenuDelete
         '
-        Me.Guard.a(Me.ButMenuDelete, UiResources.CommonText.Delete)
+        Me.Guard.SetCommonText(Me.ButMenuDelete, UiResources.CommonText.Delete)
         Me.ButMenuDelete.Location = New System.Drawing.Point(180, 133)
         Me.ButMenuDelete.Name = "ButMenuDelete"
         Me.ButMenuDelete.Size = New System.Drawing.Size(100, 24)
@@ -383,7 +383,7 @@ Partial Class OpacityOptionPanel
         Me.Line3Separator.Name = "Line3"
         Me.Line3Separator.Size = New System.Drawing.Size(470, 1)
         Me.Line3Separator.TabIndex = 26
-        Me.Line3Separator.a(Nothing)
+        Me.Line3Separator.SetImage(Nothing)
         '
         'Line2Separator
         '
@@ -393,7 +393,7 @@ Partial Class OpacityOptionPanel
         Me.Line2Separator.Name = "Line2"
         Me.Line2Separator.Size = New System.Drawing.Size(470, 1)
         Me.Line2Separator.TabIndex = 25
-        Me.Line2Separator.a(Nothing)
+        Me.Line2Separator.SetImage(Nothing)
         '
         'Line1Separator
         '
@@ -403,7 +403,7 @@ Partial Class OpacityOptionPanel
         Me.Line1Separator.Name = "Line1"
         Me.Line1Separator.Size = New System.Drawing.Size(470, 1)
         Me.Line1Separator.TabIndex = 24
-        Me.Line1Separator.a(Nothing)
+        Me.Line1Separator.SetImage(Nothing)
         '
         'MoveResizeCheck
         '
@@ -532,21 +532,21 @@ Partial Class OpacityOptionPanel
     Friend WithEvents EnableTitleButtonCheck As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
     Friend WithEvents EnableWindowMenuCheck As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
     Friend WithEvents EnableHotKeyCheck As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
-    Friend WithEvents HotKeyBox As c.c.HotkeyEditor
+    Friend WithEvents HotKeyBox As HotkeyEditor
     Friend WithEvents ChangeOnInactivateCheck As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
     Friend WithEvents RestoreOnActivateCheck As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
     Friend WithEvents RestoreOnMouseEnterCheck As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
     Friend WithEvents ChangeOnMouseLeaveCheck As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
     Friend WithEvents OnlyIfInactiveCheck As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
     Friend WithEvents TitleBarDoubleClickCheck As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
-    Private WithEvents TC As c.c.OptionTabControl
+    Private WithEvents TC As RibbonTabControl
     Private WithEvents TP2 As System.Windows.Forms.TabPage
     Private WithEvents TP1 As System.Windows.Forms.TabPage
     Friend WithEvents TitleBarDoubleClickPreview As OpacitySelector
     Friend WithEvents DefaultOpacityLabel As ComponentFactory.Krypton.Toolkit.KryptonLabel
     Friend WithEvents DefaultOpacityPreview As OpacitySelector
     Private WithEvents SOMenu As OpacitySelector
-    Friend WithEvents MenuListView As c.c.MenuList
+    Friend WithEvents MenuListView As ColumnListView
     Private WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
     Private WithEvents ButMenuDelete As ComponentFactory.Krypton.Toolkit.KryptonButton
     Private WithEvents ButMenuChange As ComponentFactory.Krypton.Toolkit.KryptonButton
@@ -563,8 +563,8 @@ Partial Class OpacityOptionPanel
     Private WithEvents ButMenuUp As ComponentFactory.Krypton.Toolkit.KryptonButton
     Friend WithEvents StartupPreview As OpacitySelector
     Friend WithEvents InactivatePreview As OpacitySelector
-    Friend WithEvents Line1Separator As c.c.SeparatorLine
-    Friend WithEvents Line2Separator As c.c.SeparatorLine
-    Friend WithEvents Line3Separator As c.c.SeparatorLine
-    Private WithEvents Guard As c.c.ActionComponent
+    Friend WithEvents Line1Separator As GradientLabel
+    Friend WithEvents Line2Separator As GradientLabel
+    Friend WithEvents Line3Separator As GradientLabel
+    Private WithEvents Guard As ActionComponent
 End Class

@@ -12,8 +12,8 @@ Friend NotInheritable Class OpacityOptionPanel
         Me.InitializeComponent()
 
         ' Add any initialization after the InitializeComponent() call.
-        Me.TC.d()
-        c.ListViewHelper.b(Me.MenuListView)
+        Me.TC.SetTracksGlobalPalette(True)
+        ListViewHelper2.FitColumn(Me.MenuListView)
     End Sub
 #End Region
 
@@ -34,7 +34,7 @@ Friend NotInheritable Class OpacityOptionPanel
         ' Only a single selected item is changed. With none or several selected, the click does
         ' nothing, so one value is never written over many items.
         If Me.MenuListView.SelectedItems.Count = 1 Then
-            Me.MenuListView.SelectedItems(0).Text = Me.SOMenu.a()
+            Me.MenuListView.SelectedItems(0).Text = Me.SOMenu.OpacityText()
         End If
     End Sub
     '''<summary>
@@ -43,25 +43,25 @@ Friend NotInheritable Class OpacityOptionPanel
     Private Sub ButMenuAdd_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButMenuAdd.Click
         ' Appends the selector's current value at the end of the list. Nothing here checks for
         ' duplicates, so the same preset can appear twice.
-        Me.MenuListView.Items.Add(Me.SOMenu.a())
+        Me.MenuListView.Items.Add(Me.SOMenu.OpacityText())
     End Sub
     '''<summary>
     '''  Delete a menu item
     ''' </summary>
     Private Sub ButMenuDelete_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButMenuDelete.Click
-        c.ListViewHelper2.b(Me.MenuListView, c.ListViewHelper2.ListAction.Delete)
+        ListViewHelper2.DeleteSelected(Me.MenuListView)
     End Sub
     '''<summary>
     '''  Move down a menu item
     ''' </summary>
     Private Sub ButMenuDown_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButMenuDown.Click
-        c.ListViewHelper2.a(Me.MenuListView, c.MoveDirection.Down)
+        ListItemMover.MoveFirstSelectedItemUpOrDownInAListView(Me.MenuListView, c.MoveDirection.Down)
     End Sub
     '''<summary>
     '''  Move up a menu item
     ''' </summary>
     Private Sub ButMenuUp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButMenuUp.Click
-        c.ListViewHelper2.a(Me.MenuListView, c.MoveDirection.Up)
+        ListItemMover.MoveFirstSelectedItemUpOrDownInAListView(Me.MenuListView, c.MoveDirection.Up)
     End Sub
 #End Region
 End Class

@@ -1,5 +1,5 @@
 Friend NotInheritable Class OpacitySelector
-    Implements c.IValueControl, c.ITypedValue(Of String)
+    Implements IValueSetter, c.ITypedValue(Of String)
 
 #Region " Methods "
 
@@ -17,21 +17,23 @@ Friend NotInheritable Class OpacitySelector
 
 #Region " Interface Implementations "
 
-    Private Function GetValue() As Object Implements c.IValueControl.G
-        Return Me.OpacityText
-    End Function
-    Private Sub SetValue(ByVal v As Object) Implements c.IValueControl.Se
+    Private ReadOnly Property GetValue() As Object Implements IValueSetter.Value
+        Get
+            Return Me.OpacityText
+        End Get
+    End Property
+    Private Sub SetValue(ByVal v As Object) Implements IValueSetter.Accept
         Me.SetOpacityText(CStr(v))
     End Sub
-    Private Function ReturnType() As Type Implements c.IValueControl.ReturnType
+    Private Function ReturnType() As Type
         Return GetType(String)
     End Function
 
-    Public Function OpacityText() As String Implements c.ITypedValue(Of String).R
+    Public Function OpacityText() As String Implements c.ITypedValue(Of String).[Get]
         ' Returns "50%" in percent mode or a bare "128" in alpha mode.
         If RBOpacity.Checked Then Return NUDOpacity.Value & "%" Else Return NUDAlpha.Value
     End Function
-    Public Sub SetOpacityText(ByVal v As String) Implements c.ITypedValue(Of String).Se
+    Public Sub SetOpacityText(ByVal v As String) Implements c.ITypedValue(Of String).[Set]
         If v.EndsWith("%") Then RBOpacity.Checked = True : NUDOpacity.Value = v.TrimEnd("%"c) Else RBAlpha.Checked = True : NUDAlpha.Value = v
     End Sub
 

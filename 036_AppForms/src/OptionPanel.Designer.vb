@@ -28,13 +28,13 @@ Partial Class OptionPanel
         Me.ButSave = New System.Windows.Forms.ToolStripButton()
         Me.ButRefresh = New System.Windows.Forms.ToolStripButton()
         Me.ButReset = New System.Windows.Forms.ToolStripButton()
-        Me.TC = New c.c.OptionTabControl()
+        Me.TC = New RibbonTabControl()
         Me.GlobalTab = New System.Windows.Forms.TabPage()
         Me.CPSpecialHotKeys = New ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup()
-        Me.TurnOnOffRow = New c.c.HotkeyEditor()
+        Me.TurnOnOffRow = New HotkeyEditor()
         Me.TurnOnOffCheckBox = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox()
-        Me.ShowMenuExRow = New c.c.HotkeyEditor()
-        Me.ShowMenuRow = New c.c.HotkeyEditor()
+        Me.ShowMenuExRow = New HotkeyEditor()
+        Me.ShowMenuRow = New HotkeyEditor()
         Me.ShowMenuExCheckBox = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox()
         Me.ShowMenuCheckBox = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox()
         Me.CPButtonSkin = New ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup()
@@ -54,7 +54,7 @@ Partial Class OptionPanel
         Me.ResetActionButton = New System.Windows.Forms.ToolStripButton()
         Me.ActionTree = New System.Windows.Forms.TreeView()
         Me.TreeImages = New System.Windows.Forms.ImageList(Me.components)
-        Me.SplitContainer1 = New c.c.ActionComponent()
+        Me.SplitContainer1 = New ActionComponent()
         Me.TS.SuspendLayout()
         Me.TC.SuspendLayout()
         Me.GlobalTab.SuspendLayout()
@@ -448,7 +448,7 @@ Partial Class OptionPanel
     Private WithEvents ButSave As System.Windows.Forms.ToolStripButton
     Private WithEvents ButRefresh As System.Windows.Forms.ToolStripButton
     Private WithEvents ButReset As System.Windows.Forms.ToolStripButton
-    Private WithEvents TC As c.c.OptionTabControl
+    Private WithEvents TC As RibbonTabControl
     Friend WithEvents GlobalTab As System.Windows.Forms.TabPage
     Private WithEvents CPSpecialHotKeys As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
     Private WithEvents TPGeneral As System.Windows.Forms.TabPage
@@ -464,10 +464,10 @@ Partial Class OptionPanel
     Friend WithEvents ResetActionButton As System.Windows.Forms.ToolStripButton
     Private WithEvents CbB As System.Windows.Forms.ToolStripComboBox
     Friend WithEvents TurnOnOffCheckBox As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
-    Friend WithEvents ShowMenuExRow As c.c.HotkeyEditor
-    Friend WithEvents ShowMenuRow As c.c.HotkeyEditor
-    Private WithEvents SplitContainer1 As c.c.ActionComponent
-    Friend WithEvents TurnOnOffRow As c.c.HotkeyEditor
+    Friend WithEvents ShowMenuExRow As HotkeyEditor
+    Friend WithEvents ShowMenuRow As HotkeyEditor
+    Private WithEvents SplitContainer1 As ActionComponent
+    Friend WithEvents TurnOnOffRow As HotkeyEditor
     Friend WithEvents ShowMenuExCheckBox As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
     Friend WithEvents ShowMenuCheckBox As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
     Friend WithEvents EnableHotKeysCheckBox As ComponentFactory.Krypton.Toolkit.KryptonCheckBox

@@ -8,7 +8,7 @@ Friend NotInheritable Class OptionPanel
     Public Sub New()
         InitializeComponent()
         SplitContainer1.ApplyTexts()
-        ActionTree.ContextMenuStrip = New ContextMenuFactory().Create(ActionTree)
+        ActionTree.ContextMenuStrip = New ContextMenuFactory().InitMenu(TSAction)
     End Sub
 
     Public Property IsOpen As Boolean
@@ -36,7 +36,7 @@ Friend NotInheritable Class OptionPanel
         TPActions.Controls.Add(C)
         ' The control is tracked so the next reload can dispose it.
         _addedControls.Add(C)
-        CommonTextControl.AddCustomText(C)
+        SplitContainer1.ApplyTexts()
     End Sub
 #End Region
 
@@ -80,7 +80,7 @@ Friend NotInheritable Class OptionPanel
     End Sub
     Private Sub LoadCurrentAction()
         If _shell IsNot Nothing Then _shell.UnLoad()
-        _shell = ShellWindow.GetClass(_source)
+        _shell = ShellWindow.CreateForSettings(_source)
         _shell.InConstructer(Me)
         ' Old nodes and added controls must be cleared before LoadAction, or they stay next to the
         ' new ones.
@@ -193,7 +193,7 @@ Friend NotInheritable Class OptionPanel
         If CbB.SelectedIndex < 0 Then Exit Sub
         If _selectedRule Is Nothing Then
             _selectedRule = _windowRules(CbB.SelectedIndex)
-            _source = _selectedRule.DisplayName()
+            _source = _selectedRule.Source
             LoadCurrentAction()
             Exit Sub
         End If
@@ -202,7 +202,7 @@ Friend NotInheritable Class OptionPanel
         ' rule save nothing.
         _selectedRule.SaveTo(ShellWindow.StartMenuStore)
         _selectedRule = _windowRules(CbB.SelectedIndex)
-        _source = _selectedRule.DisplayName()
+        _source = _selectedRule.Source
         LoadCurrentAction()
     End Sub
 

@@ -48,20 +48,20 @@ Friend NotInheritable Class PointSizeSelector
     ''' <summary>
     ''' CInt rounds half to even: 50 percent of 1023 gives 512.
     ''' </summary>
-    Public Function CalculatePixels(ByVal MonitorHostingIt As Global.c.WindowInfo) As Integer
+    Public Function CalculatePixels(ByVal MonitorHostingIt As WindowInfo) As Integer
         Select Case Unit
             Case Is = SizeUnit.Pixel
                 Return PointSize
 
             Case Is = SizeUnit.PercentOfDesktop
                 If UseWidth Then
-                    Return CInt(Global.c.Display.a.a.Width * PointSize / 100)
+                    Return CInt(Display.Instance.Bounds.Width * PointSize / 100)
                 Else
-                    Return CInt(Global.c.Display.a.a.Height * PointSize / 100)
+                    Return CInt(Display.Instance.Bounds.Height * PointSize / 100)
                 End If
             Case Is = SizeUnit.PercentOfRegion
-                Dim bg As Global.c.ScreenRegion = MonitorHostingIt.a(Global.c.a.a.RegionKind.Desktop)
-                Dim br As Rectangle = bg.a
+                Dim bg As ScreenRegion = ScreenRegion.FromWindow(MonitorHostingIt.Handle, MonitorDefault.DefaultToNearest)
+                Dim br As Rectangle = bg.Bounds
                 If UseRegionOrigin Then
                     If UseWidth Then
                         ' Adds the region origin to give a screen position: X 1920, width 1280, 25

@@ -2,15 +2,15 @@
 ''' A topmost tool popup that hides instead of closing and keeps itself on screen.
 ''' </summary>
 Public Class PopupForm
-    Inherits c.c.ah
+    Inherits PopupFormBase
 
-    Protected Window As c.WindowInfo
+    Protected Window As WindowInfo
 
-    Public Property TargetWindow() As c.WindowInfo
+    Public Property TargetWindow() As WindowInfo
         Get
             Return Window
         End Get
-        Set(ByVal value As c.WindowInfo)
+        Set(ByVal value As WindowInfo)
             Window = value
         End Set
     End Property
@@ -23,12 +23,12 @@ Public Class PopupForm
         ' shown.
         Me.Size = Size.Empty
 
-        MyBase.a(c.c.ah.a.ToolWindow)
+        MyBase.SetWindowStyle(PopupFormBase.WindowStyle.ToolWindow)
 
         Me.TopMost = True
     End Sub
 
-    Protected Overrides ReadOnly Property a() As Boolean
+    Protected Overrides ReadOnly Property ShowWithoutActivation() As Boolean
         Get
             Return True
         End Get
@@ -37,9 +37,9 @@ Public Class PopupForm
     Protected Overrides Sub OnHandleCreated(ByVal e As EventArgs)
         MyBase.OnHandleCreated(e)
 
-        Dim win As New c.WindowInfo(Handle)
-        win.d(False)
-        win.b(True)
+        Dim win As New WindowInfo(Handle)
+        win.SetExStyle(WindowExStyle.WS_EX_APPWINDOW, False)
+        win.SetExStyle(WindowExStyle.WS_EX_TOOLWINDOW, True)
     End Sub
     Protected Overrides Sub OnVisibleChanged(ByVal e As EventArgs)
         If Visible Then
@@ -56,14 +56,14 @@ Public Class PopupForm
     ''' True.
     ''' </summary>
     Public Sub Reposition(Optional ByVal virtualScreen As Boolean = False)
-        Dim win As New c.WindowInfo(Me)
+        Dim win As New WindowInfo(Me)
 
-        Dim rect As Rectangle = c.a.b.af.a(win.a())
+        Dim rect As Rectangle = win.GetBounds().ToRectangle()
         Dim screen As Rectangle
         If virtualScreen Then
-            screen = c.ScreenRegion.a().a()
+            screen = Display.Instance.Bounds
         Else
-            screen = win.a(c.a.a.RegionKind.WorkingArea).a()
+            screen = ScreenRegion.FromWindow(win.Handle, MonitorDefault.DefaultToNearest).WorkingArea
         End If
 
         ' Right and bottom are fixed before left and top, so an oversized popup keeps its top-left
@@ -74,8 +74,8 @@ Public Class PopupForm
         If rect.Y < screen.Y Then rect.Y = screen.Y
 
         ' Moves only when the rectangle changed.
-        If win.a().a() <> rect Then
-            win.a(c.a.b.af.b(rect))
+        If win.GetBounds().ToRectangle() <> rect Then
+            win.SetBounds(NativeRect.FromRectangle(rect))
         End If
     End Sub
 
@@ -87,22 +87,22 @@ Public Class PopupForm
         Hide()
 
         If Window IsNot Nothing Then
-            Window.k()
+            Window.Activate()
         End If
     End Sub
 
-    Protected Overrides Sub b()
-        MyBase.b()
-        If MyBase.a IsNot Nothing Then
-            AddHandler MyBase.a.Deactivate, AddressOf Owner_Deactivate
+    Protected Overrides Sub OnOwnerAssigned()
+        MyBase.OnOwnerAssigned()
+        If MyBase.Owner IsNot Nothing Then
+            AddHandler MyBase.Owner.Deactivate, AddressOf Owner_Deactivate
         End If
     End Sub
     ''' <summary>
-    ''' Hides the popup whenever MyBase.a raises Deactivate.
+    ''' Hides the popup whenever MyBase.Owner raises Deactivate.
     ''' </summary>
     Private Sub Owner_Deactivate(ByVal sender As Object, ByVal e As EventArgs)
         If Window IsNot Nothing Then
-            Window.k()
+            Window.Activate()
         End If
 
         Hide()

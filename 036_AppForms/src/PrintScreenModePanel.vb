@@ -2,17 +2,19 @@ Imports c
 
 Friend NotInheritable Class PrintScreenModePanel
     Inherits UserControl
-    Implements IValueControl, ITypedValue(Of Integer)
+    Implements IValueSetter, ITypedValue(Of Integer)
 
-    Private Function _Get() As Object Implements IValueControl.[Get]
-        Return Me.GetSelectedMode()
-    End Function
+    Private ReadOnly Property _Get() As Object Implements IValueSetter.Value
+        Get
+            Return Me.GetSelectedMode()
+        End Get
+    End Property
 
-    Private Sub _set(ByVal data As Object) Implements IValueControl.[Set]
+    Private Sub _set(ByVal data As Object) Implements IValueSetter.Accept
         Me.SetSelectedMode(CType(data, Integer))
     End Sub
 
-    Private Function _Get_() As System.Type Implements IValueControl.Get_
+    Private Function _Get_() As System.Type
         Return GetType(Integer)
     End Function
 

@@ -35,7 +35,7 @@ Partial Class PriorityOptionPanel
         Me.StartupPanel = New ProcessPriorityPanel
         Me.MinimizeCheckBox = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox
         Me.StartupCheckBox = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox
-        Me.HotKeyBox = New Global.c.c.HotkeyEditor
+        Me.HotKeyBox = New HotkeyEditor
         CType(Me.ManualTriggersGroup, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.ManualTriggersGroup.Panel, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.ManualTriggersGroup.Panel.SuspendLayout()
@@ -261,6 +261,6 @@ Partial Class PriorityOptionPanel
     Friend WithEvents MinimizePanel As ProcessPriorityPanel
     Friend WithEvents InactivatePanel As ProcessPriorityPanel
     Friend WithEvents StartupPanel As ProcessPriorityPanel
-    Friend WithEvents HotKeyBox As Global.c.c.HotkeyEditor
+    Friend WithEvents HotKeyBox As HotkeyEditor
 
 End Class

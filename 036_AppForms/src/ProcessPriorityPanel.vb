@@ -2,7 +2,7 @@ Imports c
 
 Friend NotInheritable Class ProcessPriorityPanel
     Inherits UserControl
-    Implements IValueControl, ITypedValue(Of ProcessPriorityClass)
+    Implements IValueSetter, ITypedValue(Of ProcessPriorityClass)
 
     ''' <summary>
     ''' Parallel to _Data: combo item i maps to _Data(i), so both arrays must keep the same order
@@ -15,18 +15,20 @@ Friend NotInheritable Class ProcessPriorityPanel
         InitializeComponent()
         CbBPriority.Items.AddRange(_Text)
         ' A new panel starts on Normal.
-        CbBPriority.SelectedIndex = ListViewHelper2.FindIndex(_Data, ProcessPriorityClass.Normal)
+        CbBPriority.SelectedIndex = Array.IndexOf(_Data, ProcessPriorityClass.Normal)
     End Sub
 
-    Private Function _Get() As Object Implements IValueControl.[Get]
-        Return CInt(Me.GetPriority())
-    End Function
+    Private ReadOnly Property _Get() As Object Implements IValueSetter.Value
+        Get
+            Return CInt(Me.GetPriority())
+        End Get
+    End Property
 
-    Private Sub _set(ByVal data As Object) Implements IValueControl.[Set]
+    Private Sub _set(ByVal data As Object) Implements IValueSetter.Accept
         Me.SetPriority(CType(data, ProcessPriorityClass))
     End Sub
 
-    Private Function _Get_() As System.Type Implements IValueControl.Get_
+    Private Function _Get_() As System.Type
         Return GetType(ProcessPriorityClass)
     End Function
 
@@ -36,6 +38,6 @@ Friend NotInheritable Class ProcessPriorityPanel
     End Function
 
     Public Sub SetPriority(ByVal data As ProcessPriorityClass) Implements ITypedValue(Of ProcessPriorityClass).[Set]
-        CbBPriority.SelectedIndex = ListViewHelper2.FindIndex(_Data, data)
+        CbBPriority.SelectedIndex = Array.IndexOf(_Data, data)
     End Sub
 End Class

@@ -4,7 +4,7 @@
 Public NotInheritable Class LiveWindowRule
     Inherits WindowRule
 
-    Public LiveWindow As c.WindowInfo
+    Public LiveWindow As WindowInfo
 
     ''' <summary>
     ''' Only Clone uses this; every other rule starts from a live window.
@@ -12,18 +12,18 @@ Public NotInheritable Class LiveWindowRule
     Private Sub New()
 
     End Sub
-    Public Sub New(ByVal win As c.WindowInfo)
+    Public Sub New(ByVal win As WindowInfo)
         Me.LiveWindow = win
         ' The icon is cloned so this rule owns a bitmap it may dispose.
-        Me.Icon = DirectCast(win.a(True).ToBitmap().Clone(), Bitmap)
-        Me.ClassName = win.c()
-        Me.Caption = win.a()
-        Me.FilePath = win.a().MainModule.FileName
+        Me.Icon = DirectCast(win.GetIcon(True).ToBitmap().Clone(), Bitmap)
+        Me.ClassName = win.Name
+        Me.Caption = win.Text
+        Me.FilePath = Process.GetProcessById(win.ProcessId).MainModule.FileName
         ' Program holds the full path, so exact program matching compares the whole path.
         Me.Program = FilePath
 
         Name = DisplayName()
-        If ShellWindow.ExtendedStyles Then _bmpIconLarge = win.a()
+        If ShellWindow.ExtendedStyles Then _bmpIconLarge = win.GetIcon(True).ToBitmap()
     End Sub
 
     Private _bmpIconLarge As Bitmap
@@ -31,8 +31,8 @@ Public NotInheritable Class LiveWindowRule
         Get
             ' Refreshes from the live window only when both its checks pass; otherwise the last
             ' cached bitmap is returned.
-            If LiveWindow IsNot Nothing AndAlso LiveWindow.e() AndAlso LiveWindow.d() Then
-                _bmpIconLarge = LiveWindow.a()
+            If LiveWindow IsNot Nothing AndAlso LiveWindow.IsValid() AndAlso LiveWindow.IsTopLevel Then
+                _bmpIconLarge = LiveWindow.GetIcon(True).ToBitmap()
             End If
 
             Return _bmpIconLarge
@@ -42,6 +42,8 @@ Public NotInheritable Class LiveWindowRule
     Public Overrides Function Clone() As Object
         Dim copy As New LiveWindowRule()
         copy.Name = Name
+        copy.Enabled = Enabled
+        copy.FilePath = FilePath
         copy.MatchClassName = MatchClassName
         copy.ClassName = ClassName
         copy.MatchCaption = MatchCaption

@@ -6,7 +6,7 @@ Imports System.IO
 Public NotInheritable Class StoredWindowRule
     Inherits WindowRule
 
-    Private wmDef As c.SkinSource
+    Private wmDef As SkinSource
 
     Public StoredKey As String
 
@@ -16,22 +16,22 @@ Public NotInheritable Class StoredWindowRule
     ''' <summary>
     ''' Defaults equal WindowRule's field defaults, so a missing key reads as a fresh rule would.
     ''' </summary>
-    Public Sub New(ByVal section As c.SkinSource)
-        StoredKey = section.a()
+    Public Sub New(ByVal section As SkinSource)
+        StoredKey = section.Name
         Name = StoredKey
         wmDef = section
-        Me.Enabled = section.a(Of Boolean)("Enabled", True)
-        Me.MatchClassName = section.a(Of Boolean)("MatchClassName", True)
-        Me.ClassName = section.a(Of String)("ClassName", "")
-        Me.MatchCaption = section.a(Of Boolean)("MatchCaption", False)
-        Me.Caption = section.a(Of String)("Caption", "")
-        Me.ExactCaption = section.a(Of Boolean)("ExactCaption", True)
-        Me.MatchProgram = section.a(Of Boolean)("MatchProgram", True)
-        Me.Program = section.a(Of String)("Program", "")
-        ExactProgram = section.a(Of Boolean)("ExactProgram", True)
+        Me.Enabled = section.GetValueAs(Of Boolean)("Enabled", True)
+        Me.MatchClassName = section.GetValueAs(Of Boolean)("MatchClassName", True)
+        Me.ClassName = section.GetValueAs(Of String)("ClassName", "")
+        Me.MatchCaption = section.GetValueAs(Of Boolean)("MatchCaption", False)
+        Me.Caption = section.GetValueAs(Of String)("Caption", "")
+        Me.ExactCaption = section.GetValueAs(Of Boolean)("ExactCaption", True)
+        Me.MatchProgram = section.GetValueAs(Of Boolean)("MatchProgram", True)
+        Me.Program = section.GetValueAs(Of String)("Program", "")
+        ExactProgram = section.GetValueAs(Of Boolean)("ExactProgram", True)
 
         ' A missing icon or undecodable bytes throw inside the Try and leave Icon as Nothing.
-        Dim b() As Byte = DirectCast(section.a("Icon"), Byte())
+        Dim b() As Byte = DirectCast(section.GetValue("Icon"), Byte())
         Try
             Icon = New Bitmap(New MemoryStream(b))
         Catch
@@ -40,23 +40,23 @@ Public NotInheritable Class StoredWindowRule
     ''' <summary>
     ''' Ignores sect: the target is always the section this rule was loaded from.
     ''' </summary>
-    Protected Overrides Function GetOrCreateNode(ByVal sect As c.SkinSource) As c.SkinSource
-        wmDef.a(Name)
+    Protected Overrides Function GetOrCreateNode(ByVal sect As SkinSource) As SkinSource
+        wmDef.Name = Name
         Return wmDef
     End Function
 
-    Public ReadOnly Property Source() As c.SkinSource
+    Public ReadOnly Property Source() As SkinSource
         Get
             Return wmDef
         End Get
     End Property
 
-    Private _def As c.t
-    Public ReadOnly Property Definition() As c.t
+    Private _def As OptionReader
+    Public ReadOnly Property Definition() As OptionReader
         Get
             ' Built on first use and cached for the rule's lifetime.
             If _def Is Nothing Then
-                _def = New c.t(wmDef)
+                _def = New OptionReader(wmDef)
             End If
 
             Return _def
@@ -67,6 +67,7 @@ Public NotInheritable Class StoredWindowRule
     Public Overrides Function Clone() As Object
         Dim copy As New StoredWindowRule
         copy.Name = Name
+        copy.Enabled = Enabled
         copy.MatchClassName = MatchClassName
         copy.ClassName = ClassName
         copy.MatchCaption = MatchCaption
@@ -75,9 +76,21 @@ Public NotInheritable Class StoredWindowRule
         copy.MatchProgram = MatchProgram
         copy.Program = Program
         copy.ExactProgram = ExactProgram
-        ' Icon and section are shared with the original, not copied.
+        ' The icon is shared with the original. The section is copied, so the copy saves under its own
+        ' name and the original keeps its section.
         copy.Icon = Icon
-        copy.wmDef = wmDef
+        copy.wmDef = CopySection(wmDef)
+        Return copy
+    End Function
+
+    Private Shared Function CopySection(ByVal section As SkinSource) As SkinSource
+        Dim copy As New SkinSource With {.Name = section.Name}
+        For Each setting As SkinSource.Setting In section.Settings
+            copy.SetValue(setting.Key, setting.Value)
+        Next
+        For Each child As SkinSource In section.Childs
+            copy.Childs.AddNode(CopySection(child))
+        Next
         Return copy
     End Function
 End Class

@@ -23,7 +23,7 @@ Partial Class ResizeOptionPanel
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.TitleButtonCheckBox = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox
-        Me.ShortcutPanel = New c.c.HotkeyEditor
+        Me.ShortcutPanel = New HotkeyEditor
         Me.HotkeyCheckBox = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox
         Me.MenuCheckBox = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox
         Me.StartupSizeSelector = New App.Forms.CaptureSizePanel
@@ -33,16 +33,16 @@ Partial Class ResizeOptionPanel
         Me.ButMenuAdd = New ComponentFactory.Krypton.Toolkit.KryptonButton
         Me.ButMenuChange = New ComponentFactory.Krypton.Toolkit.KryptonButton
         Me.ButMenuDelete = New ComponentFactory.Krypton.Toolkit.KryptonButton
-        Me.MenuListView = New c.c.MenuList
+        Me.MenuListView = New ColumnListView
         Me.CH1 = New System.Windows.Forms.ColumnHeader
         Me.SSMenu = New App.Forms.CaptureSizePanel
-        Me.TC = New c.c.OptionTabControl
+        Me.TC = New RibbonTabControl
         Me.TP1 = New System.Windows.Forms.TabPage
         Me.DefaultSizeTextBox = New ComponentFactory.Krypton.Toolkit.KryptonTextBox
         Me.ButSetDefault = New ComponentFactory.Krypton.Toolkit.KryptonButton
         Me.LbDefaultSize = New ComponentFactory.Krypton.Toolkit.KryptonLabel
         Me.TP2 = New System.Windows.Forms.TabPage
-        Me.CHP = New c.c.ActionComponent
+        Me.CHP = New ActionComponent
         Me.TC.SuspendLayout()
         Me.TP1.SuspendLayout()
         Me.TP2.SuspendLayout()
@@ -313,7 +313,7 @@ Partial Class ResizeOptionPanel
 
     End Sub
     Friend WithEvents TitleButtonCheckBox As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
-    Friend WithEvents ShortcutPanel As c.c.HotkeyEditor
+    Friend WithEvents ShortcutPanel As HotkeyEditor
     Friend WithEvents HotkeyCheckBox As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
     Friend WithEvents MenuCheckBox As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
     Friend WithEvents StartupCheckBox As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
@@ -323,15 +323,15 @@ Partial Class ResizeOptionPanel
     Private WithEvents ButMenuAdd As ComponentFactory.Krypton.Toolkit.KryptonButton
     Private WithEvents ButMenuChange As ComponentFactory.Krypton.Toolkit.KryptonButton
     Private WithEvents ButMenuDelete As ComponentFactory.Krypton.Toolkit.KryptonButton
-    Friend WithEvents MenuListView As c.c.MenuList
+    Friend WithEvents MenuListView As ColumnListView
     Private WithEvents CH1 As System.Windows.Forms.ColumnHeader
     Private WithEvents SSMenu As App.Forms.CaptureSizePanel
-    Private WithEvents TC As c.c.OptionTabControl
+    Private WithEvents TC As RibbonTabControl
     Private WithEvents TP1 As System.Windows.Forms.TabPage
     Private WithEvents TP2 As System.Windows.Forms.TabPage
     Friend WithEvents DefaultSizeTextBox As ComponentFactory.Krypton.Toolkit.KryptonTextBox
     Private WithEvents ButSetDefault As ComponentFactory.Krypton.Toolkit.KryptonButton
     Private WithEvents LbDefaultSize As ComponentFactory.Krypton.Toolkit.KryptonLabel
-    Private WithEvents CHP As c.c.ActionComponent
+    Private WithEvents CHP As ActionComponent
 
 End Class

@@ -7,7 +7,7 @@ Friend NotInheritable Class ResizeOptionPanel : Inherits UserControl
         Me.InitializeComponent()
         ' Runs after InitializeComponent, because the single headerless column only exists once
         ' the designer code has built it.
-        ListViewHelper.LVSetWidthToBest(MenuListView)
+        ListViewHelper2.FitColumn(MenuListView)
     End Sub
 
     Private Sub MenuListView_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles MenuListView.SelectedIndexChanged
@@ -24,13 +24,13 @@ Friend NotInheritable Class ResizeOptionPanel : Inherits UserControl
         Me.MenuListView.Items.Add(Me.SSMenu.GetSizeText())
     End Sub
     Private Sub ButMenuDelete_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButMenuDelete.Click
-        ListViewHelper2.LVListDeleteSelected(Me.MenuListView, ListViewHelper2.ListAction.Delete)
+        ListViewHelper2.DeleteSelected(Me.MenuListView)
     End Sub
     Private Sub ButMenuDown_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButMenuDown.Click
-        ListViewHelper2.LVListMoveSelected(Me.MenuListView, MoveDirection.Down)
+        ListItemMover.MoveFirstSelectedItemUpOrDownInAListView(Me.MenuListView, MoveDirection.Down)
     End Sub
     Private Sub ButMenuUp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButMenuUp.Click
-        ListViewHelper2.LVListMoveSelected(Me.MenuListView, MoveDirection.Up)
+        ListItemMover.MoveFirstSelectedItemUpOrDownInAListView(Me.MenuListView, MoveDirection.Up)
     End Sub
 
     Private Sub ButSetDefault_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButSetDefault.Click

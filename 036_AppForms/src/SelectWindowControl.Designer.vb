@@ -35,10 +35,10 @@ Partial Class SelectWindowControl
         Me.RBProgramRelative = New ComponentFactory.Krypton.Toolkit.KryptonRadioButton()
         Me.RBProgramExact = New ComponentFactory.Krypton.Toolkit.KryptonRadioButton()
         Me.ButSelectProgram = New ComponentFactory.Krypton.Toolkit.KryptonButton()
-        Me.WF = New Global.c.c.FinderIcon()
+        Me.WF = New WindowPickerControl()
         Me.P2 = New System.Windows.Forms.Panel()
         Me.P1 = New System.Windows.Forms.Panel()
-        Me.DragImage = New Global.c.c.ActionComponent()
+        Me.DragImage = New ActionComponent()
         Me.L1 = New ComponentFactory.Krypton.Toolkit.KryptonLabel()
         Me.P2.SuspendLayout()
         Me.P1.SuspendLayout()
@@ -158,8 +158,8 @@ Partial Class SelectWindowControl
         Me.RBProgramExact.Values.ExtraText = ""
         Me.RBProgramExact.Values.Image = Nothing
         Me.RBProgramExact.Values.Text = "Match exactly"
-        Me.DragImage.a(Me.RBProgramExact, UiResources.CommonText.bh)
-        Me.DragImage.b(Me.RBProgramExact, False)
+        Me.DragImage.SetCommonText(Me.RBProgramExact, UiResources.CommonText.None)
+        Me.DragImage.SetShowText(Me.RBProgramExact, False)
         '
         'ButSelectProgram
         '
@@ -247,7 +247,7 @@ Partial Class SelectWindowControl
 
     End Sub
     Private WithEvents CBEnable As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
-    Private WithEvents WF As Global.c.c.FinderIcon
+    Private WithEvents WF As WindowPickerControl
     Private WithEvents TBName As ComponentFactory.Krypton.Toolkit.KryptonTextBox
     Private WithEvents CBClass As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
     Private WithEvents TBClass As ComponentFactory.Krypton.Toolkit.KryptonTextBox
@@ -262,7 +262,7 @@ Partial Class SelectWindowControl
     Private WithEvents ButSelectProgram As ComponentFactory.Krypton.Toolkit.KryptonButton
     Private WithEvents P2 As System.Windows.Forms.Panel
     Private WithEvents P1 As System.Windows.Forms.Panel
-    Private WithEvents DragImage As Global.c.c.ActionComponent
+    Private WithEvents DragImage As ActionComponent
     Private WithEvents L1 As ComponentFactory.Krypton.Toolkit.KryptonLabel
 
 End Class

@@ -7,8 +7,6 @@ Friend NotInheritable Class SelectWindowControl
 
         'This call is required by the Windows Form Designer.
         InitializeComponent()
-
-        WF.d()
     End Sub
 
     Public Property EnableChecked() As Boolean
@@ -46,15 +44,15 @@ Friend NotInheritable Class SelectWindowControl
         End Set
     End Property
 
-    Private Sub WindowSelected(ByVal win As Global.c.WindowInfo) Handles WF.IconChanged
-        TBClass.Text = win.c()
-        TBCaption.Text = win.a()
+    Private Sub WindowSelected(ByVal win As WindowInfo) Handles WF.WindowSelected
+        TBClass.Text = win.Name
+        TBCaption.Text = win.Text
         ' This resolves the selected window's process id to the full path of its main executable.
-        TBProgram.Text = System.Diagnostics.Process.GetProcessById(win.e()).MainModule.FileName
+        TBProgram.Text = System.Diagnostics.Process.GetProcessById(win.ProcessId).MainModule.FileName
         Try
         ' If the icon cannot be read, the failure is ignored and any earlier icon stays in
         ' windowIcon.
-        Me.windowIcon = win.a(True).ToBitmap
+        Me.windowIcon = win.GetIcon(True).ToBitmap
         Catch
         End Try
     End Sub
@@ -69,7 +67,7 @@ Friend NotInheritable Class SelectWindowControl
 
             ' Get the icon.
             Try
-                Me.windowIcon = Global.c.IconExtractor.d(Me.openDialog.FileName).ToBitmap
+                Me.windowIcon = ShellHelper.GetFileIcon(Me.openDialog.FileName, True).ToBitmap
             Catch
             End Try
         End If

@@ -21,7 +21,7 @@ Partial Class SendToMonitorOptionPanel
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.TitleButtonCheck = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox
-        Me.HotKeySection = New c.c.HotkeyEditor
+        Me.HotKeySection = New HotkeyEditor
         Me.HotKeyCheck = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox
         Me.WindowMenuCheck = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox
         Me.CP2 = New ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
@@ -36,7 +36,7 @@ Partial Class SendToMonitorOptionPanel
         Me.CP3 = New ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
         Me.SelectMonitorPanel = New PrintScreenModePanel
         Me.TLP1 = New System.Windows.Forms.TableLayoutPanel
-        Me.CB1 = New c.c.ActionComponent
+        Me.CB1 = New ActionComponent
         CType(Me.CP2, System.ComponentModel.ISupportInitialize).BeginInit()
         CType(Me.CP2.Panel, System.ComponentModel.ISupportInitialize).BeginInit()
         Me.CP2.Panel.SuspendLayout()
@@ -124,8 +124,8 @@ Partial Class SendToMonitorOptionPanel
         '
         'SelectMonitorButton
         '
-        Me.CB1.a(Me.SelectMonitorButton, UiResources.CommonText.SelectMonitor)
-        Me.CB1.b(Me.SelectMonitorButton, False)
+        Me.CB1.SetCommonText(Me.SelectMonitorButton, UiResources.CommonText.SelectMonitor)
+        Me.CB1.SetShowText(Me.SelectMonitorButton, False)
         Me.SelectMonitorButton.Location = New System.Drawing.Point(286, 6)
         Me.SelectMonitorButton.Name = "ButSelectMonitor"
         Me.SelectMonitorButton.Size = New System.Drawing.Size(25, 24)
@@ -313,7 +313,7 @@ Partial Class SendToMonitorOptionPanel
 
     End Sub
     Friend WithEvents HotKeyCheck As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
-    Friend WithEvents HotKeySection As c.c.HotkeyEditor
+    Friend WithEvents HotKeySection As HotkeyEditor
     Friend WithEvents WindowMenuCheck As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
     Private WithEvents CP2 As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
     Friend WithEvents StartupCheck As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
@@ -327,6 +327,6 @@ Partial Class SendToMonitorOptionPanel
     Private WithEvents TLP1 As System.Windows.Forms.TableLayoutPanel
     Friend WithEvents SelectMonitorPanel As PrintScreenModePanel
     Friend WithEvents SelectMonitorButton As ComponentFactory.Krypton.Toolkit.KryptonButton
-    Private WithEvents CB1 As c.c.ActionComponent
+    Private WithEvents CB1 As ActionComponent
 
 End Class

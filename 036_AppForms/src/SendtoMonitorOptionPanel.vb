@@ -7,7 +7,7 @@ Friend NotInheritable Class SendToMonitorOptionPanel
         ' This call is required by the Windows Form Designer.
         InitializeComponent()
         ' Add any initialization after the InitializeComponent() call.
-        Me.CB1.d()
+        Me.CB1.ApplyTexts()
     End Sub
 
 

@@ -40,7 +40,7 @@ Partial Friend NotInheritable Class ShellWindow
             Case WindowMessage.WM_NCDESTROY
                 ' WM_NCDESTROY closes this wrapper only when lParam is the host's handle. For
                 ' any other window the message goes on to the base procedure.
-                If m.LParam = Me._hostWindow.GetHandle() Then
+                If m.LParam = Me._hostWindow.Handle Then
                     Me.Close(CloseMode.Destroyed)
                 Else
                     MyBase.WndProc(m)
@@ -135,7 +135,7 @@ Partial Friend NotInheritable Class ShellWindow
     ''' cannot collide with them. The recursive calls also reset the counter, and the outermost
     ''' call sets it last.
     ''' </summary>
-    Private Sub RebuildMenu(ByVal menu As c.c.ContextMenu)
+    Private Sub RebuildMenu(ByVal menu As PopupMenu)
         For Each entry As MenuEntry In menu.Items
             Me._messageIds.Add(entry.Id)
             Me.RebuildMenu(entry.SubMenu)
@@ -161,9 +161,9 @@ Partial Friend NotInheritable Class ShellWindow
         ' Build is not called.
         If Me._hasMenuItems Then
             If menuHandle = IntPtr.Zero Then
-                Me._contextMenu = New c.c.ContextMenu()
+                Me._contextMenu = New PopupMenu()
             Else
-                Me._contextMenu = New c.c.ContextMenu(menuHandle)
+                Me._contextMenu = New PopupMenu(menuHandle)
                 Me._messageIds.Clear()
                 Me.RebuildMenu(Me._contextMenu)
             End If
@@ -184,11 +184,11 @@ Partial Friend NotInheritable Class ShellWindow
                     End If
                 End If
             Next
-            Me._contextMenu.Build()
+            Me._contextMenu.Expand()
         ElseIf menuHandle = IntPtr.Zero Then
-            Me._contextMenu = New c.c.ContextMenu()
+            Me._contextMenu = New PopupMenu()
         Else
-            Me._contextMenu = New c.c.ContextMenu(menuHandle)
+            Me._contextMenu = New PopupMenu(menuHandle)
         End If
     End Sub
 
@@ -210,7 +210,7 @@ Partial Friend NotInheritable Class ShellWindow
         NativeMethods.SetForegroundWindow(ownerHandle)
         ' TPM_RETURNCMD returns the chosen id instead of posting it. The id is then sent as
         ' WM_SYSCOMMAND so it takes the same route as a normal menu pick.
-        Dim menuItemId As Integer = Me._contextMenu.Show(ownerHandle, TrackPopupFlags.TPM_NONOTIFY Or TrackPopupFlags.TPM_RETURNCMD, Control.MousePosition)
+        Dim menuItemId As Integer = Me._contextMenu.ShowAndGetCommand(ownerHandle, TrackFlags.NoNotify Or TrackFlags.ReturnCommand, Control.MousePosition)
         Me._hostWindow.SendMessage(WindowMessage.WM_SYSCOMMAND, New IntPtr(menuItemId), IntPtr.Zero)
     End Sub
 
@@ -432,12 +432,12 @@ Partial Friend NotInheritable Class ShellWindow
     Private Sub CheckForeground()
         Dim lost As Boolean
         If Me._isCompact Then
-            Dim foreground As WindowInfo = WindowInfo.GetForeground()
+            Dim foreground As WindowInfo = NativeHelpers.GetForeground()
             If foreground Is Nothing Then
                 lost = True
             Else
                 foreground = foreground.GetRootOwner()
-                If foreground.GetHandle() <> Me._hostWindow.GetHandle() Then
+                If foreground.Handle <> Me._hostWindow.Handle Then
                     lost = True
                 End If
             End If
@@ -471,7 +471,7 @@ Partial Friend NotInheritable Class ShellWindow
             If PointHitTester.HitTest(pos, Me._pressedItem.GetBounds(), True) Then
                 If Me._pressedItem.HasPopup() Then
                     ' Any open popup is dismissed before the click action runs.
-                    TickTimer.Stop()
+                    _tickTimer.Stop()
                     _popupController.Hide()
                 End If
                 Me._pressedItem.PerformClick()

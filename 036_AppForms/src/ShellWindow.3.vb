@@ -6,7 +6,7 @@ Partial Friend NotInheritable Class ShellWindow
     Inherits NativeWindow
 
     Partial Private NotInheritable Class ScreenIconPlugin
-        Inherits ba
+        Inherits Feature
 
         Private _permanent As Boolean
         Private _useMenuToRemove As Boolean
@@ -19,7 +19,7 @@ Partial Friend NotInheritable Class ShellWindow
         Private _settingsPanel As MinimizeToScreenOptionPanel
 
         ''' <summary>
-        ''' Built on the first read and reused afterwards, so the aau.a pairings below run only once
+        ''' Built on the first read and reused afterwards, so the Settings.a pairings below run only once
         ''' per plugin instance.
         ''' </summary>
         Public Overrides ReadOnly Property BuildPanel() As UserControl
@@ -27,39 +27,39 @@ Partial Friend NotInheritable Class ShellWindow
                 If _settingsPanel Is Nothing Then
                     _settingsPanel = New MinimizeToScreenOptionPanel()
 
-                    ' Each aau.a call pairs a panel control with a setting key and a default. The
+                    ' Each Settings.a call pairs a panel control with a setting key and a default. The
                     ' keys "Button", "Menu", "HotKey" and "HotKeyCode" are the same in every
                     ' plugin panel here.
-                    aau.a(_settingsPanel.TitleButtonCheck, "Button", Me.a.q, False)
-                    aau.a(_settingsPanel.MenuCheck, "Menu", Me.a.r, False)
-                    aau.a(_settingsPanel.HotkeyCheck, "HotKey", Me.a.s, False)
-                    ' The hotkey control is disabled whenever aaw._hasTheme is set, and the same
+                    Settings.BindCheckBox(_settingsPanel.TitleButtonCheck, "Button", Me.Defaults.Button, False)
+                    Settings.BindCheckBox(_settingsPanel.MenuCheck, "Menu", Me.Defaults.Menu, False)
+                    Settings.BindCheckBox(_settingsPanel.HotkeyCheck, "HotKey", Me.Defaults.HotKey, False)
+                    ' The hotkey control is disabled whenever Owner._hasTheme is set, and the same
                     ' flag is passed as the last argument.
-                    aau.a(_settingsPanel.HotkeyHost, "HotKeyCode", ShellItem.a(Me.a.act), aaw._hasTheme)
-                    _settingsPanel.HotkeyHost.Enabled = Not aaw._hasTheme
+                    Settings.BindSetting(_settingsPanel.HotkeyHost, "HotKeyCode", Me.Defaults.HotKeyCode.Value, Owner._hasTheme)
+                    _settingsPanel.HotkeyHost.Enabled = Not Owner._hasTheme
 
-                    aau.a(_settingsPanel.CloseButtonCheck, "CloseButtonClick", Me.a.b, False)
+                    Settings.BindCheckBox(_settingsPanel.CloseButtonCheck, "CloseButtonClick", Me.Defaults.CloseButtonClick, False)
 
-                    ' The startup option is offered only with aaw._hasTheme. Otherwise the check
+                    ' The startup option is offered only with Owner._hasTheme. Otherwise the check
                     ' box stays visible but disabled.
-                    If aaw._hasTheme Then
-                        aau.a(_settingsPanel.StartupCheck, "StartUp", Me.a.acn, False)
+                    If Owner._hasTheme Then
+                        Settings.BindCheckBox(_settingsPanel.StartupCheck, "StartUp", Me.Defaults.StartUp, False)
                     Else
                         _settingsPanel.StartupCheck.Enabled = False
                     End If
 
-                    aau.a(_settingsPanel.InactivateCheck, "Inactivate", Me.a.f, False)
-                    aau.a(_settingsPanel.InactivateDelay, "InactivateDelay", Me.a.acq)
+                    Settings.BindCheckBox(_settingsPanel.InactivateCheck, "Inactivate", Me.Defaults.Inactivate, False)
+                    Settings.BindSetting(_settingsPanel.InactivateDelay, "InactivateDelay", Me.Defaults.InactivateDelay)
 
                     ' These four keys must match the ones written in SaveSettings, or the values
                     ' will not round-trip.
-                    aau.a(_settingsPanel.PermanentCheck, "Permanent", False)
-                    aau.a(_settingsPanel.UseMenuToRemoveCheck, "UseMenuToRemove", False)
-                    aau.a(_settingsPanel.TopMostCheck, "ScreenIconTopMost", True)
-                    aau.a(_settingsPanel.LargeIconCheck, "ScreenIconLargeIcon", True)
+                    Settings.BindCheckBox(_settingsPanel.PermanentCheck, "Permanent", False)
+                    Settings.BindCheckBox(_settingsPanel.UseMenuToRemoveCheck, "UseMenuToRemove", False)
+                    Settings.BindCheckBox(_settingsPanel.TopMostCheck, "ScreenIconTopMost", True)
+                    Settings.BindCheckBox(_settingsPanel.LargeIconCheck, "ScreenIconLargeIcon", True)
 
                     ' Called once, after every pairing above.
-                    aau.b()
+                    Settings.LoadControls()
                 End If
 
                 Return _settingsPanel
@@ -70,10 +70,10 @@ Partial Friend NotInheritable Class ShellWindow
         ''' Persists the four per-instance options under the same keys the panel uses.
         ''' </summary>
         Protected Overrides Sub SaveSettings()
-            aau.a("Permanent", _permanent)
-            aau.a("UseMenuToRemove", _useMenuToRemove)
-            aau.a("ScreenIconTopMost", _screenIconTopMost)
-            aau.a("ScreenIconLargeIcon", _screenIconLargeIcon)
+            Settings.Read("Permanent", CObj(_permanent))
+            Settings.Read("UseMenuToRemove", CObj(_useMenuToRemove))
+            Settings.Read("ScreenIconTopMost", CObj(_screenIconTopMost))
+            Settings.Read("ScreenIconLargeIcon", CObj(_screenIconLargeIcon))
         End Sub
 
         Public Overrides ReadOnly Property Icon() As Image
@@ -109,7 +109,7 @@ Partial Friend NotInheritable Class ShellWindow
 
             Public _allowToggle As Boolean
 
-            Private _frame As Global.c.b3 = Global.c.b3.b(Global.c.b3.IconStyle.b)
+            Private _frame As ThemeSource = ThemeSource.FromMode(ThemeSource.PaletteMode.Normal)
             Private Const _borderWidth As Integer = 4
             ''' <summary>
             ''' The icon sizes include the 4-pixel border on each side: 24 = 4 + 16 + 4 and 40 = 4 +
@@ -137,7 +137,7 @@ Partial Friend NotInheritable Class ShellWindow
                 ' default position.
                 Me.StartPosition = FormStartPosition.Manual
 
-                _dragger.a(True)
+                _dragger.ShowAlways = True
             End Sub
 
             ''' <summary>
@@ -198,10 +198,10 @@ Partial Friend NotInheritable Class ShellWindow
                     Me.Location = MousePosition - CType(_dragStartCursor, Size) + CType(_dragStartLocation, Size)
 
                     If Me._locked = False Then
-                        If _state = PointerState.Pressed AndAlso Not PointHitTester.a(mevent.Location, Me.DisplayRectangle, True) Then
+                        If _state = PointerState.Pressed AndAlso Not PointHitTester.HitTest(mevent.Location, Me.DisplayRectangle, True) Then
                             _state = PointerState.Hover
                             Me.Invalidate()
-                        ElseIf _state = PointerState.Hover AndAlso PointHitTester.a(mevent.Location, Me.DisplayRectangle, True) Then
+                        ElseIf _state = PointerState.Hover AndAlso PointHitTester.HitTest(mevent.Location, Me.DisplayRectangle, True) Then
                             _state = PointerState.Pressed
                             Me.Invalidate()
                         End If
@@ -273,16 +273,16 @@ Partial Friend NotInheritable Class ShellWindow
 
             Public Property Title() As String
                 Get
-                    Return _dragger.a(Me)
+                    Return _dragger.GetToolTip(Me)
                 End Get
                 Set(ByVal value As String)
-                    _dragger.a(Me, value)
+                    _dragger.SetToolTip(Me, value)
                 End Set
             End Property
 
             Protected Overrides Sub OnPaint(ByVal e As PaintEventArgs)
                 Dim g As Graphics
-                Dim paintState As Global.c.b3.a
+                Dim paintState As ThemeSource.ButtonDrawState
 
                 g = e.Graphics
 
@@ -290,25 +290,25 @@ Partial Friend NotInheritable Class ShellWindow
                     ' A locked icon always paints with the pressed style, whatever the pointer is
                     ' doing. A disabled form uses its own style ahead of all others.
                     If _locked = True Then
-                        paintState = Global.c.b3.a.d
+                        paintState = ThemeSource.ButtonDrawState.Down
                     Else
                         Select Case _state
                             Case PointerState.Idle
                                 If Me.Focused = True Then
-                                    paintState = Global.c.b3.a.b
+                                    paintState = ThemeSource.ButtonDrawState.Focused
                                 Else
-                                    paintState = Global.c.b3.a.a
+                                    paintState = ThemeSource.ButtonDrawState.Normal
                                 End If
                             Case PointerState.Hover
-                                paintState = Global.c.b3.a.c
+                                paintState = ThemeSource.ButtonDrawState.Hover
                             Case PointerState.Pressed
-                                paintState = Global.c.b3.a.d
+                                paintState = ThemeSource.ButtonDrawState.Down
                         End Select
                     End If
                 Else
-                    paintState = Global.c.b3.a.e
+                    paintState = ThemeSource.ButtonDrawState.Disabled
                 End If
-                _frame.b(g, Me.DisplayRectangle, paintState)
+                _frame.Draw(g, Me.DisplayRectangle, paintState)
 
                 ' Icons of 4 * 8 = 32 and 4 * 4 = 16 pixels at a 4-pixel inset exactly fill the
                 ' 40- and 24-pixel forms.
@@ -328,10 +328,10 @@ Partial Friend NotInheritable Class ShellWindow
     ''' Captures the window through a shared capturer and sends the image to the clipboard or a
     ''' file. Capture mode, window mode and saving mode each persist as integers.
     ''' </summary>
-    Private NotInheritable Class TakeSnapshotPlugin
-        Inherits ba
+    Partial Private NotInheritable Class TakeSnapshotPlugin
+        Inherits Feature
 
-        Private Shared _snapshotKind As ba.ct
+        Private Shared _snapshotKind As Feature.FeatureKind
 
         Private Shared ReadOnly _captureModeLabels() As String
 
@@ -339,12 +339,12 @@ Partial Friend NotInheritable Class ShellWindow
 
         Private Shared ReadOnly _savingModeLabels() As String
 
-        Private Shared _capturer As Global.c.bz
+        Private Shared _capturer As WindowCapturer
 
         Private Shared _saveDialog As SaveFileDialog
-        Private _captureMode As dl
-        Private _captureWindowMode As Global.c.a0
-        Private _savingMode As dm
+        Private _captureMode As CaptureMode
+        Private _captureWindowMode As CaptureWindowMode
+        Private _savingMode As SnapshotSaving
 
         Private Shared _icon As Bitmap
 
@@ -354,7 +354,7 @@ Partial Friend NotInheritable Class ShellWindow
             MyBase.New(owner)
         End Sub
 
-        Protected Overrides ReadOnly Property PluginKind() As ba.ct
+        Protected Overrides ReadOnly Property PluginKind() As Feature.FeatureKind
             Get
                 Return _snapshotKind
             End Get
@@ -380,60 +380,60 @@ Partial Friend NotInheritable Class ShellWindow
         Protected Overrides Sub LoadSettings()
             MyBase.LoadSettings()
 
-            Me._captureMode = aau.a(Of dl)("CaptureMode", dl.a)
+            Me._captureMode = Settings.Read(Of CaptureMode)("CaptureMode", CaptureMode.Window)
 
-            Me._captureWindowMode = aau.a(Of Global.c.a0)("CaptureWindowMode", Global.c.a0.a)
-            Me._savingMode = aau.a(Of dm)("SnapshotSavingMode", dm.a)
+            Me._captureWindowMode = Settings.Read(Of CaptureWindowMode)("CaptureWindowMode", CaptureWindowMode.Screen)
+            Me._savingMode = Settings.Read(Of SnapshotSaving)("SnapshotSavingMode", SnapshotSaving.Clipboard)
         End Sub
 
         Protected Overrides Sub SaveSettings()
             MyBase.SaveSettings()
 
-            aau.a("CaptureMode", CInt(Me._captureMode))
-            aau.a("CaptureWindowMode", CInt(Me._captureWindowMode))
-            aau.a("SnapshotSavingMode", CInt(Me._savingMode))
+            Settings.Read("CaptureMode", CObj(CInt(Me._captureMode)))
+            Settings.Read("CaptureWindowMode", CObj(CInt(Me._captureWindowMode)))
+            Settings.Read("SnapshotSavingMode", CObj(CInt(Me._savingMode)))
         End Sub
 
         Protected Overrides Sub BuildMenu()
-            Me.abv = New Global.c.c.ContextMenu
+            Me.SubMenu = New PopupMenu
             Dim count As Integer
 
             ' Enum values double as indexes into the label arrays, so each array needs an entry
             ' for every value the loop covers.
-            For mode As dl = dl.a To dl.c
-                Dim item As New MenuEntry(_captureModeLabels(mode), aaw.AllocateMenuId())
+            For mode As CaptureMode = CaptureMode.Window To CaptureMode.ApplicationWindows
+                Dim item As New MenuEntry(_captureModeLabels(mode), Owner.AllocateMenuId())
                 ' The enum value is stored on the item so OnAction can tell the three groups apart
                 ' by its type.
-                item.b = mode
-                item.j(True)
-                item.d(mode = Me._captureMode)
-                Me.abv.a(item)
+                item.Tag = mode
+                item.RadioCheck = True
+                item.Checked = mode = Me._captureMode
+                Me.SubMenu.Add(item)
                 count += 1
             Next
 
             Dim separator As New MenuEntry()
-            separator.e(True)
-            Me.abv.a(separator)
+            separator.IsSeparator = True
+            Me.SubMenu.Add(separator)
 
-            For windowMode As Global.c.a0 = Global.c.a0.a To Global.c.a0.b
-                Dim item As New MenuEntry(_captureWindowLabels(CInt(windowMode)), aaw.AllocateMenuId())
-                item.b = windowMode
-                item.j(True)
-                item.d(windowMode = Me._captureWindowMode)
-                Me.abv.a(item)
+            For windowMode As CaptureWindowMode = CaptureWindowMode.Screen To CaptureWindowMode.Print
+                Dim item As New MenuEntry(_captureWindowLabels(CInt(windowMode)), Owner.AllocateMenuId())
+                item.Tag = windowMode
+                item.RadioCheck = True
+                item.Checked = windowMode = Me._captureWindowMode
+                Me.SubMenu.Add(item)
                 count += 1
             Next
 
             separator = New MenuEntry()
-            separator.e(True)
-            Me.abv.a(separator)
+            separator.IsSeparator = True
+            Me.SubMenu.Add(separator)
 
-            For saving As dm = dm.a To dm.b
-                Dim item As New MenuEntry(_savingModeLabels(CInt(saving)), aaw.AllocateMenuId())
-                item.b = saving
-                item.j(True)
-                item.d(saving = Me._savingMode)
-                Me.abv.a(item)
+            For saving As SnapshotSaving = SnapshotSaving.Clipboard To SnapshotSaving.File
+                Dim item As New MenuEntry(_savingModeLabels(CInt(saving)), Owner.AllocateMenuId())
+                item.Tag = saving
+                item.RadioCheck = True
+                item.Checked = saving = Me._savingMode
+                Me.SubMenu.Add(item)
                 count += 1
             Next
         End Sub
@@ -444,31 +444,31 @@ Partial Friend NotInheritable Class ShellWindow
             End Get
         End Property
 
-        Protected Overrides Sub OnAction(ByVal menuItemClickType As ba.cv, Optional ByVal param As Object = Nothing)
+        Protected Overrides Sub OnAction(ByVal menuItemClickType As Feature.Trigger, Optional ByVal param As Object = Nothing)
             Select Case menuItemClickType
-                Case ba.cv.a, ba.cv.c
+                Case Feature.Trigger.Button, Feature.Trigger.HotKey
                     Me.CaptureAndSave()
 
-                Case ba.cv.b
+                Case Feature.Trigger.MenuItem
                     Dim item As MenuEntry = CType(param, MenuEntry)
 
                     ' An item whose h() is true is left as it is.
-                    If item.h() = True Then Exit Sub
+                    If item.Checked = True Then Exit Sub
 
                     ' Each choice is saved as soon as it is picked, not only in SaveSettings.
-                    item.d(True)
+                    item.Checked = True
 
-                    If TypeOf item.b Is dl Then
-                        Me._captureMode = CType(item.b, dl)
-                        aau.a("CaptureMode", CInt(Me._captureMode))
+                    If TypeOf item.Tag Is CaptureMode Then
+                        Me._captureMode = CType(item.Tag, CaptureMode)
+                        Settings.Read("CaptureMode", CObj(CInt(Me._captureMode)))
 
-                    ElseIf TypeOf item.b Is Global.c.a0 Then
-                        Me._captureWindowMode = CType(item.b, Global.c.a0)
-                        aau.a("CaptureWindowMode", CInt(Me._captureWindowMode))
+                    ElseIf TypeOf item.Tag Is CaptureWindowMode Then
+                        Me._captureWindowMode = CType(item.Tag, CaptureWindowMode)
+                        Settings.Read("CaptureWindowMode", CObj(CInt(Me._captureWindowMode)))
 
-                    ElseIf TypeOf item.b Is dm Then
-                        Me._savingMode = CType(item.b, dm)
-                        aau.a("SnapshotSavingMode", CInt(Me._savingMode))
+                    ElseIf TypeOf item.Tag Is SnapshotSaving Then
+                        Me._savingMode = CType(item.Tag, SnapshotSaving)
+                        Settings.Read("SnapshotSavingMode", CObj(CInt(Me._savingMode)))
                     End If
             End Select
         End Sub
@@ -478,15 +478,15 @@ Partial Friend NotInheritable Class ShellWindow
 
             ' The capturer is shared by all instances, so its mode is set again before every
             ' capture.
-            _capturer.a = Me._captureWindowMode
+            _capturer.WindowMode = Me._captureWindowMode
 
             Select Case Me._captureMode
-                Case dl.a
-                    image = _capturer.a(New WindowInfo() {aav})
-                Case dl.b
-                    image = _capturer.b(aav)
-                Case dl.c
-                    image = _capturer.a(aav)
+                Case CaptureMode.Window
+                    image = _capturer.Capture(New WindowInfo() {Window})
+                Case CaptureMode.ClientArea
+                    image = _capturer.CaptureClientArea(Window)
+                Case CaptureMode.ApplicationWindows
+                    image = _capturer.CaptureApplication(Window)
             End Select
 
             ' Nothing is copied or saved when the capture returns no image.
@@ -494,21 +494,21 @@ Partial Friend NotInheritable Class ShellWindow
 
             Try
                 Select Case Me._savingMode
-                    Case dm.a
+                    Case SnapshotSaving.Clipboard
                         Clipboard.SetImage(image)
 
-                    Case dm.b
+                    Case SnapshotSaving.File
                         ' The dialog is created once and reused. The filter is set only at
                         ' creation, while the title is reset on every save.
                         If _saveDialog Is Nothing Then
                             _saveDialog = New SaveFileDialog
-                            _saveDialog.Filter = ListViewHelper2.b(True)
+                            _saveDialog.Filter = ListViewHelper2.ImageFilter(True)
                         End If
 
-                        _saveDialog.Title = "Save snapshot of """ & aav.a() & """ "
+                        _saveDialog.Title = "Save snapshot of """ & Window.Text & """ "
 
                         If _saveDialog.ShowDialog() = Windows.Forms.DialogResult.OK Then
-                            ListViewHelper2.a(image, _saveDialog.FileName)
+                            ListViewHelper2.SaveImage(image, _saveDialog.FileName)
                         End If
                 End Select
 
@@ -525,26 +525,26 @@ Partial Friend NotInheritable Class ShellWindow
                 If _snapshotPanel Is Nothing Then
                     _snapshotPanel = New TakeSnapshotOptionPanel()
 
-                    aau.a(_snapshotPanel.TitleCheckBox, "Button", Me.a.q, False)
-                    aau.a(_snapshotPanel.MenuCheckBox, "Menu", Me.a.r, False)
-                    aau.a(_snapshotPanel.HotkeyCheckBox, "HotKey", Me.a.s, False)
+                    Settings.BindCheckBox(_snapshotPanel.TitleCheckBox, "Button", Me.Defaults.Button, False)
+                    Settings.BindCheckBox(_snapshotPanel.MenuCheckBox, "Menu", Me.Defaults.Menu, False)
+                    Settings.BindCheckBox(_snapshotPanel.HotkeyCheckBox, "HotKey", Me.Defaults.HotKey, False)
 
-                    aau.a(_snapshotPanel.HotkeyPanel, "HotKeyCode", ShellItem.a(Me.a.act), aaw._hasTheme)
-                    _snapshotPanel.HotkeyPanel.Enabled = Not aaw._hasTheme
+                    Settings.BindSetting(_snapshotPanel.HotkeyPanel, "HotKeyCode", Me.Defaults.HotKeyCode.Value, Owner._hasTheme)
+                    _snapshotPanel.HotkeyPanel.Enabled = Not Owner._hasTheme
 
-                    aau.a(_snapshotPanel.CaptureModeComboBox.ComboBox, "CaptureMode", 0, False)
+                    Settings.BindComboBox(_snapshotPanel.CaptureModeComboBox.ComboBox, "CaptureMode", 0, False)
 
-                    aau.b()
+                    Settings.LoadControls()
 
-                    ' Region maps to a0.a and clipboard maps to dm.a here. ApplySettings writes 0
+                    ' Region maps to a0.a and clipboard maps to SnapshotSaving.Clipboard here. ApplySettings writes 0
                     ' for those same buttons, so both places must change together.
-                    If Me._captureWindowMode = Global.c.a0.a Then
+                    If Me._captureWindowMode = CaptureWindowMode.Screen Then
                         _snapshotPanel.RegionRadioButton.Checked = True
                     Else
                         _snapshotPanel.PrintRadioButton.Checked = True
                     End If
 
-                    If Me._savingMode = dm.a Then
+                    If Me._savingMode = SnapshotSaving.Clipboard Then
                         _snapshotPanel.ClipboardRadioButton.Checked = True
                     Else
                         _snapshotPanel.FileRadioButton.Checked = True
@@ -559,9 +559,9 @@ Partial Friend NotInheritable Class ShellWindow
             MyBase.ApplySettings()
 
             ' Writes 0 for the region or clipboard choice and 1 for the other; LoadSettings reads
-            ' these back as the a0 and dm enums.
-            aau.a("CaptureWindowMode", If(_snapshotPanel.RegionRadioButton.Checked, 0, 1))
-            aau.a("SnapshotSavingMode", If(_snapshotPanel.ClipboardRadioButton.Checked, 0, 1))
+            ' these back as the a0 and SnapshotSaving enums.
+            Settings.Read("CaptureWindowMode", CObj(If(_snapshotPanel.RegionRadioButton.Checked, 0, 1)))
+            Settings.Read("SnapshotSavingMode", CObj(If(_snapshotPanel.ClipboardRadioButton.Checked, 0, 1)))
         End Sub
 
         Public Overrides Sub Dispose()
@@ -575,15 +575,15 @@ Partial Friend NotInheritable Class ShellWindow
     ''' all monitors. Ratio, print-screen mode and the map are shared by all instances, while
     ''' startup monitor and keep-ratio are per instance.
     ''' </summary>
-    Private NotInheritable Class SendToMonitorPlugin
-        Inherits ba
+    Partial Private NotInheritable Class SendToMonitorPlugin
+        Inherits Feature
 
-        Private Shared _renderer As Global.c.t
+        Private Shared _renderer As OptionReader
         Private Shared _popupRatio As Integer
 
         Private Shared _printScreenMode As PrintScreenMode
 
-        Private Shared _pluginKind As ba.ct
+        Private Shared _pluginKind As Feature.FeatureKind
         Private Shared _monitorMap As MonitorMap
 
         Private _startupMonitor As Integer
@@ -595,7 +595,7 @@ Partial Friend NotInheritable Class ShellWindow
 
         ''' <summary>
         ''' Only two messages matter. &amp;H7E rebuilds the map layout. &amp;H1A refreshes the map
-        ''' only when its WParam is NotifyCode.u and the mode is OnWallpaperChange.
+        ''' only when its WParam is NotifyCode.SPI_SETDESKWALLPAPER and the mode is OnWallpaperChange.
         ''' </summary>
         Private Shared Sub OnWindowMessage(ByRef m As Message)
             Select Case CType(m.Msg, WindowMessage)
@@ -603,9 +603,9 @@ Partial Friend NotInheritable Class ShellWindow
                     _monitorMap.UpdateLayout()
                 Case CType(&H1A, WindowMessage)
                     Select Case CType(CInt(m.WParam), NotifyCode)
-                        Case NotifyCode.u
+                        Case NotifyCode.SPI_SETDESKWALLPAPER
                             If _printScreenMode = PrintScreenMode.OnWallpaperChange Then
-                                _monitorMap.amd()
+                                _monitorMap.CaptureBackground()
                             End If
                     End Select
             End Select
@@ -624,27 +624,27 @@ Partial Friend NotInheritable Class ShellWindow
         Protected Overrides ReadOnly Property IsAvailable() As Boolean
             Get
                 ' The plugin is offered only when more than one monitor region exists.
-                Return (ShellWindow._themeMonitor.a() > 1)
+                Return (ShellWindow._themeMonitor.Count > 1)
             End Get
         End Property
 
         Protected Overrides Sub LoadSettings()
             MyBase.LoadSettings()
             ' StartupMonitor is 1-based, matching the tile numbers shown in the map.
-            Me._startupMonitor = aau.a(Of Integer)("StartupMonitor", 1)
-            Me._keepRatio = aau.a(Of Boolean)("KeepRatio", False)
+            Me._startupMonitor = Settings.Read(Of Integer)("StartupMonitor", 1)
+            Me._keepRatio = Settings.Read(Of Boolean)("KeepRatio", False)
         End Sub
 
         Public Overrides Sub ApplySettings()
             MyBase.ApplySettings()
 
             ' PopupRatio is the map's scale as a percentage of the monitor size; 15 gives 15%.
-            _popupRatio = _renderer.a(Of Integer)("PopupRatio", 15)
-            _printScreenMode = _renderer.a(Of PrintScreenMode)("PrintScreenMode", PrintScreenMode.OnShow)
+            _popupRatio = _renderer.Read(Of Integer)("PopupRatio", 15)
+            _printScreenMode = _renderer.Read(Of PrintScreenMode)("PrintScreenMode", PrintScreenMode.OnShow)
 
             ' In OnApply mode, this is the only place the map is refreshed.
             If _printScreenMode = PrintScreenMode.OnApply Then
-                _monitorMap.amd()
+                _monitorMap.CaptureBackground()
             End If
 
             ' The map is rebuilt after the ratio is read, so new tile sizes take effect
@@ -665,51 +665,51 @@ Partial Friend NotInheritable Class ShellWindow
             _monitorMap.Location = Control.MousePosition
 
             If _printScreenMode = PrintScreenMode.OnShow Then
-                _monitorMap.amd()
+                _monitorMap.CaptureBackground()
             End If
 
             ' The map is shared with the startup-monitor picker, so the handler is replaced on
             ' every show.
             _monitorMap.SelectHandler = New MonitorMap.MonitorSelectHandler(AddressOf MoveToMonitor)
-            ' Highlights the tile whose region matches aav.a(RegionKind.a).
-            _monitorMap.CurrentMonitor = aav.a(RegionKind.a)
+            ' Highlights the tile whose region matches ScreenRegion.FromWindow(Window.Handle, MonitorDefault.DefaultToNearest).
+            _monitorMap.CurrentMonitor = ScreenRegion.FromWindow(Window.Handle, MonitorDefault.DefaultToNearest)
             _monitorMap.Show()
 
             _monitorMap.Reposition(True)
         End Sub
 
         Private Sub MoveToMonitor(ByVal region As ScreenRegion)
-            ' Mode d is used only when keep-ratio is on and aaw.a reports the &H40000 style;
+            ' Mode d is used only when keep-ratio is on and Owner.HasStyle reports the &H40000 style;
             ' otherwise mode c. OnAction repeats the same rule.
-            If Me._keepRatio = True AndAlso aaw.a(CType(&H40000, WindowFrameStyle)) = True Then
-                aav.a(region, WindowInfo.a.d)
+            If Me._keepRatio = True AndAlso Owner.HasStyle(CType(&H40000, WindowFrameStyle)) = True Then
+                Window.MoveToMonitor(region, True)
             Else
-                aav.a(region, WindowInfo.a.c)
+                Window.MoveToMonitor(region, False)
             End If
         End Sub
 
-        Protected Overrides Sub OnAction(ByVal menuItemClickType As ba.cv, Optional ByVal param As Object = Nothing)
+        Protected Overrides Sub OnAction(ByVal menuItemClickType As Feature.Trigger, Optional ByVal param As Object = Nothing)
             Select Case menuItemClickType
-                Case ba.cv.b
-                    Dim region As ScreenRegion = CType(CType(param, MenuItem).Tag, ScreenRegion)
-                    If Me._keepRatio = True AndAlso aaw.a(CType(&H40000, WindowFrameStyle)) = True Then
-                        aav.a(region, WindowInfo.a.d)
+                Case Feature.Trigger.MenuItem
+                    Dim region As ScreenRegion = CType(CType(param, MenuEntry).Tag, ScreenRegion)
+                    If Me._keepRatio = True AndAlso Owner.HasStyle(CType(&H40000, WindowFrameStyle)) = True Then
+                        Window.MoveToMonitor(region, True)
                     Else
-                        aav.a(region, WindowInfo.a.c)
+                        Window.MoveToMonitor(region, False)
                     End If
 
-                Case ba.cv.a, ba.cv.c
+                Case Feature.Trigger.Button, Feature.Trigger.HotKey
                     Me.ShowMonitorMap()
 
-                Case ba.cv.f
+                Case Feature.Trigger.Startup
                     ' A startup monitor number above the current monitor count does nothing, so a
                     ' value saved on a setup with more monitors is skipped.
-                    If Me._startupMonitor > ShellWindow._themeMonitor.a() Then Exit Sub
+                    If Me._startupMonitor > ShellWindow._themeMonitor.Count Then Exit Sub
 
                     ' Converts the 1-based setting to a 0-based index, so monitor 2 is index 1.
-                    Dim region As ScreenRegion = ShellWindow._themeMonitor.a(Me._startupMonitor - 1)
+                    Dim region As ScreenRegion = ShellWindow._themeMonitor(Me._startupMonitor - 1)
                     ' Startup moves always use mode c and ignore keep-ratio.
-                    aav.a(region, WindowInfo.a.c)
+                    Window.MoveToMonitor(region, False)
 
             End Select
         End Sub
@@ -724,12 +724,12 @@ Partial Friend NotInheritable Class ShellWindow
                 Return "Send window to a different monitor"
             End Get
         End Property
-        Protected Overrides ReadOnly Property PluginKind() As ba.ct
+        Protected Overrides ReadOnly Property PluginKind() As Feature.FeatureKind
             Get
                 Return _pluginKind
             End Get
         End Property
-        Protected Overrides ReadOnly Property SharedSettings() As Global.c.t
+        Protected Overrides ReadOnly Property SharedSettings() As OptionReader
             Get
                 Return _renderer
             End Get
@@ -745,34 +745,34 @@ Partial Friend NotInheritable Class ShellWindow
                 If Me._monitorPanel Is Nothing Then
                     Me._monitorPanel = New SendToMonitorOptionPanel
 
-                    aau.a(Me._monitorPanel.TitleButtonCheck, "Button", Me.a.q, False)
-                    aau.a(Me._monitorPanel.WindowMenuCheck, "Menu", Me.a.r, False)
-                    aau.a(Me._monitorPanel.HotKeyCheck, "HotKey", Me.a.s, False)
+                    Settings.BindCheckBox(Me._monitorPanel.TitleButtonCheck, "Button", Me.Defaults.Button, False)
+                    Settings.BindCheckBox(Me._monitorPanel.WindowMenuCheck, "Menu", Me.Defaults.Menu, False)
+                    Settings.BindCheckBox(Me._monitorPanel.HotKeyCheck, "HotKey", Me.Defaults.HotKey, False)
 
-                    aau.a(Me._monitorPanel.HotKeySection, "HotKeyCode", ShellItem.a(Me.a.act), aaw._hasTheme)
-                    Me._monitorPanel.HotKeySection.Enabled = Not aaw._hasTheme
+                    Settings.BindSetting(Me._monitorPanel.HotKeySection, "HotKeyCode", Me.Defaults.HotKeyCode.Value, Owner._hasTheme)
+                    Me._monitorPanel.HotKeySection.Enabled = Not Owner._hasTheme
 
-                    aau.a(Me._monitorPanel.StartupCheck, "StartUp", Me.a.acn, False)
+                    Settings.BindCheckBox(Me._monitorPanel.StartupCheck, "StartUp", Me.Defaults.StartUp, False)
 
-                    ' With aaw._hasTheme, the ratio and mode are shown read-only from the shared
+                    ' With Owner._hasTheme, the ratio and mode are shown read-only from the shared
                     ' settings instead of being paired with setting keys.
-                    If aaw._hasTheme = True Then
+                    If Owner._hasTheme = True Then
                         Me._monitorPanel.PopupRatioUpDown.Enabled = False
-                        Me._monitorPanel.PopupRatioUpDown.Value = _renderer.a(Of Integer)("PopupRatio", 15)
+                        Me._monitorPanel.PopupRatioUpDown.Value = _renderer.Read(Of Integer)("PopupRatio", 15)
                         Me._monitorPanel.SelectMonitorPanel.Enabled = False
 
                         ' The default 2 is OnShow, the same default ApplySettings uses.
-                        Me._monitorPanel.SelectMonitorPanel.a(_renderer.a(Of Integer)("PrintScreenMode", 2))
+                        Me._monitorPanel.SelectMonitorPanel.SetSelectedMode(_renderer.Read(Of Integer)("PrintScreenMode", 2))
                     Else
-                        aau.a(Me._monitorPanel.PopupRatioUpDown, "PopupRatio", 15, False)
-                        aau.a(Me._monitorPanel.SelectMonitorPanel, "PrintScreenMode", 2)
+                        Settings.BindNumeric(Me._monitorPanel.PopupRatioUpDown, "PopupRatio", 15, False)
+                        Settings.BindSetting(Me._monitorPanel.SelectMonitorPanel, "PrintScreenMode", 2)
                     End If
 
-                    aau.a(Me._monitorPanel.StartupUpDown, "StartupMonitor", 1, False)
+                    Settings.BindNumeric(Me._monitorPanel.StartupUpDown, "StartupMonitor", 1, False)
                     AddHandler Me._monitorPanel.SelectMonitorButton.Click, AddressOf Me.SelectMonitorButton_Click
 
-                    aau.a(Me._monitorPanel.KeepRatioCheck, "KeepRatio", False)
-                    aau.b()
+                    Settings.BindCheckBox(Me._monitorPanel.KeepRatioCheck, "KeepRatio", False)
+                    Settings.LoadControls()
                 End If
 
                 Return Me._monitorPanel
@@ -785,7 +785,7 @@ Partial Friend NotInheritable Class ShellWindow
             _monitorMap.Location = Control.MousePosition
 
             If _printScreenMode = PrintScreenMode.OnShow Then
-                _monitorMap.amd()
+                _monitorMap.CaptureBackground()
             End If
 
             _monitorMap.SelectHandler = New MonitorMap.MonitorSelectHandler(AddressOf Me.SetStartupMonitor)
@@ -795,7 +795,7 @@ Partial Friend NotInheritable Class ShellWindow
         Private Sub SetStartupMonitor(ByVal region As ScreenRegion)
             ' The region index a() is 0-based and the up-down holds the 1-based number, so index 0
             ' shows as 1.
-            Me._monitorPanel.StartupUpDown.Value = region.a() + 1
+            Me._monitorPanel.StartupUpDown.Value = region.Index + 1
         End Sub
 
         Public Overrides ReadOnly Property Icon() As Image
@@ -844,7 +844,7 @@ Partial Friend NotInheritable Class ShellWindow
                     For Each tile In _overlay.Controls
                         ' Tiles match by their region's a() value rather than by object identity,
                         ' so a region from a fresh query still selects its tile.
-                        tile.IsSelected = (CType(tile.Tag, ScreenRegion).a() = value.a())
+                        tile.IsSelected = (CType(tile.Tag, ScreenRegion).Index = value.Index)
                     Next
                 End Set
             End Property
@@ -864,7 +864,7 @@ Partial Friend NotInheritable Class ShellWindow
                 ' When called from a thread other than the form's, this runs itself again there
                 ' through Invoke and returns.
                 If Me.InvokeRequired Then
-                    Me.Invoke(New Global.c.a8(AddressOf Me.UpdateLayout))
+                    Me.Invoke(New MethodInvoker(AddressOf Me.UpdateLayout))
                     Exit Sub
                 End If
 
@@ -877,8 +877,8 @@ Partial Friend NotInheritable Class ShellWindow
 
                 ' The overlay is scaled by the same ratio as the tiles, so they keep their
                 ' relative layout inside it.
-                _overlay.Width = CInt(ShellWindow._themeMonitor.a().Width * ratio)
-                _overlay.Height = CInt(ShellWindow._themeMonitor.a().Height * ratio)
+                _overlay.Width = CInt(ShellWindow._themeMonitor.Bounds.Width * ratio)
+                _overlay.Height = CInt(ShellWindow._themeMonitor.Bounds.Height * ratio)
 
                 ' Old tiles are removed before rebuilding, so a changed monitor count leaves none
                 ' behind.
@@ -889,8 +889,8 @@ Partial Friend NotInheritable Class ShellWindow
                 For Each region As ScreenRegion In ShellWindow._themeMonitor
                     tile = New MonitorTile()
                     tile.Text = CStr(index)
-                    tile.Size = New Size(CInt(region.b().Size.Width * ratio), CInt(region.b().Size.Height * ratio))
-                    tile.Location = New Point(CInt(region.c().X * ratio), CInt(region.c().Y * ratio))
+                    tile.Size = New Size(CInt(region.Bounds.Size.Width * ratio), CInt(region.Bounds.Size.Height * ratio))
+                    tile.Location = New Point(CInt(region.RelativeBounds.X * ratio), CInt(region.RelativeBounds.Y * ratio))
                     tile.Tag = region
                     AddHandler tile.Click, AddressOf Me.Tile_Click
 
@@ -898,11 +898,11 @@ Partial Friend NotInheritable Class ShellWindow
                     index += 1
                 Next
 
-                Me.a(_overlay)
+                Me.SetContent(_overlay)
 
                 ' In OnWallpaperChange mode, every rebuild also refreshes the map.
                 If _printScreenMode = PrintScreenMode.OnWallpaperChange Then
-                    amd()
+                    CaptureBackground()
                 End If
             End Sub
 
@@ -1023,22 +1023,22 @@ Partial Friend NotInheritable Class ShellWindow
     End Class
 
     Partial Private NotInheritable Class ResizePlugin
-        Inherits ba
+        Inherits Feature
 
         Private Shared _menuItems() As String
-        Private Shared _pluginKind As ba.ct
+        Private Shared _pluginKind As Feature.FeatureKind
 
         Private _menuItemNames() As String
 
         ''' <summary>
-        ''' Filled in Initialize from aaw._bounds.
+        ''' Filled in Initialize from Owner._bounds.
         ''' </summary>
         Private _originalSize As Size
         Private _defaultSize As String
 
         Private _restoreItem As MenuEntry
 
-        Private _sizeItem As Global.c.a.b.af
+        Private _sizeItem As NativeRect
 
         Private _flagA As Boolean
         Private _flagB As Boolean
@@ -1056,7 +1056,7 @@ Partial Friend NotInheritable Class ShellWindow
 
         Public Overrides Sub Initialize()
             MyBase.Initialize()
-            Me._originalSize = aaw._bounds.Size
+            Me._originalSize = Owner._bounds.Size
         End Sub
 
         Public Overrides ReadOnly Property Name() As String
@@ -1069,39 +1069,39 @@ Partial Friend NotInheritable Class ShellWindow
             MyBase.LoadSettings()
             ' The stored list falls back to the shared _menuItems; the default entry is matched by
             ' its text.
-            Me._menuItemNames = aau.a(Of String())("MenuItems", _menuItems)
-            Me._defaultSize = aau.a(Of String)("DefaultSize", "100% x 100%")
+            Me._menuItemNames = Settings.Read(Of String())("MenuItems", _menuItems)
+            Me._defaultSize = Settings.Read(Of String)("DefaultSize", "100% x 100%")
         End Sub
 
         Protected Overrides Sub BuildMenu()
-            Me.abv = New Global.c.c.ContextMenu
+            Me.SubMenu = New PopupMenu
             Dim item As MenuEntry
 
             For Each text As String In Me._menuItemNames
-                item = New MenuEntry(text, aaw.AllocateMenuId())
-                item.j(True)
-                ' dv.a marks a size entry; the "Restore size" item carries dv.b instead.
-                item.b = dv.a
+                item = New MenuEntry(text, Owner.AllocateMenuId())
+                item.RadioCheck = True
+                ' ResizeItem.Size marks a size entry; the "Restore size" item carries ResizeItem.Restore instead.
+                item.Tag = ResizeItem.Size
 
                 ' Only an entry whose text equals _defaultSize gets d(True). If no label matches,
                 ' none is marked.
-                If text = Me._defaultSize Then item.d(True)
+                If text = Me._defaultSize Then item.Checked = True
 
-                Me.abv.a(item)
+                Me.SubMenu.Add(item)
             Next
 
             item = New MenuEntry()
-            item.e(True)
-            Me.abv.a(item)
+            item.IsSeparator = True
+            Me.SubMenu.Add(item)
 
             ' Placeholder text, replaced in UpdateMenu with the live size.
-            Me._restoreItem = New MenuEntry(" ", aaw.AllocateMenuId())
-            Me._restoreItem.g(False)
-            Me.abv.a(Me._restoreItem)
+            Me._restoreItem = New MenuEntry(" ", Owner.AllocateMenuId())
+            Me._restoreItem.Enabled = False
+            Me.SubMenu.Add(Me._restoreItem)
 
-            item = New MenuEntry("Restore size", aaw.AllocateMenuId())
-            item.b = dv.b
-            Me.abv.a(item)
+            item = New MenuEntry("Restore size", Owner.AllocateMenuId())
+            item.Tag = ResizeItem.Restore
+            Me.SubMenu.Add(item)
         End Sub
 
         Protected Overrides ReadOnly Property HasSubmenu() As Boolean
@@ -1113,7 +1113,7 @@ Partial Friend NotInheritable Class ShellWindow
         Public Overrides Sub UpdateMenu()
             ' Produces text such as "Current size : 800,600". BuildMenu must have run first, or
             ' _restoreItem is Nothing.
-            Me._restoreItem.a("Current size : " & aaw._bounds.Size.Width & "," & aaw._bounds.Size.Height)
+            Me._restoreItem.Text = ("Current size : " & Owner._bounds.Size.Width & "," & Owner._bounds.Size.Height)
         End Sub
     End Class
 

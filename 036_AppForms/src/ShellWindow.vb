@@ -57,7 +57,7 @@ Partial Friend NotInheritable Class ShellWindow
     Private _themeStore As SkinSource
     Private _themeResources As OptionReader
     Private _hostWindow As WindowInfo
-    Private _contextMenu As Core.UI.ContextMenu
+    Private _contextMenu As PopupMenu
     Private _activeButtons As ButtonImageSet
     Private _canvas As Graphics
     Private _captureHandle As IntPtr
@@ -104,6 +104,8 @@ Partial Friend NotInheritable Class ShellWindow
         _layoutCache = New UiDispatcher()
         ' This thread runs its own message loop, and _defaultRenderer is created on it.
         Dim worker As New Threading.Thread(AddressOf RunMessageLoop)
+        ' It ends with the program at the latest.
+        worker.IsBackground = True
         worker.Start()
         _themeSubscriber.Start()
         ' RegisterWindowMessage returns the same id for the same string in every process, so
@@ -111,7 +113,7 @@ Partial Friend NotInheritable Class ShellWindow
         RefreshMessage = NativeMethods.RegisterWindowMessage("KNWindowManagerMessage")
         Dim windows As New WindowList(IntPtr.Zero, True, True, True)
         ' Program Manager is the desktop window and is removed so no shell attaches to it.
-        _progmanWindow = windows.Find("Progman", "Program Manager")
+        _progmanWindow = windows.FindByNames("Program Manager", "Progman")
         If _progmanWindow IsNot Nothing Then
             windows.Remove(_progmanWindow)
         End If
@@ -224,8 +226,8 @@ Partial Friend NotInheritable Class ShellWindow
         For Each rule In _hookedWindows
             If rule.Matches(window) Then
                 shell._hasTheme = True
-                shell._themeStore = rule.GetSource()
-                shell._themeResources = rule.GetOptions()
+                shell._themeStore = rule.Source
+                shell._themeResources = rule.Definition
                 Exit For
             End If
         Next
@@ -261,7 +263,7 @@ Partial Friend NotInheritable Class ShellWindow
     Private Shared Function IsExcludedWindow(window As WindowInfo) As Boolean
         Dim result As Boolean
         ' Tooltip windows are never attached. The class name is compared case-insensitively.
-        If String.Compare(window.GetClassName(), "tooltips_class32", True) = 0 Then
+        If String.Compare(window.Name, "tooltips_class32", True) = 0 Then
             Return True
         End If
         Dim rule As WindowRule
@@ -290,7 +292,7 @@ Partial Friend NotInheritable Class ShellWindow
             rule.Dispose()
         Next
         _pendingHooks.Clear()
-        For Each node In TaskbarStore.GetChildren()
+        For Each node In TaskbarStore.Childs
             _pendingHooks.Add(New StoredWindowRule(node))
         Next
     End Sub
@@ -298,7 +300,7 @@ Partial Friend NotInheritable Class ShellWindow
     Public Shared Sub SetHookedWindows(rules As ICollection(Of WindowRule))
         ' The stored children are replaced first, and the live rules are then rebuilt from
         ' that store.
-        TaskbarStore.GetChildren().Clear()
+        TaskbarStore.Childs.Clear()
         Dim rule As WindowRule
         For Each rule In rules
             rule.SaveTo(TaskbarStore)
@@ -314,19 +316,16 @@ Partial Friend NotInheritable Class ShellWindow
             rule.Dispose()
         Next
         _hookedWindows.Clear()
-        For Each node In StartMenuStore.GetChildren()
+        For Each node In StartMenuStore.Childs
             _hookedWindows.Add(New StoredWindowRule(node))
         Next
     End Sub
 
     Public Shared Sub SetTaskbarWindows(rules As ICollection(Of WindowRule))
-        StartMenuStore.GetChildren().Clear()
+        StartMenuStore.Childs.Clear()
         Dim rule As WindowRule
         For Each rule In rules
             rule.SaveTo(StartMenuStore)
-            If TypeOf rule Is StoredWindowRule Then
-                StartMenuStore.GetChildren().Add(DirectCast(rule, StoredWindowRule).GetSource())
-            End If
         Next
         ReloadWindows()
     End Sub
@@ -340,13 +339,13 @@ Partial Friend NotInheritable Class ShellWindow
     End Sub
 
     Private Shared Sub LoadSettings()
-        Dim skin As ButtonSkin = CType(SettingsStore.GetValue(Of Integer)("ButtonSkin", 0), ButtonSkin)
+        Dim skin As ButtonSkin = CType(SettingsStore.GetValueAs(Of Integer)("ButtonSkin", 0), ButtonSkin)
         ' Metrics and images are rebuilt only when the skin setting actually changes.
         If _buttonSkin <> skin Then
             _buttonSkin = skin
             UpdateMetrics()
         End If
-        _showTip = SettingsStore.GetValue(Of Boolean)("ShowTip", True)
+        _showTip = SettingsStore.GetValueAs(Of Boolean)("ShowTip", True)
     End Sub
 
     Private Shared Sub UpdateMetrics()
@@ -403,7 +402,7 @@ Partial Friend NotInheritable Class ShellWindow
         Dim themeName As String = New String(ChrW(0), 1024)
         Dim maxLength As Integer = 1024
         Dim data As Byte()
-        Dim resources As ResourceModule
+        Dim resources As IconResource
         Dim resource As IntPtr
         Dim size As Integer
         Dim colorName As String = Nothing
@@ -416,10 +415,10 @@ Partial Friend NotInheritable Class ShellWindow
         themeName = themeName.Remove(themeName.IndexOf(Convert.ToChar(0)))
         ' Below value 4, button images are found through the theme's THEMES_INI text
         ' resources. Otherwise a single IMAGE resource is read straight from the theme file.
-        If CInt(OSVersion.Current) < 4 Then
+        If CInt(SystemInfo.CurrentWindowsVersion) < 4 Then
             Return FindThemeButtons(themeName, VisualStyleInformation.ColorScheme, VisualStyleInformation.Size)
         End If
-        resources = New ResourceModule(themeName)
+        resources = New IconResource(themeName)
         resource = resources.FindResourceData("#835", "IMAGE", size)
         ' A zero size gives an empty array, so the Bitmap constructor throws. The catch in
         ' UpdateMetrics turns that into the default buttons.
@@ -429,24 +428,24 @@ Partial Friend NotInheritable Class ShellWindow
     End Function
 
     Private Shared Function FindThemeButtons(fileName As String, colorScheme As String, sizeName As String) As ButtonImageSet
-        Dim resources As New ResourceModule(fileName)
-        Dim parser As SkinSource.Parser
-        parser = New SkinSource.Parser()
-        parser.Options = SkinSource.Parser.ParseOptions.IniFile
+        Dim resources As New IconResource(fileName)
+        Dim parser As SkinSource.IniParser
+        parser = New SkinSource.IniParser()
+        parser._options = SkinSource.IniParser.IniOptions.NestedSections Or SkinSource.IniParser.IniOptions.TrimKeys Or SkinSource.IniParser.IniOptions.TrimValues
         Dim files As SkinSource
-        Dim themeIni As SkinSource = parser.Parse(Marshal.PtrToStringAuto(resources.FindResourceData("THEMES_INI", "TEXTFILE")))
+        Dim themeIni As SkinSource = parser.ParseFile(Marshal.PtrToStringAuto(resources.FindResourceData("THEMES_INI", "TEXTFILE")))
         files = themeIni.GetChild("File")
-        For Each entry As SkinSource In files.GetChildren()
+        For Each entry As SkinSource In files.Childs
             ' The color scheme is matched case-sensitively and the size name
             ' case-insensitively. The first matching entry wins, and Nothing is returned when
             ' none match, so the caller uses the default buttons.
-            If String.Compare(entry.GetValue(Of String)("ColorSchemes", ""), colorScheme, StringComparison.CurrentCulture) = 0 AndAlso String.Compare(entry.GetValue(Of String)("Sizes", ""), sizeName, StringComparison.CurrentCultureIgnoreCase) = 0 Then
+            If String.Compare(entry.GetValueAs(Of String)("ColorSchemes", ""), colorScheme, StringComparison.CurrentCulture) = 0 AndAlso String.Compare(entry.GetValueAs(Of String)("Sizes", ""), sizeName, StringComparison.CurrentCultureIgnoreCase) = 0 Then
                 Dim image As Bitmap
                 Dim imageFile As String
                 Dim imageCount As Integer
                 Dim section As SkinSource
-                Dim schemeIni As SkinSource = parser.Parse(Marshal.PtrToStringAuto(resources.FindResourceData(entry.GetName() & "_INI", "TEXTFILE")))
-                section = schemeIni.GetChild(New String() {"Window", "MinButton"})
+                Dim schemeIni As SkinSource = parser.ParseFile(Marshal.PtrToStringAuto(resources.FindResourceData(entry.Name & "_INI", "TEXTFILE")))
+                section = schemeIni.GetChildByPath(New String() {"Window", "MinButton"})
                 imageFile = CStr(section.GetValue("ImageFile"))
                 ' The bitmap resource name is the image path with backslashes and dots
                 ' replaced by underscores, e.g. "Blue\MinButton.bmp" becomes
@@ -456,7 +455,7 @@ Partial Friend NotInheritable Class ShellWindow
                     ' The bitmap is converted to 32bpp ARGB before magenta is keyed out, so
                     ' the transparent pixels have an alpha channel to go into.
                     image = image.Clone(New Rectangle(0, 0, image.Width, image.Height), PixelFormat.Format32bppArgb)
-                    PointHitTester.MakeTransparent(image, Color.Magenta)
+                    image.MakeTransparent(Color.Magenta)
                 End If
                 imageCount = CInt(section.GetValue("ImageCount"))
                 Return New ButtonImageSet(image, imageCount, 2, 3, 0, 0, 1, 2, 4, 5, 6, 7)
@@ -473,7 +472,7 @@ Partial Friend NotInheritable Class ShellWindow
         Dim window As WindowInfo
         Dim result As ShellWindow = Nothing
         If fromForeground Then
-            window = WindowInfo.GetForeground()
+            window = NativeHelpers.GetForeground()
             If window IsNot Nothing Then
                 result = ActiveWindows.FindByWindow(window)
             End If
@@ -482,11 +481,11 @@ Partial Friend NotInheritable Class ShellWindow
             End If
         End If
         If fromCursor Then
-            window = WindowInfo.FromCursor()
+            window = WindowInfo.FromPoint(Control.MousePosition)
             If window IsNot Nothing Then
                 ' The window under the cursor may be a child control, and only top-level
                 ' windows are tracked, so the lookup uses its top-level window.
-                window = window.GetTopLevel()
+                window = window.TopLevelWindow
                 result = ActiveWindows.FindByWindow(window)
             End If
             If result IsNot Nothing Then
@@ -547,15 +546,15 @@ Partial Friend NotInheritable Class ShellWindow
     End Sub
 
     Private Sub Refresh(notify As Boolean)
-        _buttonsEnabled = _themeResources.GetValue(Of Boolean)("EnableButton", True)
-        _hasMenuItems = _themeResources.GetValue(Of Boolean)("EnableMenu", True)
-        _hotKeyEnabled = _themeResources.GetValue(Of Boolean)("EnableHotKey", True)
-        _bounds = NativeHelpers.Rect.ToRectangle(_hostWindow.GetBounds())
+        _buttonsEnabled = _themeResources.Read(Of Boolean)("EnableButton", True)
+        _hasMenuItems = _themeResources.Read(Of Boolean)("EnableMenu", True)
+        _hotKeyEnabled = _themeResources.Read(Of Boolean)("EnableHotKey", True)
+        _bounds = _hostWindow.GetBounds().ToRectangle()
         _titleInfo = _hostWindow.GetStyle()
         _extendedStyle = _hostWindow.GetExStyle()
         _isHorizontal = (_extendedStyle And WindowExStyle.WS_EX_TOOLWINDOW) <> 0
         ' Marks whether the mouse is inside the host window's bounds at refresh time.
-        _isCompact = PointHitTester.IsInside(Control.MousePosition, NativeHelpers.Rect.ToRectangle(_hostWindow.GetBounds()), True)
+        _isCompact = PointHitTester.IsInside(Control.MousePosition, _hostWindow.GetBounds().ToRectangle(), True)
         _hasCaption = _hostWindow.HasCaption()
         ' Buttons need both the EnableButton option and a caption bar to draw on.
         _canShowButtons = _buttonsEnabled And _hasCaption
@@ -563,7 +562,7 @@ Partial Friend NotInheritable Class ShellWindow
         If _canShowButtons Then
             UpdateButtonSet()
             RecreateCanvas()
-            LayoutItems(LayoutReason.Initial)
+            LayoutItems(LayoutLevel.Metrics)
             NotifyItemsReset()
         End If
         Dim item As Feature
@@ -646,7 +645,7 @@ Partial Friend NotInheritable Class ShellWindow
         End If
         Dim group As FeatureGroup = Nothing
         For Each candidate As FeatureGroup In _dynamicFeatures
-            If candidate.GetName() = groupName Then
+            If candidate.Name = groupName Then
                 group = candidate
                 Exit For
             End If

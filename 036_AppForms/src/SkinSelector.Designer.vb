@@ -30,9 +30,9 @@ Partial Friend NotInheritable Class SkinSelector
         Me.RBForce = New ComponentFactory.Krypton.Toolkit.KryptonRadioButton()
         Me.RBAuto = New ComponentFactory.Krypton.Toolkit.KryptonRadioButton()
         Me.RBOffice = New ComponentFactory.Krypton.Toolkit.KryptonRadioButton()
-        Me.ButOffice = New c.c.IconButton()
+        Me.ButOffice = New ImageButton()
         Me.RBBlue = New ComponentFactory.Krypton.Toolkit.KryptonRadioButton()
-        Me.ButBlue = New c.c.IconButton()
+        Me.ButBlue = New ImageButton()
         Me.SetButtonPanel = New System.Windows.Forms.Panel()
         Me.SetButtonPanel.SuspendLayout()
         Me.SuspendLayout()
@@ -78,7 +78,7 @@ Partial Friend NotInheritable Class SkinSelector
         Me.ButOffice.Location = New System.Drawing.Point(86, 3)
         Me.ButOffice.Name = "ButOffice"
         Me.ButOffice.Size = New System.Drawing.Size(25, 23)
-        Me.ButOffice.SkinName = c.b3.IconStyle.SilverRed
+        Me.ButOffice.PaletteMode = ThemeSource.PaletteMode.SilverRed
         Me.ButOffice.TabIndex = 6
         Me.ButOffice.UseVisualStyleBackColor = False
         '
@@ -99,7 +99,7 @@ Partial Friend NotInheritable Class SkinSelector
         Me.ButBlue.Location = New System.Drawing.Point(23, 3)
         Me.ButBlue.Name = "ButBlue"
         Me.ButBlue.Size = New System.Drawing.Size(25, 23)
-        Me.ButBlue.SkinName = c.b3.IconStyle.VistaBlack
+        Me.ButBlue.PaletteMode = ThemeSource.PaletteMode.VistaBlack
         Me.ButBlue.TabIndex = 0
         Me.ButBlue.UseVisualStyleBackColor = False
         '
@@ -133,9 +133,9 @@ Partial Friend NotInheritable Class SkinSelector
     Private WithEvents RBForce As ComponentFactory.Krypton.Toolkit.KryptonRadioButton
     Private WithEvents RBAuto As ComponentFactory.Krypton.Toolkit.KryptonRadioButton
     Private WithEvents RBOffice As ComponentFactory.Krypton.Toolkit.KryptonRadioButton
-    Private WithEvents ButOffice As c.c.IconButton
+    Private WithEvents ButOffice As ImageButton
     Private WithEvents RBBlue As ComponentFactory.Krypton.Toolkit.KryptonRadioButton
-    Private WithEvents ButBlue As c.c.IconButton
+    Private WithEvents ButBlue As ImageButton
     Friend WithEvents SetButtonPanel As System.Windows.Forms.Panel
 
 #End Region

@@ -3,7 +3,7 @@
 ''' form a radio group separate from RBAuto and RBForce.
 ''' </summary>
 Friend NotInheritable Class SkinSelector
-    Implements c.IValueControl, c.ITypedValue(Of Integer)
+    Implements IValueSetter, c.ITypedValue(Of Integer)
 
     <Flags()> _
     Enum SkinOptions
@@ -14,7 +14,7 @@ Friend NotInheritable Class SkinSelector
 
 #Region " Methods "
 
-    Function SelectedOption() As Integer Implements c.ITypedValue(Of Integer).R
+    Function SelectedOption() As Integer Implements c.ITypedValue(Of Integer).[Get]
 
         ' An unset bit selects the other radio. Forced Office skin gives 3, and automatic with the
         ' other skin gives 0.
@@ -24,7 +24,7 @@ Friend NotInheritable Class SkinSelector
         Return s
 
     End Function
-    Sub ApplySelectedOption(ByVal v As Integer) Implements c.ITypedValue(Of Integer).Se
+    Sub ApplySelectedOption(ByVal v As Integer) Implements c.ITypedValue(Of Integer).[Set]
         Dim s As SkinOptions = CType(v, SkinOptions)
         If (s And SkinOptions.Force) <> 0 Then
             RBForce.Checked = True
@@ -44,15 +44,17 @@ Friend NotInheritable Class SkinSelector
 
 #Region " Interface Implementations "
 
-    Private Function GetValue() As Object Implements c.IValueControl.G
-        Return Me.SelectedOption
-    End Function
+    Private ReadOnly Property GetValue() As Object Implements IValueSetter.Value
+        Get
+            Return Me.SelectedOption
+        End Get
+    End Property
 
-    Private Sub SetValue(ByVal v As Object) Implements c.IValueControl.Se
+    Private Sub SetValue(ByVal v As Object) Implements IValueSetter.Accept
         Me.ApplySelectedOption(CInt(v))
     End Sub
 
-    Private Function ReturnType() As Type Implements c.IValueControl.ReturnType
+    Private Function ReturnType() As Type
         Return GetType(Integer)
     End Function
 

@@ -24,7 +24,7 @@ Partial Friend NotInheritable Class TakeSnapshotOptionPanel
     Private Sub InitializeComponent()
         Me.ManualTriggersGroup = New ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup
         Me.TitleCheckBox = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox
-        Me.HotkeyPanel = New Global.c.c.HotkeyEditor
+        Me.HotkeyPanel = New HotkeyEditor
         Me.HotkeyCheckBox = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox
         Me.MenuCheckBox = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox
         Me.CaptureModeComboBox = New ComponentFactory.Krypton.Toolkit.KryptonComboBox
@@ -256,7 +256,7 @@ Partial Friend NotInheritable Class TakeSnapshotOptionPanel
 
     End Sub
     Friend WithEvents TitleCheckBox As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
-    Friend WithEvents HotkeyPanel As Global.c.c.HotkeyEditor
+    Friend WithEvents HotkeyPanel As HotkeyEditor
     Friend WithEvents HotkeyCheckBox As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
     Friend WithEvents MenuCheckBox As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
     Friend WithEvents ManualTriggersGroup As ComponentFactory.Krypton.Toolkit.KryptonHeaderGroup

@@ -22,7 +22,7 @@ Partial Class WindowInfoList
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.components = New System.ComponentModel.Container
-        Me.LV = New Global.c.c.MenuList
+        Me.LV = New ColumnListView
         Me.ColumnHeader1 = New System.Windows.Forms.ColumnHeader
         Me.ColumnHeader2 = New System.Windows.Forms.ColumnHeader
         Me.ColumnHeader3 = New System.Windows.Forms.ColumnHeader
@@ -37,7 +37,7 @@ Partial Class WindowInfoList
         Me.ButPaste = New System.Windows.Forms.ToolStripButton
         Me.ButDuplicate = New System.Windows.Forms.ToolStripButton
         Me.SW = New SelectWindowControl
-        Me.MBut = New Global.c.c.ActionComponent
+        Me.MBut = New ActionComponent
         Me.TS.SuspendLayout()
         Me.SuspendLayout()
         '
@@ -93,28 +93,28 @@ Partial Class WindowInfoList
         Me.TS.Name = "TS"
         Me.TS.Size = New System.Drawing.Size(600, 25)
         Me.TS.TabIndex = 5
-        Me.MBut.a(Me.ButSave, Global.UiResources.CommonText.Save)
+        Me.MBut.SetCommonText(Me.ButSave, UiResources.CommonText.Save)
         '
         'ButSave
         '
         Me.ButSave.Name = "ButSave"
         Me.ButSave.Size = New System.Drawing.Size(35, 22)
         Me.ButSave.Text = "Save"
-        Me.MBut.a(Me.ButRefresh, Global.UiResources.CommonText.Refresh)
+        Me.MBut.SetCommonText(Me.ButRefresh, UiResources.CommonText.Refresh)
         '
         'ButRefresh
         '
         Me.ButRefresh.Name = "ButRefresh"
         Me.ButRefresh.Size = New System.Drawing.Size(50, 22)
         Me.ButRefresh.Text = "Refresh"
-        Me.MBut.a(Me.ButAdd, Global.UiResources.CommonText.Add)
+        Me.MBut.SetCommonText(Me.ButAdd, UiResources.CommonText.Add)
         '
         'ButAdd
         '
         Me.ButAdd.Name = "ButAdd"
         Me.ButAdd.Size = New System.Drawing.Size(33, 22)
         Me.ButAdd.Text = "Add"
-        Me.MBut.a(Me.ButDelete, Global.UiResources.CommonText.Delete)
+        Me.MBut.SetCommonText(Me.ButDelete, UiResources.CommonText.Delete)
         '
         'ButDelete
         '
@@ -170,7 +170,7 @@ Partial Class WindowInfoList
         Me.PerformLayout()
 
     End Sub
-    Private WithEvents LV As Global.c.c.MenuList
+    Private WithEvents LV As ColumnListView
     Private WithEvents ColumnHeader1 As System.Windows.Forms.ColumnHeader
     Private WithEvents ColumnHeader2 As System.Windows.Forms.ColumnHeader
     Private WithEvents ColumnHeader3 As System.Windows.Forms.ColumnHeader
@@ -185,5 +185,5 @@ Partial Class WindowInfoList
     Private WithEvents ButDuplicate As System.Windows.Forms.ToolStripButton
     Private WithEvents SW As SelectWindowControl
     Private WithEvents SmallIcons As System.Windows.Forms.ImageList
-    Private WithEvents MBut As Global.c.c.ActionComponent
+    Private WithEvents MBut As ActionComponent
 End Class

@@ -15,11 +15,11 @@ Partial Friend NotInheritable Class WindowInfoList
     Public Sub New()
         InitializeComponent()
 
-        LV.d()
+        LV.InitializeStyle()
 
-        Sorter = New ColumnSorter(LV, New ColumnSorter.SortColumn() {})
+        Sorter = ColumnSorter.Attach(LV, New ColumnSorter.ColumnKind() {})
 
-        LV.ContextMenuStrip = New ContextMenuFactory().a(LV)
+        LV.ContextMenuStrip = New ContextMenuFactory().InitMenu(TS)
     End Sub
 
     Public Sub RefreshItems()
@@ -51,7 +51,7 @@ Partial Friend NotInheritable Class WindowInfoList
 
         'Update RAM data------------
         Dim K As String
-        K = ListViewHelper2.a(Me.LV, Icon1.Name)
+        K = ListViewHelper2.UniqueName(Me.LV, Icon1.Name)
 
         ' The rule name is overwritten with the text shown in the list, so the two always match.
         Icon1.Name = K
@@ -107,7 +107,7 @@ Partial Friend NotInheritable Class WindowInfoList
         updating = True
         ' Setting Checked raises ItemChecked, so the updating flag keeps that handler from writing
         ' into a rule or the editor while items are added.
-        Dim Ys As New WindowRule With {.Name = ListViewHelper2.a(Me.LV, "New")}
+        Dim Ys As New WindowRule With {.Name = ListViewHelper2.UniqueName(Me.LV, "New")}
         Dim NewLVI = Me.LV.Items.Add(Ys.Name)
         NewLVI.SubItems.Add(String.Empty)
         NewLVI.SubItems.Add(String.Empty)
@@ -119,17 +119,17 @@ Partial Friend NotInheritable Class WindowInfoList
     End Sub
 
     Private Sub DeleteSelectedIcon(ByVal o As Object, ByVal e As EventArgs) Handles ButDelete.Click
-        ListViewHelper2.b(Me.LV, ListViewHelper2.ListAction.Delete)
+        ListViewHelper2.DeleteSelected(Me.LV)
     End Sub
 
     Private Sub CopyIcons(ByVal o As Object, ByVal e As EventArgs) Handles ButCopy.Click
         ' Only references are stored here; paste clones them.
-        DirectCast(Launcher.Host.b(), WindowManagerForm)._selectedItems.Clear()
+        DirectCast(Launcher.Host.MainForm, WindowManagerForm)._selectedItems.Clear()
 
         For Each X As ListViewItem In LV.SelectedItems
             Dim K = DirectCast(X.Tag, WindowRule)
 
-            DirectCast(Launcher.Host.b(), WindowManagerForm)._selectedItems.Add(K)
+            DirectCast(Launcher.Host.MainForm, WindowManagerForm)._selectedItems.Add(K)
         Next
     End Sub
 
@@ -137,7 +137,7 @@ Partial Friend NotInheritable Class WindowInfoList
 
         updating = True
 
-        For Each X As WindowRule In DirectCast(Launcher.Host.b(), WindowManagerForm)._selectedItems
+        For Each X As WindowRule In DirectCast(Launcher.Host.MainForm, WindowManagerForm)._selectedItems
             Me.AddIconA(X, True)
         Next
 
@@ -159,14 +159,14 @@ Partial Friend NotInheritable Class WindowInfoList
             Else
                 ' Editor changes are applied only once nothing is selected. An empty name is
                 ' replaced, and a name that differs from the rule's name, ignoring case, is passed
-                ' through ListViewHelper2.a.
+                ' through ListViewHelper2.UniqueName.
                 If C = 0 AndAlso Me.SW.Rule IsNot Nothing Then
                     If Me.SW.WindowName.Length = 0 Then
-                        Me.SW.WindowName = ListViewHelper2.a(Me.LV, "New")
+                        Me.SW.WindowName = ListViewHelper2.UniqueName(Me.LV, "New")
                     End If
 
                     If String.Compare(Me.SW.WindowName, Me.SW.Rule.Name, True) <> 0 Then
-                        Me.SW.WindowName = ListViewHelper2.a(Me.LV, Me.SW.WindowName)
+                        Me.SW.WindowName = ListViewHelper2.UniqueName(Me.LV, Me.SW.WindowName)
                     End If
 
                     If Me.SW.ApplyToRule() Then H1(e.Item)
@@ -223,11 +223,11 @@ End Class
 
 Friend NotInheritable Class Launcher
 
-    Private Shared _host As AppHost
+    Private Shared _host As ApplicationHost
 
-    Public Shared ReadOnly _context As New AppContext()
+    Public Shared ReadOnly _context As New ApplicationContext()
 
-    Public Shared ReadOnly Property Host() As AppHost
+    Public Shared ReadOnly Property Host() As ApplicationHost
         Get
             Return _host
         End Get
@@ -237,15 +237,15 @@ Friend NotInheritable Class Launcher
     End Sub
 
     <STAThread()> _
-    Public Shared Sub Run(ByVal args As String())
+    Public Shared Sub Main(ByVal args As String())
         ' This turns off the cross-thread control-access check for the whole process.
         Control.CheckForIllegalCrossThreadCalls = False
 
-        _host = New AppHost(args, GetType(WindowManagerForm), WellaLor.ApplicationName.WindowManager)
+        _host = New ApplicationHost(args, GetType(WindowManagerForm), WellaLor.ApplicationName.WindowManager)
 
-        _host.a = True
+        _host.SingleInstance = True
 
-        _host.c()
+        _host.Run()
 
         _context.Dispose()
 

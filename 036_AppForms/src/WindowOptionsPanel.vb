@@ -26,9 +26,9 @@ Friend NotInheritable Class WindowOptionsPanel
                         Dim fileIcon As New Icon(path)
                         bg = New Bitmap(fileIcon.ToBitmap, 16, 16)
                     Case 3
-                        Dim iconFile As String = IconFileResolver.GetIcon(Me.ParentForm, path, 0)
+                        Dim iconFile As String = ShellOperations.ShowIconPickerForForm(Me.ParentForm, path, 0)
                         If Not String.IsNullOrEmpty(iconFile) Then
-                            Using loadedIcon As Icon = IconExtractor.Load(iconFile, True)
+                            Using loadedIcon As Icon = ShellHelper.GetFileIcon(iconFile, True)
                                 If loadedIcon IsNot Nothing Then
                                     bg = loadedIcon.ToBitmap
                                 End If

@@ -27,34 +27,34 @@ Public Class WindowRule
     ''' Writes every setting under the keys StoredWindowRule reads back, so a renamed key here must
     ''' be renamed there too.
     ''' </summary>
-    Public Sub SaveTo(ByVal sect As c.SkinSource)
-        Dim section As c.SkinSource = GetOrCreateNode(sect)
+    Public Sub SaveTo(ByVal sect As SkinSource)
+        Dim section As SkinSource = GetOrCreateNode(sect)
 
-        If Not sect.a().b(section) Then
-            sect.a().a(section)
+        If Not sect.Childs.Contains(section) Then
+            sect.Childs.AddNode(section)
         End If
 
-        section.a("Enabled", Enabled)
-        section.a("MatchClassName", MatchClassName)
-        section.a("ClassName", ClassName)
-        section.a("MatchCaption", MatchCaption)
-        section.a("Caption", Caption)
-        section.a("ExactCaption", ExactCaption)
-        section.a("MatchProgram", MatchProgram)
-        section.a("Program", Program)
-        section.a("ExactProgram", ExactProgram)
+        section.SetValue("Enabled", Enabled)
+        section.SetValue("MatchClassName", MatchClassName)
+        section.SetValue("ClassName", ClassName)
+        section.SetValue("MatchCaption", MatchCaption)
+        section.SetValue("Caption", Caption)
+        section.SetValue("ExactCaption", ExactCaption)
+        section.SetValue("MatchProgram", MatchProgram)
+        section.SetValue("Program", Program)
+        section.SetValue("ExactProgram", ExactProgram)
 
         ' The icon is stored as PNG bytes. With no Icon, the "Icon" key is not written at all.
         If Icon IsNot Nothing Then
             Using ms As New MemoryStream()
                 Icon.Save(ms, Imaging.ImageFormat.Png)
-                section.a("Icon", ms.ToArray())
+                section.SetValue("Icon", ms.ToArray())
                 ms.Close()
             End Using
         End If
     End Sub
-    Protected Overridable Function GetOrCreateNode(ByVal sect As c.SkinSource) As c.SkinSource
-        Return sect.a().b(Name)
+    Protected Overridable Function GetOrCreateNode(ByVal sect As SkinSource) As SkinSource
+        Return sect.Childs.GetOrAddNode(Name)
     End Function
 
     ''' <summary>
@@ -76,28 +76,28 @@ Public Class WindowRule
     ''' Every switched-on criterion must hold and switched-off ones are ignored. All comparisons
     ''' ignore case.
     ''' </summary>
-    Public Function Matches(ByVal win As c.WindowInfo) As Boolean
+    Public Function Matches(ByVal win As WindowInfo) As Boolean
         If Not Enabled Then Return False
 
         If MatchClassName Then
-            If String.Compare(win.c(), ClassName, True) <> 0 Then Return False
+            If String.Compare(win.Name, ClassName, True) <> 0 Then Return False
         End If
 
         If MatchCaption Then
             If ExactCaption Then
-                If String.Compare(win.a(), Caption, True) <> 0 Then Return False
+                If String.Compare(win.Text, Caption, True) <> 0 Then Return False
             Else
                 ' In substring mode an empty Caption matches every caption.
-                If Not win.a().ToLower().Contains(Caption.ToLower()) Then Return False
+                If Not win.Text.ToLower().Contains(Caption.ToLower()) Then Return False
             End If
         End If
 
         If MatchProgram Then
             If ExactProgram Then
-                If String.Compare(win.b(), Program, True) <> 0 Then Return False
+                If String.Compare(win.ProgramPath(), Program, True) <> 0 Then Return False
             Else
                 ' In suffix mode Program "notepad.exe" matches "C:\Windows\notepad.exe".
-                If Not win.b().EndsWith(Program, StringComparison.CurrentCultureIgnoreCase) Then Return False
+                If Not win.ProgramPath().EndsWith(Program, StringComparison.CurrentCultureIgnoreCase) Then Return False
             End If
         End If
 
@@ -106,6 +106,8 @@ Public Class WindowRule
     Public Overridable Function Clone() As Object Implements ICloneable.Clone
         Dim copy As New WindowRule()
         copy.Name = Name
+        copy.Enabled = Enabled
+        copy.FilePath = FilePath
         copy.MatchClassName = MatchClassName
         copy.ClassName = ClassName
         copy.MatchCaption = MatchCaption

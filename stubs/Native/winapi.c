@@ -642,3 +642,6 @@ unsigned RegisterWindowMessageW(const void *name) { (void)name; return 0xC000; }
 /* user32 EnumChildWindows (036 lists the top-level windows of the desktop): there are no windows
    of other programs to list. */
 int EnumChildWindows(intptr_t parent, void *callback, intptr_t data) { (void)parent; (void)callback; (void)data; return 1; }
+/* user32 GetSystemMetrics (036 sizes its title buttons when the button skin changes): no
+   Windows metrics to report. */
+int GetSystemMetrics(int index) { (void)index; return 0; }
