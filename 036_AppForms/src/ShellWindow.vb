@@ -130,7 +130,10 @@ Partial Friend NotInheritable Class ShellWindow
 
     Public Shared Sub RunMessageLoop()
         _defaultRenderer = New UiDispatcher()
-        Application.Run()
+        ' Under Mono every message loop reads the one X connection: a second loop takes the events
+        ' that Mono's ScrollWindow waits for on the window's thread, which then hangs. No window
+        ' of this thread needs the loop there.
+        If Type.GetType("Mono.Runtime") Is Nothing Then Application.Run()
     End Sub
 
     Public Shared Sub CloseAllWindows()

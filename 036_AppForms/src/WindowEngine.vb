@@ -344,35 +344,18 @@ Friend NotInheritable Class PopupController
 End Class
 
 ''' <summary>
-''' Belongs to the thread that made it, the thread of a message loop, and ends that loop on
-''' Shutdown: a timer of the thread looks for the request. It has no window, which a second
-''' message loop would have to share with the first under Mono (where a timer made before the
-''' thread's loop runs does not start; the loop's thread then ends with the program).
+''' Belongs to the thread that made it, the thread of a message loop: calls Invoked on it run
+''' there, and Shutdown ends that loop.
 ''' </summary>
 Friend NotInheritable Class UiDispatcher
     Inherits Control
 
-    Private ReadOnly _timer As New Timer With {.Interval = 100}
-    Private ReadOnly _thread As Threading.Thread = Threading.Thread.CurrentThread
-    Private _stopping As Boolean
-
     Public Sub New()
-        AddHandler _timer.Tick, AddressOf OnTick
-        _timer.Start()
+        CreateHandle()
     End Sub
 
     Public Sub Shutdown()
-        _stopping = True
-    End Sub
-
-    ''' <summary>
-    ''' Mono may run the timer on a later thread of the same program: only the dispatcher's own
-    ''' thread ends its loop.
-    ''' </summary>
-    Private Sub OnTick(ByVal sender As Object, ByVal e As EventArgs)
-        If Not _stopping Then Return
-        _timer.Dispose()
-        If Threading.Thread.CurrentThread Is _thread Then Application.ExitThread()
+        BeginInvoke(New MethodInvoker(AddressOf Application.ExitThread))
     End Sub
 End Class
 
