@@ -41,16 +41,7 @@ Public Class MainWindow
     ''' </summary>
     Private Sub BClean_Click(ByVal sender As Object, ByVal e As EventArgs) Handles BClean.Click
         SaveStates()
-        For Each pack As Scanner In _scanners
-            For Each path As ScanItem In pack.GetPaths
-                If path.IsEnabled Then
-                    Try
-                        path.Invoke()
-                    Catch
-                    End Try
-                End If
-            Next
-        Next
+        Program.RunEnabled(_scanners)
     End Sub
 
     Protected Overrides Sub OnFormClosed(ByVal e As FormClosedEventArgs)

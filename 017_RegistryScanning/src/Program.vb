@@ -19,22 +19,29 @@ Friend NotInheritable Class Program
         ' Only a single argument equal to "/Auto", compared case-insensitively, runs silently; any
         ' other arguments open the main window.
         If args.Length = 1 AndAlso [String].Compare(args(0), "/Auto", True) = 0 Then
-            For Each pack As Scanner In LoadScanners()
-                For Each path As ScanItem In pack.GetPaths
-                    If path.IsEnabled Then
-                        ' A failing item is skipped so the remaining enabled items still run.
-                        Try
-                            path.Invoke()
-                        Catch
-                        End Try
-                    End If
-                Next
-            Next
+            RunEnabled(LoadScanners())
             Return
         End If
 
         DirectCast(core, IApplicationRunner).Run()
 
+    End Sub
+
+    ''' <summary>
+    ''' Runs every enabled item of the scanners.
+    ''' </summary>
+    Public Shared Sub RunEnabled(ByVal packs As Scanner())
+        For Each pack As Scanner In packs
+            For Each path As ScanItem In pack.GetPaths
+                If path.IsEnabled Then
+                    ' A failing item is skipped so the remaining enabled items still run.
+                    Try
+                        path.Invoke()
+                    Catch
+                    End Try
+                End If
+            Next
+        Next
     End Sub
 
     Public Shared Function LoadScanners() As Scanner()
