@@ -57,7 +57,7 @@ Friend Class CacheController
     ''' Sets the minimum and maximum working set of the cache, in bytes. Limits that Windows refuses
     ''' throw an ArgumentException with its message.
     ''' </summary>
-    Public Sub SetCount(ByVal minimum As Integer, ByVal maximum As Integer)
+    Public Sub SetCount(ByVal minimum As Long, ByVal maximum As Long)
         If Not SetSystemFileCacheSize(New IntPtr(minimum), New IntPtr(maximum), 0) Then Throw New ArgumentException(New Win32Exception().Message)
     End Sub
 

@@ -20,7 +20,7 @@ Partial Friend Class MainForm
         Try
             ' The boxes hold kilobytes, so each value is multiplied by 1024 before SetCount; an
             ' entry of 1.5 becomes 1536.
-            hWnd.SetCount(CInt(CDbl(TB1.Text) * 1024), CInt(CDbl(TB2.Text) * 1024))
+            hWnd.SetCount(CLng(CDbl(TB1.Text) * 1024), CLng(CDbl(TB2.Text) * 1024))
             MessageBox.Show("Success")
         Catch ex As ArgumentException
             MessageBox.Show(ex.Message)

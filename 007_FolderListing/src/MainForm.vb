@@ -384,6 +384,7 @@ Partial Public NotInheritable Class MainForm
         Try
             ' Serves SF on port 80 under the virtual path "/WebApp". A SocketException is
             ' caught without a message, while other errors are shown.
+            If WebServer IsNot Nothing Then WebServer.Stop()
             WebServer = New Server(80, "/WebApp", SF)
             WebServer.Start()
         Catch ex As System.Net.Sockets.SocketException

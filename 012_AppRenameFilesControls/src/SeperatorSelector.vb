@@ -1,4 +1,6 @@
 Friend NotInheritable Class SeperatorSelector : Implements IMenuVisitor
+    Public Event ValueChanged As EventHandler
+
     Public Sub New()
         'This call is required by the Windows Form Designer.
         InitializeComponent()
@@ -46,6 +48,16 @@ Friend NotInheritable Class SeperatorSelector : Implements IMenuVisitor
             TBCustomSeperator.Text = value
         End Set
     End Property
+
+    Private Sub RB_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) Handles RBSpace.CheckedChanged, RBAllPunctuationMarks.CheckedChanged, RBCustom.CheckedChanged
+        ' Only the newly checked button raises the event, one notification per switch.
+        If CType(sender, ComponentFactory.Krypton.Toolkit.KryptonRadioButton).Checked Then RaiseEvent ValueChanged(Me, EventArgs.Empty)
+    End Sub
+
+    Private Sub TBCustomSeperator_TextChanged(ByVal sender As Object, ByVal e As EventArgs) Handles TBCustomSeperator.TextChanged
+        ' The custom text only matters for the custom separator.
+        If SeparatorMode = SeparatorKind.CustomSeparator Then RaiseEvent ValueChanged(Me, EventArgs.Empty)
+    End Sub
 
     Private Sub Init(ByVal context As ConfigNode) Implements IMenuVisitor.Visit
 

@@ -4,7 +4,7 @@
 Friend Class TrimRule
     Inherits RenameRule
 
-    Private ReadOnly _Control As New SeperatorSelector
+    Private WithEvents _Control As New SeperatorSelector
 
     Protected Overrides ReadOnly Property GetLocalizedName As String
         Get
@@ -27,6 +27,10 @@ Friend Class TrimRule
     Public Overrides Function Transform(ByVal Str As String) As String
         Return New WordSeparators(_Control.SeparatorMode, _Control.CustomText).Trim(Str)
     End Function
+
+    Private Sub _Control_ValueChanged(ByVal sender As Object, ByVal e As EventArgs) Handles _Control.ValueChanged
+        ApplyChanged()
+    End Sub
 
     Private Enum Setting
         TrimSeparator

@@ -4,7 +4,7 @@ Imports System.Threading
 
 Friend NotInheritable Class MainForm
     Implements IMenuVisitor
-    Private filesize As Integer
+    Private filesize As Long
     Private Const sizeformat As String = "Bytes = {1} KB = {2} MB"
     Private splthread As System.Threading.Thread = Nothing
     Private thdcopy As System.Threading.Thread = Nothing
@@ -96,7 +96,7 @@ Friend NotInheritable Class MainForm
         If File.Exists(filename) Then
             ' The designer leaves the NUD maxima at 0; they only get real ranges here, once a
             ' non-empty file is found.
-            filesize = CInt(New FileInfo(filename).Length)
+            filesize = New FileInfo(filename).Length
         Else
             filesize = 0
         End If
@@ -142,7 +142,7 @@ Friend NotInheritable Class MainForm
         ' 2,500,000 the loop writes two 1,048,576-byte chunks and i = 402,848. When Scount is an
         ' exact multiple of 1 MiB, i is 0: the last read and write do nothing, but the step is
         ' still taken.
-        i = CInt(Scount - onemib * (DaGhi - 1))
+        i = CInt(Scount - onemib * CLng(DaGhi - 1))
         sourcestream.Read(buff, 0, i)
         deststream.Write(buff, 0, i)
         If closedeststream Then deststream.Close()
@@ -187,7 +187,7 @@ Friend NotInheritable Class MainForm
     End Sub
     Private Sub RefreshPartInfo()
         'Split file into parts
-        Dim LastFilePartCount, PartCount As Integer
+        Dim LastFilePartCount, PartCount As Long
         Dim par, ext, fname As String
         Dim source As IO.FileStream
         Dim i As Integer
@@ -207,15 +207,17 @@ Friend NotInheritable Class MainForm
         par = TBSplitDestination.Text
         fname = Path.GetFileNameWithoutExtension(TBfile.Text)
         ext = Path.GetExtension(TBfile.Text)
-        PartCount = CInt(NUDcount.Value)
         DiaChiCu = CLng(NUDsize.Value)
+        ' Only the parts that hold data are written: 1000 bytes in 37 parts gives a part size of 28,
+        ' so 36 parts.
+        PartCount = CLng(Math.Ceiling(filesize / DiaChiCu))
 
         'Dat progress bar 
         Invoke(New MethodInvoker(Sub() PB.Value = 0))
         ' Part count times part size can pass the file length, so the last part gets what is left.
         ' For example, 10,000,000 bytes at 3,000,000 per part gives 4 parts and a last part of
         ' 1,000,000.
-        LastFilePartCount = CInt(filesize - (PartCount - 1) * DiaChiCu)
+        LastFilePartCount = filesize - (PartCount - 1) * DiaChiCu
 
         'chia theo dung kich thuot
         'Bat dau tach file.

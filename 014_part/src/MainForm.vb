@@ -411,7 +411,7 @@ Partial Friend NotInheritable Class MainForm
         Show()
         WindowState = FormWindowState.Normal
         ' Auto-clear checks pause while the window is open. ByAutomatically restarts them on OK or
-        ' Defaults.
+        ' Defaults, and when the window is hidden to the tray again.
         CheckRAM.Stop()
     End Sub
 
@@ -663,6 +663,7 @@ Partial Friend NotInheritable Class MainForm
         ' other messages go to the base handler.
         If m.Msg = &H112 AndAlso m.WParam = CType(&HF020, IntPtr) Then
             Hide()
+            ByAutomatically()
         Else
             MyBase.WndProc(m)
         End If

@@ -10,6 +10,11 @@ Friend NotInheritable Class MainForm
         ' Cần khai báo Component Initialize.
         InitializeComponent()
 
+        ' /Minimize starts in the tray: the first show request is swallowed.
+        _createHandlePending = Program.GetRunner().CommandLine.Contains("/Minimize", StringComparer.OrdinalIgnoreCase)
+        ' Mono's NotifyIcon leaves out the container it is given; in it, the icon goes with the form.
+        components.Add(NfIcon)
+
         ' Sẽ set trước những việc cần đụng tới Component INTERFACEL.
         ' Thủ tục INTERFACE đơn giản hóa cơ bản chỉ để sử dụng Component cơ bản từ Base Form ( INTERFACEL/INIT ) để Base Form tự khởi tạo Objet.
         ' Lưu ý !!! 2 thủ tục INTERFACEL/INIT tự động tìm kiếm đối tượng Control để khởi tạo và Load trước cho Form.

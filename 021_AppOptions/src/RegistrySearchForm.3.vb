@@ -32,6 +32,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
             For Each li As ListViewItem In CType(sender, ListView).SelectedItems.Cast(Of ListViewItem).ToArray()
                 li.Remove()
             Next
+            If sender Is IgnoredKeyListView Then SearchEngine.AllNames = ListViewHelper.GetItemTexts(IgnoredKeyListView)
         End If
     End Sub
 
@@ -62,7 +63,9 @@ Partial Friend NotInheritable Class RegistrySearchForm
     End Sub
 
     Private Sub ResetResultsView(ByVal sender As Object, ByVal e As EventArgs) Handles RemoveIgnoredKeyButton.Click
-        ListViewHelper.CheckAll(IgnoredKeyListView)
+        For Each li As ListViewItem In IgnoredKeyListView.SelectedItems.Cast(Of ListViewItem).ToArray()
+            li.Remove()
+        Next
         SearchEngine.AllNames = ListViewHelper.GetItemTexts(IgnoredKeyListView)
     End Sub
 

@@ -422,7 +422,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
                 ' And, unlike AndAlso, evaluates both sides, so DeleteValue runs for every match.
                 ' Exit Sub is reached only when DeleteWholeKey is also set, because then the whole
                 ' key is gone and nothing more can be read from it.
-                If SearchEngine.MatchesText(matched) AndAlso SearchEngine.DeleteWholeKey And Me.DeleteValue(key.Name, matched) Then Exit Sub
+                If SearchEngine.MatchesText(matched) AndAlso (SearchEngine.DeleteWholeKey And Me.DeleteValue(key.Name, matched)) Then Exit Sub
             Next valueName
         End If
 
@@ -434,14 +434,14 @@ Partial Friend NotInheritable Class RegistrySearchForm
                     If Not text Is Nothing AndAlso text.Length > 0 Then
                         ' And is not short-circuiting, so DeleteValue runs on every match whatever
                         ' DeleteWholeKey holds.
-                        If SearchEngine.MatchesText(text) AndAlso SearchEngine.DeleteWholeKey And Me.DeleteValue(key.Name, valueName) Then Exit Sub
+                        If SearchEngine.MatchesText(text) AndAlso (SearchEngine.DeleteWholeKey And Me.DeleteValue(key.Name, valueName)) Then Exit Sub
                     End If
                 ElseIf SearchEngine.ReplaceInKeys AndAlso kind = RegistryValueKind.ExpandString Then
                     ' DoNotExpandEnvironmentNames keeps %NAME% tokens as stored, so matching sees
                     ' the raw text and not the expanded one.
                     Dim text As String = key.GetValue(valueName, Nothing, RegistryValueOptions.DoNotExpandEnvironmentNames)
                     If Not text Is Nothing AndAlso text.Length > 0 Then
-                        If SearchEngine.MatchesText(text) AndAlso SearchEngine.DeleteWholeKey And Me.DeleteValue(key.Name, valueName) Then Exit Sub
+                        If SearchEngine.MatchesText(text) AndAlso (SearchEngine.DeleteWholeKey And Me.DeleteValue(key.Name, valueName)) Then Exit Sub
                     End If
                 ElseIf SearchEngine.ReplaceInValueNames AndAlso kind = RegistryValueKind.MultiString Then
                     Dim lines() As String = key.GetValue(valueName)

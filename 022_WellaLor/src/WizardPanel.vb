@@ -208,7 +208,7 @@ Friend NotInheritable Partial Class WizardPanel
     End Sub
 
     Private Sub LLbsvmgr_LinkClicked(ByVal sender As Object, ByVal e As System.EventArgs) Handles LLbsvmgr.Click
-        Process.Start(LogFormat.AppFolder & "\ServiceManager.exe")
+        Process.Start(IO.Path.Combine(LogFormat.AppFolder, "ServiceManager.exe"))
     End Sub
 
     ''' <summary>

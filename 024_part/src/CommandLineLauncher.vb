@@ -12,11 +12,15 @@ Friend Class CommandLineLauncher
     End Property
 
     ''' <summary>
-    ''' The first argument picks the window, as GetFormType maps it; the rest are its files.
+    ''' The first argument picks the window, as GetFormType maps it; the rest are its files. A
+    ''' later start (Explorer starts the program per click) hands its command line to this one.
+    ''' The name is the one the shell extension starts the program by (TimeAttributes).
     ''' </summary>
     <STAThread()> _
     Public Shared Sub Main(ByVal args As String())
-        _context = New c.f.ApplicationHost(args, GetFormType(args), MineLor.WellaLor.ApplicationName.ShellExtension)
+        _context = New c.f.ApplicationHost(args, GetFormType(args), MineLor.WellaLor.ApplicationName.TimeAttributes)
+        _context.SingleInstance = True
+        _context.AddStartupHandler(AddressOf Tasking_AddTask)
         _context.Run()
     End Sub
 

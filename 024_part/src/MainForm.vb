@@ -109,7 +109,7 @@ Partial Friend NotInheritable Class MainForm
                 WellaLor.DeleteValue(A.Name, False)
             Next
 
-            RegistryHelper.DeleteValues("HKEY_CURRENT_USER\Software\SampleVendor\WellaLor\ColumnHandler", {"ChecksumLargerSize"})
+            RegistryHelper.DeleteValues("HKEY_CURRENT_USER\Software\SampleVendor\WellaLor\ColumnHandler", {"ChecksumFileSize"})
 
         Else
 
@@ -137,7 +137,7 @@ Partial Friend NotInheritable Class MainForm
 
                 Dim Element As String = A.Key
                 If Not String.IsNullOrEmpty(Element) Then
-                    Dim Value As String = WellaLor.GetValue(Element) ' Lấy giá trị hiện thời
+                    Dim Value As String = RegColumnHandler.GetValue(Element) ' Lấy giá trị hiện thời
                     If Not String.IsNullOrEmpty(Value) Then
                         RegColumnHandler.SetValue(Element, A.Value)
                     End If
@@ -200,8 +200,8 @@ Partial Friend NotInheritable Class MainForm
     Private Sub SetupWellaLorShellExt(ByVal Register As Boolean)
         Dim reg As New RegistrationServices
         Dim asm As System.Reflection.Assembly
-        ' The DLL is expected next to the application.
-        asm = System.Reflection.Assembly.LoadFile(AppPaths.ApplicationFolder & "\RTShellExt.dll")
+        ' The suite's shell extension (028's ShellExtension.exe) is expected next to the application.
+        asm = System.Reflection.Assembly.LoadFile(AppPaths.ApplicationFolder & "\ShellExtension.exe")
         If Register = True Then
 
             Try

@@ -96,29 +96,33 @@ Partial Friend Class MainForm
     End Sub
 
     Private Sub Delete()
-        PBtotal.Value = 0
+        ' This runs on its own thread: the window's controls are changed through Invoke.
+        Invoke(New MethodInvoker(Sub() PBtotal.Value = 0))
         Dim FP As String
         Dim MaxPass As Boolean
         Dim NUDPas As Integer
         ' With an empty list the buttons are reset at once, because Start has already disabled
         ' itself.
         Dim Count As Integer = LV.Items.Count
+        Dim done As New MethodInvoker(Sub()
+                                          Butstart.Enabled = True
+                                          Butstop.Enabled = False
+                                      End Sub)
         If Count = 0 Then
-            Butstart.Enabled = True
-            Butstop.Enabled = False
+            Invoke(done)
             Exit Sub
         End If
 
         ' The total bar steps once per list entry, including entries whose file no longer
         ' exists, so it still reaches Maximum.
-        PBtotal.Maximum = Count
+        Invoke(New MethodInvoker(Sub() PBtotal.Maximum = Count))
         ' Both options are read once, so changing them mid-run has no effect on this run.
         MaxPass = CBRename.Checked
         NUDPas = CInt(NUD.Value)
         ' A copy of the rows: wiped rows leave the list during the loop, and Mono's item collection
         ' does not hand out a copy of its own.
         For Each LVI As ListViewItem In LV.Items.Cast(Of ListViewItem).ToArray()
-            PBfile.Value = 0
+            Invoke(New MethodInvoker(Sub() PBfile.Value = 0))
             FP = LVI.Text
             If IO.File.Exists(FP) Then
                 ' A failure on one file shows its message and the loop moves on. Only files
@@ -130,38 +134,37 @@ Partial Friend Class MainForm
                         Case Level.Third : Delete3kBR(FP, NUDPas, MaxPass)
                         Case Level.Fourth : Delete3kBDoD(FP, NUDPas, MaxPass)
                     End Select
-                    LVI.Remove()
+                    Invoke(New MethodInvoker(AddressOf LVI.Remove))
                 Catch ex As Exception
-                    UiHelper.ShowError(ex.Message)
+                    Invoke(New MethodInvoker(Sub() UiHelper.ShowError(ex.Message)))
                 End Try
 
             End If
-            PBtotal.PerformStep()
+            Invoke(New MethodInvoker(AddressOf PBtotal.PerformStep))
         Next
-        Butstart.Enabled = True
-        Butstop.Enabled = False
+        Invoke(done)
     End Sub
 
     Private Sub Delete3kB(ByVal Filepath As String, ByVal Pass As Integer, Maxpass As Boolean)
         ' The file bar advances one step per overwrite. For example, 3 passes gives a Maximum
         ' of 3.
-        PBfile.Maximum = Pass
+        Invoke(New MethodInvoker(Sub() PBfile.Maximum = Pass))
         For i = 1 To Pass
             FileWiper.Overwrite(Filepath, Sizeof1kB)
-            PBfile.PerformStep()
+            Invoke(New MethodInvoker(AddressOf PBfile.PerformStep))
         Next
         ' The file is deleted only after every pass has finished.
         FileWiper.DeleteFile(Filepath, Maxpass)
     End Sub
 
     Private Sub Delete3kBR(ByVal Filepath As String, ByVal Pass As Integer, Maxpass As Boolean)
-        PBfile.Maximum = Pass
+        Invoke(New MethodInvoker(Sub() PBfile.Maximum = Pass))
         For i = 1 To Pass
             ' Fresh random bytes are drawn before every pass, so no two passes write the same
             ' data.
             RND.NextBytes(SizeOf1kR)
             FileWiper.Overwrite(Filepath, SizeOf1kR)
-            PBfile.PerformStep()
+            Invoke(New MethodInvoker(AddressOf PBfile.PerformStep))
         Next
         FileWiper.DeleteFile(Filepath, Maxpass)
     End Sub
@@ -169,15 +172,15 @@ Partial Friend Class MainForm
     Private Sub Delete3kBDoD(ByVal Filepath As String, ByVal Pass As Integer, Maxpass As Boolean)
         ' Each pass writes three patterns (zeros, &HFF, then random). For example, a repeat
         ' count of 2 gives six overwrites and a Maximum of 6.
-        PBfile.Maximum = Pass * 3
+        Invoke(New MethodInvoker(Sub() PBfile.Maximum = Pass * 3))
         For i = 1 To Pass
             FileWiper.Overwrite(Filepath, Sizeof1kB)
-            PBfile.PerformStep()
+            Invoke(New MethodInvoker(AddressOf PBfile.PerformStep))
             FileWiper.Overwrite(Filepath, Sizeof1kFF)
-            PBfile.PerformStep()
+            Invoke(New MethodInvoker(AddressOf PBfile.PerformStep))
             RND.NextBytes(SizeOf1kR)
             FileWiper.Overwrite(Filepath, SizeOf1kR)
-            PBfile.PerformStep()
+            Invoke(New MethodInvoker(AddressOf PBfile.PerformStep))
         Next
         FileWiper.DeleteFile(Filepath, Maxpass)
     End Sub

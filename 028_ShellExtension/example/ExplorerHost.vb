@@ -51,6 +51,9 @@ Module ExplorerHost
             bookmarks.DeleteSubKeyTree(name)
         Next
         Click("Copy đường dẫn", NativeFormatInfo.ControlDown, Nothing, F("a.txt"))
+        ' The tools' items start the suite's programs beside the extension (the suite folder).
+        Click("Đổi tên tập tin", 0, Nothing, F("a.txt"), F("b.log"))
+        Click("Chia nhỏ tập tin", 0, Nothing, F("a.txt"))
 
         Console.WriteLine()
         Console.WriteLine("== Icon overlays (yes = the overlay shows)")
@@ -119,7 +122,8 @@ Module ExplorerHost
 
     ''' <summary>
     ''' Prints the menu as Explorer shows it (owner-drawn items by their text), each item of the
-    ''' extension with its help text; only the submenu named when one is.
+    ''' extension with its help text (Explorer asks none for a separator); only the submenu named
+    ''' when one is.
     ''' </summary>
     Private Sub PrintMenu(ByVal menu As IntPtr, ByVal indent As String, ByVal only As String, Optional ByVal extension As ContextMenuExtension = Nothing)
         For position As Integer = 0 To GetMenuItemCount(menu) - 1
@@ -139,7 +143,7 @@ Module ExplorerHost
             Else
                 line = text & If((item.State And 3) <> 0, " (disabled)", "")
             End If
-            If extension IsNot Nothing AndAlso item.Id > FirstId AndAlso item.SubMenu = IntPtr.Zero AndAlso (item.State And 3) = 0 Then
+            If extension IsNot Nothing AndAlso item.Id > FirstId AndAlso item.SubMenu = IntPtr.Zero AndAlso (item.State And 3) = 0 AndAlso (item.Type And &H800) = 0 Then
                 Dim help As IntPtr = Marshal.AllocHGlobal(1024)
                 Dim reserved As Integer
                 DirectCast(extension, IDataObjectHandler).ProcessDataRequest(item.Id - FirstId, NativeFormatSpec.HELPTEXTW, reserved, help, 512)

@@ -24,7 +24,7 @@ Public NotInheritable Class AssemblyOverlay
 
         ' Padded with spaces to maxLength, so copying maxLength characters stays inside the
         ' string.
-        Dim iconPath As String = (AppDataPaths.DataFolder & "\IconOverlay\DN.ico").PadRight(maxLength)
+        Dim iconPath As String = (AppPaths.DataDirectory & "\IconOverlay\DN.ico").PadRight(maxLength)
         Marshal.Copy(iconPath, 0, iconFile, maxLength)
 
         ' The filter is read here and cached for IsMemberOf. Registry changes take effect only

@@ -288,8 +288,8 @@ Partial Friend NotInheritable Class ProcessMonitorForm
             _idleLimit = idleLimit
             _killOnStop = killOnStop
             _running = running
-            ' The counter instance is chosen by process name, not by process id.
-            _counter = New PerformanceCounter("Process", "% Processor Time", name)
+            ' Windows names the counter's instance after the process; Mono names it "<id>/<name>".
+            _counter = New PerformanceCounter("Process", "% Processor Time", If(Type.GetType("Mono.Runtime") Is Nothing, name, id & "/" & name))
         End Sub
 
         ''' <summary>

@@ -54,7 +54,7 @@ Partial Class MainForm
         'TSBSelect
         '
         Me.TSB1.SetCommonText(Me.TSBSelect, MineLor.CommonText.Browse)
-        Me.TSB1.SetShowText(Me.TSBSelect, False)
+        Me.TSB1.SetShowText(Me.TSBSelect, True)
         Me.TSBSelect.Name = "TSBSelect"
         Me.TSBSelect.Size = New System.Drawing.Size(23, 4)
         '
@@ -147,6 +147,7 @@ Partial Class MainForm
         '
         'TSTBPath
         '
+        Me.TSTBPath.AutoSize = False
         Me.TSTBPath.Name = "TSTBPath"
         Me.TSTBPath.Size = New System.Drawing.Size(250, 23)
         '

@@ -124,7 +124,7 @@ Friend NotInheritable Class MainForm
     End Sub
     Private Sub DeleteVDrive(ByVal items As IEnumerable)
         Dim drive As String
-        For Each lvi As ListViewItem In items
+        For Each lvi As ListViewItem In items.Cast(Of ListViewItem).ToArray()
             drive = CStr(lvi.Tag)
             SubstCommand.Remove(drive, True)
             ' The item moves back to the free list only once the letter no longer resolves as a

@@ -333,8 +333,8 @@ Friend Class Main
     ' Delete all files in folder
     Private Sub DelDir()
 
-        ' Files are removed before directories because directories are deleted without recursion.
-        ' Any failure is skipped.
+        ' Files are removed before directories because directories are deleted without recursion;
+        ' the list is reversed so subfolders go before their parents. Any failure is skipped.
         For Each item As String In IO.Directory.GetFiles(Path, "*", IO.SearchOption.AllDirectories)
             Try
                 IO.File.Delete(item)
@@ -342,7 +342,7 @@ Friend Class Main
             End Try
         Next
 
-        For Each item As String In IO.Directory.GetDirectories(Path, "*", IO.SearchOption.AllDirectories)
+        For Each item As String In IO.Directory.GetDirectories(Path, "*", IO.SearchOption.AllDirectories).Reverse()
             Try
                 IO.Directory.Delete(item)
             Catch

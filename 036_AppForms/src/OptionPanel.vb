@@ -201,6 +201,7 @@ Friend NotInheritable Class OptionPanel
         ' The rule being left is saved before switching. The first pick and a repeat of the same
         ' rule save nothing.
         _selectedRule.SaveTo(ShellWindow.StartMenuStore)
+        _shell.SaveAction()
         _selectedRule = _windowRules(CbB.SelectedIndex)
         _source = _selectedRule.Source
         LoadCurrentAction()

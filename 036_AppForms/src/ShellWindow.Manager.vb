@@ -305,11 +305,14 @@ Partial Friend NotInheritable Class ShellWindow
     End Sub
 
     ''' <summary>
-    ''' A hot key: the actions it belongs to run.
+    ''' A hot key: the actions it belongs to run, those in groups too.
     ''' </summary>
     Private Sub HandleShellItem(ByVal key As ShellItem)
         For Each item As Feature In _features
-            If item.Has(Feature.Capability.ShellItem) AndAlso ShellItem.AreEqual(item.GetShellItem(), key) Then item.RunTrigger(Feature.Trigger.HotKey)
+            Dim group As FeatureGroup = TryCast(item, FeatureGroup)
+            For Each member As Feature In If(group Is Nothing, New Feature() {item}, group.GetItems().ToArray())
+                If member.Has(Feature.Capability.ShellItem) AndAlso ShellItem.AreEqual(member.GetShellItem(), key) Then member.RunTrigger(Feature.Trigger.HotKey)
+            Next
         Next
     End Sub
 

@@ -16,6 +16,7 @@ Partial Friend NotInheritable Class ShellWindow
 
     Public Shared Suspended As Boolean
     Public Shared RefreshMessage As Integer
+    Private Shared _shellHookMessage As Integer
     Public Shared ProgramStore As SkinSource
     Public Shared SettingsStore As SkinSource
     Public Shared TaskbarStore As SkinSource
@@ -107,6 +108,11 @@ Partial Friend NotInheritable Class ShellWindow
         ' It ends with the program at the latest.
         worker.IsBackground = True
         worker.Start()
+        ' The special hot keys: TurnOnOff stops and resumes attaching to new windows; ShowMenu and
+        ' ShowMenuEx show the window menu of the active window or of the window under the pointer.
+        SubscribeSpecialKey("TurnOnOff", Sub(target) Suspended = Not Suspended)
+        SubscribeSpecialKey("ShowMenu", Sub(target) ShowWindowMenu(FindWindow(True, False)))
+        SubscribeSpecialKey("ShowMenuEx", Sub(target) ShowWindowMenu(FindWindow(False, True)))
         _themeSubscriber.Start()
         ' RegisterWindowMessage returns the same id for the same string in every process, so
         ' host windows and this manager agree on the ManagerCommand message.
@@ -130,6 +136,11 @@ Partial Friend NotInheritable Class ShellWindow
 
     Public Shared Sub RunMessageLoop()
         _defaultRenderer = New UiDispatcher()
+        ' Its window hears the system's changes, and the shell tells it of the top-level windows
+        ' made and destroyed.
+        _shellHookMessage = NativeMethods.RegisterWindowMessage("SHELLHOOK")
+        AddHandler _defaultRenderer.MessageReceived, AddressOf HandleWindowMessage
+        NativeMethods.RegisterShellHookWindow(_defaultRenderer.Handle)
         ' Under Mono every message loop reads the one X connection: a second loop takes the events
         ' that Mono's ScrollWindow waits for on the window's thread, which then hangs. No window
         ' of this thread needs the loop there.
@@ -193,6 +204,14 @@ Partial Friend NotInheritable Class ShellWindow
             If code = NotifyCode.SPI_SETNONCLIENTMETRICS Then
                 UpdateMetrics()
             End If
+        ElseIf m.Msg = _shellHookMessage Then
+            ' A shell notification: wParam tells what happened to the window in lParam.
+            Select Case CType(CInt(m.WParam), ShellEvent)
+                Case ShellEvent.HSHELL_WINDOWCREATED
+                    TrackWindow(m.LParam, True)
+                Case ShellEvent.HSHELL_WINDOWDESTROYED
+                    PruneWindows()
+            End Select
         End If
     End Sub
 
@@ -254,7 +273,8 @@ Partial Friend NotInheritable Class ShellWindow
             _themeHooked = True
             shell.CollectAppBarItems()
             For Each item In _pendingItems
-                _themeSubscriber.Subscribe(item, New WindowCallback(AddressOf AddWindowEntry))
+                Dim key As ShellItem = item
+                _themeSubscriber.Subscribe(item, Sub(target) RunHotKey(target, key))
             Next
         End If
         ActiveWindows.Add(shell)
@@ -497,6 +517,29 @@ Partial Friend NotInheritable Class ShellWindow
         End If
         Return Nothing
     End Function
+
+    ''' <summary>
+    ''' A feature's hot key: the features of that key run on the shell of the window, where the
+    ''' window has one.
+    ''' </summary>
+    Private Shared Sub RunHotKey(window As WindowInfo, key As ShellItem)
+        Dim shell As ShellWindow = ActiveWindows.FindByWindow(window)
+        If shell IsNot Nothing Then shell.InvokeOnUi(key)
+    End Sub
+
+    ''' <summary>
+    ''' A special hot key of the global settings, subscribed when its check box is on.
+    ''' </summary>
+    Private Shared Sub SubscribeSpecialKey(name As String, callback As WindowCallback)
+        Dim key As New ShellItem(SettingsStore.GetValueAs(Of Integer)(name & "HotKey", 0))
+        If SettingsStore.GetValueAs(Of Boolean)(name, False) AndAlso key.IsValid() Then
+            _themeSubscriber.Subscribe(key, callback)
+        End If
+    End Sub
+
+    Private Shared Sub ShowWindowMenu(shell As ShellWindow)
+        If shell IsNot Nothing Then shell.ShowContextMenu(shell._hostWindow.Handle)
+    End Sub
 
     Private Shared Sub OnTickStop(sender As Object, e As EventArgs) Handles _tickTimer.Tick
         ' The timer is stopped first so the tip is shown once per Start.

@@ -47,6 +47,14 @@ Friend Enum NotifyCode As Integer
     SPI_SETICONMETRICS = &H2E
 End Enum
 
+''' <summary>
+''' What a shell notification (the registered "SHELLHOOK" message) tells in its wParam.
+''' </summary>
+Friend Enum ShellEvent As Integer
+    HSHELL_WINDOWCREATED = 1
+    HSHELL_WINDOWDESTROYED = 2
+End Enum
+
 Friend Enum SystemMetric As Integer
     SM_CXSIZE = 30
     SM_CYSIZE = 31
@@ -188,6 +196,7 @@ Friend Delegate Sub KeyPressedEventHandler(ByVal command As CommandId, ByRef sty
 Friend Delegate Sub LayoutChangedEventHandler()
 Friend Delegate Sub TextReceivedEventHandler(ByVal text As String)
 Friend Delegate Sub RefreshedEventHandler()
+Friend Delegate Sub WindowMessageHandler(ByRef m As Message)
 
 Friend NotInheritable Class WindowChangedEventArgs
     Inherits EventArgs
@@ -345,13 +354,23 @@ End Class
 
 ''' <summary>
 ''' Belongs to the thread that made it, the thread of a message loop: calls Invoked on it run
-''' there, and Shutdown ends that loop.
+''' there, and Shutdown ends that loop. Its window is a hidden top-level one, which the system's
+''' broadcasts reach; MessageReceived hands on each message of it.
 ''' </summary>
 Friend NotInheritable Class UiDispatcher
     Inherits Control
 
+    Public Event MessageReceived As WindowMessageHandler
+
     Public Sub New()
-        CreateHandle()
+        Visible = False
+        SetTopLevel(True)
+        If Not IsHandleCreated Then CreateHandle()
+    End Sub
+
+    Protected Overrides Sub WndProc(ByRef m As Message)
+        RaiseEvent MessageReceived(m)
+        MyBase.WndProc(m)
     End Sub
 
     Public Sub Shutdown()

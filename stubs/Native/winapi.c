@@ -15,6 +15,7 @@ intptr_t SHGetFileInfoW(const void *path, unsigned attributes, void *info, unsig
 /* The memory cleaner (014) at its window's start and on its timers. */
 #include <stdio.h>
 #include <string.h>
+#include <errno.h>
 
 /* psapi GetPerformanceInfo (the memory figures): the machine's own, read from /proc/meminfo, in
    pages of 4 KB; the commit limit is RAM plus swap, as Windows counts RAM plus page file. */
@@ -41,13 +42,32 @@ int GetPerformanceInfo(PERFORMANCE_INFORMATION *info, uint32_t size) {
 
 /* kernel32 GetCurrentProcess: the pseudo handle -1, as Windows gives. */
 HANDLE GetCurrentProcess(void) { return -1; }
-/* advapi32 OpenProcessToken: there is no Windows access token here, so no privilege is turned on. */
-int OpenProcessToken(HANDLE process, uint32_t access, HANDLE *token) { (void)process; (void)access; *token = 0; return 0; }
+/* advapi32 OpenProcessToken: there is no Windows access token here, so no privilege is turned on
+   (ERROR_PRIVILEGE_NOT_HELD, which Mono reads from errno as the last error). */
+int OpenProcessToken(HANDLE process, uint32_t access, HANDLE *token) { (void)process; (void)access; *token = 0; errno = 1314; return 0; }
 /* user32 RegisterHotKey / UnregisterHotKey: taken and given back; no key press is ever posted. */
 int RegisterHotKey(HANDLE hWnd, int id, unsigned modifiers, unsigned key) { (void)hWnd; (void)id; (void)modifiers; (void)key; return 1; }
 int UnregisterHotKey(HANDLE hWnd, int id) { (void)hWnd; (void)id; return 1; }
 /* user32 MapVirtualKeyW (the hotkey box's key text): no character, so the key's name shows. */
 unsigned MapVirtualKeyW(unsigned code, unsigned mapType) { (void)code; (void)mapType; return 0; }
+/* user32 GetKeyNameTextW (the hotkey box's text on a key press): the name Windows gives the key
+   of a US keyboard; the length, 0 for a key with no name. Windows puts the key's scan code in
+   bits 16-23 of lParam; Mono puts the X key code there, which on an evdev X server is the Linux
+   key code plus 8: the PC scan code for the main keys, its own numbers for the extended ones.
+   The buffer is a Declare's String: UTF-8 (see PathParseIconLocationW). */
+int GetKeyNameTextW(int32_t lParam, char *buffer, int size) {
+    static const char *keys[128] = { NULL, "Esc", "1", "2", "3", "4", "5", "6", "7", "8", "9", "0", "-", "=", "Backspace", "Tab",
+        "Q", "W", "E", "R", "T", "Y", "U", "I", "O", "P", "[", "]", "Enter", "Ctrl", "A", "S", "D", "F", "G", "H", "J", "K", "L", ";", "'", "`",
+        "Shift", "\\", "Z", "X", "C", "V", "B", "N", "M", ",", ".", "/", "Right Shift", "Num *", "Alt", "Space", "Caps Lock",
+        "F1", "F2", "F3", "F4", "F5", "F6", "F7", "F8", "F9", "F10", "Num Lock", "Scroll Lock", "Num 7", "Num 8", "Num 9", "Num -",
+        "Num 4", "Num 5", "Num 6", "Num +", "Num 1", "Num 2", "Num 3", "Num 0", "Num Del", NULL, NULL, "\\", "F11", "F12",
+        [96] = "Num Enter", "Right Ctrl", "Num /", "Prnt Scrn", "Right Alt", NULL, "Home", "Up", "Page Up", "Left", "Right", "End",
+        "Down", "Page Down", "Insert", "Delete", [119] = "Pause", [125] = "Left Windows", "Right Windows", "Application" };
+    int key = (lParam >> 16 & 0xFF) - 8;
+    if (key < 0 || key >= 128 || keys[key] == NULL || size <= 0) return 0;
+    snprintf(buffer, (size_t)size, "%s", keys[key]);
+    return (int)strlen(buffer);
+}
 /* kernel32 SetProcessWorkingSetSize and ole32 CoFreeUnusedLibraries (the auto-clear modes): done,
    with nothing to trim or unload here (SetSystemFileCacheSize: with 006's figures below). */
 int SetProcessWorkingSetSize(HANDLE process, size_t minimum, size_t maximum) { (void)process; (void)minimum; (void)maximum; return 1; }
@@ -645,3 +665,6 @@ int EnumChildWindows(intptr_t parent, void *callback, intptr_t data) { (void)par
 /* user32 GetSystemMetrics (036 sizes its title buttons when the button skin changes): no
    Windows metrics to report. */
 int GetSystemMetrics(int index) { (void)index; return 0; }
+/* user32 RegisterShellHookWindow (036's engine asks to hear of top-level windows made and
+   destroyed): no other program's windows come or go here, so no notice is ever sent. */
+int RegisterShellHookWindow(intptr_t hWnd) { (void)hWnd; return 1; }

@@ -46,6 +46,7 @@ Public Class Server
     End Sub
 
     Public Sub [Stop]()
+        If _host Is Nothing Then Return ' never started
         _listener.Close()
         _host.Unload()
     End Sub

@@ -144,6 +144,37 @@ Public Class FileSplitterTests
     End Sub
 
     <Fact>
+    Public Sub SlashSTakesAFileOfThreeGiB()
+        Dim big As String = Path.Combine(_folder, "big.bin")
+        Using fs As New FileStream(big, FileMode.Create)
+            fs.SetLength(3L << 30)
+        End Using
+        Using run As New ProgramRun(Sub() Program.Main(New String() {"/S", big}))
+            Assert.Equal("3221225472 Bytes", Text(run, "LFileSize"))
+            Assert.Equal(3221225472D, run.Get(Function(f) Find(Of NumericUpDown)(f, "NUDsize").Maximum))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ACountWhosePartsPassTheEndWritesOnlyThePartsThatHoldData()
+        Dim small As String = Path.Combine(_folder, "small.bin")
+        File.WriteAllBytes(small, _bytes.Take(1000).ToArray())
+        Using run As New ProgramRun(Sub() Program.Main(New String() {"/S", small}))
+            StartAndWait(run, Sub(f)
+                                  Find(Of TextBox)(f, "TBSplitDestination").Text = _parts
+                                  Find(Of CheckBox)(f, "CBCreateBatFile").Checked = False
+                                  Find(Of RadioButton)(f, "RBSplitByCount").Checked = True
+                                  Find(Of NumericUpDown)(f, "NUDcount").Value = 37
+                              End Sub)
+        End Using
+        ' Parts of 28 bytes: 35 full ones and a last one of 20.
+        Dim parts = Enumerable.Range(1, 36).Select(Function(i) File.ReadAllBytes(Path.Combine(_parts, "small.RT" & i & ".bin")))
+        Assert.Equal(36, Directory.GetFiles(_parts).Length)
+        Assert.Equal(20, parts.Last().Length)
+        Assert.Equal(_bytes.Take(1000), parts.SelectMany(Function(b) b))
+    End Sub
+
+    <Fact>
     Public Sub CopiesAByteRange()
         Dim target As String = Path.Combine(_folder, "range.bin")
         Using run As New ProgramRun(Sub() Program.Main(New String() {"/S", _source}))

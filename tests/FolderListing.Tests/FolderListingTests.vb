@@ -41,6 +41,14 @@ Public Class FolderListingTests
         run.Do(Sub(f) ProgramRun.Call(f, handler, Nothing, EventArgs.Empty))
     End Sub
 
+    Private Shared Sub CreatePage(ByVal run As ProgramRun)
+        Try
+            Click(run, "BCreateHTML_Click")
+        Catch ex As Exception When TypeOf ex.GetBaseException() Is ComponentModel.Win32Exception
+            ' Nothing on this machine opens a web address, so starting the browser fails.
+        End Try
+    End Sub
+
     Private Shared Function Check(ByVal name As String, ByVal value As Boolean) As Action(Of Form)
         Return Sub(f) Find(Of CheckBox)(f, name).Checked = value
     End Function
@@ -260,11 +268,7 @@ Public Class FolderListingTests
         Using run As ProgramRun = Start()
             Click(run, "BSaveHTMLData_Click")
             run.Do(Sub(f) Find(Of Control)(f, "TBTitle").Text = "My tree")
-            Try
-                Click(run, "BCreateHTML_Click")
-            Catch ex As Exception When TypeOf ex.GetBaseException() Is ComponentModel.Win32Exception
-                ' Nothing on this machine opens a web address, so starting the browser fails.
-            End Try
+            CreatePage(run)
             url = run.Get(Function(f) Find(Of Control)(f, "TBURL").Text)
             Assert.StartsWith("http://localhost:80/WebApp/Default.aspx/ShowLines=False/ShowPlusMinus=True/ExpandAll=False/UseRealIcon=True/Title=4d00790020007400720065006500/", url)
             Dim page As String = New WebClient().DownloadString(url)
@@ -272,6 +276,11 @@ Public Class FolderListingTests
             Assert.Contains(">top.txt</", page)
             Assert.Contains("src=""http://127.0.0.1:80/WebApp/TreeViewImage/1.png""", page)
             Assert.Equal(File.ReadAllBytes(Path.Combine(_webApp, "TreeViewImage", "1.png")), New WebClient().DownloadData("http://localhost:80/WebApp/TreeViewImage/1.png"))
+            ' A second page, made of a changed tree while the first server runs, is served too.
+            run.Do(Check("CBHidden", True))
+            Click(run, "BSaveHTMLData_Click")
+            CreatePage(run)
+            Assert.Contains(">.hidden</", New WebClient().DownloadString(url))
         End Using
         Assert.Throws(Of WebException)(Function() New WebClient().DownloadString(url))
     End Sub

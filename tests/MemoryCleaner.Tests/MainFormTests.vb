@@ -223,10 +223,17 @@ Public Class MainFormTests
     <Fact>
     Public Sub MinimizeHidesToTheTrayAndTheMenuRestoresAndExits()
         Using run As ProgramRun = Start()
-            run.Do(Sub(f) ProgramRun.Call(f, "WndProc", Message.Create(f.Handle, &H112, New IntPtr(&HF020), IntPtr.Zero)))
+            SetOptions(run, Sub(f) Find(Of CheckBox)(f, "CBAutoClearAt").Checked = True)
+            Dim checkRam As Timer = run.Get(Function(f) DirectCast(ProgramRun.Field(f, "_CheckRAM"), Timer))
+            Dim minimize As Action(Of Form) = Sub(f) ProgramRun.Call(f, "WndProc", Message.Create(f.Handle, &H112, New IntPtr(&HF020), IntPtr.Zero))
+            run.Do(minimize)
             Assert.False(run.Get(Function(f) f.Visible))
+            ' Auto-clear pauses while the window is open and resumes when it is hidden again.
             run.Do(Sub(f) DirectCast(ProgramRun.Field(f, "_MIOpen"), ToolStripMenuItem).PerformClick())
-            Assert.True(run.Get(Function(f) f.Visible))
+            Assert.True(run.Get(Function(f) f.Visible AndAlso Not checkRam.Enabled))
+            run.Do(minimize)
+            Assert.True(run.Get(Function(f) checkRam.Enabled))
+            run.Do(Sub(f) DirectCast(ProgramRun.Field(f, "_MIOpen"), ToolStripMenuItem).PerformClick())
             run.Do(Sub(f) DirectCast(ProgramRun.Field(f, "_MIExit"), ToolStripMenuItem).PerformClick())
             Assert.True(run.WaitForExit())
         End Using

@@ -75,6 +75,23 @@ Public Class RegistryJumpTests
     End Sub
 
     <Fact>
+    Public Sub MinimizeSwitchStartsInTheTrayAndItsMenuShowsTheWindow()
+        Using run As New ProgramRun(Sub() RegistryJump.Program.Main(New String() {"/Minimize"}))
+            Dim form As Form = Nothing, tray As Control = Nothing
+            ' Mono's tray icon has a window of its own on the program's thread.
+            ProgramRun.WaitUntil(Function()
+                                     form = RegistryJump.Program.GetRunner()?.MainForm
+                                     If form Is Nothing OrElse form.IsDisposed Then Return False
+                                     tray = DirectCast(ProgramRun.Field(ProgramRun.Field(form, "_NfIcon"), "window"), Control)
+                                     Return tray IsNot Nothing AndAlso tray.IsHandleCreated
+                                 End Function)
+            Assert.False(CBool(tray.Invoke(New Func(Of Boolean)(Function() form.Visible))))
+            tray.Invoke(New MethodInvoker(Sub() ProgramRun.Call(form, "TSMIShow_Click", Nothing, EventArgs.Empty)))
+            Assert.Same(form, run.Window)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub MiscToolsJumpShowsAMissingKeyInRed()
         Using run As New ProgramRun(Sub() Program.Main(New String() {"/RJ"}))
             run.Do(Sub(f)

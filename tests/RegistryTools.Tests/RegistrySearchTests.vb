@@ -229,6 +229,21 @@ Public Class RegistrySearchTests
     End Sub
 
     <Fact>
+    Public Sub SilentDeleteTakesOnlyTheMatchingValues()
+        Using run As ProgramRun = Start()
+            run.Do(Sub(f)
+                       CheckKey(f, TestPath)
+                       Find(Of TextBox)(f, "TBSz").Text = "foo"
+                       Find(Of RadioButton)(f, "RBSilentDelete").Checked = True
+                   End Sub)
+            ClickAndConfirm(run, "ButSilentStart")
+            ' fooName, text, exp, multi and the key foo-key.
+            Assert.Equal("5", run.Get(Function(f) Find(Of Label)(f, "LbSilentCount2").Text))
+            Assert.Equal({"bin", "dw", "qw"}, Registry.CurrentUser.OpenSubKey(TestKey).GetValueNames().OrderBy(Function(s) s))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub IgnoredKeysAreSkippedAndTheOptionsAreKeptAcrossStarts()
         Using run As ProgramRun = Start()
             run.Do(Sub(f)
@@ -238,11 +253,32 @@ Public Class RegistrySearchTests
                    End Sub)
             SearchText(run, "foo")
             Assert.Equal({"2. Tên Value|~|fooName||", "3. Dữ liệu|~|exp|ExpandString|%X%\foo", "3. Dữ liệu|~|text|String|a foo b"}, Rows(run, "LVSearch").OrderBy(Function(s) s))
+            ' The remove button takes the selected key out of the list and out of the search's skips.
+            run.Do(Sub(f)
+                       Find(Of ListView)(f, "LVIgnoredKey").Items(0).Selected = True
+                       Click(f, "ButIgnoredKeyDel")
+                   End Sub)
+            Assert.Empty(Rows(run, "LVIgnoredKey"))
+            SearchText(run, "foo")
+            Assert.Equal(5, Rows(run, "LVSearch").Length)
+            run.Do(Sub(f)
+                       Find(Of TextBox)(f, "TBIgnoredKeyAdd").Text = "HKCU\Software\RsrTest\Foo-Key"
+                       Click(f, "ButIgnoredKeyAdd")
+                   End Sub)
         End Using
         Using run As ProgramRun = Start()
             Assert.Equal({"HKEY_CURRENT_USER\Software\RsrTest\Foo-Key"}, Rows(run, "LVIgnoredKey"))
             Assert.False(run.Get(Function(f) Find(Of CheckBox)(f, "CBMtSz").Checked))
             Assert.True(run.Get(Function(f) Find(Of CheckBox)(f, "CBSz").Checked))
+            ' So does the Delete key on the list, once its page shows.
+            run.Do(Sub(f)
+                       Dim list As ListView = Find(Of ListView)(f, "LVIgnoredKey")
+                       Find(Of TabControl)(f, "TC").SelectedTab = Find(Of TabPage)(f, "TPOptions")
+                       list.Items(0).Selected = True
+                       ProgramRun.Call(f, "HandleDeleteKeyPressed", list, New PreviewKeyDownEventArgs(Keys.Delete))
+                   End Sub)
+            SearchText(run, "foo")
+            Assert.Equal(5, Rows(run, "LVSearch").Length)
         End Using
     End Sub
 

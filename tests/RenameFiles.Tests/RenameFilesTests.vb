@@ -155,13 +155,18 @@ Public Class RenameFilesTests
     <Fact>
     Public Sub TrimRuleTakesSeparatorsOffBothEnds()
         Using run As ProgramRun = Start(" - a b - .txt", "12c12.txt")
+            ' The rows' order depends on the list's sort, which another test may have changed.
             Preview(Of SeperatorSelector)(run, 1, Trim, Sub(c) c.SeparatorMode = SeparatorKind.AllPunctuationMarks)
-            Assert.Equal({"a b.txt", "12c12.txt"}, Names(run, 2))
-            Preview(Of SeperatorSelector)(run, 1, Trim, Sub(c)
-                                                            c.SeparatorMode = SeparatorKind.CustomSeparator
-                                                            c.CustomText = "<12>- "
-                                                        End Sub)
-            Assert.Equal({"a b.txt", "c.txt"}, Names(run, 2))
+            Assert.Equivalent({"a b.txt", "12c12.txt"}, Names(run, 2))
+            ' With Auto Refresh on, choosing the option refreshes the preview.
+            run.Do(Sub(f)
+                       Member(Of ToolStripButton)(f, "TSBAutoRefresh").Checked = True
+                       With DirectCast(Member(Of RenameRule())(f, "allActionObjects")(Trim).Control, SeperatorSelector)
+                           .CustomText = "<12>- "
+                           .SeparatorMode = SeparatorKind.CustomSeparator
+                       End With
+                   End Sub)
+            Assert.Equivalent({"a b.txt", "c.txt"}, Names(run, 2))
         End Using
     End Sub
 

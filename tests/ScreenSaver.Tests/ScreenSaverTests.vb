@@ -99,12 +99,12 @@ Public Class ScreenSaverTests
                    End Sub)
             Assert.Equal({"1|Bubbles|" & bubbles & "|X|False", "2|B|" & b & "||True", "3|A|" & a & "||True"}, Rows(run))
             run.Do(Sub(f)
-                       For Each item As ListViewItem In Find(Of ListView)(f, "LV").Items
-                           item.Selected = True
-                       Next
+                       Find(Of ListView)(f, "LV").Items(0).Selected = True
+                       Find(Of ListView)(f, "LV").Items(1).Selected = True
                        Find(Of Button)(f, "ButDel").PerformClick()
                    End Sub)
-            Assert.Equal({"1|Bubbles|" & bubbles & "|X|False"}, Rows(run))
+            ' The folder's saver stays; the rows after a deleted one are renumbered.
+            Assert.Equal({"1|Bubbles|" & bubbles & "|X|False", "2|A|" & a & "||True"}, Rows(run))
             run.Do(Sub(f) Find(Of Button)(f, "ButCancel").PerformClick())
             Assert.Equal(3, Rows(run).Length)
         End Using

@@ -79,6 +79,24 @@ Public Class ShellExtensionToolsTests
     End Sub
 
     <Fact>
+    Public Sub LaterStartOpensItsWindowWithItsPathsInTheRunningProgram()
+        Using run As ProgramRun = Start("/CopyPath", P("a.txt"))
+            Assert.True(run.Window.Visible)
+            Using later As Process = Process.Start(New ProcessStartInfo("mono", """" & Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "RTShellExtUI.exe") & """ /CopyPath """ & P("b.log") & """") With {.UseShellExecute = False})
+                Assert.True(later.WaitForExit(20000))
+            End Using
+            Dim window As Form = Nothing
+            ProgramRun.WaitUntil(Function()
+                                     window = run.Get(Function(f) Application.OpenForms.OfType(Of CopyPathForm)().FirstOrDefault(Function(w) w IsNot f AndAlso ProgramRun.IsShown(w)))
+                                     Return window IsNot Nothing
+                                 End Function)
+            Assert.Equal({P("b.log")}, run.Get(Function(f) Rows(Ctl(Of ListView)(window, "LV"))))
+            Assert.Equal({P("a.txt")}, run.Get(Function(f) Rows(Ctl(Of ListView)(f, "LV"))))
+            run.Do(Sub(f) window.Close())
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub CopyPathKeepsTheChosenCharactersAsDefault()
         Using run As ProgramRun = Start("/CopyPath", P("a.txt"))
             run.Do(Sub(f)
@@ -275,8 +293,10 @@ Public Class ShellExtensionToolsTests
     <Fact>
     Public Sub LanguagePackGivesTheCaptionsAndVietnameseTakesThemBack()
         Dim pack As String = Path.Combine(ShellExtensionHost.LanguageFolder, "Test.ini")
+        Dim column As String = "HKEY_CURRENT_USER\Software\SampleVendor\WellaLor\ColumnHandler"
         Directory.CreateDirectory(ShellExtensionHost.LanguageFolder)
-        File.WriteAllText(pack, "[RTShellExt.ContextMenu]" & vbLf & "CopyPath=Copy path" & vbLf & "[RTShellExt.ColumnHandler]" & vbLf & "CopyPath=Path")
+        File.WriteAllText(pack, "[RTShellExt.ContextMenu]" & vbLf & "CopyPath=Copy path" & vbLf & "[RTShellExt.ColumnHandler]" & vbLf & "CopyPath=Path" & vbLf & "Title=Hash")
+        Registry.SetValue(column, "Title", "Checksum")
         Try
             Using run As ProgramRun = Start()
                 run.Do(Sub(f)
@@ -285,12 +305,14 @@ Public Class ShellExtensionToolsTests
                        End Sub)
                 Assert.Equal("Copy path", run.Get(Function(f) Ctl(Of TreeView)(f, "TV").Nodes.Find("CopyPath", True)(0).Text))
                 Assert.Equal("1|Copy path", Registry.CurrentUser.OpenSubKey(MenuKey & "\Appearance").GetValue("CopyPath"))
-                Assert.Equal("Path", Registry.GetValue("HKEY_CURRENT_USER\Software\SampleVendor\WellaLor\ColumnHandler", "CopyPath", Nothing))
+                ' Only the captions the column handler holds are rewritten.
+                Assert.Equal({"Hash", Nothing}, {Registry.GetValue(column, "Title", Nothing), Registry.GetValue(column, "CopyPath", Nothing)})
                 run.Do(Sub(f)
                            Ctl(Of ComboBox)(f, "CbBlang").Text = ShellExtensionHost.BuiltInLanguage
                            Ctl(Of Button)(f, "Butlang").PerformClick()
                        End Sub)
                 Assert.Null(Registry.CurrentUser.OpenSubKey(MenuKey & "\Appearance").GetValue("CopyPath"))
+                Assert.Null(Registry.GetValue(column, "ChecksumFileSize", Nothing))
             End Using
         Finally
             File.Delete(pack)

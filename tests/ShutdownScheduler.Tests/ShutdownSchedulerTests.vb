@@ -196,29 +196,37 @@ Public Class ShutdownSchedulerTests
         Assert.Empty(Application.OpenForms)
     End Sub
 
+    ''' <summary>
+    ''' Opens the monitor, watches the program with a message as the action, and starts.
+    ''' </summary>
+    Private Shared Function Watch(ByVal run As ProgramRun, ByVal program As Process) As ProcessMonitorForm
+        Click(run.Window, "ButMonitor")
+        Dim monitor As ProcessMonitorForm = WaitForm(Of ProcessMonitorForm)()
+        monitor.Invoke(Sub()
+                           Find(Of ListView)(monitor, "LV1").Items.Cast(Of ListViewItem).First(Function(i) CInt(i.Tag) = program.Id).Selected = True
+                           ProgramRun.Call(monitor, "LVLst_DoubleClick", monitor, EventArgs.Empty)
+                           ' Two idle seconds stand for the shortest idle time the box offers (a minute).
+                           Find(Of ListView)(monitor, "LV2").Items(0).Tag._idleLimit = 2
+                           monitor.BeginInvoke(New MethodInvoker(Sub() ProgramRun.Call(monitor, "LLbOption_LinkClicked", monitor, EventArgs.Empty)))
+                       End Sub)
+        Dim options As MonitorOptionsForm = WaitForm(Of MonitorOptionsForm)()
+        options.Invoke(Sub()
+                           Find(Of ComboBox)(options, "CbBType").SelectedIndex = 1
+                           Find(Of TextBox)(options, "TBMsgTitle").Text = "Xong"
+                           Find(Of CheckBox)(options, "CBsound").Checked = False
+                           DirectCast(options.Controls(1), Button).PerformClick()
+                       End Sub)
+        ProgramRun.WaitUntil(Function() CBool(ProgramRun.Field(monitor, "IsExist")))
+        monitor.Invoke(Sub() Find(Of Button)(monitor, "ButStart").PerformClick())
+        Return monitor
+    End Function
+
     <Fact>
     Public Sub MonitorActsWhenTheWatchedProgramsGoIdle()
         Dim sleeper As Process = Process.Start("sleep", "60")
         Try
             Using run As New ProgramRun(Sub() Program.Main(New String() {}))
-                Click(run.Window, "ButMonitor")
-                Dim monitor As ProcessMonitorForm = WaitForm(Of ProcessMonitorForm)()
-                monitor.Invoke(Sub()
-                                   Find(Of ListView)(monitor, "LV1").Items.Cast(Of ListViewItem).First(Function(i) CInt(i.Tag) = sleeper.Id).Selected = True
-                                   ProgramRun.Call(monitor, "LVLst_DoubleClick", monitor, EventArgs.Empty)
-                                   ' Two idle seconds stand for the shortest idle time the box offers (a minute).
-                                   Find(Of ListView)(monitor, "LV2").Items(0).Tag._idleLimit = 2
-                                   monitor.BeginInvoke(New MethodInvoker(Sub() ProgramRun.Call(monitor, "LLbOption_LinkClicked", monitor, EventArgs.Empty)))
-                               End Sub)
-                Dim options As MonitorOptionsForm = WaitForm(Of MonitorOptionsForm)()
-                options.Invoke(Sub()
-                                   Find(Of ComboBox)(options, "CbBType").SelectedIndex = 1
-                                   Find(Of TextBox)(options, "TBMsgTitle").Text = "Xong"
-                                   Find(Of CheckBox)(options, "CBsound").Checked = False
-                                   DirectCast(options.Controls(1), Button).PerformClick()
-                               End Sub)
-                ProgramRun.WaitUntil(Function() CBool(ProgramRun.Field(monitor, "IsExist")))
-                monitor.Invoke(Sub() Find(Of Button)(monitor, "ButStart").PerformClick())
+                Dim monitor As ProcessMonitorForm = Watch(run, sleeper)
                 Dim notifier As NotifierForm = WaitForm(Of NotifierForm)()
                 Assert.Equal("Xong", DirectCast(ProgramRun.Field(notifier, "m_Content"), ScheduleOptions)._title)
                 Assert.Equal(0, monitor.Invoke(Function() Find(Of ListView)(monitor, "LV2").Items.Count))
@@ -227,6 +235,23 @@ Public Class ShutdownSchedulerTests
             End Using
         Finally
             sleeper.Kill()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MonitorKeepsWatchingABusyProgramPastTheIdleTime()
+        Dim busy As Process = Process.Start("sh", "-c ""while :; do :; done""")
+        Try
+            Using run As New ProgramRun(Sub() Program.Main(New String() {}))
+                Dim monitor As ProcessMonitorForm = Watch(run, busy)
+                Threading.Thread.Sleep(4000)
+                ' Past the two idle seconds, still listed with its load, and no action has run.
+                Assert.Equal(1, monitor.Invoke(Function() Find(Of ListView)(monitor, "LV2").Items.Count))
+                Assert.NotEqual("0", monitor.Invoke(Function() Find(Of ListView)(monitor, "LV2").Items(0).SubItems(1).Text))
+                monitor.Invoke(New MethodInvoker(AddressOf monitor.Close))
+            End Using
+        Finally
+            busy.Kill()
         End Try
     End Sub
 End Class

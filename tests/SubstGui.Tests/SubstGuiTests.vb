@@ -66,6 +66,11 @@ Public Class SubstGuiTests
                        Next
                        Strip(f, "TSBSave").PerformClick()
                        Strip(f, "TSBClear").PerformClick()
+                   End Sub)
+            ' Clear All unmaps every row, not every other one.
+            Assert.Empty(Rows(run))
+            Assert.False(SubstCommand.TryGetPath("L:", Nothing))
+            run.Do(Sub(f)
                        DirectCast(Strip(f, "TSCBDrive"), ToolStripComboBox).Text = "K:"
                        Strip(f, "TSTBPath").Text = other
                        Strip(f, "TSBAdd").PerformClick()

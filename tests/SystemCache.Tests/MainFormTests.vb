@@ -68,12 +68,13 @@ Public Class MainFormTests
     <Fact>
     Public Sub ApplySetsTheLimitsInKilobytesAndClearKeepsThem()
         Using run As ProgramRun = Start()
-            Assert.Equal("Success", Apply(run, "1024", "8192"))
+            ' A maximum past 2 GB, as the window shows on a larger machine.
+            Assert.Equal("Success", Apply(run, "1024", "24682172"))
             run.Do(Sub(f) DirectCast(f.Controls("ButClear"), Button).PerformClick())
         End Using
         Using run As ProgramRun = Start()
             Assert.Equal("1024", Text(run, "TB1"))
-            Assert.Equal("8192", Text(run, "TB2"))
+            Assert.Equal("24682172", Text(run, "TB2"))
         End Using
     End Sub
 

@@ -213,12 +213,17 @@ Public Class TrayIconManagerTests
     End Sub
 
     <Fact>
-    Public Sub TheHotKeyFromTheOptionsShowsTheWindowAndIsKeptForTheNextStart()
+    Public Sub TheHotKeyPressedInTheOptionsShowsTheWindowAndIsKeptForTheNextStart()
         Dim hotKey As New HotKeyCombination(Shell.a.a.HotKeyModifiers.Ctrl, Keys.F9)
         Using run As ProgramRun = Start()
             SetOptions(run, Sub(d)
                                 DirectCast(ProgramRun.Field(d, "CBHotKey"), CheckBox).Checked = True
-                                DirectCast(ProgramRun.Field(d, "HKS"), HotKeySelector).Accept(hotKey)
+                                Dim selector As HotKeySelector = DirectCast(ProgramRun.Field(d, "HKS"), HotKeySelector)
+                                selector.Accept(New HotKeyCombination(Shell.a.a.HotKeyModifiers.Ctrl, Keys.F2))
+                                ' F9 pressed in the key box: Mono hands its X key code (75) on in bits 16-23.
+                                Dim box As TextBox = selector.Controls.OfType(Of TextBox)().Single()
+                                box.PreProcessMessage(Message.Create(box.Handle, &H100, New IntPtr(Keys.F9), New IntPtr(&H4B0001)))
+                                Assert.Equal("F9", box.Text)
                             End Sub)
             run.Do(Sub(f)
                        Item(f, "TSMIMainForm").PerformClick()
@@ -233,6 +238,29 @@ Public Class TrayIconManagerTests
         End Using
         Using run As ProgramRun = Start()
             Assert.Equal(hotKey.Value, run.Get(Function(f) DirectCast(ProgramRun.Field(f, "m_HotKeyClass"), HotKeyRegistry).GetHotKey(CInt(ProgramRun.Field(f, "m_HotKeyID"))).Value))
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' Turns protection on with the password "secret", then hides the window from the tray.
+    ''' </summary>
+    Private Shared Sub ProtectAndHide(ByVal run As ProgramRun)
+        SetOptions(run, Sub(d)
+                            DirectCast(ProgramRun.Field(d, "CBProtect"), CheckBox).Checked = True
+                            DirectCast(ProgramRun.Field(d, "TBPassword"), TextBox).Text = "secret"
+                        End Sub)
+        run.Do(Sub(f) Item(f, "TSMIMainForm").PerformClick())
+    End Sub
+
+    <Fact>
+    Public Sub ALaterStartShowsTheHiddenWindowBehindItsPassword()
+        Using run As ProgramRun = Start()
+            ProtectAndHide(run)
+            Using later As Process = Process.Start(New ProcessStartInfo("mono", """" & GetType(App.Program).Assembly.Location & """") With {.UseShellExecute = False})
+                Assert.True(later.WaitForExit(20000))
+            End Using
+            TypePassword("secret")
+            ProgramRun.WaitUntil(Function() run.Get(Function(f) f.Visible))
         End Using
     End Sub
 
@@ -254,11 +282,7 @@ Public Class TrayIconManagerTests
     <Fact>
     Public Sub ProtectionAsksThePasswordToShowAndToExit()
         Using run As ProgramRun = Start()
-            SetOptions(run, Sub(d)
-                                DirectCast(ProgramRun.Field(d, "CBProtect"), CheckBox).Checked = True
-                                DirectCast(ProgramRun.Field(d, "TBPassword"), TextBox).Text = "secret"
-                            End Sub)
-            run.Do(Sub(f) Item(f, "TSMIMainForm").PerformClick())
+            ProtectAndHide(run)
             ClickLater(run, "TSMIMainForm")
             TypePassword("wrong")
             ClickLater(run, "TSMIExit")

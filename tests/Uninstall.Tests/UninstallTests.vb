@@ -48,4 +48,18 @@ Public Class UninstallTests
         Assert.Null(Registry.CurrentUser.OpenSubKey(EntryPath))
         Assert.Null(Registry.CurrentUser.OpenSubKey(SettingsPath))
     End Sub
+
+    ''' <summary>
+    ''' "Delete all files in above folder" empties the folder, nested folders included (its last
+    ''' step opens the folder, which fails here, so the step is called alone).
+    ''' </summary>
+    <Fact>
+    Public Sub DeleteAllFilesEmptiesTheFolderWithItsSubfolders()
+        File.WriteAllText(Path.Combine(Directory.CreateDirectory(Path.Combine(_install, "keep", "deep")).FullName, "b.txt"), "b")
+        Registry.CurrentUser.CreateSubKey(EntryPath).SetValue("InstallLocation", _install)
+        Using run As New ProgramRun(Sub() Global.Uninstall.My.MyApplication.Main(New String() {}))
+            run.Do(Sub(f) ProgramRun.Call(f, "DelDir"))
+        End Using
+        Assert.Empty(Directory.GetFileSystemEntries(_install))
+    End Sub
 End Class

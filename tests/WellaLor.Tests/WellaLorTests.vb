@@ -15,6 +15,7 @@ Public Class WellaLorTests
     Private Const DesktopKey As String = "Control Panel\Desktop"
     Private Const IEMainKey As String = "Software\Microsoft\Internet Explorer\Main"
     Private Const ExplorerPolicies As String = "Software\Microsoft\Windows\CurrentVersion\Policies\Explorer"
+    Private Const WinlogonKey As String = "SOFTWARE\Microsoft\Windows NT\CurrentVersion\Winlogon"
     Private ReadOnly _language As String = Path.Combine(Application.StartupPath, "Language")
 
     Public Sub New()
@@ -33,6 +34,8 @@ Public Class WellaLorTests
         Registry.CurrentUser.DeleteSubKeyTree(AppKey, False)
         Registry.ClassesRoot.DeleteSubKeyTree(PasswordKey, False)
         Registry.CurrentUser.CreateSubKey(DesktopKey).DeleteValue("AutoEndTasks", False)
+        Registry.CurrentUser.CreateSubKey(DesktopKey).DeleteValue("MenuShowDelay", False)
+        Registry.LocalMachine.CreateSubKey(WinlogonKey).DeleteValue("Shell", False)
         Registry.CurrentUser.CreateSubKey(IEMainKey).DeleteValue("Window Title", False)
         Registry.CurrentUser.DeleteSubKeyTree(ExplorerPolicies, False)
         Registry.LocalMachine.DeleteSubKeyTree("SOFTWARE\Classes\.wltest", False)
@@ -105,6 +108,22 @@ Public Class WellaLorTests
         Act(Sub(f) f.Butrefresh.PerformClick())
         Assert.False(Read(Function(f) f.psystem.CBaet.Checked))
         Assert.Null(Registry.CurrentUser.OpenSubKey(DesktopKey).GetValue("AutoEndTasks"))
+        Close(run)
+    End Sub
+
+    ''' <summary>
+    ''' MenuShowDelay is text (REG_SZ), as Windows and the Apply button store it.
+    ''' </summary>
+    <Fact>
+    Public Sub MenuDelayStoredAsTextIsShownAndItsApplyWritesIt()
+        Registry.CurrentUser.CreateSubKey(DesktopKey).SetValue("MenuShowDelay", "123")
+        Dim run As ProgramRun = Start()
+        Assert.Equal(123D, Read(Function(f) f.ptaskbarstartmenu.NUDmsd.Value))
+        Act(Sub(f)
+                f.ptaskbarstartmenu.NUDmsd.Value = 250
+                f.ptaskbarstartmenu.Butmsd.PerformClick()
+            End Sub)
+        Assert.Equal("250", Registry.CurrentUser.OpenSubKey(DesktopKey).GetValue("MenuShowDelay"))
         Close(run)
     End Sub
 
@@ -232,5 +251,52 @@ Public Class WellaLorTests
         Assert.Equal("Exit", Read(Function(f) f.CMS.Items(2).Text))
         Assert.Equal("Item A", Read(Function(f) f.pOption.GBoption.Text.Split(CChar(vbCr))(0)))
         Close(run)
+    End Sub
+
+    <Fact>
+    Public Sub VisualStyleWritesTheManifestBesideTheChosenProgram()
+        Dim manifest As String = Path.Combine(Path.GetTempPath(), "wltool.exe.manifest")
+        File.Delete(manifest)
+        Dim run As ProgramRun = Start()
+        Act(Sub(f)
+                f.pUtilities.TBvs.Text = Path.Combine(Path.GetTempPath(), "wltool.exe")
+                f.pUtilities.Butvs.PerformClick()
+            End Sub)
+        Assert.Contains("Microsoft.Windows.Common-Controls", File.ReadAllText(manifest))
+        File.Delete(manifest)
+        Close(run)
+    End Sub
+
+    ''' <summary>
+    ''' Restart Shell starts the program that Winlogon's Shell names (here a script that leaves a file).
+    ''' </summary>
+    <Fact>
+    Public Sub RestartShellStartsTheProgramNamedInWinlogon()
+        Dim shell As String = Path.Combine(Path.GetTempPath(), "wlshell.sh"), started As String = shell & ".started"
+        File.Delete(started)
+        File.WriteAllText(shell, "#!/bin/sh" & vbLf & "touch '" & started & "'" & vbLf)
+        Process.Start("chmod", "+x '" & shell & "'").WaitForExit()
+        Registry.LocalMachine.CreateSubKey(WinlogonKey).SetValue("Shell", shell)
+        Dim run As ProgramRun = Start()
+        Act(Sub(f) f.Butrestartshell.PerformClick())
+        ProgramRun.WaitUntil(Function() File.Exists(started))
+        Close(run)
+    End Sub
+
+    ''' <summary>
+    ''' The Utilities buttons start the suite's programs from the program's own folder: in the suite
+    ''' folder the build makes (bin/<Configuration> at the root), each one the repo holds stands
+    ''' under the button's file name.
+    ''' </summary>
+    <Fact>
+    Public Sub UtilitiesButtonsFindTheSuitesProgramsInTheSuiteFolder()
+        Dim build As DirectoryInfo = New FileInfo(GetType(WellaLorTests).Assembly.Location).Directory.Parent
+        Dim suite As String = Path.Combine(build.Parent.Parent.Parent.Parent.FullName, "bin", build.Name)
+        Dim run As ProgramRun = Start()
+        Dim files As Dictionary(Of String, String) = Read(Function(f) f.pUtilities.P2.Controls.OfType(Of ButtonLarge)().Concat(f.pUtilities.P3.Controls.OfType(Of ButtonLarge)()).ToDictionary(Function(b) b.label, Function(b) b.file))
+        Close(run)
+        For Each label As String In {"Service Manager", "Uninstall Programs", "Renew the Registry hives", "Registry Backup", "Clean Disk", "Secure delete", "Rename multiple files", "Split & Join Files", "Clear Memory"}
+            Assert.True(File.Exists(Path.Combine(suite, files(label))), label & ": " & files(label))
+        Next
     End Sub
 End Class

@@ -309,11 +309,15 @@ Public Class WindowManagerTests
         Return found
     End Function
 
+    ''' <summary>
+    ''' A program rule gets its own options, kept when the picker switches to another rule and back.
+    ''' </summary>
     <Fact>
-    Public Sub ProgramRuleGetsItsOwnOptions()
+    Public Sub ProgramRuleGetsItsOwnOptionsKeptWhenSwitchingRules()
         Using run As ProgramRun = Start()
             run.Do(Sub(f)
                        Dim form As WindowManagerForm = DirectCast(f, WindowManagerForm)
+                       Click(form.ProgramRules, "ButAdd")
                        Click(form.ProgramRules, "ButAdd")
                        Click(form.ProgramRules, "ButSave")
                        Front(form.ProgramOptions)
@@ -322,11 +326,79 @@ Public Class WindowManagerTests
                        form.ProgramOptions.EnableTitleButtonsCheckBox.Checked = False
                        Dim snapshot As TakeSnapshotOptionPanel = PanelOf(form.ProgramOptions, "TakeSnapshot")
                        Assert.False(snapshot.HotkeyPanel.Enabled)
-                       Click(form.ProgramOptions, "ButSave")
+                       picker.SelectedIndex = 1
+                       Assert.True(form.ProgramOptions.EnableTitleButtonsCheckBox.Checked)
+                       picker.SelectedIndex = 0
+                       Assert.False(form.ProgramOptions.EnableTitleButtonsCheckBox.Checked)
                    End Sub)
         End Using
         Assert.Equal("False", Stored("Programs\New", "EnableButton"))
         Assert.Equal("True", Stored("Programs\New", "Enabled"))
+    End Sub
+
+    ''' <summary>
+    ''' The Turn On/Off hot key: while off, a window made later is not attached (past that check,
+    ''' the engine's message-only window would fail under Mono).
+    ''' </summary>
+    <Fact>
+    Public Sub TurnOnOffHotKeyStopsAttachingWindows()
+        Dim key As New App.Controls.HotKeyCombination(Shell.a.a.HotKeyModifiers.Ctrl, Keys.F11)
+        Using settings As RegistryKey = Registry.CurrentUser.CreateSubKey(KeyPath & "\Options\Settings")
+            settings.SetValue("TurnOnOff", "True")
+            settings.SetValue("TurnOnOffHotKey", key.Value)
+        End Using
+        Using run As ProgramRun = Start()
+            run.Do(Sub(f)
+                       Dim window As Shell.IconLoader = TrayWindow("Notepad", "Untitled - Notepad")
+                       Press(key, window)
+                       Assert.True(ShellWindow.Suspended)
+                       ShellWindow.TrackWindow(window.Handle, True)
+                       Assert.Empty(ShellWindow.ActiveWindows)
+                       Press(key, window)
+                       Assert.False(ShellWindow.Suspended)
+                   End Sub)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' A hot key runs the action it belongs to, one in a group too, on the window in front. The
+    ''' window's shell is made as CreateAndShowWindow makes it, less its message-only window.
+    ''' </summary>
+    <Fact>
+    Public Sub HotKeyRunsItsActionOnTheWindow()
+        Dim key As New App.Controls.HotKeyCombination(Shell.a.a.HotKeyModifiers.Ctrl, Keys.F9)
+        Using action As RegistryKey = Registry.CurrentUser.CreateSubKey(KeyPath & "\Options\Settings\CopyTitle")
+            action.SetValue("HotKey", "True")
+            action.SetValue("HotKeyCode", key.Value)
+            action.SetValue("Group", "Group 1")
+        End Using
+        Using run As ProgramRun = Start()
+            run.Do(Sub(f)
+                       Dim window As Shell.IconLoader = TrayWindow("Notepad", "Untitled - Notepad")
+                       Dim engine As ShellWindow = DirectCast(Activator.CreateInstance(GetType(ShellWindow), True), ShellWindow)
+                       For Each field As KeyValuePair(Of String, Object) In New Dictionary(Of String, Object) From {{"_hostWindow", window}, {"_themeStore", ShellWindow.SettingsStore}, {"_hotKeyEnabled", True}}
+                           GetType(ShellWindow).GetField(field.Key, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).SetValue(engine, field.Value)
+                       Next
+                       ProgramRun.Call(engine, "RegisterFeatures")
+                       ShellWindow.ActiveWindows.Add(engine)
+                       Dim runHotKey As Reflection.MethodInfo = GetType(ShellWindow).GetMethod("RunHotKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static)
+                       Clipboard.SetText("before")
+                       runHotKey.Invoke(Nothing, New Object() {window, New App.Controls.HotKeyCombination(Shell.a.a.HotKeyModifiers.Ctrl, Keys.F8)})
+                       Assert.Equal("before", Clipboard.GetText())
+                       runHotKey.Invoke(Nothing, New Object() {window, key})
+                       Assert.Equal("Untitled - Notepad", Clipboard.GetText())
+                   End Sub)
+        End Using
+    End Sub
+
+    ''' <summary>
+    ''' A press of a hot key the engine subscribed, with the window in front.
+    ''' </summary>
+    Private Shared Sub Press(ByVal key As App.Controls.HotKeyCombination, ByVal window As Shell.IconLoader)
+        Dim subscriber As Object = GetType(ShellWindow).GetField("_themeSubscriber", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Static).GetValue(Nothing)
+        Dim keys As List(Of App.Controls.HotKeyCombination) = ProgramRun.Field(subscriber, "_keys")
+        Dim callbacks As List(Of WindowCallback) = ProgramRun.Field(subscriber, "_callbacks")
+        callbacks(keys.FindLastIndex(Function(k) k.Value = key.Value)).Invoke(window)
     End Sub
 
     <Fact>

@@ -26,6 +26,15 @@ Namespace Shell
         End Property
 
         ''' <summary>
+        ''' The data the suite ships, such as the overlays' icons: DATA in the install folder.
+        ''' </summary>
+        Public Shared ReadOnly Property DataDirectory As String
+            Get
+                Return InstallDirectory & "\DATA"
+            End Get
+        End Property
+
+        ''' <summary>
         ''' The application ID that the suite's programs and their shortcuts share.
         ''' </summary>
         Public Const AppUserModelId As String = "SampleVendor.WellaLor"

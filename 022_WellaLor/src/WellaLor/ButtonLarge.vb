@@ -12,9 +12,10 @@ Public Class ButtonLarge
         If Reg.sound Then My.Computer.Audio.Play(My.Resources.S1, AudioPlayMode.Background)
 
         ' The path is relative to MD.currentdir; when the file is missing the click only plays the
-        ' sound.
-        If IO.File.Exists(MD.currentdir & "\" & [file]) Then
-            Process.Start(MD.currentdir & "\" & [file])
+        ' sound. Path.Combine gives the separator of the system, so the started program knows its
+        ' own folder.
+        If IO.File.Exists(IO.Path.Combine(MD.currentdir, [file])) Then
+            Process.Start(IO.Path.Combine(MD.currentdir, [file]))
         End If
 
     End Sub

@@ -93,8 +93,13 @@ Public Module MD
     Public Function getvalue(ByVal key As String, ByVal name As String, ByVal [default] As Integer, ByVal min As Integer, ByVal max As Integer) As Integer
         Return Shell.RegistryHelper.GetIntInRange(key, name, [default], min, max)
     End Function
+    ''' <summary>
+    ''' A number from min to max, stored as a DWORD or as text (MenuShowDelay is text); default when
+    ''' it is missing, outofrange when it is out of range.
+    ''' </summary>
     Public Function getvalue(ByVal key As String, ByVal name As String, ByVal [default] As Integer, ByVal min As Integer, ByVal max As Integer, ByVal outofrange As Integer) As Integer
-        Return Shell.RegistryHelper.GetIntInRangeOrDefault(key, name, [default], min, max, outofrange)
+        Dim num As Integer = Shell.RegistryHelper.GetIntValue(key, name, [default])
+        Return If(num < min OrElse num > max, outofrange, num)
     End Function
     Public Function openkey(ByVal path As String, Optional ByVal writable As Boolean = True) As RegistryKey
         Return Shell.RegistryHelper.OpenKeyWithAccess(path, writable)

@@ -68,10 +68,10 @@ Public Class Main
 
     Sub setdefaultvalue()
         If MD.openkey("HKEY_CURRENT_USER\Software\SampleVendor\WellaLor") Is Nothing Then
-            Registry.SetValue("HKEY_CURRENT_USER\Software\SampleVendor\WellaLor", "Animate", "True")
+            Registry.SetValue("HKEY_CURRENT_USER\Software\SampleVendor\WellaLor", "animate", "True")
             Registry.SetValue("HKEY_CURRENT_USER\Software\SampleVendor\WellaLor", "BG", "default")
             Registry.SetValue("HKEY_CURRENT_USER\Software\SampleVendor\WellaLor", "sound", "True")
-            Registry.SetValue("HKEY_CURRENT_USER\Software\SampleVendor\WellaLor", "language", "Việt Nam")
+            Registry.SetValue("HKEY_CURRENT_USER\Software\SampleVendor\WellaLor", "Language", "Việt Nam")
             Registry.SetValue("HKEY_CURRENT_USER\Software\SampleVendor\WellaLor", "registrybackup", MD.currentdir & "\RegistryBackup")
         End If
     End Sub
@@ -144,7 +144,7 @@ Public Class Main
     End Sub
 
     Private Sub Butrestartshell_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Butrestartshell.Click
-        Dim fileshell As String = Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows NT\CurrentVersion\Winlogon", "shell", "")
+        Dim fileshell As String = Registry.GetValue("HKEY_LOCAL_MACHINE\SOFTWARE\Microsoft\Windows NT\CurrentVersion\Winlogon", "Shell", "")
         ' A shell value of "explorer.exe" becomes the process name "explorer". Every process with
         ' that name is killed before one new instance is started.
         Dim r() As Process = System.Diagnostics.Process.GetProcessesByName(IO.Path.GetFileNameWithoutExtension(fileshell))

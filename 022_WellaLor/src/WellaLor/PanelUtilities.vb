@@ -42,7 +42,7 @@ Public Class PanelUtilities
         Dim labair() As String = New String() {"Startup Manager", "Service Manager", "Uninstall Programs", "Customize Icons & Folders", "Renew the Registry hives", _
         "Registry Backup", "Registry Cleaner", "Clean Disk", "Change 'Start' button", "Secure delete", "Rename multiple files", "Change wallpaper automatically", "Split & Join Files", "File and folder encryptor", "Clear Memory"}
         Dim appair() As Object = New Object() {"StartUpManager.exe", "ServiceManager.exe", "UninstallManager.exe", "Styler.exe", "RenewRegistry.exe", _
-        "RegistryBackup.exe", "RegistryCleaner.exe", "Cleanup.exe", "StartButton.exe", "SecureDelete.exe", "RenameFile.exe", "Wallpaper.exe", "filesplitter.exe", "fileencrypt.exe", "clearmemory.exe"}
+        "RegistryBackup.exe", "RegistryCleaner.exe", "DiskCleaner.exe", "StartButton.exe", "SecureDelete.exe", "RenameFiles.exe", "Wallpaper.exe", "FileSplitter.exe", "fileencrypt.exe", "MemoryCleaner.exe"}
         
         Dim a() As ButtonLarge = New ButtonLarge() {butstartup, butservice, butuninstall, butstyler, butrenewregistry, butbackupregistry,
                                                     butregistrycleaner, butcleanup, butstartbutton, butsecuredelete, butrenamefile, butchangewallpaper, butfilesplitter, butfileencrypt, butclearram}

@@ -169,8 +169,8 @@ Public Class PanelWizard
     End Sub
 
     Private Sub LLbservicemanager_LinkClicked(ByVal sender As System.Object, ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) Handles LLbservicemanager.LinkClicked
-        If IO.File.Exists(MD.currentdir + "\servicemanager.exe") Then
-            Interaction.Shell(MD.currentdir + "\servicemanager.exe", AppWinStyle.NormalFocus)
+        If IO.File.Exists(IO.Path.Combine(MD.currentdir, "ServiceManager.exe")) Then
+            Interaction.Shell(IO.Path.Combine(MD.currentdir, "ServiceManager.exe"), AppWinStyle.NormalFocus)
         End If
     End Sub
 

@@ -174,6 +174,7 @@ Namespace Forms
                     item.Remove()
                 End If
             Next
+            Me.UpSerial()
         End Sub
 
         ''' <summary>

@@ -42,6 +42,7 @@ Friend Class MainForm
         PaletteManager1.ApplyTexts()
         FormRegistry.RegisterVisitor(Me)
         FormRegistry.FormProcessing(Me)
+        Program.GetApplication().AddStartupHandler(AddressOf OnShowRequested)
     End Sub
 
     ''' <summary>
@@ -52,8 +53,11 @@ Friend Class MainForm
         RefreshList()
     End Sub
 
+    ''' <summary>
+    ''' A later start shows the window, as the hot key does.
+    ''' </summary>
     Private Sub OnShowRequested(ByVal sender As Object, ByVal e As c.StartupEventArgs)
-        Me.Show()
+        OnHotKeyPressed()
     End Sub
 
     Protected Overloads Overrides Sub OnFormClosing(ByVal e As System.Windows.Forms.FormClosingEventArgs)

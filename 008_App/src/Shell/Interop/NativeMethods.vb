@@ -37,6 +37,7 @@ Namespace Shell.Interop
         Public Declare Function SetClipboardData Lib "user32" (ByVal format As ClipboardFormat, ByVal data As IntPtr) As IntPtr
 
         Public Declare Unicode Function RegisterWindowMessage Lib "user32" Alias "RegisterWindowMessageW" (ByVal name As String) As Integer
+        Public Declare Function RegisterShellHookWindow Lib "user32" (ByVal hWnd As IntPtr) As Boolean
         Public Declare Unicode Function SendMessage Lib "user32" Alias "SendMessageW" (ByVal hWnd As IntPtr, ByVal msg As UInteger, ByVal wParam As IntPtr, ByVal lParam As IntPtr) As IntPtr
         Public Declare Unicode Function PostMessage Lib "user32" Alias "PostMessageW" (ByVal hWnd As IntPtr, ByVal msg As UInteger, ByVal wParam As IntPtr, ByVal lParam As IntPtr) As Boolean
         Public Declare Unicode Function SendMessageTimeout Lib "user32" Alias "SendMessageTimeoutW" (ByVal hWnd As IntPtr, ByVal msg As UInteger, ByVal wParam As IntPtr, ByVal lParam As IntPtr, ByVal flags As Integer, ByVal timeout As Integer, ByVal result As IntPtr) As IntPtr

@@ -14,7 +14,7 @@ Namespace c.f
 
         Private Shared _current As ApplicationHost
 
-        Private ReadOnly _commandLine As String()
+        Private _commandLine As String()
         Private ReadOnly _mainFormType As Type
         Private ReadOnly _name As ApplicationName
         Private ReadOnly _settings As ApplicationSettings
@@ -180,7 +180,11 @@ Namespace c.f
             _instanceListener.BeginAcceptTcpClient(AddressOf OnNextInstance, Nothing)
             Dim args As String() = If(text.Length = 0, New String() {}, text.Split(vbNullChar(0)))
             If _startupHandlers IsNot Nothing AndAlso _mainForm IsNot Nothing AndAlso _mainForm.IsHandleCreated Then
-                _mainForm.BeginInvoke(_startupHandlers, Me, New StartupEventArgs(args))
+                ' CommandLine becomes that start's: the windows its handlers open read it.
+                _mainForm.BeginInvoke(New MethodInvoker(Sub()
+                                                            _commandLine = args
+                                                            _startupHandlers.Invoke(Me, New StartupEventArgs(args))
+                                                        End Sub))
             End If
         End Sub
 #End Region
