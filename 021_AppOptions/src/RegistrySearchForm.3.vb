@@ -28,12 +28,17 @@ Partial Friend NotInheritable Class RegistrySearchForm
     End Sub
 
     Private Sub HandleDeleteKeyPressed(ByVal sender As Object, ByVal e As PreviewKeyDownEventArgs) Handles MainListView.PreviewKeyDown, ThirdListView.PreviewKeyDown, IgnoredKeyListView.PreviewKeyDown
-        If e.KeyCode = Keys.Delete Then
-            For Each li As ListViewItem In CType(sender, ListView).SelectedItems.Cast(Of ListViewItem).ToArray()
-                li.Remove()
-            Next
-            If sender Is IgnoredKeyListView Then SearchEngine.AllNames = ListViewHelper.GetItemTexts(IgnoredKeyListView)
-        End If
+        If e.KeyCode = Keys.Delete Then RemoveSelectedItems(CType(sender, ListView))
+    End Sub
+
+    ''' <summary>
+    ''' Removes the list's selected rows; from the ignored keys, also from what the search skips.
+    ''' </summary>
+    Private Sub RemoveSelectedItems(ByVal list As ListView)
+        For Each li As ListViewItem In list.SelectedItems.Cast(Of ListViewItem).ToArray()
+            li.Remove()
+        Next
+        If list Is IgnoredKeyListView Then SearchEngine.AllNames = ListViewHelper.GetItemTexts(IgnoredKeyListView)
     End Sub
 
 #End Region
@@ -63,10 +68,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
     End Sub
 
     Private Sub ResetResultsView(ByVal sender As Object, ByVal e As EventArgs) Handles RemoveIgnoredKeyButton.Click
-        For Each li As ListViewItem In IgnoredKeyListView.SelectedItems.Cast(Of ListViewItem).ToArray()
-            li.Remove()
-        Next
-        SearchEngine.AllNames = ListViewHelper.GetItemTexts(IgnoredKeyListView)
+        RemoveSelectedItems(IgnoredKeyListView)
     End Sub
 
     Private Sub AddSearchValueItem(ByVal sender As Object, ByVal e As EventArgs) Handles AddIgnoredKeyButton.Click
