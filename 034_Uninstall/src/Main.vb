@@ -136,9 +136,9 @@ Friend Class Main
 
     End Sub
 
-    ' Unregister RTShellExt.dll
+    ' Unregister ShellExtension.exe
     Private Sub UnRegister()
-        Dim shellExtPath As String = Path & "\RTShellExt.dll"
+        Dim shellExtPath As String = Path & "\ShellExtension.exe"
 
         If IO.File.Exists(shellExtPath) Then
 
@@ -260,8 +260,8 @@ Friend Class Main
             End If
         Next
 
-        ' Remove RTShellExt.dll.
-        If removeExp AndAlso delLfile.Contains(Path & "\RTShellExt.dll") AndAlso MessageBox.Show("RTShellExt.dll file is being used by other program , it can't be deleted now . If you want to try to restart Explorer and delete it , click 'Yes' , else you need to delete manually after logoff", _
+        ' Remove ShellExtension.exe.
+        If removeExp AndAlso delLfile.Contains(Path & "\ShellExtension.exe") AndAlso MessageBox.Show("ShellExtension.exe file is being used by other program , it can't be deleted now . If you want to try to restart Explorer and delete it , click 'Yes' , else you need to delete manually after logoff", _
             "WellaLor Uninstall", MessageBoxButtons.YesNo, MessageBoxIcon.Question, MessageBoxDefaultButton.Button1) = Windows.Forms.DialogResult.Yes Then
             Try
 

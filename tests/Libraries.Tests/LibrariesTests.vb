@@ -4,7 +4,7 @@ Imports MineLor.WellaLor
 Imports TestKit
 
 ''' <summary>
-''' The three libraries, called as their callers call them.
+''' The three libraries, called as their callers call them, and the suite's host.
 ''' </summary>
 Public Class LibrariesTests
     Private Const StartCenterKey As String = "Software\SampleVendor\WellaLor\StartCenter"
@@ -61,5 +61,30 @@ Public Class LibrariesTests
         Assert.Equal({"C", "A", "B"}, document.Childs.Select(Function(node) node.Name).ToArray())
         Assert.Equal("one" & vbCrLf & "two", App.TextUtilities.ReadExpandedText(document.Childs(2).Settings.FindSetting("Text")))
         Assert.Null(App.TextUtilities.ReadExpandedText(New Shell.ConfigNode.Setting()))
+    End Sub
+
+    ''' <summary>
+    ''' A main form that takes long to make: a later start of the program comes in meanwhile.
+    ''' </summary>
+    Private Class SlowForm
+        Inherits Form
+
+        Public Sub New()
+            Call New c.f.ApplicationHost(New String() {"b.txt"}, GetType(Form), ApplicationName.StartCenter) With {.SingleInstance = True}.Run()
+            Threading.Thread.Sleep(1000)
+        End Sub
+    End Class
+
+    <Fact>
+    Public Sub ALaterStartBeforeTheWindowExistsReachesTheStartupHandlers()
+        Dim handed As New List(Of String)
+        Using run As New ProgramRun(Sub()
+                                        Dim host As New c.f.ApplicationHost(New String() {"a.txt"}, GetType(SlowForm), ApplicationName.StartCenter) With {.SingleInstance = True}
+                                        host.AddStartupHandler(Sub(sender, e) handed.AddRange(e.CommandLine))
+                                        host.Run()
+                                    End Sub)
+            ProgramRun.WaitUntil(Function() run.Get(Function(f) handed.Count) = 1)
+            Assert.Equal({"b.txt"}, handed)
+        End Using
     End Sub
 End Class

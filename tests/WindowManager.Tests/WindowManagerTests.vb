@@ -174,6 +174,17 @@ Public Class WindowManagerTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' The auto-sized hot key rows keep their box wide enough to be clicked and typed into.
+    ''' </summary>
+    <Fact>
+    Public Sub HotKeyRowsKeepTheirBoxWidth()
+        Using run As ProgramRun = Start()
+            Assert.InRange(run.Get(Function(f) Find(Of TextBox)(DirectCast(f, WindowManagerForm).GlobalOptions.TurnOnOffRow, "TB").Width), 90, 1000)
+            Assert.InRange(run.Get(Function(f) Find(Of TextBox)(DirectCast(PanelOf(DirectCast(f, WindowManagerForm).GlobalOptions, "RollUp"), RollUpOptionPanel).HotKeyBox, "TB").Width), 90, 1000)
+        End Using
+    End Sub
+
     <Fact>
     Public Sub ActionTreeGroupsMovesAndResets()
         Using run As ProgramRun = Start()

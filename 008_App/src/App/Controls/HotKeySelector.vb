@@ -5,6 +5,8 @@ Public NotInheritable Class HotKeySelector : Implements Global.Shell.IValueSette
 
     Public Sub New()
         InitializeComponent() '此項為所有 Windows 表單設計工具所必須
+        ' An auto-sized selector would shrink its anchored box away: it keeps its designer width.
+        TB.MinimumSize = TB.Size
     End Sub
 
     Private Sub IValueSetter_Accept(ByVal value As Object) Implements Global.Shell.IValueSetter.Accept

@@ -22,6 +22,8 @@ Namespace c.f
         Private _startupHandlers As IApplicationHost.StartupHandler
         Private _mainForm As Form
         Private _instanceListener As TcpListener
+        Private ReadOnly _laterStarts As New Queue(Of String())
+        Private _windowReady As Boolean
 
         Public Sub New(ByVal args As String(), ByVal mainFormType As Type, ByVal name As ApplicationName)
             _commandLine = If(args, New String() {})
@@ -119,6 +121,8 @@ Namespace c.f
             End If
             AddHandler Application.ThreadException, AddressOf OnThreadException
             _mainForm = DirectCast(Activator.CreateInstance(_mainFormType), Form)
+            AddHandler _mainForm.HandleCreated, AddressOf OnMainFormHandleCreated
+            If _mainForm.IsHandleCreated Then OnMainFormHandleCreated(_mainForm, EventArgs.Empty)
             If Visible Then
                 Application.Run(_mainForm)
             Else
@@ -179,13 +183,35 @@ Namespace c.f
             End Try
             _instanceListener.BeginAcceptTcpClient(AddressOf OnNextInstance, Nothing)
             Dim args As String() = If(text.Length = 0, New String() {}, text.Split(vbNullChar(0)))
-            If _startupHandlers IsNot Nothing AndAlso _mainForm IsNot Nothing AndAlso _mainForm.IsHandleCreated Then
+            If _startupHandlers Is Nothing Then Return
+            ' A start that comes while the main form is still being made waits for its window.
+            SyncLock _laterStarts
+                _laterStarts.Enqueue(args)
+                If _windowReady AndAlso _mainForm.IsHandleCreated Then _mainForm.BeginInvoke(New MethodInvoker(AddressOf HandOnLaterStarts))
+            End SyncLock
+        End Sub
+
+        Private Sub OnMainFormHandleCreated(ByVal sender As Object, ByVal e As EventArgs)
+            SyncLock _laterStarts
+                _windowReady = True
+                If _laterStarts.Count > 0 Then _mainForm.BeginInvoke(New MethodInvoker(AddressOf HandOnLaterStarts))
+            End SyncLock
+        End Sub
+
+        ''' <summary>
+        ''' Hands the later starts to the startup handlers on the window's thread, in the order they came.
+        ''' </summary>
+        Private Sub HandOnLaterStarts()
+            Do
+                Dim args As String()
+                SyncLock _laterStarts
+                    If _laterStarts.Count = 0 Then Return
+                    args = _laterStarts.Dequeue()
+                End SyncLock
                 ' CommandLine becomes that start's: the windows its handlers open read it.
-                _mainForm.BeginInvoke(New MethodInvoker(Sub()
-                                                            _commandLine = args
-                                                            _startupHandlers.Invoke(Me, New StartupEventArgs(args))
-                                                        End Sub))
-            End If
+                _commandLine = args
+                _startupHandlers.Invoke(Me, New StartupEventArgs(args))
+            Loop
         End Sub
 #End Region
     End Class
