@@ -23,7 +23,6 @@ Namespace c.f
         Private _mainForm As Form
         Private _instanceListener As TcpListener
         Private ReadOnly _laterStarts As New Queue(Of String())
-        Private _windowReady As Boolean
 
         Public Sub New(ByVal args As String(), ByVal mainFormType As Type, ByVal name As ApplicationName)
             _commandLine = If(args, New String() {})
@@ -187,15 +186,12 @@ Namespace c.f
             ' A start that comes while the main form is still being made waits for its window.
             SyncLock _laterStarts
                 _laterStarts.Enqueue(args)
-                If _windowReady AndAlso _mainForm.IsHandleCreated Then _mainForm.BeginInvoke(New MethodInvoker(AddressOf HandOnLaterStarts))
             End SyncLock
+            If _mainForm IsNot Nothing AndAlso _mainForm.IsHandleCreated Then _mainForm.BeginInvoke(New MethodInvoker(AddressOf HandOnLaterStarts))
         End Sub
 
         Private Sub OnMainFormHandleCreated(ByVal sender As Object, ByVal e As EventArgs)
-            SyncLock _laterStarts
-                _windowReady = True
-                If _laterStarts.Count > 0 Then _mainForm.BeginInvoke(New MethodInvoker(AddressOf HandOnLaterStarts))
-            End SyncLock
+            _mainForm.BeginInvoke(New MethodInvoker(AddressOf HandOnLaterStarts))
         End Sub
 
         ''' <summary>
