@@ -70,7 +70,7 @@ Partial Friend NotInheritable Class HashForm
 
     Private Sub MainForm_DragEnter(ByVal sender As Object, ByVal e As DragEventArgs) Handles Me.DragEnter
         If e.Data.GetDataPresent(DataFormats.FileDrop, True) Then
-            e.Effect = DragDropEffects.Move
+            e.Effect = DragDropEffects.Copy
         Else
             e.Effect = DragDropEffects.None
         End If
@@ -99,6 +99,7 @@ Partial Friend NotInheritable Class HashForm
         regk.SetValue("AutoCopy", Me.CBAutoCopy.Checked)
         regk.SetValue("LowerCase", Me.CBLower.Checked)
         regk = Nothing
+        If Me.worker IsNot Nothing Then Me.worker.Abort()
         MyBase.OnFormClosed(e)
     End Sub
 
@@ -152,6 +153,10 @@ Partial Friend NotInheritable Class HashForm
             Me.TBcs.Text = "Calculating ..."
             Me.BStart.Enabled = False
             Me.BStop.Enabled = True
+            If Me.worker IsNot Nothing AndAlso Me.worker.IsAlive Then
+                Me.worker.Abort()
+                Me.worker.Join()
+            End If
             Me.worker = New Thread(AddressOf Me.Calculate)
             Me.worker.Start()
         End If

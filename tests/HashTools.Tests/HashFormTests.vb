@@ -96,6 +96,20 @@ Public Class HashFormTests
     End Sub
 
     <Fact>
+    Public Sub ClosingTheWindowWhileHashingEndsTheWork()
+        Dim big As String = Path.Combine(_folder, "big.bin")
+        Using stream As New FileStream(big, FileMode.Create)
+            stream.SetLength(4L * 1024 * 1024 * 1024)
+        End Using
+        Dim worker As Threading.Thread
+        Using run As New ProgramRun(Sub() Program.Main(New String() {"/HA=SHA512", big}))
+            worker = DirectCast(run.Get(Function(f) ProgramRun.Field(f, "worker")), Threading.Thread)
+            Assert.True(worker.IsAlive)
+        End Using
+        Assert.True(worker.Join(20000))
+    End Sub
+
+    <Fact>
     Public Sub StartWithoutAFileShowsTheErrorIcon()
         Using run As New ProgramRun(Sub() Program.Main(New String() {}))
             Dim message As String = run.Get(Function(f)
