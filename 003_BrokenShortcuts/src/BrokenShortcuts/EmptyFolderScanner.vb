@@ -89,6 +89,7 @@ Namespace BrokenShortcuts
                             End If
                         Next
                     Catch
+                        result.Empty = False
                     End Try
                 End If
                 Return result

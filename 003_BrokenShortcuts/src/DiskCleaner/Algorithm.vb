@@ -894,6 +894,7 @@ Namespace DiskCleaner
                             End If
                         Next
                     Catch
+                        k1.IsEmpty = False
                     End Try
                 End If
 
