@@ -186,6 +186,18 @@ Public Class CleanerTests
     End Sub
 
     <Fact>
+    Public Sub JunkSearchWithNoStoredTypesFindsOnlyEmptyFiles()
+        Dim found As String = MakeFile("zero.tmp", "")
+        MakeFile("a.tmp")
+        SetOption("\JunkFile", "FileTypes", New String() {})
+        SetOption("\JunkFile", "ScanZeroFile", True)
+        Using run As ProgramRun = Start()
+            ScanWith(run, "JunkFile")
+            Assert.Equal(New String() {found}, Rows(run, "JunkFile"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ShortcutsWhoseTargetIsGoneAreFound()
         Dim target As String = MakeFile("t.txt")
         Dim gone As String = MakeFile("gone.txt")

@@ -19,7 +19,7 @@ Namespace BrokenShortcuts
                 If value Is Nothing Then
                     Me.scanPatterns = New String() {}
                 Else
-                    Dim et As New List(Of String)(Me.FileTypes.Length - 1)
+                    Dim et As New List(Of String)(Me.FileTypes.Length)
                     For Each e As String In Me.FileTypes
                         If Boolean.Parse(e.Substring(e.LastIndexOf("=") + 1)) Then
                             et.Add(e.Substring(0, e.LastIndexOf(":")).ToLower)
