@@ -258,6 +258,7 @@ Namespace DiskCleaner
             Me._Is_RemoveItem = True
             Me.ApplyToView(Me.ResultView.CheckedIndices)
             Me._Is_RemoveItem = False
+            Me._IsCancel = False
             RaiseEvent ScanCompleted(Me, EventArgs.Empty)
         End Sub
 
