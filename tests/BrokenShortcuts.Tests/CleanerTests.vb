@@ -215,6 +215,22 @@ Public Class CleanerTests
     End Sub
 
     <Fact>
+    Public Sub ShortcutResultsFillTheirPageBelowTheCheckBox()
+        Using run As ProgramRun = Start()
+            run.Do(Sub(f)
+                       Dim tabs As TabControl = DirectCast(Find(f, "Tabs"), TabControl)
+                       tabs.SelectedTab = tabs.TabPages("BrokenShortcut")
+                   End Sub)
+            Dim list As Rectangle = run.Get(Function(f) Scanner(f, "BrokenShortcut").ListView.Bounds)
+            Dim view As Size = run.Get(Function(f) Scanner(f, "BrokenShortcut").ListView.Parent.ClientSize)
+            Dim box As Rectangle = run.Get(Function(f) Find(f, "CBCommonPath").Bounds)
+            Assert.InRange(view.Height - list.Bottom, 0, 5)
+            Assert.InRange(view.Width - list.Right, 0, 5)
+            Assert.True(box.Bottom <= list.Top)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub CheckedJunkFilesAreDeleted()
         Dim deleted As String = MakeFile("a.tmp")
         Dim kept As String = MakeFile("b.tmp")

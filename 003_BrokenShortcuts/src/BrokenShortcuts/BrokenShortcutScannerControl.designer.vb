@@ -44,12 +44,15 @@ Partial Class BrokenShortcutScannerControl
         Me.CBCommonPath.Values.ExtraText = ""
         Me.CBCommonPath.Values.Image = Nothing
         Me.CBCommonPath.Values.Text = "Chỉ tìm trong các thư mục chứa nhiều Shortcut như Desktop , StartMenu ( nên chọn )"
-        Me.CBCommonPath.Anchor = CType(((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+        Me.CBCommonPath.Anchor = CType((System.Windows.Forms.AnchorStyles.Top _
                     Or System.Windows.Forms.AnchorStyles.Left) _
                     Or System.Windows.Forms.AnchorStyles.Right, System.Windows.Forms.AnchorStyles)
         '
         'LV
         '
+        Me.LV.Anchor = CType((((System.Windows.Forms.AnchorStyles.Top Or System.Windows.Forms.AnchorStyles.Bottom) _
+                    Or System.Windows.Forms.AnchorStyles.Left) _
+                    Or System.Windows.Forms.AnchorStyles.Right), System.Windows.Forms.AnchorStyles)
         Me.LV.AutoArrange = False
         Me.LV.CheckBoxes = True
         Me.LV.Columns.AddRange(New System.Windows.Forms.ColumnHeader() {Me.CH, Me.ColumnHeader1})
