@@ -24,7 +24,7 @@ Partial Public Class _Default
             Exit Sub
         End If
 
-        D.Load(RootDir & "/FolderTree.xml")
+        D.Load(Server.MapPath("~/FolderTree.xml"))
         DetectOptions()
         Args = GetArgs()
 
