@@ -50,10 +50,34 @@ Friend NotInheritable Class SaferLauncher
         ElseIf args.Length = 2 Then
             ProcessLauncher.Launch(level, args(1), Nothing)
         Else
-            ' Parts are joined with single spaces, so an argument that contained spaces reaches
-            ' the child split into several.
-            ProcessLauncher.Launch(level, args(1), String.Join(" ", ArrayUtilities.SubArray(Of String)(args, 2)))
+            ' Parts are quoted where needed and joined with single spaces, so each argument
+            ' reaches the child as one argument.
+            ProcessLauncher.Launch(level, args(1), String.Join(" ", Array.ConvertAll(Of String, String)(ArrayUtilities.SubArray(Of String)(args, 2), AddressOf QuoteArgument)))
         End If
     End Sub
+
+    Private Shared Function QuoteArgument(ByVal arg As String) As String
+        If arg.Length > 0 AndAlso arg.IndexOfAny(New Char() {" "c, ControlChars.Tab, """"c}) < 0 Then
+            Return arg
+        End If
+        Dim sb As New System.Text.StringBuilder("""")
+        Dim slashes As Integer = 0
+        For Each ch As Char In arg
+            If ch = "\"c Then
+                slashes += 1
+            Else
+                If ch = """"c Then
+                    sb.Append("\"c, slashes * 2 + 1)
+                Else
+                    sb.Append("\"c, slashes)
+                End If
+                sb.Append(ch)
+                slashes = 0
+            End If
+        Next
+        sb.Append("\"c, slashes * 2)
+        sb.Append(""""c)
+        Return sb.ToString()
+    End Function
 
 End Class
