@@ -63,6 +63,28 @@ Public Class LibrariesTests
         Assert.Null(App.TextUtilities.ReadExpandedText(New Shell.ConfigNode.Setting()))
     End Sub
 
+    <Fact>
+    Public Sub AResizableListKeepsItsCapacityAndCopiesToTheGivenIndex()
+        Dim list As New App.Collections.ResizableList(Of String)(2)
+        Assert.Equal(2, list.Capacity)
+        list.CopyTo(New String() {}, 0)
+        list.AddRange({"a", "b", "c"})
+        Assert.Equal(4, list.Capacity)
+        Dim target(3) As String
+        list.CopyTo(target, 1)
+        Assert.Equal({Nothing, "a", "b", "c"}, target)
+    End Sub
+
+    <Fact>
+    Public Sub AStringKeyDictionaryFindsKeysWhateverTheirCase()
+        Dim dictionary As New App.Collections.StringKeyDictionary(Of Integer)()
+        dictionary.Add("Name", 1)
+        Assert.Equal(1, dictionary("NAME"))
+        Dim counts As New Dictionary(Of String, Integer)(New App.Collections.StringList.CaseInsensitiveComparer())
+        counts("Name") = 1
+        Assert.True(counts.ContainsKey("name"))
+    End Sub
+
     ''' <summary>
     ''' A main form that takes long to make: a later start of the program comes in meanwhile.
     ''' </summary>

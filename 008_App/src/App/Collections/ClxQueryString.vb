@@ -33,6 +33,12 @@ Namespace App.Collections
             End Get
             Set(ByVal value As ListFactory2)
                 Me.factory = value
+                Dim newKeys As ResizableList(Of TKey) = value.CreateKeys()
+                newKeys.AddRange(DirectCast(Me.keyList, IList(Of TKey)))
+                Dim newValues As ResizableList(Of TValue) = value.CreateValues()
+                newValues.AddRange(DirectCast(Me.valueList, IList(Of TValue)))
+                Me.keyList = newKeys
+                Me.valueList = newValues
             End Set
         End Property
 
@@ -305,7 +311,7 @@ Namespace App.Collections
                 If value < Me.itemCount Then
                     Throw New ArgumentOutOfRangeException()
                 ElseIf value <> Me.storage.Length Then
-                    ReDim Preserve Me.storage(value)
+                    ReDim Preserve Me.storage(value - 1)
                 End If
             End Set
         End Property
@@ -346,11 +352,11 @@ Namespace App.Collections
         End Function
 
         Public Sub CopyTo(ByVal array As T(), ByVal arrayIndex As Integer) Implements ICollection(Of T).CopyTo
-            If arrayIndex >= Me.itemCount Then
+            If arrayIndex > array.Length - Me.itemCount Then
                 Throw New ArgumentOutOfRangeException()
             End If
-            For i As Integer = arrayIndex To Me.itemCount - 1
-                array(i - arrayIndex) = Me.storage(i)
+            For i As Integer = 0 To Me.itemCount - 1
+                array(arrayIndex + i) = Me.storage(i)
             Next
         End Sub
 
@@ -549,11 +555,11 @@ Namespace App.Collections
         End Sub
 
         Public Sub CopyTo2(ByVal array As Array, ByVal arrayIndex As Integer) Implements ICollection.CopyTo
-            If arrayIndex >= Me.itemCount Then
+            If arrayIndex > array.Length - Me.itemCount Then
                 Throw New ArgumentOutOfRangeException()
             End If
-            For i As Integer = arrayIndex To Me.itemCount - 1
-                array.SetValue(Me.storage(i), i - arrayIndex)
+            For i As Integer = 0 To Me.itemCount - 1
+                array.SetValue(Me.storage(i), arrayIndex + i)
             Next
         End Sub
 
@@ -684,7 +690,10 @@ Namespace App.Collections
             End Function
 
             Public Overloads Overrides Function GetHashCode(ByVal obj As String) As Integer
-                Return obj.GetHashCode()
+                If obj Is Nothing Then
+                    Return 0
+                End If
+                Return StringComparer.CurrentCultureIgnoreCase.GetHashCode(obj)
             End Function
         End Class
     End Class
