@@ -4,6 +4,7 @@ Namespace App.Controls
 Public NotInheritable Class AboutForm
 
 	Private m_Logo As Bitmap
+	Private m_OwnedLogo As Bitmap
 
 	Public Sub New()
 		Me.InitializeComponent()
@@ -23,7 +24,8 @@ Public NotInheritable Class AboutForm
 	Public Sub New(ByVal ico As System.Drawing.Icon)
 		Me.New()
 
-		Me.Logo = ico.ToBitmap()
+		Me.m_OwnedLogo = ico.ToBitmap()
+		Me.Logo = Me.m_OwnedLogo
 	End Sub
 
 	Public Sub New(ByVal bmp As Bitmap)
@@ -39,8 +41,19 @@ Public NotInheritable Class AboutForm
 		Set(ByVal value As Bitmap)
 			Me.m_Logo = value
 			Me.C.BackgroundImage = Me.m_Logo
+			If Me.m_OwnedLogo IsNot Nothing AndAlso Me.m_OwnedLogo IsNot value Then
+				Me.m_OwnedLogo.Dispose()
+				Me.m_OwnedLogo = Nothing
+			End If
 		End Set
 	End Property
+
+	Private Sub AboutForm_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+		If Me.m_OwnedLogo IsNot Nothing Then
+			Me.m_OwnedLogo.Dispose()
+			Me.m_OwnedLogo = Nothing
+		End If
+	End Sub
 
 	Private Sub LLHomepage_LinkClicked(ByVal sender As Object, _
 		ByVal e As System.Windows.Forms.LinkLabelLinkClickedEventArgs) _
