@@ -153,13 +153,16 @@ Public NotInheritable Class GradientLabel
                         (Me.Height - Me._Image.Height) \ 2,
                         Me._Image.Width, Me._Image.Height)
 
-            ' Continuing the example with a 16 px image, the text starts at X 24 with width 174.
+            ' Continuing the example with a 16 px image, the text starts at X 24 with width 171.
             ControlRect.X += 3 + Me._Image.Width
-            ControlRect.Width -= Me._Image.Width
+            ControlRect.Width -= 3 + Me._Image.Width
         End If
-        If Me.Text.Length > 0 Then _
-         G.DrawString(Me.Text, Me.Font, New SolidBrush(Me.ForeColor),
-                  ControlRect, Me._textFormat)
+        If Me.Text.Length > 0 Then
+            Using textBrush As New SolidBrush(Me.ForeColor)
+                G.DrawString(Me.Text, Me.Font, textBrush,
+                         ControlRect, Me._textFormat)
+            End Using
+        End If
         MyBase.OnPaint(e)
     End Sub
 
