@@ -64,7 +64,18 @@ Public Class GroupArranger
 			End If
 		Else
 			If Me.ControlProperties.ContainsKey(Control_) Then
+				Dim OldGroup As Integer = Me.ControlProperties(Control_).Group
 				Me.ControlProperties(Control_) = New ArrangeInfo(Group, Me.ControlProperties(Control_).Index)
+				If OldGroup = 0 Then
+					AddHandler Control_.SizeChanged, AddressOf Group_SizeChanged
+				End If
+				
+				Me.CountGroups = 0
+				For Each p As ArrangeInfo In Me.ControlProperties.Values
+					If p.Group > Me.CountGroups Then
+						Me.CountGroups = p.Group
+					End If
+				Next p
 			Else
 				Me.ControlProperties.Add(Control_, New ArrangeInfo(Group, 0))
 				AddHandler Control_.SizeChanged, AddressOf Group_SizeChanged
