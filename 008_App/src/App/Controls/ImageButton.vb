@@ -61,15 +61,19 @@ Public NotInheritable Class ImageButton
 	Protected Overrides Sub OnTextChanged(ByVal e As EventArgs)
 		' Sizes are cached for OnPaint. _TextSize is one unwrapped line, and _TextSizeWithWidth
 		' wraps to the label width and drives the vertical layouts.
-		_TextSize = MyBase.CreateGraphics.MeasureString(Me.Text, Me.Font)
-		_TextSizeWithWidth = MyBase.CreateGraphics.MeasureString(Me.Text, Me.Font, _LabelRect.Width)
+		Using gr = MyBase.CreateGraphics
+			_TextSize = gr.MeasureString(Me.Text, Me.Font)
+			_TextSizeWithWidth = gr.MeasureString(Me.Text, Me.Font, _LabelRect.Width)
+		End Using
 
 		MyBase.OnTextChanged(e)
 	End Sub
 
 	Protected Overrides Sub OnFontChanged(ByVal e As EventArgs)
-		_TextSize = MyBase.CreateGraphics.MeasureString(Me.Text, Me.Font)
-		_TextSizeWithWidth = MyBase.CreateGraphics.MeasureString(Me.Text, Me.Font, _LabelRect.Width)
+		Using gr = MyBase.CreateGraphics
+			_TextSize = gr.MeasureString(Me.Text, Me.Font)
+			_TextSizeWithWidth = gr.MeasureString(Me.Text, Me.Font, _LabelRect.Width)
+		End Using
 
 		MyBase.OnFontChanged(e)
 	End Sub
@@ -78,8 +82,10 @@ Public NotInheritable Class ImageButton
 		' The label rectangle is reset first, so the wrapped measurement below uses the new width.
 		ResetLabelRect()
 
-		_TextSize = MyBase.CreateGraphics.MeasureString(Me.Text, Me.Font)
-		_TextSizeWithWidth = MyBase.CreateGraphics.MeasureString(Me.Text, Me.Font, _LabelRect.Width)
+		Using gr = MyBase.CreateGraphics
+			_TextSize = gr.MeasureString(Me.Text, Me.Font)
+			_TextSizeWithWidth = gr.MeasureString(Me.Text, Me.Font, _LabelRect.Width)
+		End Using
 
 		MyBase.OnSizeChanged(e)
 	End Sub
@@ -134,7 +140,11 @@ Public NotInheritable Class ImageButton
 		_SlideItem.Draw(g, Me.DisplayRectangle, style)
 		' A non-transparent BackColor covers only the label area, so the palette border inside the
 		' padding stays visible.
-		If Me.BackColor <> Color.Transparent Then g.FillRectangle(New SolidBrush(Me.BackColor), _LabelRect)
+		If Me.BackColor <> Color.Transparent Then
+			Using backBrush As New SolidBrush(Me.BackColor)
+				g.FillRectangle(backBrush, _LabelRect)
+			End Using
+		End If
 
 		Dim foreColorBrush As SolidBrush
 		If MyBase.Enabled Then
@@ -156,7 +166,7 @@ Public NotInheritable Class ImageButton
 			If Me.Enabled Then
 				img = Me.Image
 			Else
-				img = _IconImage
+				img = If(_IconImage, Me.Image)
 			End If
 
 			Dim w = img.Width
@@ -232,7 +242,7 @@ Public NotInheritable Class ImageButton
 						Dim y = CInt(labelRect.Y + (labelRect.Height - (h + ImageAndTextSpacing + _TextSizeWithWidth.Height)) \ 2)
 						g.DrawImage(img, x, y, w, h)
 						If Text.Length > 0 Then
-							g.DrawString(Text, Font, foreColorBrush, New Rectangle(labelRect.X, y + h + ImageAndTextSpacing, labelRect.Width, labelRect.Height - (y + h + ImageAndTextSpacing)), sfCenter)
+							g.DrawString(Text, Font, foreColorBrush, New Rectangle(labelRect.X, y + h + ImageAndTextSpacing, labelRect.Width, labelRect.Bottom - (y + h + ImageAndTextSpacing)), sfCenter)
 						End If
 					End If
 
@@ -256,6 +266,7 @@ Public NotInheritable Class ImageButton
 					End If
 			End Select
 		End If
+		If MyBase.Enabled Then foreColorBrush.Dispose()
 	End Sub
 
 	''' <summary>
@@ -289,7 +300,10 @@ Public NotInheritable Class ImageButton
 
 	#Region " Mouse "
 	Protected Overrides Sub OnMouseEnter(ByVal e As EventArgs)
-		If _IsSelected Then Exit Sub
+		If _IsSelected Then
+			MyBase.OnMouseEnter(e)
+			Exit Sub
+		End If
 
 		_State = VisualState.Hover
 		Me.Invalidate()
@@ -297,7 +311,10 @@ Public NotInheritable Class ImageButton
 	End Sub
 
 	Protected Overrides Sub OnMouseLeave(ByVal e As EventArgs)
-		If _IsSelected Then Exit Sub
+		If _IsSelected Then
+			MyBase.OnMouseLeave(e)
+			Exit Sub
+		End If
 
 		_State = VisualState.Normal
 		Me.Invalidate()
@@ -432,6 +449,7 @@ Public NotInheritable Class ImageButton
 		End Get
 		Set(ByVal value As Image)
 			Me.Image = value
+			If _IconImage IsNot Nothing Then _IconImage.Dispose()
 			If Me.Image Is Nothing Then
 				_IconImage = Nothing
 			Else
