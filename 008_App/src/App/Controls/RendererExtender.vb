@@ -15,7 +15,7 @@ Public NotInheritable Class RendererExtender
         Return TypeOf extendee Is ToolStrip
     End Function
 
-    <DefaultValue(GetType(MenuSide), "NotSpecified")>
+    <DefaultValue(GetType(MenuSide), "Left")>
     Public Function GetRenderer(strip As ToolStrip) As MenuSide
         ' Strips that were never set report Left.
         If DT.ContainsKey(strip) Then Return DT(strip)
