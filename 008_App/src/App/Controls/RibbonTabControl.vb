@@ -118,7 +118,9 @@ Public Class RibbonTabControl
         defaultSelectedTabState = m_renderer.RenderRibbon.DrawRibbonBack(context, tabrect, state, m_tabPalette, Alignment, True, defaultSelectedTabState)
 
         ' Draw text in the tab area
-        context.Graphics.DrawString(TabPages(index).Text, m_palette.GetRibbonTextFont(state), New SolidBrush(m_textPalette.GetRibbonTextColor(state)), tabrect, tabstringformat)
+        Using textBrush As New SolidBrush(m_textPalette.GetRibbonTextColor(state))
+            context.Graphics.DrawString(TabPages(index).Text, m_palette.GetRibbonTextFont(state), textBrush, tabrect, tabstringformat)
+        End Using
     End Sub
 
     Public Function GetTracksGlobalPalette() As Boolean
@@ -134,11 +136,18 @@ Public Class RibbonTabControl
                 AllSetBackColor()
             End If
             ' The static event keeps a reference to this control until
-            ' SetTracksGlobalPalette(False) removes the handler.
+            ' SetTracksGlobalPalette(False) or Dispose removes the handler.
             AddHandler ComponentFactory.Krypton.Toolkit.KryptonManager.GlobalPaletteChanged, AddressOf ThemeChanged
         Else
             RemoveHandler ComponentFactory.Krypton.Toolkit.KryptonManager.GlobalPaletteChanged, AddressOf ThemeChanged
         End If
+    End Sub
+
+    Protected Overrides Sub Dispose(disposing As Boolean)
+        If disposing Then
+            SetTracksGlobalPalette(False)
+        End If
+        MyBase.Dispose(disposing)
     End Sub
 
     Protected Overrides Sub OnControlAdded(e As ControlEventArgs)

@@ -9,6 +9,9 @@ Partial Class ThemedForm
 		If disposing AndAlso components IsNot Nothing Then
 			components.Dispose()
 		End If
+		If disposing Then
+			RemoveHandler ComponentFactory.Krypton.Toolkit.KryptonManager.GlobalPaletteChanged, AddressOf OnGlobalPaletteChanged
+		End If
 		MyBase.Dispose(disposing)
 	End Sub
 
