@@ -130,44 +130,48 @@ Partial Public NotInheritable Class ToolTipForm
 #Region " OnPaint "
 
     Protected Overrides Sub OnPaint(ByVal e As System.Windows.Forms.PaintEventArgs)
-        Dim textPen As Pen
+        Dim textBrush As Brush
         Dim G As Graphics = e.Graphics
 
-        Using rectPath As GraphicsPath = GraphicsHelper.CreateRoundRectangle(e.ClipRectangle, shadowSize)
+        Using rectPath As GraphicsPath = GraphicsHelper.CreateRoundRectangle(Me.ClientRectangle, shadowSize)
             ' LinearGradientBrush throws on a zero-size rectangle; the empty Catch then skips the
             ' fill.
             Try
                 Dim BrushBackColor As Brush
                 'Draw on those back colors with gradiant
                 If Me.BackColor.GetBrightness > 0.5 Then
-                    BrushBackColor = New LinearGradientBrush(e.ClipRectangle, Color.White, Me.BackColor, LinearGradientMode.Vertical)
+                    BrushBackColor = New LinearGradientBrush(Me.ClientRectangle, Color.White, Me.BackColor, LinearGradientMode.Vertical)
                 Else
-                    BrushBackColor = New LinearGradientBrush(e.ClipRectangle, Me.BackColor, Color.FromArgb(60, 60, 60), LinearGradientMode.Vertical)
+                    BrushBackColor = New LinearGradientBrush(Me.ClientRectangle, Me.BackColor, Color.FromArgb(60, 60, 60), LinearGradientMode.Vertical)
                 End If
                 e.Graphics.FillPath(BrushBackColor, rectPath)
+                BrushBackColor.Dispose()
                 Exit Try
             Catch
             End Try
         End Using
 
         ' Draw outline
-        Dim rect As Rectangle = e.ClipRectangle
+        Dim rect As Rectangle = Me.ClientRectangle
 
         ' Shrinking by 1 px keeps the right and bottom edges of the outline inside the form.
         rect.Width = rect.Width - 1
         rect.Height = rect.Height - 1
 
         Using outlinePath As GraphicsPath = GraphicsHelper.CreateRoundRectangle(rect, shadowSize)
-            e.Graphics.DrawPath(New Pen(_customForeColor), outlinePath)
+            Using outlinePen As New Pen(_customForeColor)
+                e.Graphics.DrawPath(outlinePen, outlinePath)
+            End Using
         End Using
 
-        ' Initialize pens
-        textPen = New Pen(Me.ForeColor)
+        ' Initialize the text brush
+        textBrush = New SolidBrush(Me.ForeColor)
 
         ' Draw heading
         If Not String.IsNullOrEmpty(_SuperTip.Heading) Then
-            Dim headingFont As New Font(Me.Font, System.Drawing.FontStyle.Bold)
-            G.DrawString(_SuperTip.Heading, headingFont, textPen.Brush, _heading)
+            Using headingFont As New Font(Me.Font, System.Drawing.FontStyle.Bold)
+                G.DrawString(_SuperTip.Heading, headingFont, textBrush, _heading)
+            End Using
         End If
 
         ' Draw image
@@ -177,18 +181,23 @@ Partial Public NotInheritable Class ToolTipForm
 
         ' Draw body
         If Not String.IsNullOrEmpty(_SuperTip.Body) Then
-            G.DrawString(_SuperTip.Body, Font, textPen.Brush, _body)
+            G.DrawString(_SuperTip.Body, Font, textBrush, _body)
         End If
 
         ' Draw footer
         If Not String.IsNullOrEmpty(_SuperTip.Footer) Then
             ' Separator 6 px above the footer: a BackColor line with a white line one pixel above
             ' it.
-            G.DrawLine(New Pen(Me.BackColor), _footer.X, _footer.Y - oneThirdSize, _footer.Right, _footer.Y - oneThirdSize)
-            G.DrawLine(New Pen(Color.White), _footer.X, (_footer.Y - oneThirdSize) - 1, _footer.Right, (_footer.Y - oneThirdSize) - 1)
-            G.DrawString(_SuperTip.Footer, Font, textPen.Brush, _footer)
+            Using separatorPen As New Pen(Me.BackColor)
+                G.DrawLine(separatorPen, _footer.X, _footer.Y - oneThirdSize, _footer.Right, _footer.Y - oneThirdSize)
+            End Using
+            Using highlightPen As New Pen(Color.White)
+                G.DrawLine(highlightPen, _footer.X, (_footer.Y - oneThirdSize) - 1, _footer.Right, (_footer.Y - oneThirdSize) - 1)
+            End Using
+            G.DrawString(_SuperTip.Footer, Font, textBrush, _footer)
         End If
 
+        textBrush.Dispose()
         MyBase.OnPaint(e)
     End Sub
 
@@ -208,7 +217,9 @@ Partial Public NotInheritable Class ToolTipForm
         If String.IsNullOrEmpty(_SuperTip.Heading) Then
             _heading.Size = System.Drawing.Size.Empty
         Else
-            _heading.Size = g.MeasureString(_SuperTip.Heading, New Font(Me.Font, FontStyle.Bold), _fixedWidth - 12)
+            Using headingFont As New Font(Me.Font, FontStyle.Bold)
+                _heading.Size = g.MeasureString(_SuperTip.Heading, headingFont, _fixedWidth - 12)
+            End Using
         End If
 
         ' Image
