@@ -19,6 +19,7 @@ Public NotInheritable Class WindowPickerControl
     Public Property SelectTopLevel As Boolean = True
     Private isPicking As Boolean
     Private hoveredWindow As IconLoader
+    Private hoveredHighlighted As Boolean
     Private ownWindow As IconLoader
     Private pickCursor As Cursor
     Shared Sub New()
@@ -81,14 +82,16 @@ Public NotInheritable Class WindowPickerControl
         If window Is Nothing Then
             ' Only the highlight is removed, so hoveredWindow is still reported on release.
             If Me.hoveredWindow IsNot Nothing Then Me.hoveredWindow.RemoveHighlight()
+            Me.hoveredHighlighted = False
             Return
         End If
         ' Windows are compared by Handle, so a new wrapper for the same window does not highlight
-        ' it again.
-        If Me.hoveredWindow Is Nothing OrElse Me.hoveredWindow.Handle <> window.Handle Then
+        ' it again unless its highlight was removed.
+        If Me.hoveredWindow Is Nothing OrElse Me.hoveredWindow.Handle <> window.Handle OrElse Not Me.hoveredHighlighted Then
             If Me.hoveredWindow IsNot Nothing Then Me.hoveredWindow.RemoveHighlight()
             Me.hoveredWindow = window
             Me.hoveredWindow.Highlight()
+            Me.hoveredHighlighted = True
         End If
     End Sub
     
