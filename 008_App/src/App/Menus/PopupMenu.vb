@@ -33,6 +33,9 @@ Namespace App.Menus
         Public Sub Insert(ByVal item As MenuItem, ByVal index As Integer)
             item.Parent = Me
             Me.menuItems.Insert(index, item)
+            If Me.isExpanded Then
+                item.Create(index)
+            End If
         End Sub
 
         Public Sub Add(ByVal item As MenuItem)
@@ -124,15 +127,15 @@ Namespace App.Menus
         End Function
 
         Public Sub Remove(ByVal item As MenuItem)
-            ' The item leaves the list only if the native delete succeeds, keeping list and menu
-            ' positions aligned.
-            If NativeMenuApi.DeleteMenu(Me.menuHandle, item.Index, MenuFlags.ByPosition) Then
+            ' Before Expand no native item exists; after it, the item leaves the list only if the
+            ' native delete succeeds, keeping list and menu positions aligned.
+            If Not Me.isExpanded OrElse NativeMenuApi.DeleteMenu(Me.menuHandle, item.Index, MenuFlags.ByPosition) Then
                 Me.menuItems.Remove(item)
             End If
         End Sub
 
         Public Sub RemoveAt(ByVal index As Integer)
-            If NativeMenuApi.DeleteMenu(Me.menuHandle, index, MenuFlags.ByPosition) Then
+            If Not Me.isExpanded OrElse NativeMenuApi.DeleteMenu(Me.menuHandle, index, MenuFlags.ByPosition) Then
                 Me.menuItems.Remove(Me.menuItems(index))
             End If
         End Sub
@@ -144,7 +147,7 @@ Namespace App.Menus
         Public Function ShowAndGetCommand(ByVal owner As IntPtr, ByVal flags As TrackFlags, ByVal location As Point) As Integer
             ' With ReturnCommand the result is the chosen item's id, or 0 if the menu is
             ' dismissed. NoNotify keeps selection messages from reaching the owner.
-            Return NativeMenuApi.TrackPopupMenuEx(Me.Handle, TrackFlags.NoNotify Or TrackFlags.ReturnCommand, location.X, location.Y, owner, Nothing)
+            Return NativeMenuApi.TrackPopupMenuEx(Me.Handle, flags Or TrackFlags.NoNotify Or TrackFlags.ReturnCommand, location.X, location.Y, owner, Nothing)
         End Function
 
         Protected Sub Dispose3(ByVal disposing As Boolean)

@@ -42,13 +42,20 @@ Namespace App.Shell.a
         ''' Adds the native item at the end of the parent's native menu.
         ''' </summary>
         Public Sub Create()
+            Me.Create(-1)
+        End Sub
+
+        ''' <summary>
+        ''' Adds the native item at position in the parent's native menu; -1 adds it at the end.
+        ''' </summary>
+        Public Sub Create(ByVal position As Integer)
             If IsSeparator Then
-                NativeMenuApi.AppendMenu(Parent.Handle, MenuFlags.Separator, IntPtr.Zero, Nothing)
+                NativeMenuApi.InsertMenu(Parent.Handle, position, MenuFlags.ByPosition Or MenuFlags.Separator, IntPtr.Zero, Nothing)
             ElseIf SubMenu.Items.Count > 0 Then
                 SubMenu.Expand()
-                NativeMenuApi.AppendMenu(Parent.Handle, MenuFlags.Popup, SubMenu.Handle, Text)
+                NativeMenuApi.InsertMenu(Parent.Handle, position, MenuFlags.ByPosition Or MenuFlags.Popup, SubMenu.Handle, Text)
             Else
-                NativeMenuApi.AppendMenu(Parent.Handle, MenuFlags.String Or If(Checked, MenuFlags.Checked, 0) Or If(Enabled, 0, MenuFlags.Grayed), New IntPtr(Id), Text)
+                NativeMenuApi.InsertMenu(Parent.Handle, position, MenuFlags.ByPosition Or MenuFlags.String Or If(Checked, MenuFlags.Checked, 0) Or If(Enabled, 0, MenuFlags.Grayed), New IntPtr(Id), Text)
             End If
         End Sub
 
