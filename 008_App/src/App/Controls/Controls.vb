@@ -274,8 +274,8 @@ Namespace Shell
             With Me.TotalSize
                 Dim screenImage As New Bitmap(.Width, Me.TotalSize.Height, PixelFormat.Format32bppArgb)
                 Dim g As Graphics = Graphics.FromImage(screenImage)
-                ' The copy starts at screen point (0,0), and its size comes from TotalSize.
-                g.CopyFromScreen(0, 0, 0, 0, screenImage.Size)
+                ' The copy starts at the desktop origin (minLeft, minTop), and its size comes from TotalSize.
+                g.CopyFromScreen(minLeft, minTop, 0, 0, screenImage.Size)
                 g.Dispose()
                 Return screenImage
             End With
@@ -287,7 +287,7 @@ Namespace Shell
                 ' Clearing first fills any pixels the copy leaves unset. Otherwise a new 32bpp
                 ' ARGB bitmap stays transparent black there.
                 g.Clear(backColor)
-                g.CopyFromScreen(0, 0, 0, 0, screenImage.Size)
+                g.CopyFromScreen(minLeft, minTop, 0, 0, screenImage.Size)
                 g.Dispose()
                 Return screenImage
             End With
@@ -297,7 +297,7 @@ Namespace Shell
             With Me.TotalSize
                 Dim screenImage As New Bitmap(.Width, Me.TotalSize.Height, PixelFormat.Format32bppArgb)
                 Dim g As Graphics = Graphics.FromImage(screenImage)
-                g.CopyFromScreen(0, 0, 0, 0, screenImage.Size)
+                g.CopyFromScreen(minLeft, minTop, 0, 0, screenImage.Size)
                 g.Dispose()
 
                 ' Scales the full capture to width by height without keeping the aspect ratio.

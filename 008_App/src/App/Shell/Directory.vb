@@ -168,11 +168,11 @@ Namespace App.Shell
         Public Function CaptureScreen() As Bitmap
             Dim shot As Bitmap
             Dim canvas As Graphics
-            ' Copies a ScreenSize area starting at screen point (0, 0) into the bitmap's top-left
+            ' Copies a ScreenSize area starting at the desktop origin (left, top) into the bitmap's top-left
             ' corner. The caller owns the returned bitmap and must dispose it.
             shot = New Bitmap(Me.ScreenSize.Width, Me.ScreenSize.Height, PixelFormat.Format32bppArgb)
             canvas = Graphics.FromImage(shot)
-            canvas.CopyFromScreen(0, 0, 0, 0, shot.Size)
+            canvas.CopyFromScreen(Me.left, Me.top, 0, 0, shot.Size)
             canvas.Dispose()
             Return shot
         End Function
@@ -184,7 +184,7 @@ Namespace App.Shell
             canvas = Graphics.FromImage(shot)
             ' Cleared first, so any pixel the copy leaves untouched shows the given color.
             canvas.Clear(background)
-            canvas.CopyFromScreen(0, 0, 0, 0, shot.Size)
+            canvas.CopyFromScreen(Me.left, Me.top, 0, 0, shot.Size)
             canvas.Dispose()
             Return shot
         End Function
@@ -195,7 +195,7 @@ Namespace App.Shell
             Dim scaled As Bitmap
             shot = New Bitmap(Me.ScreenSize.Width, Me.ScreenSize.Height, PixelFormat.Format32bppArgb)
             canvas = Graphics.FromImage(shot)
-            canvas.CopyFromScreen(0, 0, 0, 0, shot.Size)
+            canvas.CopyFromScreen(Me.left, Me.top, 0, 0, shot.Size)
             canvas.Dispose()
             ' Stretches to exactly width by height without keeping the aspect ratio, for example
             ' 3840×1080 into 400×300. The full-size capture is disposed, and only the scaled copy
@@ -274,7 +274,7 @@ Namespace App.Shell
                 If node Is Nothing Then
                     node = New ConfigNode()
                     node.Name = name
-                    MyBase.Add(node)
+                    Me.Add(node)
                 End If
                 Return node
             End Function
@@ -318,7 +318,7 @@ Namespace App.Shell
 
             Public Function AddNamed(ByVal name As String) As ConfigSetting
                 Dim setting As New ConfigSetting With {.Name = name}
-                MyBase.Add(setting)
+                Me.Add(setting)
                 Return setting
             End Function
 
