@@ -85,6 +85,13 @@ Public Class LibrariesTests
         Assert.True(counts.ContainsKey("name"))
     End Sub
 
+    <Fact>
+    Public Sub AnIniStringOfTheWholeTreeNamesTheRootOnce()
+        Dim root As New Shell.ConfigNode() With {.Name = "app"}
+        root.Childs.AddNode(New Shell.ConfigNode() With {.Name = "ui"})
+        Assert.Equal("[app]" & Environment.NewLine & "[app.ui]" & Environment.NewLine, New Shell.ConfigNode.IniParser().ToIniString(root, True))
+    End Sub
+
     ''' <summary>
     ''' A main form that takes long to make: a later start of the program comes in meanwhile.
     ''' </summary>

@@ -423,7 +423,7 @@ Public NotInheritable Class ConfigNode
         Public Function ToIniString(ByVal Tree As ConfigNode, ByVal RecursiveSave As Boolean) As String
             Dim MangPhuc As New StringBuilder, c = Tree.Name
             If RecursiveSave AndAlso Not String.IsNullOrEmpty(c) Then
-                WriteNode(MangPhuc, Tree, c)
+                WriteNode(MangPhuc, Tree, Nothing)
             Else
                 For Each i In Tree.Childs
                     WriteNode(MangPhuc, i, Nothing)
@@ -497,7 +497,11 @@ Public NotInheritable Class ConfigNode
         End Function
         Public Shared Function LoadFromRegistry(ByVal Path As String, ByVal RecursiveRead As Boolean) As ConfigNode
             Dim Key = RegistryHelper.OpenKeyWithAccess(Path, False)
-            If Key IsNot Nothing Then Return FromRegistryKey(Key, RecursiveRead)
+            If Key IsNot Nothing Then
+                Using Key
+                    Return FromRegistryKey(Key, RecursiveRead)
+                End Using
+            End If
             Return Nothing
         End Function
         Public Shared Function FromRegistryKey(ByVal RegistryKey As Microsoft.Win32.RegistryKey) As ConfigNode
@@ -519,8 +523,10 @@ Public NotInheritable Class ConfigNode
                 Next
                 If RecursiveRead Then
                     For Each j In RegistryKey.GetSubKeyNames
-                        Dim child = FromRegistryKey(RegistryKey.OpenSubKey(j), j, RecursiveRead)
-                        If child IsNot Nothing Then ItemNode.Childs.AddNode(child)
+                        Using subKey = RegistryKey.OpenSubKey(j)
+                            Dim child = FromRegistryKey(subKey, j, RecursiveRead)
+                            If child IsNot Nothing Then ItemNode.Childs.AddNode(child)
+                        End Using
                     Next
                 End If
                 Return KhuThucThi
@@ -530,7 +536,9 @@ Public NotInheritable Class ConfigNode
         End Function
         Public Shared Sub SaveToRegistry(ByVal Tree As ConfigNode, ByVal Path As String)
             ' The tree is written as a subkey named after the root, beneath the key at Path.
-            WriteKey(Tree, RegistryHelper.TryOpenOrCreateKey(Path, True, True))
+            Using Key = RegistryHelper.TryOpenOrCreateKey(Path, True, True)
+                WriteKey(Tree, Key)
+            End Using
         End Sub
         Public Shared Sub WriteKey(ByVal Tree As ConfigNode, ByVal Registry As Microsoft.Win32.RegistryKey)
             ' Checked at every level of the recursion. A child with an empty name throws after its
@@ -538,8 +546,9 @@ Public NotInheritable Class ConfigNode
             If String.IsNullOrEmpty(Tree.Name) Then Throw New ArgumentException("Tree.Name is null or empty")
             ' Deletes any existing subkey tree of that name first, so values and subkeys not in
             ' the tree are removed, not merged.
-            If Registry.OpenSubKey(Tree.Name) IsNot Nothing Then Registry.DeleteSubKeyTree(Tree.Name)
-            Dim RegMucDichHienTai As Microsoft.Win32.RegistryKey = Registry.CreateSubKey(Tree.Name)
+            Dim existingKey = Registry.OpenSubKey(Tree.Name)
+            If existingKey IsNot Nothing Then existingKey.Close() : Registry.DeleteSubKeyTree(Tree.Name)
+            Using RegMucDichHienTai As Microsoft.Win32.RegistryKey = Registry.CreateSubKey(Tree.Name)
             For Each i In Tree.Settings
                 ' Comment settings have no registry form and are skipped.
                 If Not i.IsComment Then
@@ -557,6 +566,7 @@ Public NotInheritable Class ConfigNode
             For Each i In Tree.Childs
                 WriteKey(i, RegMucDichHienTai)
             Next
+            End Using
         End Sub
 
     End Class
