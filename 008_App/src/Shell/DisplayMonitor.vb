@@ -126,10 +126,16 @@ Partial Public NotInheritable Class DisplayMonitor
     ''' Monitors compare equal by handle alone; index and rectangles are ignored.
     ''' </summary>
     Public Shared Operator =(ByVal left As DisplayMonitor, ByVal right As DisplayMonitor) As Boolean
+        If left Is Nothing OrElse right Is Nothing Then
+            Return left Is right
+        End If
         Return left._handle = right._handle
     End Operator
 
     Public Shared Operator <>(ByVal left As DisplayMonitor, ByVal right As DisplayMonitor) As Boolean
+        If left Is Nothing OrElse right Is Nothing Then
+            Return left IsNot right
+        End If
         Return left._handle <> right._handle
     End Operator
 
