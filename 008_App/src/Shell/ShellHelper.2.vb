@@ -89,6 +89,10 @@ Namespace Shell
             End Get
         End Property
 
+        <DllImport("advapi32.dll", EntryPoint:="CloseServiceHandle", SetLastError:=True)>
+        Private Shared Function CloseScHandle(Handle As IntPtr) As Boolean
+        End Function
+
         'Delete a service.
         Public Shared Sub RemoveService(ServiceName As String)
             Dim H, M As IntPtr
@@ -97,20 +101,30 @@ Namespace Shell
             ' Nothing for machine and database opens the local machine's default service database.
             H = NativeRegistry.OpenSCManager(MachineName, DatabaseName, &HF003F)
             If H <> IntPtr.Zero Then
-                M = NativeRegistry.OpenService(H, ServiceName, &HF01FF)
-                ' A service that cannot be opened, for example one that does not exist, returns
-                ' without an exception. Only a failed open of the manager or a failed delete
-                ' throws.
-                If M <> IntPtr.Zero Then
-                    If NativeRegistry.DeleteService(M) > 0 Then
-                        ' After the delete succeeds, the service's key under Services is removed
-                        ' as well.
-                        Registry.LocalMachine.OpenSubKey("SYSTEM\CurrentControlSet\Services", True).DeleteSubKeyTree(ServiceName)
-                    Else
-                        ' Win32Exception with no arguments takes the last Win32 error code.
-                        Throw New Win32Exception()
+                Try
+                    M = NativeRegistry.OpenService(H, ServiceName, &HF01FF)
+                    ' A service that cannot be opened, for example one that does not exist, returns
+                    ' without an exception. Only a failed open of the manager or a failed delete
+                    ' throws.
+                    If M <> IntPtr.Zero Then
+                        Try
+                            If NativeRegistry.DeleteService(M) > 0 Then
+                                ' After the delete succeeds, the service's key under Services is removed
+                                ' as well.
+                                Using Services As RegistryKey = Registry.LocalMachine.OpenSubKey("SYSTEM\CurrentControlSet\Services", True)
+                                    Services.DeleteSubKeyTree(ServiceName)
+                                End Using
+                            Else
+                                ' Win32Exception with no arguments takes the last Win32 error code.
+                                Throw New Win32Exception()
+                            End If
+                        Finally
+                            CloseScHandle(M)
+                        End Try
                     End If
-                End If
+                Finally
+                    CloseScHandle(H)
+                End Try
             Else
                 Throw New Win32Exception()
             End If
