@@ -139,7 +139,7 @@ Namespace Shell
 		Alt = 4
 		Win = 8
 		Menu = 16
-		ShiftAlt = 9
+		ShiftAlt = 5
 	End Enum
 	Public Interface IValueSetter
 		Sub Accept(ByVal value As Object)
