@@ -15,7 +15,7 @@ Implements IDisposable
     End Sub
     Public Sub SendToHandle(ByVal hwd As IntPtr, ByVal wParam As IntPtr)
         ' SendMessage waits until the target window has handled the message.
-        Interop.NativeMethods.SendMessage(hwd, MessageId, IntPtr.Zero, wParam)
+        Interop.NativeMethods.SendMessage(hwd, MessageId, wParam, IntPtr.Zero)
     End Sub
 
     Public Sub NotifyWindow(ByVal item As IconLoader)
