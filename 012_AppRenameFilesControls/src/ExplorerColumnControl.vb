@@ -14,7 +14,7 @@ Friend Partial Class ExplorerColumnControl
     ''' Tokens whose output depends on CbBDateFormat. A date token added to the pattern syntax must
     ''' also be listed here, or changing the format will not refresh it.
     ''' </summary>
-    Private Shared FDateList() As String = {"<d>", "<dm>", "<dc>"}
+    Private Shared FDateList() As String = {"<d>", "<dm>", "<dc>", "<dt>"}
 
     Private Shared FQuickHelpString As String = _
         "<#> số thứ tự" & vbCrLf _
