@@ -71,7 +71,7 @@ Friend NotInheritable Class FileRenamerSettings
         End If
         OtherInvalidCharReplacement = RegistryReader.GetValue(Of String)(SettingsKey, [Enum].GetName(GetType(FileRenamer.Setting), FileRenamer.Setting.OtherInvalidCharReplacement), String.Empty)
         CommonColumns = RegistryReader.GetValue(Of Integer)(SettingsKey, [Enum].GetName(GetType(FileRenamer.Setting), FileRenamer.Setting.CommonComlumns), 0)
-        ExplorerColumns = RegistryReader.GetValue(Of Integer)(SettingsKey, [Enum].GetName(GetType(FileRenamer.Setting), FileRenamer.Setting.ExplorerComlumns), 0)
+        ExplorerColumns = RegistryReader.GetValue(Of Long)(SettingsKey, [Enum].GetName(GetType(FileRenamer.Setting), FileRenamer.Setting.ExplorerComlumns), 0L)
         ' Bit i set means Explorer column i is chosen. For example, 11 is binary 1011, the loop
         ' runs 0 to Floor(Log2(11)) = 3 and adds 0, 1 and 3. Zero or negative masks leave the list
         ' empty and also avoid Log of zero.
