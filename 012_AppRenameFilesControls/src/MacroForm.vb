@@ -18,11 +18,13 @@ Partial Friend NotInheritable Class MacroForm
 
     Public Event HideRequested As EventHandler
     Protected Overrides Sub OnFormClosing(ByVal e As System.Windows.Forms.FormClosingEventArgs)
-        RaiseEvent HideRequested(Me, EventArgs.Empty)
-        Me.Hide()
-        ' Cancelling the close keeps this instance alive so it can be shown again. Listeners get
-        ' HideRequested before the form hides.
-        e.Cancel = True
+        If e.CloseReason = System.Windows.Forms.CloseReason.UserClosing Then
+            RaiseEvent HideRequested(Me, EventArgs.Empty)
+            Me.Hide()
+            ' Cancelling the close keeps this instance alive so it can be shown again. Listeners get
+            ' HideRequested before the form hides.
+            e.Cancel = True
+        End If
         MyBase.OnFormClosing(e)
     End Sub
 
@@ -49,11 +51,11 @@ Partial Friend NotInheritable Class MacroForm
         ' An unnamed macro is saved under the current date and time text.
         If TB.TextLength = 0 Then TB.Text = Now.ToString
         cr_macroKey.SetValue(TB.Text, ListViewHelper.GetItemTexts(MacroList))
-        CbB.Items.Add(TB.Text)
+        If Not CbB.Items.Contains(TB.Text) Then CbB.Items.Add(TB.Text)
     End Sub
 
     ''' <summary>
-    ''' The chosen macro's name goes to the name box, which Open, Add and Delete read.
+    ''' The chosen macro's name goes to the name box, which Open and Add read; Delete takes the chosen entry.
     ''' </summary>
     Private Sub CbB_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles CbB.SelectedIndexChanged
         TB.Text = CStr(CbB.SelectedItem)
@@ -61,7 +63,7 @@ Partial Friend NotInheritable Class MacroForm
 
     Private Sub ButDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButDel.Click
         If CbB.SelectedIndex >= 0 Then
-            cr_macroKey.DeleteValue(TB.Text)
+            cr_macroKey.DeleteValue(CbB.SelectedItem.ToString())
             CbB.Items.RemoveAt(CbB.SelectedIndex)
         End If
     End Sub

@@ -330,6 +330,34 @@ Public Class RenameFilesTests
     End Sub
 
     <Fact>
+    Public Sub MacroNamesAreListedOnceDeletedAsChosenAndTheWindowClosesOnExit()
+        Using run As ProgramRun = Start("a.txt")
+            Dim macro As MacroForm = run.Get(Function(f)
+                                                 Click(f, "ButMacro")
+                                                 Return Member(Of MacroForm)(f, "ClipFormShow")
+                                             End Function)
+            Dim key As Microsoft.Win32.RegistryKey = Microsoft.Win32.Registry.CurrentUser.OpenSubKey(KeyPath & "\Macro")
+            run.Do(Sub(f)
+                       Dim names As ToolStripComboBox = Member(Of ToolStripComboBox)(macro, "CbB")
+                       For Each name As String In {"one", "one", "two"}
+                           Member(Of ToolStripTextBox)(macro, "TB").Text = name
+                           Click(macro, "ButSave")
+                       Next
+                       Assert.Equal(1, names.Items.Cast(Of String)().Count(Function(n) n = "one"))
+                       names.SelectedItem = "one"
+                       Member(Of ToolStripTextBox)(macro, "TB").Text = "one more"
+                       Click(macro, "ButDel")
+                       Assert.DoesNotContain("one", names.Items.Cast(Of String)())
+                       Assert.Contains("two", names.Items.Cast(Of String)())
+                       Dim closing As New FormClosingEventArgs(CloseReason.ApplicationExitCall, False)
+                       ProgramRun.Call(macro, "OnFormClosing", closing)
+                       Assert.False(closing.Cancel)
+                   End Sub)
+            Assert.Equal({"two"}, key.GetValueNames().Intersect({"one", "two"}))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ExtraColumnsShowAndSortAndExplorerColumnsAreChosen()
         Using run As ProgramRun = Start("b.txt")
             Directory.CreateDirectory(Path.Combine(_folder, "a"))
