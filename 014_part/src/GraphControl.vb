@@ -63,7 +63,7 @@ Public Class GraphControl
             If _ValueCount = value Then Exit Property
             If _ValueCount < value Then
                 _ValueCount = value
-                ReDim Values(_ValueCount * 2 - 1)
+                ReDim Preserve Values(_ValueCount * 2 - 1)
             Else
                 Dim NewValues(value * 2 - 1) As Single
                 ' Shrinking keeps the newest readings. With NextValueIndex 150 and a new capacity
@@ -115,6 +115,7 @@ Public Class GraphControl
         End Get
         Set(ByVal Value As Color)
             _GridLineColor = Value
+            If GridPen IsNot Nothing Then GridPen.Dispose()
             GridPen = New Pen(_GridLineColor, 1.0!)
             Me.Invalidate()
         End Set
@@ -125,6 +126,7 @@ Public Class GraphControl
         End Get
         Set(ByVal Value As Color)
             _ValueLineColor = Value
+            If ValuePen IsNot Nothing Then ValuePen.Dispose()
             ValuePen = New Pen(_ValueLineColor, 1.0!)
             Me.Invalidate()
         End Set
@@ -151,11 +153,19 @@ Public Class GraphControl
         RangeDelta = Me.Height / (MaxValue - MinValue)
         For X = Math.Max(YBase, 0) To XMax
             G.DrawLine(ValuePen, X, _
-            (Values(CInt(X - YBase)) - MinValue) _
+            Me.Height - (Values(CInt(X - YBase)) - MinValue) _
             * RangeDelta, X + 1.0!, _
-            (Values(CInt(X - YBase + 1.0!)) - _
+            Me.Height - (Values(CInt(X - YBase + 1.0!)) - _
             MinValue) * RangeDelta)
         Next X
         MyBase.OnPaint(e)
+    End Sub
+
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing Then
+            If GridPen IsNot Nothing Then GridPen.Dispose()
+            If ValuePen IsNot Nothing Then ValuePen.Dispose()
+        End If
+        MyBase.Dispose(disposing)
     End Sub
 End Class

@@ -70,6 +70,24 @@ Public Class MainFormTests
     End Sub
 
     <Fact>
+    Public Sub GraphDrawsHighReadingsNearTheTopEdge()
+        ProgramRun.Sta(Sub()
+                           Using graph As New GraphControl With {.Size = New Size(40, 40)}, image As New Bitmap(40, 40)
+                               For i As Integer = 1 To 10
+                                   graph.AddSample(80)
+                               Next
+                               Using g As Graphics = Graphics.FromImage(image)
+                                   ProgramRun.Call(graph, "OnPaint", New PaintEventArgs(g, graph.ClientRectangle))
+                               End Using
+                               ' 80 of 0 to 100 lies 8 pixels below the top; the grid is darker than the line.
+                               Dim lineRows As Integer() = Enumerable.Range(0, 40).Where(Function(y) image.GetPixel(33, y).G > 200).ToArray()
+                               Assert.NotEmpty(lineRows)
+                               Assert.All(lineRows, Sub(y) Assert.InRange(y, 6, 10))
+                           End Using
+                       End Sub)
+    End Sub
+
+    <Fact>
     Public Sub TrayIconShowsTheUsedPercentOrTheProgramIcon()
         Using run As ProgramRun = Start()
             SetOptions(run, Sub(f) Find(Of ComboBox)(f, "CbBIcon").SelectedIndex = 2)
