@@ -222,7 +222,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
 
     ''' <summary>
     ''' LoadBackupList skips two lines of each backup file and lists the next three, so changing the
-    ''' number or order of lines written here changes what the backups list shows. For ValueNames
+    ''' number or order of lines written here changes what the backups list shows. For ValueContents
     ''' scope no Search line is written.
     ''' </summary>
     Private Sub WriteBackupHeader(ByVal bw As BackupWriter, ByVal bool As Boolean)
@@ -231,7 +231,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
         Select Case AppState.SearchScope
             Case SearchScope.Keys
                 bw.Write("Search : " & AppState.SearchText)
-            Case SearchScope.ValueContents
+            Case SearchScope.ValueNames
                 If AppState.SearchDwordValues Then
                     bw.Write("Search : " & AppState.DwordSearchValue)
                 Else
@@ -243,7 +243,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
             Select Case AppState.SearchScope
                 Case SearchScope.Keys
                     bw.Write("Replace : " & AppState.ReplaceText)
-                Case SearchScope.ValueContents
+                Case SearchScope.ValueNames
                     If AppState.SearchDwordValues Then
                         bw.Write("Replace : " & AppState.DwordReplaceValue)
                     Else
@@ -519,7 +519,9 @@ Partial Friend NotInheritable Class RegistrySearchForm
             ' Nothing from OpenSubKey ends up there too as soon as the callee uses regkey.
             For Each strTemp In regkey.GetSubKeyNames()
                 Try
-                    SearchKey(regkey.OpenSubKey(strTemp), strTemp, boolIsBackup)
+                    Using subkey As RegistryKey = regkey.OpenSubKey(strTemp)
+                        SearchKey(subkey, strTemp, boolIsBackup)
+                    End Using
                 Catch
                 End Try
             Next strTemp
@@ -560,7 +562,9 @@ Partial Friend NotInheritable Class RegistrySearchForm
         If AppState.SearchSubKeys Then
             For Each strTemp In regkey.GetSubKeyNames()
                 Try
-                    SearchNumericValuesRecursive(regkey.OpenSubKey(strTemp), boolIsBackup)
+                    Using subkey As RegistryKey = regkey.OpenSubKey(strTemp)
+                        SearchNumericValuesRecursive(subkey, boolIsBackup)
+                    End Using
                 Catch
                 End Try
             Next strTemp
@@ -596,7 +600,9 @@ Partial Friend NotInheritable Class RegistrySearchForm
         If AppState.SearchSubKeys Then
             For Each strTemp In regkey.GetSubKeyNames()
                 Try
-                    SearchBinaryValuesRecursive(regkey.OpenSubKey(strTemp), boolIsBackup)
+                    Using subkey As RegistryKey = regkey.OpenSubKey(strTemp)
+                        SearchBinaryValuesRecursive(subkey, boolIsBackup)
+                    End Using
                 Catch
                 End Try
             Next strTemp

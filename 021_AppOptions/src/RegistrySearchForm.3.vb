@@ -360,7 +360,9 @@ Partial Friend NotInheritable Class RegistrySearchForm
                     ' OpenSubKey returns Nothing for a key that is missing or cannot be
                     ' opened. The exception that follows is swallowed like access errors, so
                     ' one unreadable branch does not stop the scan.
-                    ScanRegistryKeyTree(r.OpenSubKey(skn), skn, bSkipCheck)
+                    Using sk As RegistryKey = r.OpenSubKey(skn)
+                        ScanRegistryKeyTree(sk, skn, bSkipCheck)
+                    End Using
                 Catch
                 End Try
             Next
@@ -396,7 +398,9 @@ Partial Friend NotInheritable Class RegistrySearchForm
         If SearchEngine.IncludeKeys Then
             For Each skn As String In r.GetSubKeyNames
                 Try
-                    ScanNumericValuesTree(r.OpenSubKey(skn), bSkipCheck)
+                    Using sk As RegistryKey = r.OpenSubKey(skn)
+                        ScanNumericValuesTree(sk, bSkipCheck)
+                    End Using
                 Catch
                 End Try
             Next
@@ -428,7 +432,9 @@ Partial Friend NotInheritable Class RegistrySearchForm
         If SearchEngine.IncludeKeys Then
             For Each skn As String In r.GetSubKeyNames
                 Try
-                    ScanBinaryValuesTree(r.OpenSubKey(skn), bSkipCheck)
+                    Using sk As RegistryKey = r.OpenSubKey(skn)
+                        ScanBinaryValuesTree(sk, bSkipCheck)
+                    End Using
                 Catch
                 End Try
             Next
