@@ -422,6 +422,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
                     Case SearchScope.ValueContents
                         SearchBinaryValues(regkey)
                 End Select
+                If node.Parent IsNot Nothing Then regkey.Close()
             End If
         Next
 

@@ -416,6 +416,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
                 Case SearchScope.ValueContents
                     Me.ScanBinaryKey(maybe_null)
             End Select
+            If tw.Parent IsNot Nothing Then maybe_null.Close()
         Next
         FinishRun()
     End Sub
@@ -489,7 +490,9 @@ Partial Friend NotInheritable Class RegistrySearchForm
                 ' A subkey that cannot be opened or read is skipped, and its siblings are still
                 ' scanned.
                 Try
-                    Me.ScanStringTree(key_venom.OpenSubKey(substring), substring, namematch)
+                    Using sub_key As RegistryKey = key_venom.OpenSubKey(substring)
+                        Me.ScanStringTree(sub_key, substring, namematch)
+                    End Using
                 Catch
                 End Try
             Next
@@ -511,19 +514,21 @@ Partial Friend NotInheritable Class RegistrySearchForm
                 ' being compared with the search value.
                 Dim value_content As UInt32 = Helpers.ToUnsigned(CInt(key_venom.GetValue(str_valuename)))
                 If value_content = AppState.DwordSearchValue Then
-                    DeleteValue(key_venom.Name, str_valuename)
+                    If AppState.DeleteKeysOnly And DeleteValue(key_venom.Name, str_valuename) Then Return
                 End If
             ElseIf AppState.SearchQwordValues AndAlso watchdig_type = RegistryValueKind.QWord Then
                 Dim value_content As UInt64 = Helpers.ToUnsigned(CLng(key_venom.GetValue(str_valuename)))
                 If value_content = AppState.QwordSearchValue Then
-                    DeleteValue(key_venom.Name, str_valuename)
+                    If AppState.DeleteKeysOnly And DeleteValue(key_venom.Name, str_valuename) Then Return
                 End If
             End If
         Next
         If AppState.SearchSubKeys Then
             For Each substring As String In key_venom.GetSubKeyNames()
                 Try
-                    Me.ScanNumericTree(key_venom.OpenSubKey(substring), namematch)
+                    Using sub_key As RegistryKey = key_venom.OpenSubKey(substring)
+                        Me.ScanNumericTree(sub_key, namematch)
+                    End Using
                 Catch
                 End Try
             Next
@@ -542,14 +547,16 @@ Partial Friend NotInheritable Class RegistrySearchForm
             If watchdig_type = RegistryValueKind.Binary Then
                 Dim value_content As Byte() = CType(key_venom.GetValue(str_valuename), Byte())
                 If AppState.ContainsSearchBytes(value_content) Then
-                    DeleteValue(key_venom.Name, str_valuename)
+                    If AppState.DeleteKeysOnly And DeleteValue(key_venom.Name, str_valuename) Then Return
                 End If
             End If
         Next
         If AppState.SearchSubKeys Then
             For Each substring As String In key_venom.GetSubKeyNames()
                 Try
-                    Me.ScanBinaryTree(key_venom.OpenSubKey(substring), namematch)
+                    Using sub_key As RegistryKey = key_venom.OpenSubKey(substring)
+                        Me.ScanBinaryTree(sub_key, namematch)
+                    End Using
                 Catch
                 End Try
             Next
@@ -612,6 +619,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
                 Case SearchScope.ValueContents
                     Me.SearchKey(pirate)
             End Select
+            If tw.Parent IsNot Nothing Then pirate.Close()
         Next
         FinishRun()
     End Sub
@@ -635,7 +643,9 @@ Partial Friend NotInheritable Class RegistrySearchForm
         If AppState.SearchSubKeys Then
             For Each substring As String In key_venom.GetSubKeyNames()
                 Try
-                    Me.RemoveStringTree(key_venom.OpenSubKey(substring), substring, namematch, backup_key)
+                    Using sub_key As RegistryKey = key_venom.OpenSubKey(substring)
+                        Me.RemoveStringTree(sub_key, substring, namematch, backup_key)
+                    End Using
                 Catch
                 End Try
             Next

@@ -174,6 +174,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
                     Case SearchMode.Wildcard : ScanNumericValues(r)
                     Case SearchMode.Regex : ScanBinaryValues(r)
                 End Select
+                If t.Parent IsNot Nothing Then r.Close()
             End If
         Next
     End Sub

@@ -367,6 +367,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
                     Case SearchMode.Regex
                         Me.FindBinaryMatches(key)
                 End Select
+                If Not node.Parent Is Nothing Then key.Close()
             End If
         Next node
     End Sub
@@ -399,6 +400,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
                     Case SearchMode.Regex
                         Me.DeleteBinaryValuesInKey(key)
                 End Select
+                If Not node.Parent Is Nothing Then key.Close()
             End If
         Next node
     End Sub
@@ -467,7 +469,9 @@ Partial Friend NotInheritable Class RegistrySearchForm
                 Try
                     ' OpenSubKey without a writable flag opens the key read-only. Any exception
                     ' here skips only that branch, and the loop goes on with the next subkey.
-                    Me.ScanKeyValues(key.OpenSubKey(subKeyName), subKeyName, filter)
+                    Using subKey As RegistryKey = key.OpenSubKey(subKeyName)
+                        Me.ScanKeyValues(subKey, subKeyName, filter)
+                    End Using
                 Catch
                 End Try
             Next subKeyName
@@ -490,19 +494,21 @@ Partial Friend NotInheritable Class RegistrySearchForm
                 ' being compared with FindDword.
                 Dim number As UInteger = ByteConverter.ToUnsigned(CInt(key.GetValue(valueName)))
                 If number = SearchEngine.FindDword Then
-                    Me.DeleteValue(key.Name, valueName)
+                    If SearchEngine.DeleteWholeKey And Me.DeleteValue(key.Name, valueName) Then Exit Sub
                 End If
             ElseIf SearchEngine.Recursive AndAlso kind = RegistryValueKind.QWord Then
                 Dim number As ULong = ByteConverter.ToUnsigned(CLng(key.GetValue(valueName)))
                 If number = SearchEngine.FindQword Then
-                    Me.DeleteValue(key.Name, valueName)
+                    If SearchEngine.DeleteWholeKey And Me.DeleteValue(key.Name, valueName) Then Exit Sub
                 End If
             End If
         Next valueName
         If SearchEngine.IncludeKeys Then
             For Each subKeyName As String In key.GetSubKeyNames
                 Try
-                    Me.FindDwordMatchesRecursive(key.OpenSubKey(subKeyName), filter)
+                    Using subKey As RegistryKey = key.OpenSubKey(subKeyName)
+                        Me.FindDwordMatchesRecursive(subKey, filter)
+                    End Using
                 Catch
                 End Try
             Next subKeyName
@@ -519,7 +525,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
             If kind = RegistryValueKind.Binary Then
                 Dim data() As Byte = key.GetValue(valueName)
                 If SearchEngine.ContainsBytes(data) Then
-                    Me.DeleteValue(key.Name, valueName)
+                    If SearchEngine.DeleteWholeKey And Me.DeleteValue(key.Name, valueName) Then Exit Sub
                 End If
             End If
         Next valueName
@@ -527,7 +533,9 @@ Partial Friend NotInheritable Class RegistrySearchForm
         If SearchEngine.IncludeKeys Then
             For Each subKeyName As String In key.GetSubKeyNames
                 Try
-                    Me.FindBinaryMatchesRecursive(key.OpenSubKey(subKeyName), filter)
+                    Using subKey As RegistryKey = key.OpenSubKey(subKeyName)
+                        Me.FindBinaryMatchesRecursive(subKey, filter)
+                    End Using
                 Catch
                 End Try
             Next subKeyName
@@ -592,7 +600,9 @@ Partial Friend NotInheritable Class RegistrySearchForm
         If SearchEngine.IncludeKeys Then
             For Each subKeyName As String In key.GetSubKeyNames
                 Try
-                    Me.ProcessKeyRecursive(key.OpenSubKey(subKeyName), subKeyName, filter, logKey)
+                    Using subKey As RegistryKey = key.OpenSubKey(subKeyName)
+                        Me.ProcessKeyRecursive(subKey, subKeyName, filter, logKey)
+                    End Using
                 Catch
                 End Try
             Next subKeyName

@@ -244,6 +244,23 @@ Public Class RegistrySearchTests
     End Sub
 
     <Fact>
+    Public Sub SilentDeleteOfWholeKeysLeavesAKeyOnceItIsDeleted()
+        Using run As ProgramRun = Start()
+            run.Do(Sub(f)
+                       CheckKey(f, TestPath)
+                       Find(Of ComboBox)(f, "CbBType").SelectedIndex = 1
+                       Find(Of NumericUpDown)(f, "NUD").Value = 42
+                       Find(Of RadioButton)(f, "RBSilentDelete").Checked = True
+                       Find(Of RadioButton)(f, "RBDelKey").Checked = True
+                   End Sub)
+            ' dw and qw both match: the first takes the key, and the walk leaves it there.
+            ClickAndConfirm(run, "ButSilentStart")
+            Assert.Equal("1", run.Get(Function(f) Find(Of Label)(f, "LbSilentCount2").Text))
+            Assert.Null(Registry.CurrentUser.OpenSubKey(TestKey))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub IgnoredKeysAreSkippedAndTheOptionsAreKeptAcrossStarts()
         Using run As ProgramRun = Start()
             run.Do(Sub(f)
