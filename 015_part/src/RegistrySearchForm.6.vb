@@ -340,7 +340,6 @@ Partial Friend NotInheritable Class RegistrySearchForm
                         Case RegistryValueKind.QWord
                             Return CStr(AppState.QwordReplaceValue)
                         Case RegistryValueKind.Binary
-                            MessageBox.Show(AppState.BinarySearchPattern & "," & AppState.BinaryReplacePattern)
                             Return DataText.Replace(AppState.BinarySearchPattern, AppState.BinaryReplacePattern)
                     End Select
             End Select
@@ -471,7 +470,9 @@ Partial Friend NotInheritable Class RegistrySearchForm
         If AppState.SearchSubKeys Then
             For Each mKey In key.GetSubKeyNames
                 Try
-                    FindNumericValues(key.OpenSubKey(mKey), searchSubkeys)
+                    Using subKey = key.OpenSubKey(mKey)
+                        FindNumericValues(subKey, searchSubkeys)
+                    End Using
                 Catch : End Try
             Next
         End If
@@ -501,7 +502,9 @@ Partial Friend NotInheritable Class RegistrySearchForm
         If AppState.SearchSubKeys Then
             For Each mKey In key.GetSubKeyNames
                 Try
-                    FindBinaryValues(key.OpenSubKey(mKey), searchSubkeys)
+                    Using subKey = key.OpenSubKey(mKey)
+                        FindBinaryValues(subKey, searchSubkeys)
+                    End Using
                 Catch : End Try
             Next
         End If

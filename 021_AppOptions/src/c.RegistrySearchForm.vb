@@ -678,7 +678,9 @@ Partial Friend NotInheritable Class RegistrySearchForm
         If SearchEngine.IncludeKeys Then
             For Each subKeyName As String In key.GetSubKeyNames
                 Try
-                    Me.DeleteDwordValues(key.OpenSubKey(subKeyName), filter)
+                    Using subKey As RegistryKey = key.OpenSubKey(subKeyName)
+                        Me.DeleteDwordValues(subKey, filter)
+                    End Using
                 Catch
                 End Try
             Next subKeyName
@@ -706,7 +708,9 @@ Partial Friend NotInheritable Class RegistrySearchForm
         If SearchEngine.IncludeKeys Then
             For Each subKeyName As String In key.GetSubKeyNames
                 Try
-                    Me.DeleteBinaryValues(key.OpenSubKey(subKeyName), filter)
+                    Using subKey As RegistryKey = key.OpenSubKey(subKeyName)
+                        Me.DeleteBinaryValues(subKey, filter)
+                    End Using
                 Catch
                 End Try
             Next subKeyName
