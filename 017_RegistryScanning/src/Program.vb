@@ -58,10 +58,15 @@ Friend NotInheritable Class Program
                     For Each path As ScanItem In pack.GetPaths
                         Dim pathOptions As Microsoft.Win32.RegistryKey = packOptions.OpenSubKey(path.GetIdentifier)
                         ' An existing item key without an "Enabled" value disables that item.
-                        If Not pathOptions Is Nothing Then path.IsEnabled = RegistryHelper.GetValue(Of Boolean)(pathOptions, "Enabled", False)
+                        If Not pathOptions Is Nothing Then
+                            path.IsEnabled = RegistryHelper.GetValue(Of Boolean)(pathOptions, "Enabled", False)
+                            pathOptions.Close()
+                        End If
                     Next
+                    packOptions.Close()
                 End If
             Next
+            scannerOptions.Close()
         End If
 
         Return packs
