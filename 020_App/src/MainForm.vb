@@ -253,12 +253,16 @@ Friend NotInheritable Class MainForm
         If RB1.Checked Then
             If Me.LVcustom.SelectedItems.Count > 0 Then
                 If MessageBox.Show(re(0), "", MessageBoxButtons.OKCancel, MessageBoxIcon.Information) = Windows.Forms.DialogResult.OK Then
-                    BG.RunWorkerAsync(Job.Export)
+                    If Not BG.IsBusy Then
+                        BG.RunWorkerAsync(Job.Export)
+                    End If
                 End If
             End If
         Else
             If Me.LVcustom.SelectedItems.Count > 0 Then
-                BG.RunWorkerAsync(Job.Import)
+                If Not BG.IsBusy Then
+                    BG.RunWorkerAsync(Job.Import)
+                End If
             End If
         End If
     End Sub
@@ -410,8 +414,9 @@ Friend NotInheritable Class MainForm
         Dim Sp As String
         Dim RFD As String = Me.TB1.Text + ".tmp"
         Sp = Me.TB3.Text
-        ' File.Copy without overwrite throws if the .tmp file already exists.
-        IO.File.Copy(Sp, RFD)
+        ' Any existing .tmp file is overwritten, and any .bak left earlier is removed before ReplaceKey runs.
+        IO.File.Copy(Sp, RFD, True)
+        If IO.File.Exists(rFRFD) Then IO.File.Delete(rFRFD)
         RegistryHelper.ReplaceKey(LoadedHive.ToStandardKeyPath(Me.LVcustom.SelectedItems(0).Text), RFD, rFRFD)
         Invoke(New MethodInvoker(Sub() SlbCustom.Text = re(6)))
     End Sub

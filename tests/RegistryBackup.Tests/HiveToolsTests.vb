@@ -185,6 +185,25 @@ Public Class HiveToolsTests
     End Sub
 
     <Fact>
+    Public Sub ImportReplacesTheFilesAnEarlierImportLeft()
+        Dim chosen As String = Path.Combine(_root, "chosen.hiv")
+        File.WriteAllText(chosen, "chosen")
+        File.WriteAllText(_hive & ".tmp", "from an earlier import")
+        File.WriteAllText(_hive & ".bak", "from an earlier import")
+        Using run As ProgramRun = Start(Sub() App.Program.Main(New String() {}))
+            run.Do(Sub(f)
+                       Find(Of TabControl)(f, "TC").SelectedIndex = 2
+                       List(f, "LVcustom").Items.Cast(Of ListViewItem).First(Function(i) i.Text = System).Selected = True
+                       Find(Of RadioButton)(f, "RB2").Checked = True
+                       Find(Of TextBox)(f, "TB3").Text = chosen
+                       ProgramRun.Call(f, "ButtonDoCU_Click", Nothing, EventArgs.Empty)
+                   End Sub)
+            ProgramRun.WaitUntil(Function() Not File.Exists(_hive & ".bak"))
+            Assert.Equal("chosen", File.ReadAllText(_hive & ".tmp"))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub RenewRegistryListsTheHivesAndClearsWhatEarlierRunsLeft()
         File.WriteAllText(_hive & ".bak", "old hive")
         File.WriteAllText(_hive & ".tmp", "unaccepted build")
