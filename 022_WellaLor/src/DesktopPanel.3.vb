@@ -269,9 +269,9 @@ Partial Friend NotInheritable Class DesktopPanel
 		entry.Description = description
 		If icon.Length = 0 Then
 			Try
-				' The extension test is case-sensitive, so ".EXE" gets the Explorer icon; ",0"
+				' The extension test ignores case, so ".EXE" also gets the program's icon; ",0"
 				' selects the first icon in the file.
-				If IO.Path.GetExtension(BinaryFlagReader.ExtractFileName(command)) = ".exe" Then
+				If String.Equals(IO.Path.GetExtension(BinaryFlagReader.ExtractFileName(command)), ".exe", StringComparison.OrdinalIgnoreCase) Then
 					NewEntryEditor.IconText = BinaryFlagReader.ExtractFileName(command) & ",0"
 				Else
 					NewEntryEditor.IconText = RegistryHelper2.WindowsDirectory & "\Explorer.exe,0"

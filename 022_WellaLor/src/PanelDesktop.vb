@@ -204,7 +204,7 @@ Partial Friend NotInheritable Class PanelDesktop
         If Icon.Length = 0 Then
 
             Try
-                If Path.GetExtension(PathHelper.GetExecutable(TypeName)) = ".exe" Then
+                If String.Equals(Path.GetExtension(PathHelper.GetExecutable(TypeName)), ".exe", StringComparison.OrdinalIgnoreCase) Then
                     ' Writing the derived icon back into the editor shows the user which icon was
                     ' used.
                     CommandEditor.IconText = PathHelper.GetExecutable(TypeName) & ",0"

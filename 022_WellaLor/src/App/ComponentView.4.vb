@@ -256,7 +256,7 @@ Partial Friend NotInheritable Class ComponentView
         ' path the editor box is not updated.
         If (defaultIcon.Length = 0) Then
             Try
-                If IO.Path.GetExtension(ControlBinder.GetFileName(command)) = ".exe" Then
+                If String.Equals(IO.Path.GetExtension(ControlBinder.GetFileName(command)), ".exe", StringComparison.OrdinalIgnoreCase) Then
                     classEditor.IconPath = ControlBinder.GetFileName(command) & ",0"
                 Else
                     classEditor.IconPath = RegistryRedirector.WindowsFolderPath & "\Explorer.exe,0"
@@ -371,6 +371,7 @@ Partial Friend NotInheritable Class ComponentView
                     End If
                 End Using
             Next
+            classesRegistryKey.Close()
         End If
 
         ' EndUpdate runs before the favourites block, so its early Return cannot leave the list

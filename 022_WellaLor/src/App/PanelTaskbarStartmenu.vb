@@ -126,11 +126,11 @@ Friend NotInheritable Class PanelTaskbarStartmenu
         _Rwv.DisplayName = TitleText
         _Rwv.InfoTip = MenuText
         ' With no icon given, the icon is the command's short path plus ",0" when its extension is
-        ' exactly ".exe". The compare is case-sensitive, so ".EXE" gets the Explorer icon. Any
+        ' ".exe" in any case, so ".EXE" counts too. Any
         ' exception also falls back to Explorer.exe,0.
         If IconText.Length = 0 Then
             Try
-                If IO.Path.GetExtension(c.ControlBinder.ShortPath(FilePathText)) = ".exe" Then
+                If String.Equals(IO.Path.GetExtension(c.ControlBinder.ShortPath(FilePathText)), ".exe", StringComparison.OrdinalIgnoreCase) Then
                     SFT.IconText = c.ControlBinder.ShortPath(FilePathText) & ",0"
                 Else
                     SFT.IconText = RegistryRedirector.WindowsFolderPath & "\Explorer.exe,0"
