@@ -177,7 +177,9 @@ Partial Friend NotInheritable Class OemInfoPanel
                 stream.Add("[Support Information]")
                 ' Lines are numbered from 1 without gaps, which is what oeminforead needs to read
                 ' them all back.
-                coTmp = TBXPSupportInfo.Text.Split(Convert.ToChar(10))
+                Dim supportText As String = TBXPSupportInfo.Text.Replace(vbCr, "")
+                If supportText.EndsWith(vbLf) Then supportText = supportText.Substring(0, supportText.Length - 1)
+                coTmp = supportText.Split(Convert.ToChar(10))
                 For i = 0 To coTmp.Length - 1
                     stream.Add("line" & i + 1 & "=" & coTmp(i))
                 Next

@@ -284,6 +284,32 @@ Public Class WellaLorTests
     End Sub
 
     ''' <summary>
+    ''' OEMINFO.INI's support lines, shown one per line in the box, are saved back as the same
+    ''' numbered lines: no carriage return in a value and no empty line added at the end.
+    ''' </summary>
+    <Fact>
+    Public Sub OemSupportLinesAreSavedBackAsTheyWereRead()
+        Dim folder As String = Path.GetFullPath(Path.Combine("C:", "WINDOWS", "system32"))
+        Dim ini As String = Path.Combine(folder, "OEMINFO.INI")
+        Directory.CreateDirectory(folder)
+        Dim lines As String() = {"[General]", "Manufacturer=Maker", "Model=M1", "SupportURL=", "LocalFile=", "[Support Information]", "line1=Call us", "line2=Any time"}
+        File.WriteAllLines(ini, lines, Encoding.Unicode)
+        Dim saved As String = MD.sysdir
+        MD.sysdir = folder
+        Try
+            ProgramRun.Sta(Sub()
+                               Using panel As New PanelInformation
+                                   panel.detect()
+                                   ProgramRun.Call(panel, "CommonEvents", panel.Butoemi, EventArgs.Empty)
+                               End Using
+                           End Sub)
+        Finally
+            MD.sysdir = saved
+        End Try
+        Assert.Equal(lines, File.ReadAllLines(ini, Encoding.Unicode))
+    End Sub
+
+    ''' <summary>
     ''' The Utilities buttons start the suite's programs from the program's own folder: in the suite
     ''' folder the build makes (bin/<Configuration> at the root), each one the repo holds stands
     ''' under the button's file name.

@@ -121,7 +121,11 @@ Partial Public NotInheritable Class PanelInformation
                 INFData.Add("LocalFile=" & TBXPLocalFile.Text)
 
                 INFData.Add("[Support Information]")
-                Dim temp As String() = TBXPSupportInfo.Text.Split(Convert.ToChar(10))
+                Dim supportText As String = TBXPSupportInfo.Text.Replace(vbCr, "")
+                If supportText.EndsWith(vbLf) Then
+                    supportText = supportText.Substring(0, supportText.Length - 1)
+                End If
+                Dim temp As String() = supportText.Split(Convert.ToChar(10))
                 For I As Integer = 0 To temp.Length - 1
                     INFData.Add("line" & I + 1 & "=" & temp(I))
                 Next
