@@ -162,6 +162,7 @@ Friend NotInheritable Class PanelTaskbarStartmenu
     Private Sub LoadregRunLV()
         Dim RunSubKey As String = RegistryRedirector.LocalMachineSoftware & "Microsoft\Windows\CurrentVersion\App Paths"
         Dim IsNotAccess As Boolean
+        If p_Regrun IsNot Nothing Then p_Regrun.Close()
         p_Regrun = c.RegistryHelper.OpenRegistryKey(RunSubKey, IsNotAccess, True)
         ' The buttons follow the flag from OpenRegistryKey. They are set before the Nothing check
         ' so they also update when the key fails to open.
