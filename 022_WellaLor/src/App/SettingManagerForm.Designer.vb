@@ -297,7 +297,7 @@ Partial Class SettingManagerForm
         '
         'But_Loadfrompath
         '
-        Me.TextLocalizer.SetCommonText(Me.But_Loadfrompath, CommonText.Save)
+        Me.TextLocalizer.SetCommonText(Me.But_Loadfrompath, CommonText.Load)
         Me.But_Loadfrompath.HeaderStylePrimary = ComponentFactory.Krypton.Toolkit.HeaderStyle.Secondary
         Me.But_Loadfrompath.HeaderVisibleSecondary = False
         Me.But_Loadfrompath.Location = New System.Drawing.Point(12, 329)
