@@ -146,8 +146,9 @@ Partial Friend NotInheritable Class SettingManagerForm
             SystemHelper.Tweaks.Load(folderbackup + "\" + selectedtext + ".xml")
         Catch ex As Exception
             SystemHelper.ShowError(ex)
+            Exit Sub
         End Try
-        ' This runs after the Try, so it also runs when Load has thrown.
+        ' This runs after the Try, only when Load has not thrown.
         SystemHelper.Tweaks.ApplyAll()
     End Sub
     Private Sub loadsetting2_onclick()
@@ -157,6 +158,7 @@ Partial Friend NotInheritable Class SettingManagerForm
             SystemHelper.Tweaks.Load(path)
         Catch ex As Exception
             Messagebox.Show(ex.Message)
+            Exit Sub
         End Try
         SystemHelper.Tweaks.ApplyAll()
 
