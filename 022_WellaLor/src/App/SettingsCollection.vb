@@ -727,6 +727,7 @@ Namespace App
             ' it had.
             Dim LastCurrentUser As Boolean = RegistryRedirector.MachineScopeEnabled
 
+            Try
             ' System items run first and under whatever scope was active on entry, because the
             ' scope is only switched after this loop.
             For Each I As TweakBase In systemItems
@@ -744,7 +745,9 @@ Namespace App
                 I.Apply(True)
             Next
 
+            Finally
             RegistryRedirector.SetMachineScope(LastCurrentUser)
+            End Try
         End Sub
 
         ''' <summary>
@@ -791,9 +794,11 @@ Namespace App
                 End Select
             Next I
 
+            Dim LastCurrentUser As Boolean = RegistryRedirector.MachineScopeEnabled
             ' The file is UTF-16 with no declaration and no indentation. ImportSettings relies on
             ' the root element being the document's first node.
             Dim writer As Xml.XmlTextWriter = New Xml.XmlTextWriter(fileName, System.Text.Encoding.Unicode)
+            Try
             writer.WriteStartElement("WellaLorSettingsBackup")
             ' Records the entry assembly's full name. Import does not compare it.
             writer.WriteAttributeString("Version", System.Reflection.Assembly.GetEntryAssembly.FullName)
@@ -807,16 +812,17 @@ Namespace App
             ' in the same order ImportSettings meets them.
             WriteSection(writer, systemItems, "System")
 
-            Dim LastCurrentUser As Boolean = RegistryRedirector.MachineScopeEnabled
             RegistryRedirector.SetMachineScope(False)
             WriteSection(writer, currentUserItems, "CurrentUser")
             RegistryRedirector.SetMachineScope(True)
             WriteSection(writer, allUserItems, "AllUser")
-            ' Restores the entry scope after the all-user section.
-            RegistryRedirector.SetMachineScope(LastCurrentUser)
 
             writer.WriteEndElement()
+            Finally
+            ' Restores the entry scope after the all-user section.
+            RegistryRedirector.SetMachineScope(LastCurrentUser)
             writer.Close()
+            End Try
         End Sub
 
         Private Sub WriteSection(ByVal writer As Xml.XmlTextWriter, ByVal items As List(Of TweakBase), ByVal sectionName As String)
@@ -847,6 +853,7 @@ Namespace App
 
             Dim LastCurrentUser As Boolean = RegistryRedirector.MachineScopeEnabled
 
+            Try
             ' The first child of the document is taken as the backup root. ExportSettings writes
             ' no XML declaration, so in its own files that child is the backup element. If a file
             ' starts with a declaration or a comment, that node is walked instead, and since it
@@ -882,8 +889,10 @@ Namespace App
                 Next
             Next
 
+            Finally
             ' Entry scope is restored after every section has been processed.
             RegistryRedirector.SetMachineScope(LastCurrentUser)
+            End Try
         End Sub
 
         Public Property LastbMultiConfig() As Boolean
