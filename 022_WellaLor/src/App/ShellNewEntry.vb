@@ -248,6 +248,10 @@ Friend NotInheritable Class ShellNewEntry
 	End Sub
 
 	Public Sub Reload()
+		If ShellNewKey IsNot Nothing Then ShellNewKey.Close()
+		enTypeSecondary = ShellNewLocation.None
+		sValueName = ""
+		sValue = ""
 		GetValueName()
 		SetValue()
 	End Sub
