@@ -133,6 +133,7 @@ Friend NotInheritable Class ComponentHostControl
     Private Sub LoadShellFolders()
         ShellFolderList.Items.Clear()
 
+        If shellFoldersKey IsNot Nothing Then shellFoldersKey.Close()
         shellFoldersKey = RegistryHelper.OpenKeyWithAccess(RegistryHelper2.ExplorerKeyPath & "\Shell Folders", shellFoldersWritable)
         ApplyShellFolderButton.Enabled = shellFoldersWritable
         BrowseShellFolderButton.Enabled = shellFoldersWritable
@@ -379,7 +380,7 @@ Friend NotInheritable Class ComponentHostControl
     End Sub
 
     Private Sub UnmapDrive(ByVal sender As Object, ByVal e As System.EventArgs)
-        If FreeLetterCombo.Text.Length = 0 Then AppSettings.InputErrors.ShowError(FreeLetterCombo, ErrorKind.NoSelection) : Exit Sub
+        If MappedLetterCombo.Text.Length = 0 Then AppSettings.InputErrors.ShowError(MappedLetterCombo, ErrorKind.NoSelection) : Exit Sub
         AppSettings.InputErrors.Clear()
         Process.Start("subst.exe", MappedLetterCombo.Text & ": /d")
 
@@ -449,6 +450,7 @@ Friend NotInheritable Class ComponentHostControl
                 item.SubItems.Add(itemString)
             Next i
         End If
+        If OpenPlacesBarKey IsNot Nothing Then OpenPlacesBarKey.Close()
     End Sub
 
     Private Sub TogglePlacesEnabled(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -514,6 +516,7 @@ Friend NotInheritable Class ComponentHostControl
                 RegistryHelper2.WriteValue(hkComdlg32PlacesBar, placeValueNames(i), PlacesList.Items(i).SubItems(1).Text)
             End If
         Next
+        If hkComdlg32PlacesBar IsNot Nothing Then hkComdlg32PlacesBar.Close()
         ' Reload so the rows show what was actually written.
         LoadPlacesBar()
     End Sub
@@ -535,8 +538,8 @@ Friend NotInheritable Class ComponentHostControl
     End Function
 
     Private Sub LoadColors()
-        ColorOneButton.BackColor = Color.FromArgb(CInt(&HFFFFFFFFFF000000UL Or ToBgrColor(AppSettings.HardwareTweaks.ColorOne.Value)))
-        ColorTwoButton.BackColor = Color.FromArgb(CInt(&HFFFFFFFFFF000000UL Or ToBgrColor(AppSettings.HardwareTweaks.ColorTwo.Value)))
+        ColorOneButton.BackColor = Color.FromArgb(&HFF000000 Or CInt(ToBgrColor(AppSettings.HardwareTweaks.ColorOne.Value)))
+        ColorTwoButton.BackColor = Color.FromArgb(&HFF000000 Or CInt(ToBgrColor(AppSettings.HardwareTweaks.ColorTwo.Value)))
         Dim arrColor As String() = BinaryFlagReader.SplitRgb(AppSettings.HardwareTweaks.ColorThree.Value)
         ' The third color is kept as three separate parts, red first. The top byte sets alpha to
         ' opaque.
