@@ -1,4 +1,3 @@
-<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()>
 Partial Friend NotInheritable Class ComponentHostControl
     Inherits System.Windows.Forms.UserControl
     Implements IActivatable, IOptionsPage
