@@ -42,6 +42,7 @@ Partial Friend NotInheritable Class ComponentHostControl2
                     item1.ImageKey = fileName
                 Catch
                 End Try
+                ic.Dispose()
             End If 'icon null check
         Next 'applist as iterator
 
@@ -71,9 +72,11 @@ Partial Friend NotInheritable Class ComponentHostControl2
                             item2.ImageKey = fileName
                         Catch
                         End Try
+                        ic2.Dispose()
                     End If 'icon NULL check
                 End If
             Next 'applist as Iterator
+            regCPkey.Close()
         End If ' REGCPkey Null check
 
         cplListReady = True
