@@ -90,7 +90,7 @@ Partial Friend NotInheritable Class ComponentHostControl2
         TweakBinder.Bind(AppSettings.HardwareTweaks.Option62, option62CheckBox)
         TweakBinder.Bind(AppSettings.HardwareTweaks.Option63, option63CheckBox)
         TweakBinder.Bind(AppSettings.HardwareTweaks.Option64, option64CheckBox)
-        TweakBinder.Bind(AppSettings.HardwareTweaks.Option24, option24CheckBox)
+        TweakBinder.Bind(AppSettings.HardwareTweaks.Option65, option65CheckBox)
         TweakBinder.Bind(AppSettings.HardwareTweaks.Option66, option66CheckBox)
         TweakBinder.Bind(AppSettings.HardwareTweaks.Option67, option67CheckBox)
         TweakBinder.Bind(AppSettings.HardwareTweaks.RestrictOption, restrictCheckBox)
