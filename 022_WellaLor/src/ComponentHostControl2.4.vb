@@ -155,6 +155,7 @@ Partial Class ComponentHostControl2
             For Each ReSharper_Foreach_Value In Disallow_value
                 lvw_Security_DisAllow.Items.Add(Disallow_Key.GetValue(ReSharper_Foreach_Value))
             Next
+            Disallow_Key.Close()
         End If
 
         RestrictRun_Key = RegistryHelper.GetKey(RegistryHelper2.AppRegistryPath & "\RestrictRun", False)
@@ -164,6 +165,7 @@ Partial Class ComponentHostControl2
             For Each ReSharper_Foreach_Value In RestrictRun_value
                 lvw_Security_Restrict.Items.Add(RestrictRun_Key.GetValue(ReSharper_Foreach_Value))
             Next
+            RestrictRun_Key.Close()
         End If
     End Sub
 
