@@ -172,7 +172,7 @@ Partial Class ContainerPanel
     Private Sub ClearRecentHistory(ByVal sender As Object, ByVal e As EventArgs)
         Const aPath As String = "Software\Microsoft\Windows\CurrentVersion\Explorer"
 
-        Dim aKey As RegistryKey = RegistryAccess.OpenKey(RegistryPaths.HkcuPath & aPath, True)
+        Using aKey As RegistryKey = RegistryAccess.OpenKey(RegistryPaths.HkcuPath & aPath, True)
         ' Passing False means a missing key is ignored rather than raising an error.
         aKey.DeleteSubKey("ComDlg32\LastVisitedMRU", False)
         Try
@@ -184,7 +184,9 @@ Partial Class ContainerPanel
         Try
             ' OpenSubKey returns Nothing when the key is absent. The Catch absorbs the resulting
             ' exception.
-            aKey.OpenSubKey("CopyMoveTo", True).DeleteValue("LastFolder", False)
+            Using moveKey As RegistryKey = aKey.OpenSubKey("CopyMoveTo", True)
+                moveKey.DeleteValue("LastFolder", False)
+            End Using
         Catch
         End Try
         Try
@@ -193,8 +195,13 @@ Partial Class ContainerPanel
         End Try
         aKey.DeleteSubKey("RunMRU", False)
         ' DeleteValue with False ignores a value that does not exist.
-        aKey.OpenSubKey("TrayNotify", True).DeleteValue("IconStreams", False)
-        aKey.OpenSubKey("TrayNotify", True).DeleteValue("PastIconsStream", False)
+        Using trayKey As RegistryKey = aKey.OpenSubKey("TrayNotify", True)
+            If trayKey IsNot Nothing Then
+                trayKey.DeleteValue("IconStreams", False)
+                trayKey.DeleteValue("PastIconsStream", False)
+            End If
+        End Using
+        End Using
 
         RegistryPaths.DeleteStringValues(RegistryPaths.HkcuPath & "Software\Microsoft\Internet Explorer\TypedURLs")
         RegistryPaths.DeleteStringValues(RegistryPaths.HkcuPath & "Software\Microsoft\Conferencing\UI\CallMRU")
@@ -247,7 +254,7 @@ Partial Class ContainerPanel
         Next
 
         Dim ctlpath As String = RegistryPaths.HklmSoftwarePath & "Microsoft\Windows\CurrentVersion\Control Panel\Cpls"
-        Dim ctlkey As RegistryKey = RegistryAccess.OpenKey(ctlpath, False)
+        Using ctlkey As RegistryKey = RegistryAccess.OpenKey(ctlpath, False)
         If Not ctlkey Is Nothing Then
             ' Each value's data is an applet path. Paths whose file no longer exists are skipped.
             For Each subkey As String In ctlkey.GetValueNames
@@ -275,6 +282,7 @@ Partial Class ContainerPanel
                 End If
             Next
         End If
+        End Using
 
         Me.cplLoaded = True
         Me.CplListView.EndUpdate()
@@ -334,7 +342,7 @@ Partial Class ContainerPanel
         If MessageBox.Show("!!!", "!!!", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.Yes Then
             Dim anItem As ListViewItem
             For Each anItem In Me.CplListView.SelectedItems
-                File.Delete(RegistryPaths.CplFolder & "\" & anItem.Text)
+                File.Delete(anItem.SubItems(2).Text)
                 anItem.Remove()
             Next
         End If
