@@ -56,12 +56,14 @@ Friend Class ContainerPanel
             For Each Item As String In AllowBlackList.GetValueNames
                 LVChongThuc.Items.Add(AllowBlackList.GetValue(Item))
             Next
+            AllowBlackList.Close()
         End If
         Dim DeniedBlackList As Microsoft.Win32.RegistryKey = RegistryAccess.OpenRegistry(RegistryPaths.ExplorerPolicies & "\RestrictRun", False)
         If DeniedBlackList IsNot Nothing Then
             For Each Item As String In DeniedBlackList.GetValueNames
                 LVBlacklists.Items.Add(DeniedBlackList.GetValue(Item))
             Next
+            DeniedBlackList.Close()
         End If
     End Sub
 
