@@ -380,6 +380,7 @@ Partial Friend NotInheritable Class DesktopPanel
 				End Using
 
 			Next
+			classesKey.Close()
 		End If
 		' EndUpdate runs even when the Classes key could not be opened, leaving the list empty.
 		FileTypeList.EndUpdate()
@@ -619,10 +620,10 @@ Partial Friend NotInheritable Class DesktopPanel
 
 	Private Sub DisableTweaks(ByVal sender As Object, ByVal e As EventArgs)
 
-		AppSettings.HardwareTweaks.FirstTweak.PullFromControl()
-		AppSettings.HardwareTweaks.SecondTweak.PullFromControl()
-		AppSettings.HardwareTweaks.ThirdTweak.PullFromControl()
-		AppSettings.HardwareTweaks.FourthTweak.PullFromControl()
+		AppSettings.HardwareTweaks.FirstTweak.ApplyDisabledValue()
+		AppSettings.HardwareTweaks.SecondTweak.ApplyDisabledValue()
+		AppSettings.HardwareTweaks.ThirdTweak.ApplyDisabledValue()
+		AppSettings.HardwareTweaks.FourthTweak.ApplyDisabledValue()
 	End Sub
 
 	Private Sub EnableTweaks(ByVal sender As Object, ByVal e As EventArgs)
