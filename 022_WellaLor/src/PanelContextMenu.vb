@@ -93,6 +93,7 @@ Partial Friend NotInheritable Class PanelContextMenu
         RegistryHelper2.SetKeyValue(hkExe, "EditFlags", EditFlags)
         RegistryHelper2.SetKeyValue(hkExe, "InfoTip", "prop:FileDescription;Company;FileVersion;Create;Size")
         RegistryHelper2.SetKeyValue(hkExe, "TileInfo", "prop:FileDescription;Company;FileVersion")
+        hkExe.Close()
 
         ' "%1" makes each exe show its own icon.
         RegistryHelper2.WriteKey("HKEY_CLASSES_ROOT\exefile\DefaultIcon", "", "%1", False, Nothing)
@@ -106,6 +107,7 @@ Partial Friend NotInheritable Class PanelContextMenu
         RegistryHelper2.SetKeyValue(hkDrive, "", "Drive")
         Dim EditFlagsDrive() As Byte = {&HD2, 1, 0, 0}
         RegistryHelper2.SetKeyValue(hkDrive, "EditFlags", EditFlagsDrive)
+        hkDrive.Close()
 
         RegistryHelper2.WriteKey("HKEY_CLASSES_ROOT\Drive\shell", "", "none", False, Nothing)
         RegistryHelper2.WriteKey("HKEY_CLASSES_ROOT\Drive\shell\find", "SuppressionPolicy", 128, False, Nothing)
@@ -123,6 +125,7 @@ Partial Friend NotInheritable Class PanelContextMenu
         ' Directory reuses the Drive EditFlags bytes.
         RegistryHelper2.SetKeyValue(hkDirectory, "EditFlags", EditFlagsDrive)
         RegistryHelper2.SetKeyValue(hkDirectory, "InfoTip", "prop:DocComments")
+        hkDirectory.Close()
 
         RegistryHelper2.WriteKey("HKEY_CLASSES_ROOT\Directory\shell", "", "none", False, Nothing)
         RegistryHelper2.WriteKey("HKEY_CLASSES_ROOT\Directory\shell\find", "SuppressionPolicy", 128, False, Nothing)
@@ -138,6 +141,7 @@ Partial Friend NotInheritable Class PanelContextMenu
         Dim EditFlagsFolder() As Byte = {&HD2, 3, 0, 0}
         RegistryHelper2.SetKeyValue(hkFolder, "EditFlags", EditFlagsFolder)
         RegistryHelper2.SetKeyValue(hkFolder, "TileInfo", "prop:Size")
+        hkFolder.Close()
 
         RegistryHelper2.WriteKey("HKEY_CLASSES_ROOT\Folder\shell", "", "Open", False, Nothing)
         RegistryHelper2.WriteKey("HKEY_CLASSES_ROOT\Folder\shell\explore", "BrowserFlags", 34, False, Nothing)
@@ -163,13 +167,14 @@ Partial Friend NotInheritable Class PanelContextMenu
             Dim verbkey As RegistryKey = OpenWithCmd.OpenSubKey(VerbName & "\command")
             If verbkey Is Nothing Then Continue For
             DefaultCommand = CStr(RegistryHelper2.ReadKey(verbkey, "", ""))
+            verbkey.Close()
             If DefaultCommand.Length Then
                 Verb = VerbName
                 ProgramName = BinaryFlagReader.GetFileNameFromCommand(DefaultCommand)
                 ' Order of resolution: an existing path from the command wins. A non-empty path
                 ' that does not exist moves on to the next verb. Only an empty result falls into
                 ' the bare-name search below.
-                If File.Exists(ProgramName) Then Return True
+                If File.Exists(ProgramName) Then OpenWithCmd.Close() : Return True
                 If ProgramName.Length <= 0 Then
                     ' A command that names a drive path but yields no file name is not guessed at.
                     If DefaultCommand.Contains(":\") Then Continue For
@@ -187,15 +192,18 @@ Partial Friend NotInheritable Class PanelContextMenu
                     ' both resolves to the Windows folder.
                     If File.Exists(RegistryHelper2.WindowsFolder & "\" & ProgramName) Then
                         ProgramName = RegistryHelper2.WindowsFolder & "\" & ProgramName
+                        OpenWithCmd.Close()
                         Return True
                     End If
                     If File.Exists(RegistryHelper2.SystemFolder & "\" & ProgramName) Then
                         ProgramName = RegistryHelper2.SystemFolder & "\" & ProgramName
+                        OpenWithCmd.Close()
                         Return True
                     End If
                 End If
             End If
         Next
+        OpenWithCmd.Close()
         Return False
     End Function
     Private Sub LoadOpenWith()
@@ -205,6 +213,7 @@ Partial Friend NotInheritable Class PanelContextMenu
         LVow.Items.Clear()
         ILinvisible.Images.Clear()
         LVow.BeginUpdate()
+        If KEY_OpenWith IsNot Nothing Then KEY_OpenWith.Close()
         KEY_OpenWith = RegistryHelper.CreateRegKey(RegistryHelper2.AllUsers & "Classes\Applications", CanWrite, True)
         ' The edit buttons are enabled only when CanWrite is true after the key is opened.
         Butowdel.Enabled = CanWrite : Butowadd.Enabled = CanWrite : Butowsl.Enabled = CanWrite : Butowrpdel.Enabled = CanWrite
@@ -237,6 +246,7 @@ Partial Friend NotInheritable Class PanelContextMenu
                         End Try
                     End If
                 End If
+                KeyCuaFile.Close()
             Next
         End If
         LVow.EndUpdate()
@@ -525,7 +535,7 @@ Partial Friend NotInheritable Class PanelContextMenu
     Private Sub LVnew_ItemChecked(ByVal sender As Object, ByVal e As System.Windows.Forms.ItemCheckedEventArgs) Handles LVnew.ItemChecked
         If LoadingNew Then Exit Sub
         Dim Item As ListViewItem = e.Item
-        CType(Item.Tag, ContextMenuEntry).ShowInNew = Not Item.Checked
+        CType(Item.Tag, ContextMenuEntry).ShowInNew = Item.Checked
         ' ChangeNewItem rereads the entry, so the row shows the registry's actual state rather
         ' than the click.
         ChangeNewItem(Item)
