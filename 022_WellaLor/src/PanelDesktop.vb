@@ -137,7 +137,7 @@ Partial Friend NotInheritable Class PanelDesktop
 
         Dim ActiveTabIndex As Integer = TabMain.SelectedIndex
 
-        If TabLists(ActiveTabIndex).SelectedItems.Count = 0 Then
+        If TabLists(ActiveTabIndex).SelectedItems.Count <> 1 Then
             Return
         End If
 
@@ -344,6 +344,8 @@ Partial Friend NotInheritable Class PanelDesktop
         Next
 
 
+
+        kx.Close()
 
         LstFileTypes.EndUpdate()
 
