@@ -141,7 +141,7 @@ Partial Friend NotInheritable Class PanelOption
         If Me.CBst.Checked Then
             ' A mount that already opens means the hive is loaded, and loading it twice is
             ' refused.
-            If (Registry.LocalMachine.OpenSubKey("SYSTEM_RT") IsNot Nothing) Then
+            If HiveMounted(Registry.LocalMachine, "SYSTEM_RT") Then
                 MessageBox.Show(Me.CommonStrings(1).Replace("{0}", Me.HiveStrings(0)))
             Else
                 RegistryHelper.LoadHive(RegistryHive.LocalMachine, "SYSTEM_RT", Me.TBsystem.Text)
@@ -149,7 +149,7 @@ Partial Friend NotInheritable Class PanelOption
         End If
 
         If Me.CBsw.Checked Then
-            If (Registry.LocalMachine.OpenSubKey("SOFTWARE_RT") IsNot Nothing) Then
+            If HiveMounted(Registry.LocalMachine, "SOFTWARE_RT") Then
                 MessageBox.Show(Me.CommonStrings(1).Replace("{0}", Me.HiveStrings(1)))
             Else
                 RegistryHelper.LoadHive(RegistryHive.LocalMachine, "SOFTWARE_RT", Me.TBsoftware.Text)
@@ -157,7 +157,7 @@ Partial Friend NotInheritable Class PanelOption
         End If
 
         If Me.CBnt.Checked Then
-            If (Registry.Users.OpenSubKey("RT") IsNot Nothing) Then
+            If HiveMounted(Registry.Users, "RT") Then
                 MessageBox.Show(Me.CommonStrings(1).Replace("{0}", Me.HiveStrings(2)))
             Else
                 RegistryHelper.LoadHive(RegistryHive.Users, "RT", Me.TBntuser.Text)
@@ -211,26 +211,32 @@ Partial Friend NotInheritable Class PanelOption
         End If
 
         If Me.CBst.Checked Then
-            If (Registry.LocalMachine.OpenSubKey("SYSTEM_RT") Is Nothing) Then
+            If Not HiveMounted(Registry.LocalMachine, "SYSTEM_RT") Then
                 MessageBox.Show(Me.CommonStrings(2).Replace("{0}", Me.HiveStrings(0)))
                 Return False
             End If
         End If
 
         If Me.CBsw.Checked Then
-            If (Registry.LocalMachine.OpenSubKey("SOFTWARE_RT") Is Nothing) Then
+            If Not HiveMounted(Registry.LocalMachine, "SOFTWARE_RT") Then
                 MessageBox.Show(Me.CommonStrings(2).Replace("{0}", Me.HiveStrings(1)))
                 Return False
             End If
         End If
 
         If Me.CBnt.Checked Then
-            If (Registry.Users.OpenSubKey("RT") Is Nothing) Then
+            If Not HiveMounted(Registry.Users, "RT") Then
                 MessageBox.Show(Me.CommonStrings(2).Replace("{0}", Me.HiveStrings(2)))
                 Return False
             End If
         End If
         Return True
+    End Function
+
+    Private Shared Function HiveMounted(ByVal root As RegistryKey, ByVal name As String) As Boolean
+        Using k As RegistryKey = root.OpenSubKey(name)
+            Return k IsNot Nothing
+        End Using
     End Function
 
     Private hc As Boolean
@@ -467,8 +473,8 @@ Partial Friend NotInheritable Class PanelOption
                         Case ChangeKind.DeleteKey
                             Me.VbsDeleteKey(CType(C.RM, RegistryHelper2.DeleteKeyChange).StrKeyPath)
                         Case ChangeKind.RenameKey
-                            Me.TBRec.AppendText(";RenameKey : " & CType(C.RM, RegistryHelper2.RenameKeyChange).StrKeyPath & LogFormat.NewLine & _
-                                                    "NewName: " & CType(C.RM, RegistryHelper2.RenameKeyChange).StrNewName & LogFormat.NewLine)
+                            Me.TBRec.AppendText("'RenameKey : " & CType(C.RM, RegistryHelper2.RenameKeyChange).StrKeyPath & LogFormat.NewLine & _
+                                                    "'NewName: " & CType(C.RM, RegistryHelper2.RenameKeyChange).StrNewName & LogFormat.NewLine)
                     End Select
                     Me.TBRec.AppendText(LogFormat.NewLine)
                 Next
@@ -550,9 +556,12 @@ Partial Friend NotInheritable Class PanelOption
             Case ExportFormat.vb
                 Me.thk(R.StrKeyPath, R.StrNewName)
             ' A key rename has no direct form in these formats and is only noted in the text.
-            Case ExportFormat.reg, ExportFormat.vbs
+            Case ExportFormat.reg
                 Me.TBRec.AppendText(";RenameKey : " & R.StrKeyPath & LogFormat.NewLine & _
                                         "NewName: " & R.StrNewName & LogFormat.NewLine)
+            Case ExportFormat.vbs
+                Me.TBRec.AppendText("'RenameKey : " & R.StrKeyPath & LogFormat.NewLine & _
+                                        "'NewName: " & R.StrNewName & LogFormat.NewLine)
             Case ExportFormat.bat
                 Me.dvk(R.StrKeyPath, R.StrNewName)
         End Select
@@ -667,6 +676,7 @@ Partial Friend NotInheritable Class PanelOption
         ' name.
         Dim a3 As String = a1.Remove(a1.LastIndexOf("\") + 1) & a2
         Me.TBRec.AppendText("REG COPY " & wBst(a1) & " " & wBst(a3) & " /s /f" & LogFormat.NewLine)
+        Me.yk(a1)
     End Sub
 
     Private Sub se(ByVal a1 As String, ByVal a2 As String)
@@ -741,7 +751,7 @@ Partial Friend NotInheritable Class PanelOption
         Dim s As String = " /d "
         Select Case t
             Case RegistryValueKind.String
-                s = s & """" & re(CType(v, String)) & """"
+                s = s & """" & re(CType(v, String)).Replace("%", "%%") & """"
             Case RegistryValueKind.ExpandString
                 ' Doubling % stops cmd from expanding variables when the batch runs, so
                 ' "%SystemRoot%" is written as "%%SystemRoot%%".
@@ -752,7 +762,7 @@ Partial Friend NotInheritable Class PanelOption
             Case RegistryValueKind.Binary
                 s = s & TWBat(CType(v, Byte()))
             Case RegistryValueKind.MultiString
-                s = s & """" & YfBat(CType(v, String())) & """"
+                s = s & """" & YfBat(CType(v, String())).Replace("%", "%%") & """"
         End Select
 
         Return s
@@ -885,10 +895,10 @@ Partial Friend NotInheritable Class PanelOption
     End Function
 
     Private Shared Function vuyr(ByVal t As Byte()) As String
-        Dim m As Integer = 0
+        Dim m As Long = 0
         For h As Integer = 0 To t.Length - 1
             ' Little-endian: {0x10, 0x01} gives 16 + 1 × 256 = 272.
-            m = CInt(m + t(h) * Math.Pow(2, (h * 8)))
+            m = CLng(m + t(h) * Math.Pow(2, (h * 8)))
         Next
         Return m.ToString
     End Function
