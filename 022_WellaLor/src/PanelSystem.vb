@@ -44,8 +44,12 @@ Partial Friend NotInheritable Class PanelSystem
     Private Sub ButPrefetchDel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButPrefetchDel.Click
         ' The recursive delete removes the folder together with its contents; it is created again
         ' below so the path still exists afterwards.
-        Directory.Delete("C:\WINDOWS\Prefetch", True)
-        Directory.CreateDirectory("C:\WINDOWS\Prefetch")
+        Try
+            Directory.Delete(RegistryHelper2.WindowsDirectory & "\Prefetch", True)
+            Directory.CreateDirectory(RegistryHelper2.WindowsDirectory & "\Prefetch")
+        Catch ex As Exception When TypeOf ex Is IOException OrElse TypeOf ex Is UnauthorizedAccessException
+            MessageBox.Show(ex.Message)
+        End Try
     End Sub
     Private Sub ButPrefetchOpen_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles ButPrefetchOpen.Click
         Process.Start(RegistryHelper2.WindowsDirectory & "\prefetch")
