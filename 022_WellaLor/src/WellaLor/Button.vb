@@ -35,7 +35,9 @@ Public Class Button
         ' draw.
         lb.Text = text
         ' Centres the text on the 120-pixel image. For example, 40-pixel text starts at x = 20.
-        Graphics.FromImage(PB.Image).DrawString(text, font1, brush, 60 - lb.PreferredWidth \ 2, 5)
+        Using g As Graphics = Graphics.FromImage(PB.Image)
+            g.DrawString(text, font1, brush, 60 - lb.PreferredWidth \ 2, 5)
+        End Using
 
     End Sub
 
