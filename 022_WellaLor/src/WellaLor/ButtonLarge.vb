@@ -43,8 +43,9 @@ Public Class ButtonLarge
         ' 2 * 10 = 170.
         Dim x As Integer = 190 - (label.Length \ 2) * 10
 
-        Dim g = Graphics.FromImage(PB.Image)
-        g.DrawString(label, font1, brush, x, 5)
+        Using g = Graphics.FromImage(PB.Image)
+            g.DrawString(label, font1, brush, x, 5)
+        End Using
     End Sub
 
     ''' <summary>
