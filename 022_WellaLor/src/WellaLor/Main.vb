@@ -26,6 +26,7 @@ Public Class Main
             If Not MD.validpw Then
                 Me.Close()
                 SplashScreen.Close()
+                Exit Sub
             End If
 
         End If
