@@ -25,9 +25,10 @@ Public Class MenuNew
         ' "." are extensions.
         For Each x In rgk.GetSubKeyNames : Select Case x(0)
                 Case "A" : Exit For
-                Case "." : t1 = False : key = rgk.OpenSubKey(x) : y = key.GetValue("", "")
+                Case "." : t1 = False : If key IsNot Nothing Then key.Close()
+                    key = rgk.OpenSubKey(x) : y = key.GetValue("", "")
                     If y = "" Then Continue For
-                    If rgk.OpenSubKey(y) Is Nothing Then Continue For
+                    If Not haskey(rgk, y) Then Continue For
 
                     Try
                         ' Four places are probed in order: under the class named by y, then
@@ -71,8 +72,14 @@ Public Class MenuNew
                     Catch : End Try
             End Select
         Next
+        If key IsNot Nothing Then key.Close()
         loaded = True
     End Sub
+    Private Shared Function haskey(ByVal parent As RegistryKey, ByVal name As String) As Boolean
+        Using k As RegistryKey = parent.OpenSubKey(name)
+            Return k IsNot Nothing
+        End Using
+    End Function
     Private Sub Butdel_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Butdel.Click
         Dim reg As RegistryKey, y As Integer
         reg = openkey(hklmsw & "Classes")
@@ -92,7 +99,9 @@ Public Class MenuNew
         If e.Item.Checked Then : list(ind) = list(ind).Substring(0, list(ind).Length - 1)
         Else : list(ind) += "-" : End If : ok = rgk.CreateSubKey(list(ind))
         For Each va In key.GetValueNames : ok.SetValue(va, key.GetValue(va)) : Next
+        ok.Close() : key.Close()
         rgk.DeleteSubKey(y)
+        rgk.Close()
     End Sub
 
     Private Sub Butadd_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Butadd.Click
