@@ -325,4 +325,22 @@ Public Class WellaLorTests
             Assert.True(File.Exists(Path.Combine(suite, files(label))), label & ": " & files(label))
         Next
     End Sub
+
+    ''' <summary>
+    ''' A number box keeps Backspace and takes a number beyond Integer as its maximum.
+    ''' </summary>
+    <Fact>
+    Public Sub NumberBoxKeepsBackspaceAndClampsAnOverlongNumber()
+        Dim run As ProgramRun = Start()
+        Dim back As New KeyPressEventArgs(ControlChars.Back)
+        Act(Sub(f)
+                Dim box As NumberBox = f.pStartupShutdown.NBhat
+                ProgramRun.Call(box, "TB_KeyPress", box.TB, back)
+                box.max = 60000
+                box.TB.Text = "99999999999"
+            End Sub)
+        Assert.Equal(ControlChars.Back, back.KeyChar)
+        Assert.Equal("60000", Read(Function(f) f.pStartupShutdown.NBhat.Text))
+        Close(run)
+    End Sub
 End Class

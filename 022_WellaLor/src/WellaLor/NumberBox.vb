@@ -14,9 +14,9 @@ Public Class NumberBox
     End Property
 
     Private Sub TB_KeyPress(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TB.KeyPress
-        ' Any non-digit key becomes ChrW(0) and is dropped. Pasted text is filtered in TextChanged
+        ' Any non-digit key other than Backspace becomes ChrW(0) and is dropped. Pasted text is filtered in TextChanged
         ' instead.
-        If e.KeyChar < "0" Or e.KeyChar > "9" Then
+        If (e.KeyChar < "0" Or e.KeyChar > "9") And e.KeyChar <> ControlChars.Back Then
             e.KeyChar = ChrW(0)
         End If
     End Sub
@@ -34,9 +34,10 @@ Public Class NumberBox
 
         ' Empty text is left as is, so min is not enforced until a digit is entered.
         If TB.Text <> "" Then
-            If CInt(TB.Text) > max Then
+            Dim v As Integer
+            If Not Integer.TryParse(TB.Text, v) OrElse v > max Then
                 TB.Text = max
-            ElseIf CInt(TB.Text) < min Then
+            ElseIf v < min Then
                 TB.Text = min
             End If
         End If
