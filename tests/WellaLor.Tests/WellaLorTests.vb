@@ -40,6 +40,8 @@ Public Class WellaLorTests
         Registry.CurrentUser.DeleteSubKeyTree(ExplorerPolicies, False)
         Registry.LocalMachine.DeleteSubKeyTree("SOFTWARE\Classes\.wltest", False)
         Registry.LocalMachine.DeleteSubKeyTree("SOFTWARE\Classes\wltestfile", False)
+        Registry.LocalMachine.DeleteSubKeyTree("SOFTWARE\Classes\Directory\shell\wltest", False)
+        Registry.LocalMachine.CreateSubKey("SOFTWARE\Classes\Directory\shell").DeleteValue("", False)
         If Directory.Exists(_language) Then Directory.Delete(_language, True)
         If Directory.Exists("C:") Then Directory.Delete("C:", True)
     End Sub
@@ -324,6 +326,26 @@ Public Class WellaLorTests
         For Each label As String In {"Service Manager", "Uninstall Programs", "Renew the Registry hives", "Registry Backup", "Clean Disk", "Secure delete", "Rename multiple files", "Split & Join Files", "Clear Memory"}
             Assert.True(File.Exists(Path.Combine(suite, files(label))), label & ": " & files(label))
         Next
+    End Sub
+
+    ''' <summary>
+    ''' The command of a verb, edited in the context menu editor, is written to the verb's command key.
+    ''' </summary>
+    <Fact>
+    Public Sub EditedVerbCommandIsSavedToItsCommandKey()
+        Registry.LocalMachine.CreateSubKey("SOFTWARE\Classes\Directory\shell\wltest\command").SetValue("", "old.exe ""%1""")
+        Dim run As ProgramRun = Start()
+        Act(Sub(f)
+                Dim panel As PanelContextMenu = f.pContextMenu
+                panel.TV.SelectedNode = panel.TV.Nodes(5)
+                panel.LV.Items.Cast(Of ListViewItem)().First(Function(i) i.SubItems(2).Text.EndsWith("\shell\wltest")).Selected = True
+                Assert.Equal("old.exe ""%1""", panel.TBcmdedit.Text)
+                panel.TBcmdedit.Text = "new.exe ""%1"""
+                panel.Butcmdok.PerformClick()
+            End Sub)
+        Assert.Equal("new.exe ""%1""", Registry.LocalMachine.OpenSubKey("SOFTWARE\Classes\Directory\shell\wltest\command").GetValue(""))
+        Assert.Null(Registry.LocalMachine.OpenSubKey("SOFTWARE\Classes\Directory\shell").GetValue(""))
+        Close(run)
     End Sub
 
     ''' <summary>

@@ -88,12 +88,14 @@ Public Class PanelContextMenu
         CBcmdhere.Checked = Reg.cmdhere
 
         currentsetting = 16
-        ' Any exception from detectow is dropped here. The Open With list can then be left partly
+        ' Any exception from detectow is reported here. The Open With list can then be left partly
         ' filled, and loadedow stays False, so LVow_ItemChecked ignores checks until the list is
         ' rebuilt.
         Try
             detectow()
-        Catch
+        Catch ex As Exception
+            reportbug("Open With", ex)
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
 
@@ -495,7 +497,11 @@ Public Class PanelContextMenu
     Private Sub Butcmdok_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Butcmdok.Click
         If TV.SelectedNode Is Nothing Then Exit Sub
         Dim node As Integer = TV.SelectedNode.Index
-        Registry.SetValue(hklmsw & "Classes\" & guid2(node) & "\shell", "", TBcmd.Text)
+        If LV.SelectedItems.Count = 0 Then Exit Sub
+        Dim verbpath As String = LV.SelectedItems.Item(0).SubItems(2).Text
+        If verbpath.Contains("shellex\ContextMenuHandlers") Then Exit Sub
+        Registry.SetValue(verbpath & "\command", "", TBcmdedit.Text)
+        LV.SelectedItems.Item(0).SubItems(1).Text = TBcmdedit.Text
     End Sub
 
     Function getcmd(ByVal key As RegistryKey, ByRef name As String) As String
@@ -559,6 +565,11 @@ Public Class PanelContextMenu
         ILow.Images.Clear()
         Dim dicon As Icon = geticon(sysdir & "\shell32.dll,2")
         Dim openatkey As RegistryKey = openkey(hklmsw & "Classes\Applications", False)
+        ' With no Applications key there is nothing to list.
+        If openatkey Is Nothing Then
+            loadedow = True
+            Exit Sub
+        End If
         Dim kp As RegistryKey, item As ListViewItem, name1, path, name2, data As String, ico As Icon, version As FileVersionInfo, ex As Exception
         For Each name1 In openatkey.GetSubKeyNames
             kp = openatkey.OpenSubKey(name1)
@@ -591,12 +602,17 @@ Public Class PanelContextMenu
         Dim openatkey As RegistryKey = openkey(hklmsw & "Classes\Applications")
         For Each item In LVow.SelectedItems
             Try
-                ' Removes the whole Applications\<name> subtree. Failures are ignored, and the row
-                ' is removed anyway.
+                ' Removes the whole Applications\<name> subtree. On failure a message is shown and
+                ' the row stays.
                 openatkey.DeleteSubKeyTree(item.SubItems(2).Text)
-            Catch
+                item.Remove()
+            Catch ex As Exception
+                If ex.GetType.Name = "SecurityException" Or ex.GetType.Name = "UnauthorizedAccessException" Then
+                    MessageBox.Show(exc)
+                Else
+                    MessageBox.Show(ex.Message)
+                End If
             End Try
-            item.Remove()
         Next
     End Sub
 
