@@ -146,29 +146,38 @@ Partial Public Class PanelDesktop
         ' An empty icon box falls back to icon 0 of Explorer.exe, and the box is updated so the
         ' user sees what was stored.
         If TBsficon.Text = "" Then TBsficon.Text = MD.windir & "\Explorer.exe,0"
-        k.CreateSubKey("DefaultIcon").SetValue("", TBsficon.Text)
-        k.CreateSubKey("InProcServer32").SetValue("", "shell32.dll")
-        k.OpenSubKey("InProcServer32", True).SetValue("ThreadingModel", "Apartment")
+        setsubvalue(k, "DefaultIcon", "", TBsficon.Text)
+        setsubvalue(k, "InProcServer32", "", "shell32.dll")
+        setsubvalue(k, "InProcServer32", "ThreadingModel", "Apartment")
         ' Folders, and files not ending in lowercase ".exe", open through Explorer with the path
         ' quoted. ".EXE" also takes the Explorer route because EndsWith is case-sensitive.
         If RBsf1.Checked = True Then
-            k.CreateSubKey("Shell\Open\Command").SetValue("", "Explorer.exe  " & Chr(34) & TBsfpath.Text & Chr(34))
+            setsubvalue(k, "Shell\Open\Command", "", "Explorer.exe  " & Chr(34) & TBsfpath.Text & Chr(34))
         ElseIf TBsfpath.Text.EndsWith(".exe") Then
-            k.CreateSubKey("Shell\Open\Command").SetValue("", Chr(34) & TBsfpath.Text & Chr(34))
+            setsubvalue(k, "Shell\Open\Command", "", Chr(34) & TBsfpath.Text & Chr(34))
         Else
-            k.CreateSubKey("Shell\Open\Command").SetValue("", "Explorer.exe  " & Chr(34) & TBsfpath.Text & Chr(34))
+            setsubvalue(k, "Shell\Open\Command", "", "Explorer.exe  " & Chr(34) & TBsfpath.Text & Chr(34))
         End If
         ' The new CLSID is written into every location ticked in the "Vị trí đặt thư mục" group;
         ' at least one is guaranteed by the check above.
-        k.CreateSubKey("ShellEx\PropertySheetHandlers\" & st)
+        closekey(k.CreateSubKey("ShellEx\PropertySheetHandlers\" & st))
         Dim b(3) As Byte : b(0) = 0 : b(1) = 0 : b(2) = 0 : b(3) = 0
         Dim bb As Byte() = b
-        k.CreateSubKey("ShellFolder").SetValue("Attributes", bb)
-        If CBsfmc.Checked = True Then MD.createkey(MD.hklmsw & "Microsoft\Windows\CurrentVersion\Explorer\MyComputer\NameSpace\" & st)
-        If CBsfd.Checked = True Then MD.createkey(MD.hklmsw & "Microsoft\Windows\CurrentVersion\Explorer\Desktop\NameSpace\" & st)
-        If CBsfcp.Checked = True Then MD.createkey(MD.hklmsw & "Microsoft\Windows\CurrentVersion\Explorer\ControlPanel\NameSpace\" & st)
+        setsubvalue(k, "ShellFolder", "Attributes", bb)
+        k.Close()
+        If CBsfmc.Checked = True Then closekey(MD.createkey(MD.hklmsw & "Microsoft\Windows\CurrentVersion\Explorer\MyComputer\NameSpace\" & st))
+        If CBsfd.Checked = True Then closekey(MD.createkey(MD.hklmsw & "Microsoft\Windows\CurrentVersion\Explorer\Desktop\NameSpace\" & st))
+        If CBsfcp.Checked = True Then closekey(MD.createkey(MD.hklmsw & "Microsoft\Windows\CurrentVersion\Explorer\ControlPanel\NameSpace\" & st))
         ' Reload so the new entry appears in the lists.
         detectnamespace()
+    End Sub
+    Private Sub setsubvalue(ByVal k As RegistryKey, ByVal subkey As String, ByVal name As String, ByVal value As Object)
+        Using sk As RegistryKey = k.CreateSubKey(subkey)
+            sk.SetValue(name, value)
+        End Using
+    End Sub
+    Private Sub closekey(ByVal k As RegistryKey)
+        If k IsNot Nothing Then k.Close()
     End Sub
 
     Private Sub Butsfpath_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Butsfpath.Click
@@ -222,6 +231,7 @@ Partial Public Class PanelDesktop
             ls.Add("{871C5380-42A0-1069-A2EA-08002B30309D}")
         End If
         ls.AddRange(k.GetSubKeyNames)
+        k.Close()
         For Each s As String In ls
             ' Subkeys that are not CLSIDs are skipped.
             If s.StartsWith("{") = False Then Continue For
@@ -233,10 +243,12 @@ Partial Public Class PanelDesktop
                 ' A missing value reads as 0, so the item shows as ticked.
                 l.Checked = MD.getvalue(ff, s, 0) = 0
                 Dim k1 As RegistryKey = key.OpenSubKey("DefaultIcon")
+                key.Close()
                 If k1 IsNot Nothing Then
                     ' If DefaultIcon has no default value, the CLSID string becomes the icon
                     ' source and image key.
                     d = k1.GetValue("", s)
+                    k1.Close()
                     ' The icon string doubles as the image key, and dficon is handed to geticon.
                     If d = "" Then l.ImageKey = "dir" Else IL.Images.Add(d, MD.geticon(d, dficon)) : l.ImageKey = d
                 Else
@@ -288,8 +300,10 @@ Partial Public Class PanelDesktop
                 Dim n As String = key.GetValue("", "")
                 Dim l As ListViewItem = LV4.Items.Add(n) : l.SubItems.Add(v)
                 Dim k1 As RegistryKey = key.OpenSubKey("DefaultIcon")
+                key.Close()
                 If k1 IsNot Nothing Then
                     Dim d As String = k1.GetValue("", v)
+                    k1.Close()
                     If d = "" Then l.ImageKey = "dir" Else IL.Images.Add(d, MD.geticon(d, dficon)) : l.ImageKey = d
                 Else
                     l.ImageKey = "dir"
