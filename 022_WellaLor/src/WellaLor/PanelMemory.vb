@@ -106,14 +106,14 @@ Public Class PanelMemory
 
     Private Sub TBipll_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TBipll.KeyPress
         If TBipll.ReadOnly = False Then
-            If e.KeyChar < "0" Or e.KeyChar > "9" Then
+            If (e.KeyChar < "0" Or e.KeyChar > "9") And e.KeyChar <> vbBack Then
                 e.KeyChar = Nothing
             End If
         End If
     End Sub
 
     Private Sub CbBcdcs_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles CbBcdcs.SelectedIndexChanged
-        If CbBcdcs.SelectedIndex <= 3 Then
+        If CbBcdcs.SelectedIndex >= 0 And CbBcdcs.SelectedIndex <= 3 Then
             ' Indexes 0 to 3 give 619, 1238, 2476 and 4952.
             TBcdcs.Text = 619 * 2 ^ CbBcdcs.SelectedIndex
             TBcdcs.ReadOnly = True
@@ -124,7 +124,7 @@ Public Class PanelMemory
 
     Private Sub TBcdcs_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TBcdcs.KeyPress
         If TBcdcs.ReadOnly = False Then
-            If e.KeyChar < "0" Or e.KeyChar > "9" Then
+            If (e.KeyChar < "0" Or e.KeyChar > "9") And e.KeyChar <> vbBack Then
                 e.KeyChar = Nothing
             End If
         End If
@@ -141,7 +141,7 @@ Public Class PanelMemory
 
     Private Sub TBcdp_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles TBcdp.KeyPress
         If TBcdp.ReadOnly = False Then
-            If e.KeyChar < "0" Or e.KeyChar > "9" Then
+            If (e.KeyChar < "0" Or e.KeyChar > "9") And e.KeyChar <> vbBack Then
                 e.KeyChar = Nothing
             End If
         End If
