@@ -482,7 +482,9 @@ Public Class PanelSecurity
         End Try
         Try
             ' OpenSubKey returns Nothing when the key is absent. The Try covers that case.
-            k.OpenSubKey("CopyMoveTo", True).DeleteValue("LastFolder", False)
+            Using cm As Microsoft.Win32.RegistryKey = k.OpenSubKey("CopyMoveTo", True)
+                cm.DeleteValue("LastFolder", False)
+            End Using
         Catch ex As Exception
         End Try
         Try
@@ -490,8 +492,13 @@ Public Class PanelSecurity
         Catch
         End Try
         k.DeleteSubKey("RunMRU", False)
-        k.OpenSubKey("TrayNotify", True).DeleteValue("IconStreams", False)
-        k.OpenSubKey("TrayNotify", True).DeleteValue("PastIconsStream", False)
+        Using tn As Microsoft.Win32.RegistryKey = k.OpenSubKey("TrayNotify", True)
+            If tn IsNot Nothing Then
+                tn.DeleteValue("IconStreams", False)
+                tn.DeleteValue("PastIconsStream", False)
+            End If
+        End Using
+        k.Close()
         delkey("HKEY_CURRENT_USER\Software\Microsoft\Internet Explorer\TypedURLs")
         delkey("HKEY_CURRENT_USER\Software\Microsoft\Conferencing\UI\CallMRU")
     End Sub
@@ -501,6 +508,7 @@ Public Class PanelSecurity
     ''' </summary>
     Public Sub loadcp()
         LVcp.Items.Clear()
+        IL.Images.Clear()
         ' Cleared first so that setting Checked during the fill does not reach the registry. If
         ' the fill throws, this stays False and later check changes are not saved.
         loadedcpl = False
@@ -515,7 +523,9 @@ Public Class PanelSecurity
             Else
                 it.Checked = True
             End If
-            IL.Images.Add(Path.GetFileName(i), Icon.ExtractAssociatedIcon(i))
+            Using ico As Icon = Icon.ExtractAssociatedIcon(i)
+                IL.Images.Add(Path.GetFileName(i), ico)
+            End Using
             it.ImageKey = Path.GetFileName(i)
         Next
 
@@ -535,10 +545,13 @@ Public Class PanelSecurity
                     Else
                         it.Checked = True
                     End If
-                    IL.Images.Add(Path.GetFileName(cplpath), Icon.ExtractAssociatedIcon(cplpath))
+                    Using ico As Icon = Icon.ExtractAssociatedIcon(cplpath)
+                        IL.Images.Add(Path.GetFileName(cplpath), ico)
+                    End Using
                     it.ImageKey = Path.GetFileName(cplpath)
                 End If
             Next
+            ncpl.Close()
         End If
         loadedcpl = True
     End Sub
@@ -593,7 +606,7 @@ Public Class PanelSecurity
     Private Sub ButCPdel_Click(sender As Object, e As System.EventArgs) Handles ButCPdel.Click
         If LVcp.SelectedItems.Count > 0 Then
             If MessageBox.Show("!!!", "!!!", MessageBoxButtons.YesNo, MessageBoxIcon.Exclamation) = Windows.Forms.DialogResult.Yes Then
-                IO.File.Delete(sysdir + "\" + LVcp.SelectedItems(0).Text)
+                IO.File.Delete(LVcp.SelectedItems(0).SubItems(2).Text)
                 LVcp.SelectedItems(0).Remove()
             End If
         End If
