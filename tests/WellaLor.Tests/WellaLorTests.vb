@@ -365,4 +365,23 @@ Public Class WellaLorTests
         Assert.Equal("60000", Read(Function(f) f.pStartupShutdown.NBhat.Text))
         Close(run)
     End Sub
+
+    ''' <summary>
+    ''' The boot menu's wait, read from "timeout = 30" as boot.ini may write it, is changed in the file.
+    ''' </summary>
+    <Fact>
+    Public Sub BootWaitWrittenWithSpacesIsChangedInBootIni()
+        File.WriteAllText(Path.Combine("C:", "boot.ini"), "[boot loader]" & vbCrLf & "timeout = 30" & vbCrLf & "default=multi(0)disk(0)rdisk(0)partition(1)\WINDOWS" & vbCrLf &
+                          "[operating systems]" & vbCrLf & "multi(0)disk(0)rdisk(0)partition(1)\WINDOWS=""Windows XP"" /fastdetect" & vbCrLf)
+        Dim run As ProgramRun = Start()
+        Assert.Equal(30D, Read(Function(f) f.pStartupShutdown.NUDboottime.Value))
+        Act(Sub(f)
+                f.pStartupShutdown.NUDboottime.Value = 5
+                f.pStartupShutdown.Butboottime.PerformClick()
+            End Sub)
+        Dim text As String = File.ReadAllText(Path.Combine("C:", "boot.ini"))
+        Assert.Contains("timeout=5" & vbCrLf, text)
+        Assert.Contains("""Windows XP"" /fastdetect", text)
+        Close(run)
+    End Sub
 End Class

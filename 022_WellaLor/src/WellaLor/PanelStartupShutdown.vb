@@ -36,13 +36,13 @@ Public Class PanelStartupShutdown
                 Select Case sender.name
                     Case "Butboottime"
                         Dim newtext As String
-                        ' Only the exact text "timeout=" followed by the last value read is
-                        ' replaced, so boottime must match the file's current number.
-                        newtext = My.Computer.FileSystem.ReadAllText("C:\boot.ini").Replace("timeout=" & boottime, "timeout=" & NUDboottime.Value)
+                        ' Only "timeout=" (spaces allowed around the equals sign) followed by the
+                        ' last value read is replaced, so boottime must match the file's current number.
+                        newtext = System.Text.RegularExpressions.Regex.Replace(My.Computer.FileSystem.ReadAllText("C:\boot.ini"), "timeout\s*=\s*" & boottime & "(?!\d)", "timeout=" & NUDboottime.Value)
                         ' 128 is FileAttributes.Normal; clearing read-only, hidden and system lets
-                        ' the delete succeed.
+                        ' the file be overwritten in place. It is not deleted first, so a write
+                        ' that cannot open it leaves the old file.
                         System.IO.File.SetAttributes("C:\boot.ini", 128)
-                        System.IO.File.Delete("C:\boot.ini")
                         My.Computer.FileSystem.WriteAllText("C:\boot.ini", newtext, False, System.Text.Encoding.ASCII)
                         ' Keeps boottime in step with the file so the next replace finds the new
                         ' value.
