@@ -96,11 +96,11 @@ Public Class PanelSystem
 
     Private Sub Butdelprefetch_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Butdelprefetch.Click
         Try
-            My.Computer.FileSystem.DeleteDirectory("C:\WINDOWS\Prefetch", Microsoft.VisualBasic.FileIO.DeleteDirectoryOption.DeleteAllContents)
+            My.Computer.FileSystem.DeleteDirectory(windir & "\Prefetch", Microsoft.VisualBasic.FileIO.DeleteDirectoryOption.DeleteAllContents)
         Catch
         End Try
         ' A failed delete is ignored, and the folder is recreated, so it exists afterwards.
-        My.Computer.FileSystem.CreateDirectory("C:\WINDOWS\Prefetch")
+        My.Computer.FileSystem.CreateDirectory(windir & "\Prefetch")
     End Sub
 
     Private Sub Butopenprefetch_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Butopenprefetch.Click
