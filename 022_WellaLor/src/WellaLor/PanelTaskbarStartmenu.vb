@@ -229,10 +229,10 @@ Public Class PanelTaskbarStartmenu
             Exit Sub
         End If
         If TBemicon.Text = "" Then
-            ' The extension check is case-sensitive, so "app.EXE" falls through to the Explorer
+            ' The extension check ignores case, so "app.EXE" also uses the file's own
             ' icon. For "C:\Tools\app.exe" the icon becomes "C:\Tools\app.exe,0", the file's first
             ' icon.
-            If System.IO.Path.GetExtension(TBemcmd.Text) = ".exe" Then
+            If String.Equals(System.IO.Path.GetExtension(TBemcmd.Text), ".exe", StringComparison.OrdinalIgnoreCase) Then
                 TBemicon.Text = TBemcmd.Text & ",0"
             Else
                 TBemicon.Text = windir & "\Explorer.exe,0"
