@@ -35,7 +35,9 @@ Public Class PanelLeftMenu
         ' is expanded.
         If h = pnheight(index) Then
             bar(index).Image = My.Resources.baropen
-            Graphics.FromImage(bar(index).Image).DrawString(namebar(index), fontbar, Brushes.White, 20, 3)
+            Using g As Graphics = Graphics.FromImage(bar(index).Image)
+                g.DrawString(namebar(index), fontbar, Brushes.White, 20, 3)
+            End Using
             If Reg.animate = True Then
                 ' Every pnheight is 25 plus a multiple of 5, so the loop ends exactly at 25 (160,
                 ' 155, ..., 25).
@@ -68,7 +70,9 @@ Public Class PanelLeftMenu
             End If
         Else
             bar(index).Image = My.Resources.barclose
-            Graphics.FromImage(bar(index).Image).DrawString(namebar(index), fontbar, Brushes.White, 20, 3)
+            Using g As Graphics = Graphics.FromImage(bar(index).Image)
+                g.DrawString(namebar(index), fontbar, Brushes.White, 20, 3)
+            End Using
             ' The control grows to its 350 maximum before expanding so the panels pushed down stay
             ' visible; the real size is set at the end.
             Me.Size = New Size(170, 350)
@@ -130,7 +134,9 @@ Public Class PanelLeftMenu
         bar = {PB1, PB2, PB3}.Clone
         For i As Integer = 0 To 2
             bar(i).Image = My.Resources.baropen
-            Graphics.FromImage(bar(i).Image).DrawString(namebar(i), fontbar, Brushes.White, 20, 3)
+            Using g As Graphics = Graphics.FromImage(bar(i).Image)
+                g.DrawString(namebar(i), fontbar, Brushes.White, 20, 3)
+            End Using
         Next
 
         Dim lstbutton() As Button = {butsystem, butmemory, butstartupshutdown, buthardware, butlungtung, butcontextmenu, buttaskbarstartmenu, butdekstopicon, butlogon, butinformation, butsecurity, butpoptimizewizard, bututilities, butoption}
