@@ -52,6 +52,7 @@ Public Class PlaceBar
                     End If
                 End If
             Next
+            key.Close()
         End If
     End Sub
 
@@ -72,6 +73,7 @@ Public Class PlaceBar
                 key.SetValue(s(d), a(d).Text)
             End Try
         Next
+        key.Close()
     End Sub
 
     Private Sub Butreset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Butreset.Click
