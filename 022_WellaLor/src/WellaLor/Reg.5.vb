@@ -17,14 +17,15 @@ Partial Public Module Reg
         sr.ReadLine()
         ' Keeps the caller's MD.alluser so it can be put back after both blocks have been read.
         Dim u_b As Boolean = MD.alluser
+        Try
         ' Every property assigned until MD.alluser is switched to True belongs to this first
         ' block.
         MD.alluser = False
         MD.detectuser()
         ' CBool accepts "True", "False" or a number, where zero gives False. CInt rounds halves to
         ' even, so "2.5" gives 2. Any other text throws. An exception at any point ends the load:
-        ' properties already assigned keep their new values, and MD.alluser keeps whatever this
-        ' method last set instead of the caller's value.
+        ' properties already assigned keep their new values, while the reader is closed and
+        ' MD.alluser is put back to the caller's value.
         dpe = CBool(sr.ReadLine)
         lsc = CBool(sr.ReadLine)
         bof = CBool(sr.ReadLine)
@@ -342,9 +343,11 @@ Partial Public Module Reg
         ndp = CBool(sr.ReadLine)
         RestrictRun.dr = CBool(sr.ReadLine)
         RestrictRun.rr = CBool(sr.ReadLine)
+        Finally
         sr.Close()
         ' Restored before Main.detect so the refresh runs with the caller's choice of MD.alluser.
         MD.alluser = u_b
+        End Try
         Main.detect()
     End Sub
 
