@@ -90,6 +90,7 @@ Public Class RestrictRun
             For Each temp In dis.GetValueNames
                 LV1.Items.Add(dis.GetValue(temp))
             Next
+            dis.Close()
         End If
     End Sub
     Private Sub loadlv2()
@@ -99,6 +100,7 @@ Public Class RestrictRun
             For Each temp In res.GetValueNames
                 LV2.Items.Add(res.GetValue(temp))
             Next
+            res.Close()
         End If
     End Sub
     ''' <summary>
@@ -118,6 +120,7 @@ Public Class RestrictRun
                     lvi.Checked = True
                 End If
             Next
+            eses.Close()
         End If
         loadedshell = True
     End Sub
