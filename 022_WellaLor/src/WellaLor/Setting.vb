@@ -4,9 +4,17 @@ Public Class Setting
     Dim RTVersion As String = My.Application.Info.Version.ToString
     Dim str() As String = {"Xong rồi", "Số Setting trong tập tin này khác với số Setting của bản {0} hiện tại" & vbCr & "Bạn dùng bản {1} để LOAD nó" _
                            , "Những Setting trong tập tin này không được tạo bởi WellaLor {0}" & vbCr & "Bạn nên dùng bản {1} để LOAD nó" & vbCr & "Nếu bạn vẫn muốn LOAD tập tin này , bấm YES"}
+    <Runtime.InteropServices.DllImport("user32.dll")>
+    Private Shared Function DestroyIcon(ByVal hIcon As IntPtr) As Boolean
+    End Function
+
     'Load
     Private Sub Setting_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        Icon = Drawing.Icon.FromHandle(My.Resources.Save.GetHicon)
+        Dim hIcon As IntPtr = My.Resources.Save.GetHicon
+        Using tmpIcon As Drawing.Icon = Drawing.Icon.FromHandle(hIcon)
+            Icon = CType(tmpIcon.Clone, Drawing.Icon)
+        End Using
+        DestroyIcon(hIcon)
         Try
             Reg.detectsetting()
             Butsave.Enabled = True
