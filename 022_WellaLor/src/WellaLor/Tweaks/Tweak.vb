@@ -111,6 +111,7 @@ Namespace WellaLor.Tweaks
             ' IsApplying stays True only while the controls are being written, so code reacting to
             ' those controls can tell these writes from user edits.
             Me.IsApplying = True
+            Try
 
             ' Boxing lets CBool, CInt, CDec and CStr convert the value whatever T is.
             Dim currentValue As Object = Me.Value
@@ -139,7 +140,9 @@ Namespace WellaLor.Tweaks
 
             End Select
 
-            Me.IsApplying = False
+            Finally
+                Me.IsApplying = False
+            End Try
 
         End Sub
 
