@@ -27,13 +27,16 @@ Public Class VirtualDrive
         For I As Integer = Asc("A") To Asc("Z")
             CbB2.Items.Add(Chr(I))
         Next I
-        startup = MD.openkey(MD.currentversion & "\Run").GetValueNames
+        Using K As RegistryKey = MD.openkey(MD.currentversion & "\Run")
+            startup = K.GetValueNames
+        End Using
     End Sub
 
     Private Sub Butbrowse_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Butbrowse.Click
 
-        FBD.ShowDialog()
-        TB.Text = FBD.SelectedPath
+        If FBD.ShowDialog() = System.Windows.Forms.DialogResult.OK Then
+            TB.Text = FBD.SelectedPath
+        End If
     End Sub
 
     Private Sub Butok_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Butok.Click
@@ -44,7 +47,9 @@ Public Class VirtualDrive
             ' Butdel_Click rebuild this same name, so all three must stay in step.
             Registry.SetValue(MD.currentversion & "\Run", "WellaLor-VirtualDrive" & CbB1.Text, "subst " & CbB1.Text & ": " & """" & TB.Text & """")
             ' Re-read the value names so the cached list and CB2 match the new entry.
-            startup = MD.openkey(MD.currentversion & "\Run").GetValueNames
+            Using K As RegistryKey = MD.openkey(MD.currentversion & "\Run")
+                startup = K.GetValueNames
+            End Using
             detectstartup()
 
         End If
@@ -57,8 +62,10 @@ Public Class VirtualDrive
         ' DeleteValue runs only for a name seen in the last read.
         If CB2.Enabled And CB2.Checked Then
 
-            MD.openkey(MD.currentversion & "\Run").DeleteValue("WellaLor-VirtualDrive" & CbB2.Text)
-            startup = MD.openkey(MD.currentversion & "\Run").GetValueNames
+            Using K As RegistryKey = MD.openkey(MD.currentversion & "\Run")
+                K.DeleteValue("WellaLor-VirtualDrive" & CbB2.Text)
+                startup = K.GetValueNames
+            End Using
             detectstartup()
         End If
     End Sub
