@@ -470,8 +470,8 @@ Partial Public Module Reg
                     If ls.Item(i) = "autocheck autochk *" Then ls.RemoveAt(i)
                 Next
             Else
-                ' Appends without first checking whether the entry is already present.
-                ls.Add("autocheck autochk *")
+                ' Appends only when the entry is not already present.
+                If Not ls.Contains("autocheck autochk *") Then ls.Add("autocheck autochk *")
             End If
             ' The kind is given explicitly so BootExecute stays a multi-string value, including
             ' when the list is empty.
