@@ -66,12 +66,15 @@ Partial Friend NotInheritable Class WindowsSettingEditor
         Else
             Dim Nodes As New List(Of TreeNode)
             For Each StrKeyName As String In KeyRoot.GetSubKeyNames
-                Dim SubNode As TreeNode = BuildTVSNode(KeyRoot.OpenSubKey(StrKeyName))
-                If SubNode IsNot Nothing Then Nodes.Add(SubNode)
+                Using SubKey As RegistryKey = KeyRoot.OpenSubKey(StrKeyName)
+                    Dim SubNode As TreeNode = BuildTVSNode(SubKey)
+                    If SubNode IsNot Nothing Then Nodes.Add(SubNode)
+                End Using
             Next
             Nodes.Sort(New TreeNodeComparer())
             TVS.Nodes.AddRange(Nodes.ToArray)
         End If
+        KeyRoot.Close()
 
         'Finishing
         TVS.ExpandAll()
@@ -97,13 +100,16 @@ Partial Friend NotInheritable Class WindowsSettingEditor
                     RegistryHelper2.NormalizeData(RegistryHelper2.ReadValue(KeyCurrent, "Bitmap", "")), 16, 16)
                 If Icon IsNot Nothing Then
                     CtrlRs.Image = Icon.ToBitmap
+                    Icon.Dispose()
                 End If
                 TVS.SetExtendSource(Node, CtrlRs)
 
                 Dim Nodes As New List(Of TreeNode)
                 For Each StrKeyName As String In KeyCurrent.GetSubKeyNames
-                    Dim SubNode As TreeNode = BuildTVSNode(KeyCurrent.OpenSubKey(StrKeyName))
-                    If SubNode IsNot Nothing Then Nodes.Add(SubNode)
+                    Using SubKey As RegistryKey = KeyCurrent.OpenSubKey(StrKeyName)
+                        Dim SubNode As TreeNode = BuildTVSNode(SubKey)
+                        If SubNode IsNot Nothing Then Nodes.Add(SubNode)
+                    End Using
                 Next
                 Nodes.Sort(TreeNodeComparer.Instance)
                 Node.Nodes.AddRange(Nodes.ToArray)
@@ -217,12 +223,15 @@ Partial Friend NotInheritable Class WindowsSettingEditor
         Else
             Dim Nodes As New List(Of TreeNode)
             For Each StrKeyName As String In KeyRoot.GetSubKeyNames
-                Dim SubNode As TreeNode = BuildTVNode(KeyRoot.OpenSubKey(StrKeyName))
-                If SubNode IsNot Nothing Then Nodes.Add(SubNode)
+                Using SubKey As RegistryKey = KeyRoot.OpenSubKey(StrKeyName)
+                    Dim SubNode As TreeNode = BuildTVNode(SubKey)
+                    If SubNode IsNot Nothing Then Nodes.Add(SubNode)
+                End Using
             Next
             Nodes.Sort(New TreeNodeComparer())
             TV.Nodes.AddRange(Nodes.ToArray)
         End If
+        KeyRoot.Close()
 
         TV.ExpandAll()
         m_UpdatingAppearanceTV = False
@@ -239,10 +248,12 @@ Partial Friend NotInheritable Class WindowsSettingEditor
         '
         Dim Nodes As New List(Of TreeNode)
         For Each StrKeyName As String In KeyCurrent.GetSubKeyNames
-            Dim SubNode As TreeNode = BuildTVNode(KeyCurrent.OpenSubKey(StrKeyName))
-            If SubNode IsNot Nothing Then
-                Nodes.Add(SubNode)
-            End If
+            Using SubKey As RegistryKey = KeyCurrent.OpenSubKey(StrKeyName)
+                Dim SubNode As TreeNode = BuildTVNode(SubKey)
+                If SubNode IsNot Nothing Then
+                    Nodes.Add(SubNode)
+                End If
+            End Using
         Next
         Nodes.Sort(TreeNodeComparer.Instance)
         Node.Nodes.AddRange(Nodes.ToArray)
@@ -264,6 +275,7 @@ Partial Friend NotInheritable Class WindowsSettingEditor
                 Catch ex As Exception
                     'No things to do
                 End Try
+                Icon.Dispose()
             End If
         End If
         '
