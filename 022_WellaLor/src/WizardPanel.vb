@@ -52,10 +52,10 @@ Friend NotInheritable Partial Class WizardPanel
         Registry.SetValue(RegistryHelper2.CurrentUserKey & "Control Panel\Desktop", "UserPreferencesMask", Binary_UserPreferencesMask)
         Registry.SetValue(RegistryHelper2.CurrentUserKey & "Software\Microsoft\Windows\CurrentVersion\ThemeManager", "ThemeActive", "1")
         Registry.SetValue(RegistryHelper2.CurrentUserKey & "Software\Microsoft\Windows\CurrentVersion\Explorer\Advanced", "IconsOnly", 0)
-        Dim l_Binary_UserPreferencesMask() As Byte = New [Byte]() {}
+        Dim l_Binary_UserPreferencesMask() As Byte = Binary_UserPreferencesMask
         ' Only 2000, XP, 2003 and Vista get a mask: 4 bytes for the first three, 8 bytes for
-        ' Vista. On any other OsVersion the array stays empty, and an empty binary value is what
-        ' gets stored at 505.
+        ' Vista. On any other OsVersion the array keeps the four-byte default set above, and that
+        ' is what gets stored again at 505.
         Select Case LogFormat.OsVersion
             Case WindowsVersion.Windows2000, WindowsVersion.WindowsXP, WindowsVersion.Windows2003
                 Binary_UserPreferencesMask = New [Byte](3) {14, 44, 6, 128}
@@ -89,7 +89,7 @@ Friend NotInheritable Partial Class WizardPanel
             Dim l_Binary_UserPreferencesMask() As Byte = New [Byte]() {}
             Select Case LogFormat.OsVersion
                 ' The mask length follows the OS here too: 4 bytes for 2000/XP/2003, 8 for Vista.
-                ' Other versions write an empty value.
+                ' Other versions keep the stored mask.
                 Case WindowsVersion.Windows2000, WindowsVersion.WindowsXP, WindowsVersion.Windows2003
                     Binary_UserPreferencesMask = New [Byte](3) {0, 0, 2, 128}
                     l_Binary_UserPreferencesMask = Binary_UserPreferencesMask
@@ -97,7 +97,7 @@ Friend NotInheritable Partial Class WizardPanel
                     Binary_UserPreferencesMask = New [Byte](7) {152, 18, 3, 128, 18, 0, 0, 0}
                     l_Binary_UserPreferencesMask = Binary_UserPreferencesMask
             End Select
-            Registry.SetValue(RegistryHelper2.CurrentUserKey & "Control Panel\Desktop", "UserPreferencesMask", l_Binary_UserPreferencesMask)
+            If l_Binary_UserPreferencesMask.Length > 0 Then Registry.SetValue(RegistryHelper2.CurrentUserKey & "Control Panel\Desktop", "UserPreferencesMask", l_Binary_UserPreferencesMask)
         End If
         If Me.RBa2.Checked() Then
             Registry.SetValue(RegistryHelper2.CurrentUserKey & "Control Panel\Desktop", "SmoothScroll", 1)
@@ -116,7 +116,7 @@ Friend NotInheritable Partial Class WizardPanel
                     Binary_UserPreferencesMask = New [Byte](7) {144, 18, 3, 128, 18, 0, 0, 0}
                     l_Binary_UserPreferencesMask = Binary_UserPreferencesMask
             End Select
-            Registry.SetValue(RegistryHelper2.CurrentUserKey & "Control Panel\Desktop", "UserPreferencesMask", l_Binary_UserPreferencesMask)
+            If l_Binary_UserPreferencesMask.Length > 0 Then Registry.SetValue(RegistryHelper2.CurrentUserKey & "Control Panel\Desktop", "UserPreferencesMask", l_Binary_UserPreferencesMask)
         End If
         If Me.RBa3.Checked() Then
             Registry.SetValue(RegistryHelper2.CurrentUserKey & "Control Panel\Desktop", "SmoothScroll", 0)
@@ -135,7 +135,7 @@ Friend NotInheritable Partial Class WizardPanel
                     Binary_UserPreferencesMask = New [Byte](7) {144, 18, 3, 128, 16, 0, 0, 0}
                     l_Binary_UserPreferencesMask = Binary_UserPreferencesMask
             End Select
-            Registry.SetValue(RegistryHelper2.CurrentUserKey & "Control Panel\Desktop", "UserPreferencesMask", l_Binary_UserPreferencesMask)
+            If l_Binary_UserPreferencesMask.Length > 0 Then Registry.SetValue(RegistryHelper2.CurrentUserKey & "Control Panel\Desktop", "UserPreferencesMask", l_Binary_UserPreferencesMask)
         End If
     End Sub
 
