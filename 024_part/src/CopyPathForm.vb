@@ -114,7 +114,7 @@ Friend NotInheritable Class CopyPathForm
     ''' </summary>
     ''' <remarks></remarks>
     Private Sub CopytoClipboard(ByVal sender As Object, ByVal e As EventArgs) Handles Butcopy.Click
-        Clipboard.SetText(TB.Text)
+        If TB.Text.Length > 0 Then Clipboard.SetText(TB.Text)
         Close()
     End Sub
     ''' <summary>
