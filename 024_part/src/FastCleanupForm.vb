@@ -1,5 +1,6 @@
 Imports Microsoft.Win32
 Imports System.IO, System.Environment
+Imports System.Collections.Generic
 
 ''' <summary>
 ''' Row indexes in LV are tied to SS, and each row's Tag names its saved checkbox value and its
@@ -54,6 +55,7 @@ Public NotInheritable Class FastCleanupForm
                 key.SetValue(CStr(item.Tag), item.Checked)
             Next
         End If
+        If key IsNot Nothing Then key.Close()
 
         MyBase.OnClosed(e)
     End Sub
@@ -81,7 +83,9 @@ Public NotInheritable Class FastCleanupForm
         If System.IO.Directory.Exists(folder) Then
             Dim LongFileInDir As Long = 0L
             Dim FD As String
-            For Each FD In System.IO.Directory.GetFiles(folder, pattern, CType(mode, System.IO.SearchOption))
+            Dim files As New List(Of String)
+            _files(folder, pattern, mode = System.IO.SearchOption.AllDirectories, files)
+            For Each FD In files
                 ' A Long total keeps sums above 2 GB from overflowing.
                 LongFileInDir = LongFileInDir + (New System.IO.FileInfo(FD)).Length
             Next FD
@@ -90,6 +94,17 @@ Public NotInheritable Class FastCleanupForm
 
         Return 0.0R
     End Function
+    Private Shared Sub _files(ByVal folder As String, ByVal pattern As String, ByVal recurse As Boolean, ByVal list As List(Of String))
+        Try
+            list.AddRange(System.IO.Directory.GetFiles(folder, pattern))
+            If recurse Then
+                For Each sub_ As String In System.IO.Directory.GetDirectories(folder)
+                    _files(sub_, pattern, True, list)
+                Next
+            End If
+        Catch ex As UnauthorizedAccessException
+        End Try
+    End Sub
 
 #Region "Event Handles"
     Private Sub BOK_Clicked(ByVal sender As Object, ByVal e As EventArgs) Handles BOK.Click
@@ -165,7 +180,9 @@ Public NotInheritable Class FastCleanupForm
     Private Shared Sub _clr(ByVal folder As String, Optional ByVal keepRoot As Boolean = False)
         ' Files go first so that emptied directories can then be removed; each locked file is
         ' skipped on its own.
-        For Each FD As String In System.IO.Directory.GetFiles(folder, "*", System.IO.SearchOption.AllDirectories)
+        Dim files As New List(Of String)
+        _files(folder, "*", True, files)
+        For Each FD As String In files
             Try
                 System.IO.File.Delete(FD)
             Catch
