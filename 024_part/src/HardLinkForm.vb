@@ -125,8 +125,8 @@ Partial Friend NotInheritable Class HardLinkForm
                 End If
                 If PathNative.PathIsDirectory(xSouce) Then
                     Try
-                        CopyDIr(xSouce, xLink)
-                        XLVI.ImageIndex = 1
+                        ' A file that could not be linked marks the item as failed.
+                        If CopyDIr(xSouce, xLink) Then XLVI.ImageIndex = 1 Else XLVI.ImageIndex = 2
                     Catch ex As Exception
                         XLVI.ImageIndex = 2
                         MessageBox.Show(ex.ToString)
@@ -145,18 +145,21 @@ Partial Friend NotInheritable Class HardLinkForm
 
     End Sub
 
-    Private Sub CopyDIr(ByVal xSource As String, ByVal xTarget As String)
+    Private Function CopyDIr(ByVal xSource As String, ByVal xTarget As String) As Boolean
+        ' False when a file could not be linked; the other files are still linked.
+        Dim xLinked As Boolean = True
         If Not PathNative.PathIsDirectory(xTarget) Then IO.Directory.CreateDirectory(xTarget)
         For Each xFile As String In IO.Directory.GetFiles(xSource)
             Dim xSour As String = xFile
             ' The substring keeps the leading backslash, so C:\s\a.txt becomes xTarget & "\a.txt".
             Dim xDest As String = xTarget & xSour.Substring(xSour.LastIndexOf("\"))
-            DriveApi.CreateHardLink(xDest, xSour, IntPtr.Zero)
+            If Not DriveApi.CreateHardLink(xDest, xSour, IntPtr.Zero) Then xLinked = False
         Next
         For Each xDir As String In IO.Directory.GetDirectories(xSource)
-            CopyDIr(xDir, xTarget & xDir.Substring(xDir.LastIndexOf("\")))
+            If Not CopyDIr(xDir, xTarget & xDir.Substring(xDir.LastIndexOf("\"))) Then xLinked = False
         Next
-    End Sub
+        Return xLinked
+    End Function
 
     Private Sub Buthelp_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Buthelp.Click
         HelpLauncher.ShowHelp("HLJT")
