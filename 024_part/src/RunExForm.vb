@@ -204,6 +204,7 @@ Friend NotInheritable Class RunExForm
             RunExRMenu = New ContextMenuSettings
         Else
             RunExRMenu = ContextMenuSettings.Load(p)
+            p.Close()
         End If
 
         CbBParameter.Items.AddRange(RunExRMenu.Parameters)
@@ -246,6 +247,7 @@ Friend NotInheritable Class RunExForm
 
         Dim regp = RegistryHelper.CreateKey(ContextMenuRegistryPaths.SettingsKey & "\RunEx\" & Path.GetFileName(Me.Curfilepath))
         Call RunExRMenu.Save(regp)
+        regp.Close()
     End Sub
 
     ''' <summary>
@@ -299,7 +301,12 @@ Friend NotInheritable Class RunExForm
         ' At index 3 the process keeps the priority it started with. The other cases follow the
         ' list order.
         If Pro > 0 AndAlso CbBpri.SelectedIndex <> 3 Then
-            Dim prog As Process = Process.GetProcessById(Pro)
+            Dim prog As Process = Nothing
+            Try
+                prog = Process.GetProcessById(Pro)
+            Catch ex As ArgumentException
+                ' The process has already exited, so there is nothing to adjust.
+            End Try
             If prog IsNot Nothing Then
                 Select Case CbBpri.SelectedIndex
                     Case 0 : prog.PriorityClass = ProcessPriorityClass.RealTime
