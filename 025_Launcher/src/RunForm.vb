@@ -70,16 +70,16 @@ Partial Friend NotInheritable Class RunForm
     End Sub
 
     Private Sub BDeleteParam_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BDeleteParam.Click
-        Reg.DeleteParams()
+        If Reg IsNot Nothing Then Reg.DeleteParams()
         CbBParameter.Items.Clear()
     End Sub
 
     Private Sub BDeleteProgram_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BDeleteProgram.Click
-        Reg.DeleteProgram()
+        If Reg IsNot Nothing Then Reg.DeleteProgram()
         CbBProgram.Items.Clear()
     End Sub
     Private Sub BDeleteCmd_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles BDeleteCmd.Click
-        Reg.DeleteCmd()
+        If Reg IsNot Nothing Then Reg.DeleteCmd()
         CbBCommand.Items.Clear()
     End Sub
     Private Sub Load()
@@ -214,8 +214,8 @@ Partial Friend NotInheritable Class RunForm
     End Sub
 
     Private Sub LRunCmd(ByVal sender As Object, ByVal e As System.EventArgs) Handles BRun.Click
-        ' Choices are stored before the launch runs.
-        Save()
+        ' Choices are stored before the launch runs, when a file is loaded.
+        If Reg IsNot Nothing Then Save()
 
         If CBConstrain.Checked Then
             c.ProcessLauncher.CommandSpecial(c.a.a.SaferLevel.SAFER_LEVELID_CONSTRAINED, CbBCommand.Text, CType(CbBWinStyle.SelectedIndex, Anchor), CType(CbBPriority.SelectedIndex, Phase))

@@ -398,6 +398,17 @@ Public Class ShellExtensionToolsTests
     End Sub
 
     <Fact>
+    Public Sub RunLauncherWithNoFileRunsTheCommandTyped()
+        Using run As New ProgramRun(Sub() Launcher.AppBootstrap.Main(New String() {}))
+            run.Do(Sub(f)
+                       Ctl(Of ComboBox)(f, "CbBCommand").Text = "/bin/cp """ & P("a.txt") & """ " & P("copy.txt")
+                       Ctl(Of Button)(f, "BRun").PerformClick()
+                   End Sub)
+            ProgramRun.WaitUntil(Function() File.Exists(P("copy.txt")))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub RunLauncherRunsTheCommandStaysOpenWhenToldAndRemembers()
         Using run As New ProgramRun(Sub() Launcher.AppBootstrap.Main({P("a.txt")}))
             run.Do(Sub(f)
