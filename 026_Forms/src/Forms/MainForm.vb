@@ -142,6 +142,7 @@ Namespace Forms
                         Catch aFirstAddedIcon As Exception
 
                         End Try
+                        anIcon.Dispose()
 
                     End If
 
