@@ -22,9 +22,9 @@ Public NotInheritable Class AssemblyOverlay
         flags = 1
         Dim result As Integer
 
-        ' Padded with spaces to maxLength, so copying maxLength characters stays inside the
-        ' string.
-        Dim iconPath As String = (AppPaths.DataDirectory & "\IconOverlay\DN.ico").PadRight(maxLength)
+        ' Null-terminated and padded with nulls to maxLength, so copying maxLength characters
+        ' stays inside the string.
+        Dim iconPath As String = (AppPaths.DataDirectory & "\IconOverlay\DN.ico" & ChrW(0)).PadRight(maxLength, ChrW(0))
         Marshal.Copy(iconPath, 0, iconFile, maxLength)
 
         ' The filter is read here and cached for IsMemberOf. Registry changes take effect only
@@ -107,7 +107,9 @@ Public NotInheritable Class AssemblyOverlay
     End Function
 
     Public Shared Sub SetEnableFilter(ByVal value As Boolean)
-        HandlerKeys.IconOverlayKey.CreateSubKey("Assembly").SetValue("EnableFilter", value)
+        Using key As RegistryKey = HandlerKeys.IconOverlayKey.CreateSubKey("Assembly")
+            key.SetValue("EnableFilter", value)
+        End Using
     End Sub
 
     Public Shared Function GetFilter() As String
