@@ -189,6 +189,8 @@ Friend NotInheritable Class CopyPathForm
             item.SubItems.Add(IsDirectory)
             If IsDirectory = True Then item.ForeColor = Color.Blue
         Next
+        ' The text is rebuilt so the dropped paths appear in it.
+        TBchar_TextChanged(Nothing, Nothing)
     End Sub
 
     Private Sub ApplyChange(ByVal args As ConfigNode) Implements IMenuVisitor.Visit
