@@ -29,7 +29,7 @@ Partial Friend NotInheritable Class ExplorerItemSelectorForm
     End Sub
 
     Private Sub ExplorerItemSelector_Load(ByVal sender As Object, ByVal e As EventArgs) Handles MyBase.Load
-        Dim key As Microsoft.Win32.RegistryKey = HandlerKeys.SettingsRoot.OpenSubKey("SelectItems")
+        Using key As Microsoft.Win32.RegistryKey = HandlerKeys.SettingsRoot.OpenSubKey("SelectItems")
         If key IsNot Nothing Then
             ' Auto-refresh is loaded after ignore-case, so the ignore-case change does not
             ' refresh yet. The radio buttons set afterwards do refresh when auto-refresh is
@@ -51,13 +51,14 @@ Partial Friend NotInheritable Class ExplorerItemSelectorForm
                 RBRegEx.Checked = True
             End If
         End If
+        End Using
     End Sub
     Private mymode As mode
     Private myadvancedmode As advancedmode
     Protected Overrides Sub OnFormClosed(ByVal e As FormClosedEventArgs)
         ' CreateSubKey opens the key, or creates it on first close, so the settings are always
         ' written.
-        Dim key As Microsoft.Win32.RegistryKey = HandlerKeys.SettingsRoot.CreateSubKey("SelectItems")
+        Using key As Microsoft.Win32.RegistryKey = HandlerKeys.SettingsRoot.CreateSubKey("SelectItems")
         key.SetValue("IgnoreCase", CBIgnoreCase.Checked)
         key.SetValue("AutoRefresh", CBAutoRefresh.Checked)
         key.SetValue("Revert", CBRevert.Checked)
@@ -65,6 +66,7 @@ Partial Friend NotInheritable Class ExplorerItemSelectorForm
         ' enum defaults.
         key.SetValue("Mode", mymode, Microsoft.Win32.RegistryValueKind.DWord)
         key.SetValue("AdvancedMode", myadvancedmode, Microsoft.Win32.RegistryValueKind.DWord)
+        End Using
         MyBase.OnFormClosed(e)
     End Sub
 #Region "CONTROL"
