@@ -61,7 +61,7 @@ Module ExplorerHost
             Dim icon As IntPtr = Marshal.AllocHGlobal(520)
             Dim index, flags As Integer
             overlay.ResolveHandleRange(icon, 260, index, flags)
-            Console.WriteLine(overlay.GetType().Name & " (icon " & Marshal.PtrToStringUni(icon, 260).Trim() & ")")
+            Console.WriteLine(overlay.GetType().Name & " (icon " & Marshal.PtrToStringUni(icon) & ")")
             Marshal.FreeHGlobal(icon)
             For Each name As String In {"a.txt", "b.log", "sub", "jlink", "tool.exe", "notes.dll"}
                 Console.WriteLine("   " & name.PadRight(10) & If(overlay.ResolvePath(F(name), CInt(File.GetAttributes(F(name)))) = 0, "yes", "no"))

@@ -19,9 +19,9 @@ Public NotInheritable Class HardLinkOverlay
         flags = 1
         Dim result As Integer
 
-        ' Padded with spaces to maxLength, so copying maxLength characters stays inside the
-        ' string.
-        Dim iconPath As String = (AppPaths.InstallDirectory & "\DATA\IconOverlay\HL.ico").PadRight(maxLength)
+        ' Padded with null characters to maxLength, so copying maxLength characters stays inside the
+        ' string and the path is terminated.
+        Dim iconPath As String = (AppPaths.InstallDirectory & "\DATA\IconOverlay\HL.ico").PadRight(maxLength, ControlChars.NullChar)
         Marshal.Copy(iconPath, 0, iconFile, maxLength)
 
         Return result

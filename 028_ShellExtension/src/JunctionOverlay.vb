@@ -19,7 +19,7 @@ Public NotInheritable Class JunctionOverlay
         flags = 1
         Dim result As Integer
 
-        Dim iconPath As String = (AppPaths.InstallDirectory & "\DATA\IconOverlay\JT.ico").PadRight(maxLength)
+        Dim iconPath As String = (AppPaths.InstallDirectory & "\DATA\IconOverlay\JT.ico").PadRight(maxLength, ControlChars.NullChar)
         Marshal.Copy(iconPath, 0, iconFile, maxLength)
 
         Return result

@@ -121,6 +121,19 @@ Public Class ExtensionTests
     End Sub
 
     <Fact>
+    Public Sub EachOverlayGivesItsIconPathEndedByANull()
+        For Each overlay As IPathResolver In New IPathResolver() {New JunctionOverlay(), New HardLinkOverlay(), New AssemblyOverlay()}
+            Dim icon As IntPtr = Marshal.AllocHGlobal(520)
+            Try
+                overlay.ResolveHandleRange(icon, 260, 0, 0)
+                Assert.EndsWith(".ico", Marshal.PtrToStringUni(icon))
+            Finally
+                Marshal.FreeHGlobal(icon)
+            End Try
+        Next
+    End Sub
+
+    <Fact>
     Public Sub ColumnGivesTheChecksumByTheMethodChosenUpToTheSizeLimit()
         Assert.Equal("5D41402ABC4B2A76B9719D911017C592", Checksum("a.txt"))
         Assert.Null(Checksum("sub"))
