@@ -41,7 +41,7 @@ Public NotInheritable Class HardLinkOverlay
         Dim info As FileInformation
         ' Opened with no access rights, which is enough to read the link count.
         Dim handle As IntPtr = FileNative.CreateFile(path, FileAccessFlags.None, FileShareMode.None, IntPtr.Zero, CreationDisposition.OpenExisting, FileFlagsAttributes.None, IntPtr.Zero)
-        If handle = IntPtr.Zero Then Return 1
+        If handle = IntPtr.Zero OrElse handle = New IntPtr(-1) Then Return 1
         FileNative.GetFileInformationByHandle(handle, info)
         ' The handle is closed before the count is checked, so every path after a successful
         ' open releases it.

@@ -57,7 +57,7 @@ Friend NotInheritable Class JunctionNative
         If Not FileNative.CreateDirectory(path, IntPtr.Zero) Then Return False
 
         handle = OpenReparsePoint(path, FileAccessFlags.FileGenericWrite)
-        If handle = IntPtr.Zero Then Return False
+        If handle = IntPtr.Zero OrElse handle = New IntPtr(-1) Then Return False
 
         ' Target is expected to be a full path.
         targetBytes = Encoding.Unicode.GetBytes(NonInterpretedPathPrefix & target)
