@@ -74,10 +74,9 @@ Partial Public NotInheritable Class ListViewHelper
         Dim item As ListItemState
         item = Nothing
         If checked Then
-            ' Selecting writes the whole state with a full mask, so other state bits are
-            ' cleared. Deselecting touches only the selected bit.
+            ' Selecting and deselecting both touch only the selected bit.
             item.State = 2
-            item.StateMask = UInteger.MaxValue
+            item.StateMask = 2
         Else
             item.State = 0
             item.StateMask = 2
@@ -91,7 +90,7 @@ Partial Public NotInheritable Class ListViewHelper
         item = Nothing
         If checked Then
             item.State = 2
-            item.StateMask = UInteger.MaxValue
+            item.StateMask = 2
         Else
             item.State = 0
             item.StateMask = 2
