@@ -115,8 +115,10 @@ Partial Friend NotInheritable Class MainForm
     Private Shared ReadOnly Property HasCLSIDS() As Boolean
         Get
             For Each guid As String In guids
-                If Registry.ClassesRoot.OpenSubKey("CLSID\" & guid) Is Nothing Then _
-                    Return False 'Kiểm tra sự tồn tại của key
+                Using key As RegistryKey = Registry.ClassesRoot.OpenSubKey("CLSID\" & guid)
+                    If key Is Nothing Then _
+                        Return False 'Kiểm tra sự tồn tại của key
+                End Using
             Next
             Return True
         End Get
