@@ -115,8 +115,8 @@ Friend NotInheritable Class CreateHardLinkForm
             If String.Compare(sources, dirname, True) = 0 Then dirname = dir + "\HardLink of " + sources.Substring(sources.LastIndexOf("\") + 1)
             If PathNative.PathIsDirectory(sources) Then
                 Try
-                    CopyDirectory(sources, dirname)
-                    item.ImageIndex = 1
+                    ' A file that could not be linked marks the row as failed.
+                    item.ImageIndex = If(CopyDirectory(sources, dirname), 1, 2)
                 Catch ex As Exception
                     item.ImageIndex = 2
                     MessageBox.Show(ex.ToString())
@@ -131,19 +131,22 @@ Friend NotInheritable Class CreateHardLinkForm
             End If
         Next
     End Sub
-    Private Sub CopyDirectory(ByVal sourceFolderName As String, ByVal destFolderName As String)
+    Private Function CopyDirectory(ByVal sourceFolderName As String, ByVal destFolderName As String) As Boolean
+        ' False when a file could not be linked; the other files are still linked.
+        Dim linked As Boolean = True
         If Not PathNative.PathIsDirectory(destFolderName) Then System.IO.Directory.CreateDirectory(destFolderName)
         For Each Files As String In System.IO.Directory.GetFiles(sourceFolderName)
             ' Substring keeps the leading backslash, so C:\Src\x.txt under C:\Out becomes
             ' C:\Out\x.txt.
             Dim dest As String = destFolderName + Files.Substring(Files.LastIndexOf("\"))
-            FileNative.CreateHardLink(dest, Files, CType(Nothing, IntPtr))
+            If Not FileNative.CreateHardLink(dest, Files, CType(Nothing, IntPtr)) Then linked = False
         Next
         For Each folder As String In System.IO.Directory.GetDirectories(sourceFolderName)
             ' Subfolders are rebuilt as real folders, and only their files are linked.
-            CopyDirectory(folder, destFolderName + folder.Substring(folder.LastIndexOf("\")))
+            If Not CopyDirectory(folder, destFolderName + folder.Substring(folder.LastIndexOf("\"))) Then linked = False
         Next
-    End Sub
+        Return linked
+    End Function
 
     Private Sub OnChanging(ByVal e As ConfigNode) Implements IMenuVisitor.Visit
     End Sub
@@ -199,10 +202,10 @@ Partial Friend NotInheritable Class Program
             Dim comman As UIParameter
             Try
                 ' "/CreateHardLink" and "createhardlink" both match, because the slash is
-                ' trimmed and case is ignored. A name that does not parse returns Nothing.
+                ' trimmed and case is ignored. A name that does not parse opens the main form.
                 comman = CType([Enum].Parse(GetType(UIParameter), args(0).TrimStart("/"c), True), UIParameter)
             Catch ex As ArgumentException
-                Return Nothing
+                Return GetType(MainForm)
             End Try
             Select Case comman
                 Case UIParameter.ManageGoToFolderList

@@ -97,6 +97,18 @@ Public Class ProgramTests
     End Sub
 
     <Fact>
+    Public Sub AFolderWithAFileThatCannotBeLinkedIsMarkedFailed()
+        File.WriteAllText(P(Path.Combine("sub", "x.txt")), "x")
+        Directory.CreateDirectory(P(Path.Combine("dest", "sub")))
+        File.WriteAllText(P(Path.Combine("dest", "sub", "x.txt")), "taken")
+        ProgramRun.Sta(Sub() Clipboard.SetFileDropList(New Specialized.StringCollection From {P("sub").Replace("/", "\")}))
+        Using run As ProgramRun = Start("/CreateHardLink", P("dest").Replace("/", "\"))
+            run.Do(Sub(f) Ctl(Of Button)(f, "BStart").PerformClick())
+            Assert.Equal({2}, run.Get(Function(f) Ctl(Of ListView)(f, "LV").Items.Cast(Of ListViewItem).Select(Function(i) i.ImageIndex).ToArray()))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub GoToListIsShownMovedEditedAndSaved()
         Dim list As RegistryKey = HandlerKeys.ContextMenuHandlerKey.CreateSubKey("GoTo")
         list.CreateSubKey("00").SetValue("Text", "A")
