@@ -85,6 +85,7 @@ Partial Friend NotInheritable Class ShellMenuItem
                     ' and that subkey is skipped.
                     id = CType([Enum].Parse(GetType(BelvaNia.MenuID), CStr(subKey.GetValue("MenuID"))), BelvaNia.MenuID)
                 Catch ex
+                    subKey.Close()
                     Continue For
                 End Try
                 If id = BelvaNia.MenuID.Custom Then
@@ -126,6 +127,7 @@ Partial Friend NotInheritable Class ShellMenuItem
                     .SubItems.AddRange(LoadFromRegistry(subKey, False, includeDisabled))
                 End With
             End If
+            subKey.Close()
         Next
         Return result.ToArray
     End Function
@@ -191,6 +193,7 @@ Partial Friend NotInheritable Class ShellMenuItem
         ' The brush is rebuilt only when the item's top changes. Its gradient spans 45 px down
         ' from that top.
         If m_selectionBrush Is Nothing OrElse m_selectionBrush.Rectangle.Y <> top Then
+            If m_selectionBrush IsNot Nothing Then m_selectionBrush.Dispose()
             m_selectionBrush = New LinearGradientBrush(New Point(0, top), New Point(0, top + GradientHeight), s_backColor, s_gradientColor)
         End If
     End Sub
