@@ -3,6 +3,8 @@ Imports System.Drawing.Drawing2D
 Imports ShutdownScheduler.Assets
 
 Friend NotInheritable Class NotifierForm
+    Private Declare Function DestroyIcon Lib "user32.dll" (ByVal hIcon As IntPtr) As Boolean
+
     Protected Overrides Sub OnLoad(ByVal e As System.EventArgs)
         ' m_Content is Nothing only when Settings was not assigned before Load; in that case the
         ' options are read from the command line instead.
@@ -36,7 +38,11 @@ Friend NotInheritable Class NotifierForm
         Else
             Me.NiSystray.Text = Me.m_Content._title
         End If
-        Me.NiSystray.Icon = Icon.FromHandle(ShutdownResources.AlertsImage.GetHicon())
+        Dim hIcon As IntPtr = ShutdownResources.AlertsImage.GetHicon()
+        Using tmpIcon As Icon = Icon.FromHandle(hIcon)
+            Me.NiSystray.Icon = CType(tmpIcon.Clone(), Icon)
+        End Using
+        DestroyIcon(hIcon)
         ' The window starts just below the bottom of the working area, so it is hidden until
         ' TiShow slides it up.
         Me.Location = New Point(Me.m_Workspace.Width - Me.Width, Me.m_Workspace.Height)
@@ -91,16 +97,19 @@ Friend NotInheritable Class NotifierForm
         Dim gcm As Graphics = Graphics.FromImage(Me.m_BmpStatic)
         Dim rcs As New Rectangle(0, 0, dx, dy)
         gcm.DrawImage(Me.m_BmpFlash, rcm, rcs, GraphicsUnit.Pixel)
+        gcm.Dispose()
 
         Me.m_BmpSingalor = New Bitmap(dx, dy)
         gcm = Graphics.FromImage(Me.m_BmpSingalor)
         rcs = New Rectangle(dx, 0, dx, dy)
         gcm.DrawImage(Me.m_BmpFlash, rcm, rcs, GraphicsUnit.Pixel)
+        gcm.Dispose()
 
         Me.m_BmpMini = New Bitmap(dx, dy)
         gcm = Graphics.FromImage(Me.m_BmpMini)
         rcs = New Rectangle(dx * 2, 0, dx, dy)
         gcm.DrawImage(Me.m_BmpFlash, rcm, rcs, GraphicsUnit.Pixel)
+        gcm.Dispose()
 
         Me.ButClose.Image = Me.m_BmpStatic
     End Sub
@@ -196,6 +205,7 @@ Friend NotInheritable Class NotifierForm
     End Sub
 
     Public Sub StartClosing()
+        Me.TiShow.Stop()
         Me.TiHide.Start()
     End Sub
     Private Sub TiShow_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TiShow.Tick
@@ -214,7 +224,7 @@ Friend NotInheritable Class NotifierForm
 
         ' TiHide lowers the window back along the same 10-pixel steps and closes it only once the
         ' offset returns to 0.
-        If Me.m_Offset = 0 Then
+        If Me.m_Offset <= 0 Then
             Me.TiHide.Stop()
 
             SoundManager.Stop()
@@ -277,6 +287,8 @@ Friend NotInheritable Class NotifierForm
         LGBr.GammaCorrection = True
         LGBrOp.WrapMode = WrapMode.TileFlipX
         grap.FillRectangle(LGBrOp, bRect)
+        LGBr.Dispose()
+        LGBrOp.Dispose()
 
         grap.DrawImage(ShutdownResources.AlertsImage, 3, 3)
 
@@ -286,6 +298,8 @@ Friend NotInheritable Class NotifierForm
         tFormat.LineAlignment = StringAlignment.Center
         Dim tRect As Rectangle = New Rectangle(20, 0, back.Width - 60, 20)
         grap.DrawString(Me.m_Content._title, tFont, Brushes.RoyalBlue, tRect, tFormat)
+        tFont.Dispose()
+        tFormat.Dispose()
 
         Dim cFont As New Font("Tahoma", 8)
         Dim cRect As Rectangle = New Rectangle(0, 25, back.Width, back.Height - 25)
@@ -302,6 +316,10 @@ Friend NotInheritable Class NotifierForm
         Else
             Me.LbContent.Text = Me.m_Content._password
         End If
+
+        cFont.Dispose()
+        cFormat.Dispose()
+        grap.Dispose()
 
         Me.BackgroundImage = back
     End Sub

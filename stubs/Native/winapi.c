@@ -668,3 +668,6 @@ int GetSystemMetrics(int index) { (void)index; return 0; }
 /* user32 RegisterShellHookWindow (036's engine asks to hear of top-level windows made and
    destroyed): no other program's windows come or go here, so no notice is ever sent. */
 int RegisterShellHookWindow(intptr_t hWnd) { (void)hWnd; return 1; }
+/* user32 DestroyIcon (029's notifier frees the icon handle it made from a bitmap for its tray
+   icon): the handle is let go. */
+int DestroyIcon(intptr_t hIcon) { (void)hIcon; return 1; }

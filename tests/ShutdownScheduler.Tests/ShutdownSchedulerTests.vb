@@ -168,6 +168,16 @@ Public Class ShutdownSchedulerTests
     End Sub
 
     <Fact>
+    Public Sub MessageClosedWhileItSlidesInCloses()
+        Dim args As String() = {"/Message", "/Title:" & Utilities.EncodeUnicodeHex("Nhắc"), "/Content:" & Utilities.EncodeUnicodeHex("Họp lúc 3 giờ"), "/Time:0"}
+        Using run As New ProgramRun(Sub() Program.Main(args))
+            ' The close comes as soon as the window is shown, while TiShow still raises it.
+            run.Do(Sub(f) Find(Of Button)(f, "ButClose").PerformClick())
+            Assert.True(run.WaitForExit())
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub ScheduledShutdownWarnsAndOnlyTheRightPasswordCancelsIt()
         Dim args As String() = {"/Shutdown", "/ExitOption:9", "/ShowMessage", "/Title:" & Utilities.EncodeUnicodeHex("Tắt máy"), "/Content:", "/Password:" & Utilities.HashPassword("123"), "/Time:60"}
         Using run As New ProgramRun(Sub() Program.Main(args))
