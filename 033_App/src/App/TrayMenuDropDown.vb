@@ -40,8 +40,9 @@ Friend Class TrayMenuDropDown
                 rect.Height = 15
                 ' The brush is built on the bottom band's own rectangle so its gradient starts at
                 ' that band's top edge.
-                Dim bottomBrush As New LinearGradientBrush(rect, BodyColor, BottomGradientEndColor, LinearGradientMode.Vertical)
-                .FillRectangle(bottomBrush, rect)
+                Using bottomBrush As New LinearGradientBrush(rect, BodyColor, BottomGradientEndColor, LinearGradientMode.Vertical)
+                    .FillRectangle(bottomBrush, rect)
+                End Using
                 ' Border lines are drawn last so the fills do not cover them.
                 .DrawLine(BorderDarkPen, 0, 0, bounds.Width, 0)
                 .DrawLine(BorderLightPen, 0, 1, bounds.Width, 1)
