@@ -11,7 +11,7 @@ Friend NotInheritable Class OpacitySelector
         NUDOpacity.Value = Convert.ToByte((NUDAlpha.Value * 100D) / 255D)
     End Sub
     Private Sub Opacity_To_Alpha(ByVal sender As Object, ByVal e As EventArgs) Handles NUDOpacity.ValueChanged
-        NUDAlpha.Value = Convert.ToByte((NUDOpacity.Value * 255D) / 100D)
+        If Convert.ToByte((NUDAlpha.Value * 100D) / 255D) <> NUDOpacity.Value Then NUDAlpha.Value = Convert.ToByte((NUDOpacity.Value * 255D) / 100D)
     End Sub
 #End Region
 

@@ -321,6 +321,19 @@ Public Class WindowManagerTests
     End Function
 
     ''' <summary>
+    ''' An alpha value is kept as given, though its percent rounds to another alpha.
+    ''' </summary>
+    <Fact>
+    Public Sub OpacitySelectorKeepsTheAlphaGiven()
+        ProgramRun.Sta(Sub()
+                           Using selector As New OpacitySelector
+                               DirectCast(selector, Shell.IValueSetter).Accept("129")
+                               Assert.Equal("129", DirectCast(selector, Shell.IValueSetter).Value)
+                           End Using
+                       End Sub)
+    End Sub
+
+    ''' <summary>
     ''' A program rule gets its own options, kept when the picker switches to another rule and back.
     ''' </summary>
     <Fact>
