@@ -56,6 +56,7 @@ Friend NotInheritable Class OptionPanel
             ButRefresh.Enabled = False
             TC.Enabled = False
             ' Both are cleared so the next pick counts as a first pick and saves nothing.
+            If _shell IsNot Nothing Then _shell.UnLoad()
             _shell = Nothing
             _selectedRule = Nothing
         Else
