@@ -67,6 +67,7 @@ Public NotInheritable Class StoredWindowRule
     Public Overrides Function Clone() As Object
         Dim copy As New StoredWindowRule
         copy.Name = Name
+        copy.StoredKey = StoredKey
         copy.Enabled = Enabled
         copy.MatchClassName = MatchClassName
         copy.ClassName = ClassName
