@@ -334,7 +334,8 @@ Partial Friend NotInheritable Class ShellWindow
         If Me._canvas IsNot Nothing Then
             Me._canvas.Dispose()
         End If
-        Me._canvas = Graphics.FromHdc(Me._hostWindow.GetWindowDC())
+        Me._captureHandle = Me._hostWindow.GetWindowDC()
+        Me._canvas = Graphics.FromHdc(Me._captureHandle)
     End Sub
 
     Private Sub NotifyItemsReset()
