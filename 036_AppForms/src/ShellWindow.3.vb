@@ -192,7 +192,6 @@ Partial Friend NotInheritable Class ShellWindow
             Protected Overrides Sub OnMouseMove(ByVal mevent As MouseEventArgs)
                 If mevent.Button = Windows.Forms.MouseButtons.Left Then
 
-                    _state = PointerState.Idle
                     ' Offset-based drag: with the press at cursor (500, 300) and the icon at (480,
                     ' 290), moving the cursor to (520, 310) puts the icon at (500, 300).
                     Me.Location = MousePosition - CType(_dragStartCursor, Size) + CType(_dragStartLocation, Size)
@@ -880,8 +879,11 @@ Partial Friend NotInheritable Class ShellWindow
                 _overlay.Width = CInt(ShellWindow._themeMonitor.Bounds.Width * ratio)
                 _overlay.Height = CInt(ShellWindow._themeMonitor.Bounds.Height * ratio)
 
-                ' Old tiles are removed before rebuilding, so a changed monitor count leaves none
-                ' behind.
+                ' Old tiles are disposed and removed before rebuilding, so a changed monitor count
+                ' leaves none behind.
+                For i As Integer = _overlay.Controls.Count - 1 To 0 Step -1
+                    _overlay.Controls(i).Dispose()
+                Next
                 _overlay.Controls.Clear()
 
                 ' Labels start at 1 and follow the enumeration order of _themeMonitor.
