@@ -21,10 +21,15 @@ Friend NotInheritable Class WindowOptionsPanel
                 Select Case IconSelector.FilterIndex
                     Case 1
                         ' Scaled to 16 by 16, the IconSelector's size.
-                        bg = New Bitmap(Image.FromFile(path), 16, 16)
+                        Using sourceImage As Image = Image.FromFile(path)
+                            bg = New Bitmap(sourceImage, 16, 16)
+                        End Using
                     Case 2
-                        Dim fileIcon As New Icon(path)
-                        bg = New Bitmap(fileIcon.ToBitmap, 16, 16)
+                        Using fileIcon As New Icon(path)
+                            Using iconBitmap As Bitmap = fileIcon.ToBitmap
+                                bg = New Bitmap(iconBitmap, 16, 16)
+                            End Using
+                        End Using
                     Case 3
                         Dim iconFile As String = ShellOperations.ShowIconPickerForForm(Me.ParentForm, path, 0)
                         If Not String.IsNullOrEmpty(iconFile) Then
