@@ -25,8 +25,8 @@ Partial Class BrokenShortcutScannerControl
 #End Region
 
 
-    Private ReadOnly FRM As ScanHost
-    Private WithEvents EventHandler As ResultsBinder
+    Private ReadOnly host As ScanHost
+    Private WithEvents binder As ResultsBinder
     ''' <summary>
     ''' Shared, so every instance sorts the same way. The comparers multiply by it, so a negative
     ''' value reverses the order.
@@ -37,9 +37,9 @@ Partial Class BrokenShortcutScannerControl
     Public Sub New(ByVal host As ScanHost)
         InitializeComponent()
         ' Must follow InitializeComponent, because LV is still Nothing before it runs.
-        EventHandler = New ResultsBinder(LV)
-        AddHandler EventHandler.ResultsChanged, AddressOf OnScanCompleted
-        FRM = host
+        binder = New ResultsBinder(LV)
+        AddHandler binder.ResultsChanged, AddressOf OnScanCompleted
+        Me.host = host
     End Sub
 
     Friend Class ShortcutComparer

@@ -14,13 +14,13 @@ Namespace Scanning.Localization
         ''' <summary>
         ''' Created on first use of ResourceManager and reused for every lookup after that.
         ''' </summary>
-        Private iw As System.Resources.ResourceManager
+        Private resourceMan As System.Resources.ResourceManager
 
         ''' <summary>
         ''' Stays Nothing unless Culture is set. A Nothing culture makes GetString use the thread's
         ''' CurrentUICulture.
         ''' </summary>
-        Private ix As Global.System.Globalization.CultureInfo
+        Private resourceCulture As Global.System.Globalization.CultureInfo
 
         '''<summary>
         '''  Trả về thể hiện ResourceManager được lưu từ bộ nhớ cache được sử dụng bởi lớp này.
@@ -28,13 +28,13 @@ Namespace Scanning.Localization
         <Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Advanced)> _
         Friend ReadOnly Property ResourceManager() As Global.System.Resources.ResourceManager
             Get
-                If Object.ReferenceEquals(iw, Nothing) Then
+                If Object.ReferenceEquals(resourceMan, Nothing) Then
                     ' "DiskCleaner.Resources" must match the embedded resource base name in this
                     ' assembly. Otherwise lookups throw MissingManifestResourceException.
                     Dim temp As Global.System.Resources.ResourceManager = New Global.System.Resources.ResourceManager("DiskCleaner.Resources", GetType(Strings).Assembly)
-                    iw = temp
+                    resourceMan = temp
                 End If
-                Return iw
+                Return resourceMan
             End Get
         End Property
 
@@ -45,10 +45,10 @@ Namespace Scanning.Localization
         <Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Advanced)> _
         Friend Property Culture() As Global.System.Globalization.CultureInfo
             Get
-                Return ix
+                Return resourceCulture
             End Get
             Set(ByVal value As Global.System.Globalization.CultureInfo)
-                ix = value
+                resourceCulture = value
             End Set
         End Property
 
@@ -59,7 +59,7 @@ Namespace Scanning.Localization
         Friend ReadOnly Property CommonFileTypes() As String
             Get
                 ' Returns the raw multi-line text. Each scanner splits it into lines itself.
-                Return ResourceManager.GetString("CommonFileTypes", ix)
+                Return ResourceManager.GetString("CommonFileTypes", resourceCulture)
             End Get
         End Property
 
@@ -69,7 +69,7 @@ Namespace Scanning.Localization
         <Global.System.ComponentModel.EditorBrowsableAttribute(Global.System.ComponentModel.EditorBrowsableState.Advanced)> _
         Friend ReadOnly Property JunkFileTypes() As String
             Get
-                Return ResourceManager.GetString("JunkFileTypes", ix)
+                Return ResourceManager.GetString("JunkFileTypes", resourceCulture)
             End Get
         End Property
     End Module
