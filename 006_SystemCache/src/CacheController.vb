@@ -44,7 +44,7 @@ Friend Class CacheController
         End Get
     End Property
 
-    Public ReadOnly Property Count As CacheStatistics
+    Public ReadOnly Property Statistics As CacheStatistics
         Get
             Dim info As New SYSTEM_FILECACHE_INFORMATION
             Dim status As Integer = NtQuerySystemInformation(SystemFileCacheInformation, info, Marshal.SizeOf(info), IntPtr.Zero)
@@ -57,7 +57,7 @@ Friend Class CacheController
     ''' Sets the minimum and maximum working set of the cache, in bytes. Limits that Windows refuses
     ''' throw an ArgumentException with its message.
     ''' </summary>
-    Public Sub SetCount(ByVal minimum As Long, ByVal maximum As Long)
+    Public Sub SetLimits(ByVal minimum As Long, ByVal maximum As Long)
         If Not SetSystemFileCacheSize(New IntPtr(minimum), New IntPtr(maximum), 0) Then Throw New ArgumentException(New Win32Exception().Message)
     End Sub
 
