@@ -409,8 +409,8 @@ Public NotInheritable Class RegistryHelper
         Return Microsoft.Win32.Registry.GetValue(keyName, valueName, Nothing)
     End Function
     Public Shared Function GetValueIfKind(ByVal keyName As String, ByVal valueName As String, ByVal defaultValue As Object, ByVal requiredKind As Microsoft.Win32.RegistryValueKind) As Object
-        Dim fd As Microsoft.Win32.RegistryKey = OpenKeyWithAccess(keyName, False)
-        If fd IsNot Nothing AndAlso RegistryKeyChecker.amb(fd, valueName, requiredKind) Then Return fd.GetValue(valueName, defaultValue)
+        Dim key As Microsoft.Win32.RegistryKey = OpenKeyWithAccess(keyName, False)
+        If key IsNot Nothing AndAlso RegistryKeyChecker.amb(key, valueName, requiredKind) Then Return key.GetValue(valueName, defaultValue)
         Return defaultValue
     End Function
     Public Shared Function GetIntInRange(ByVal keyName As String, ByVal valueName As String, ByVal defaultValue As Integer, ByVal minValue As Integer, ByVal maxValue As Integer) As Integer
@@ -436,14 +436,14 @@ Public NotInheritable Class RegistryHelper
         Return defaultValue
     End Function
     Public Shared Function GetValueNames(ByVal keyName As String) As String()
-        Dim fd As Microsoft.Win32.RegistryKey = OpenKeyWithAccess(keyName, False)
-        If fd Is Nothing Then Return New String() {}
-        Return fd.GetValueNames()
+        Dim key As Microsoft.Win32.RegistryKey = OpenKeyWithAccess(keyName, False)
+        If key Is Nothing Then Return New String() {}
+        Return key.GetValueNames()
     End Function
     Public Shared Function GetMultiStringValue(ByVal keyName As String, ByVal valueName As String, ByVal defaultValue As String()) As String()
-        Dim fd As Microsoft.Win32.RegistryKey = OpenKeyWithAccess(keyName, False)
-        If fd Is Nothing Then Return defaultValue
-        Return GetMultiStringValueFromKey(fd, valueName, defaultValue)
+        Dim key As Microsoft.Win32.RegistryKey = OpenKeyWithAccess(keyName, False)
+        If key Is Nothing Then Return defaultValue
+        Return GetMultiStringValueFromKey(key, valueName, defaultValue)
     End Function
     Public Shared Function GetMultiStringValueFromKey(ByVal key As Microsoft.Win32.RegistryKey, ByVal valueName As String, ByVal defaultValue As String()) As String()
         ' Existence is checked first because GetValueKind throws IOException for a missing value.
@@ -555,11 +555,11 @@ Public NotInheritable Class RegistryHelper
     End Function
 
     Public Shared Function GetBoolValue(ByVal keyName As String, ByVal valueName As String, Optional ByVal defaultValue As Boolean = False) As Boolean
-        Dim fd As Microsoft.Win32.RegistryKey = OpenKeyWithAccess(keyName, False)
-        If fd Is Nothing Then Return defaultValue
-        Dim ActiveValue As Object = fd.GetValue(valueName)
+        Dim key As Microsoft.Win32.RegistryKey = OpenKeyWithAccess(keyName, False)
+        If key Is Nothing Then Return defaultValue
+        Dim ActiveValue As Object = key.GetValue(valueName)
         If ActiveValue Is Nothing Then Return defaultValue
-        Select Case fd.GetValueKind(valueName)
+        Select Case key.GetValueKind(valueName)
             ' DWORD data arrives as a signed Integer, so 0xFFFFFFFF reads as -1 and gives False.
             Case Microsoft.Win32.RegistryValueKind.DWord : Return CType(ActiveValue, Integer) > 0
             Case Microsoft.Win32.RegistryValueKind.String, Microsoft.Win32.RegistryValueKind.ExpandString : Return CType(ActiveValue, String).Length = 1
@@ -569,11 +569,11 @@ Public NotInheritable Class RegistryHelper
     End Function
 
     Public Shared Function IsValueTrue(ByVal keyName As String, ByVal valueName As String) As Boolean
-        Dim fd As Microsoft.Win32.RegistryKey = OpenKeyWithAccess(keyName, False)
-        If fd Is Nothing Then Return False
-        Dim ActiveValue As Object = fd.GetValue(valueName, Nothing)
+        Dim key As Microsoft.Win32.RegistryKey = OpenKeyWithAccess(keyName, False)
+        If key Is Nothing Then Return False
+        Dim ActiveValue As Object = key.GetValue(valueName, Nothing)
         If ActiveValue Is Nothing Then Return False
-        Select Case fd.GetValueKind(valueName)
+        Select Case key.GetValueKind(valueName)
             Case Microsoft.Win32.RegistryValueKind.DWord : Return CType(ActiveValue, Integer) > 0
             ' Any non-empty string counts as True here, including "0".
             Case Microsoft.Win32.RegistryValueKind.String, Microsoft.Win32.RegistryValueKind.ExpandString : Return CType(ActiveValue, String).Length > 0
@@ -583,25 +583,25 @@ Public NotInheritable Class RegistryHelper
     End Function
 
     Public Shared Function GetFlagValue(ByVal keyName As String, ByVal valueName As String, Optional ByVal onlyOneIsTrue As Boolean = False) As Boolean
-        Dim fd As Microsoft.Win32.RegistryKey = OpenKeyWithAccess(keyName, False)
-        If fd Is Nothing Then Return False
-        Dim ActiveValue As Object = fd.GetValue(valueName, Nothing)
+        Dim key As Microsoft.Win32.RegistryKey = OpenKeyWithAccess(keyName, False)
+        If key Is Nothing Then Return False
+        Dim ActiveValue As Object = key.GetValue(valueName, Nothing)
         If ActiveValue Is Nothing Then Return False
-        Select Case fd.GetValueKind(valueName)
+        Select Case key.GetValueKind(valueName)
             Case Microsoft.Win32.RegistryValueKind.DWord : Return CType(ActiveValue, Integer) > 0
             Case Microsoft.Win32.RegistryValueKind.String, Microsoft.Win32.RegistryValueKind.ExpandString
                 ' With onlyOneIsTrue, only the exact string "1" is True. Otherwise "5" is True,
                 ' while "0" and "-3" are False.
                 If onlyOneIsTrue Then Return CType(ActiveValue, String) = "1"
-                Dim fe As String = CType(ActiveValue, String)
-                If fe.Length = 0 Then Return False
-                Dim fd2 As Integer
+                Dim text As String = CType(ActiveValue, String)
+                If text.Length = 0 Then Return False
+                Dim number As Integer
                 ' CInt rounds numeric text, so "0.6" gives 1 and counts as True. Non-numeric text
                 ' throws InvalidCastException and counts as False.
-                Try : fd2 = CInt(fe)
-                Catch ex As InvalidCastException : fd2 = 0
+                Try : number = CInt(text)
+                Catch ex As InvalidCastException : number = 0
                 End Try
-                Return fd2 > 0
+                Return number > 0
             Case Microsoft.Win32.RegistryValueKind.QWord : Return CType(ActiveValue, Long) > 0
             Case Else : Return False
         End Select
