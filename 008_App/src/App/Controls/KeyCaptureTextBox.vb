@@ -12,22 +12,22 @@ Namespace App.Controls
             InitializeComponent()
         End Sub
 
-        Private Ivalue As Keys
+        Private _value As Keys
         Public ReadOnly Property Value As Keys
             Get
-                Return Ivalue
+                Return _value
             End Get
         End Property
 
-        Public Sub SetKey(ByVal value0 As Keys)
-            If Ivalue <> value0 Then
-                Ivalue = value0
-                Dim key0 As Integer = NativeMethods.MapVirtualKey(CType(CByte(Ivalue), VirtualKey), KeyMapType.MAPVK_VK_TO_CHAR)
+        Public Sub SetKey(ByVal key As Keys)
+            If _value <> key Then
+                _value = key
+                Dim charCode As Integer = NativeMethods.MapVirtualKey(CType(CByte(_value), VirtualKey), KeyMapType.MAPVK_VK_TO_CHAR)
                 ' A key with no character mapping shows its Keys name instead, such as F5.
-                If key0 > 0 Then
-                    MyBase.Text = Char.ConvertFromUtf32(key0)
+                If charCode > 0 Then
+                    MyBase.Text = Char.ConvertFromUtf32(charCode)
                 Else
-                    MyBase.Text = Ivalue.ToString
+                    MyBase.Text = _value.ToString
                 End If
             End If
         End Sub
@@ -44,13 +44,13 @@ Namespace App.Controls
             If msg.Msg = &H100 Then 'WM_KEYDOWN
                 ' This sets the value directly without SetKey, so the text comes from the key name
                 ' and not from MapVirtualKey.
-                Ivalue = CType(msg.WParam.ToInt32, Keys)
-                Dim kc As Integer = msg.LParam.ToInt32
-                Dim sb As String = New String(ControlChars.NullChar, 255)
+                _value = CType(msg.WParam.ToInt32, Keys)
+                Dim keyInfo As Integer = msg.LParam.ToInt32
+                Dim keyName As String = New String(ControlChars.NullChar, 255)
                 ' i is the number of characters written. On 0 the previous text stays.
-                Dim i As Integer = NativeMethods.GetKeyNameText(kc, sb, 255)
+                Dim i As Integer = NativeMethods.GetKeyNameText(keyInfo, keyName, 255)
                 If i > 0 Then
-                    MyBase.Text = sb.Substring(0, i)
+                    MyBase.Text = keyName.Substring(0, i)
                 End If
                 ' True consumes the key down, so nothing reaches the box as input.
                 Return True
