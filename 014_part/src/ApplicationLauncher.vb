@@ -16,8 +16,8 @@ Friend NotInheritable Class ApplicationLauncher
     ''' Windows Forms needs a single-threaded apartment on the UI thread.
     ''' </summary>
     <Global.System.STAThreadAttribute()> _
-    Public Shared Sub Main(ByVal A_0() As String)
-        myapp = New ApplicationHost(A_0, GetType(MainForm), MineLor.WellaLor.ApplicationName.MemoryCleaner)
+    Public Shared Sub Main(ByVal args() As String)
+        myapp = New ApplicationHost(args, GetType(MainForm), MineLor.WellaLor.ApplicationName.MemoryCleaner)
         DirectCast(myapp, IApplicationHost).SingleInstance = True
         DirectCast(myapp, IApplicationHost).Run()
     End Sub

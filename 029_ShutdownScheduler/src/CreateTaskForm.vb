@@ -8,7 +8,7 @@ Partial Friend NotInheritable Class CreateTaskForm
     Private pOptions As TaskSettings
     Private pShown As Boolean
 
-    Protected Overrides Sub OnLoad(ByVal A_0 As System.EventArgs)
+    Protected Overrides Sub OnLoad(ByVal e As System.EventArgs)
         CommandBar1.LoadTexts()
         CommandBar1.ApplyTexts()
 
@@ -27,23 +27,23 @@ Partial Friend NotInheritable Class CreateTaskForm
         End If
         FormRegistry.FormProcessing(Me)
 
-        MyBase.OnLoad(A_0)
+        MyBase.OnLoad(e)
     End Sub
-    Private Sub ButNext_Click(ByVal A_0 As Object, ByVal A_1 As System.EventArgs) Handles ButNext.Click
+    Private Sub ButNext_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButNext.Click
         pUI.Next()
         ' The texts come from the common texts, as the other buttons' do.
         If pUI.CurrentIndex = 3 Then
-            MineLor.CommonTextProvider.SetText(ButNext, CType(25, MineLor.CommonText))
+            MineLor.CommonTextProvider.SetText(ButNext, MineLor.CommonText.Finish)
         Else
-            MineLor.CommonTextProvider.SetText(ButNext, CType(39, MineLor.CommonText))
+            MineLor.CommonTextProvider.SetText(ButNext, MineLor.CommonText.[Next])
         End If
     End Sub
-    Private Sub ButBack_Click(ByVal A_0 As Object, ByVal A_1 As System.EventArgs) Handles ButBack.Click
+    Private Sub ButBack_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButBack.Click
         pUI.Previous()
 
-        MineLor.CommonTextProvider.SetText(ButNext, CType(39, MineLor.CommonText))
+        MineLor.CommonTextProvider.SetText(ButNext, MineLor.CommonText.[Next])
     End Sub
-    Private Sub ButCancel_Click(ByVal A_0 As Object, ByVal A_1 As System.EventArgs) Handles ButCancel.Click
+    Private Sub ButCancel_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles ButCancel.Click
         CommandBar1.LoadTexts()
     End Sub
 #Region "   Declare Variable   "
@@ -89,8 +89,8 @@ Partial Friend NotInheritable Class CreateTaskForm
         Me.Close()
 
     End Sub
-    Private Sub ApplyTrigger(ByVal A_0 As TaskDefinition)
-        Dim aTrigger As TriggerDefinition = A_0.kl()
+    Private Sub ApplyTrigger(ByVal task As TaskDefinition)
+        Dim aTrigger As TriggerDefinition = task.kl()
 
         With pOptions
             ' The run starts on the chosen date (the picker shows it for a single run).

@@ -17,18 +17,18 @@ Friend Class Program
     End Property
     Private Shared pShutdownApp As SessionState
     <STAThread()> _
-    Public Shared Sub Main(ByVal A_0 As String())
+    Public Shared Sub Main(ByVal args As String())
 
         Dim aMode As Type
         ' Kiểm tra tham số truyền vào
-        If ArgumentParser.HasSwitch(A_0, "/Shutdown") = False AndAlso ArgumentParser.HasSwitch(A_0, "/Message") = False Then
+        If ArgumentParser.HasSwitch(args, "/Shutdown") = False AndAlso ArgumentParser.HasSwitch(args, "/Message") = False Then
             ' Tiếp tục chương trình bình thường
             aMode = GetType(MainForm)
         Else
-            If ArgumentParser.HasSwitch(A_0, "/Shutdown") = True AndAlso _
-                ArgumentParser.HasSwitch(A_0, "/ShowMessage") = False Then
+            If ArgumentParser.HasSwitch(args, "/Shutdown") = True AndAlso _
+                ArgumentParser.HasSwitch(args, "/ShowMessage") = False Then
                 ' Chạy thẳng quá trình tắt máy
-                ShellHelper.Shutdown(CType(ArgumentParser.GetValue(Of Integer)(A_0, "/ExitOption", 0), ShutdownFlags))
+                ShellHelper.Shutdown(CType(ArgumentParser.GetValue(Of Integer)(args, "/ExitOption", 0), ShutdownFlags))
 
                 Return
             Else
@@ -36,7 +36,7 @@ Friend Class Program
             End If
         End If
         Control.CheckForIllegalCrossThreadCalls = False
-        pApplication = New Global.c.f.ApplicationHost(A_0, aMode, CType(24, MineLor.WellaLor.ApplicationName))
+        pApplication = New Global.c.f.ApplicationHost(args, aMode, MineLor.WellaLor.ApplicationName.ShutdownScheduler)
         CType(pApplication, Global.c.IApplicationHost).Run()
 
     End Sub
@@ -61,27 +61,27 @@ Friend Module Utilities
 "Đã có 1 tác vụ khác mang tên này , bạn hãy chọn 1 tên khác", _
 "Bạn cần chọn sẽ làm gì sau khi các tiến trình ngừng chạy"}
 
-    Public Function ReadUnmanagedString(ByVal A_0 As IntPtr) As String
+    Public Function ReadUnmanagedString(ByVal pointer As IntPtr) As String
         ' Nhận kết quả
-        ReadUnmanagedString = Runtime.InteropServices.Marshal.PtrToStringAuto(A_0)
-        Runtime.InteropServices.Marshal.FreeCoTaskMem(A_0)
+        ReadUnmanagedString = Runtime.InteropServices.Marshal.PtrToStringAuto(pointer)
+        Runtime.InteropServices.Marshal.FreeCoTaskMem(pointer)
     End Function
-    Public Function ToHexString(ByVal A_0() As Byte) As String
+    Public Function ToHexString(ByVal bytes() As Byte) As String
         ' Chuỗi rỗng
-        If A_0.Length = 0 Then Return ""
+        If bytes.Length = 0 Then Return ""
 
         ' Duyệt qua toàn bộ
         With New Text.StringBuilder
-            For Each aByte As Byte In A_0
+            For Each aByte As Byte In bytes
                 .Append(aByte.ToString("x").PadLeft(2, "0"c))
             Next
             Return .ToString
         End With
 
     End Function
-    Public Function FromHexString(ByVal A_0 As String) As Byte()
+    Public Function FromHexString(ByVal hex As String) As Byte()
         Try
-            Dim aParts As String() = SplitFixedLength(A_0, 2)
+            Dim aParts As String() = SplitFixedLength(hex, 2)
             If aParts.Length = 0 Then Return New Byte() {}
             Dim aBytes(aParts.Length - 1) As Byte
             For i As Integer = 0 To aParts.Length - 1
@@ -93,37 +93,37 @@ Friend Module Utilities
         End Try
 
     End Function
-    Public Function EncodeUnicodeHex(ByVal A_0 As String) As String
+    Public Function EncodeUnicodeHex(ByVal value As String) As String
         ' Chuỗi rỗng
-        If A_0.Length = 0 Then Return ""
+        If value.Length = 0 Then Return ""
 
-        Return ToHexString(Text.Encoding.Unicode.GetBytes(A_0))
+        Return ToHexString(Text.Encoding.Unicode.GetBytes(value))
 
     End Function
-    Public Function DecodeUnicodeHex(ByVal A_0 As String) As String
+    Public Function DecodeUnicodeHex(ByVal hex As String) As String
         ' Chuỗi rỗng
-        If A_0.Length = 0 Then Return ""
+        If hex.Length = 0 Then Return ""
 
-        Return Text.Encoding.Unicode.GetString(FromHexString(A_0))
+        Return Text.Encoding.Unicode.GetString(FromHexString(hex))
 
     End Function
 
-    Public Function SplitFixedLength(ByVal A_0 As String, ByVal A_1 As Integer, Optional ByVal A_2 As Boolean = False) As String()
+    Public Function SplitFixedLength(ByVal text As String, ByVal length As Integer, Optional ByVal allowShorterLast As Boolean = False) As String()
         ' Kiểm tra tính hợp lệ của 1 chuỗi
-        If A_2 = False AndAlso A_0.Length Mod A_1 > 0 Then Return New String() {}
+        If allowShorterLast = False AndAlso text.Length Mod length > 0 Then Return New String() {}
 
         With New List(Of String)
-            For i As Integer = 0 To A_0.Length - 1 Step A_1
-                .Add(A_0.Substring(i, Math.Min(A_1, A_0.Length - i)))
+            For i As Integer = 0 To text.Length - 1 Step length
+                .Add(text.Substring(i, Math.Min(length, text.Length - i)))
             Next
             Return .ToArray
         End With
 
     End Function
-    Public Function HashPassword(ByVal A_0 As String) As String
+    Public Function HashPassword(ByVal password As String) As String
         ' Dùng thuật toán MD5 để mã hóa
         With New System.Security.Cryptography.MD5CryptoServiceProvider
-            Return ToHexString(.ComputeHash(Text.Encoding.Unicode.GetBytes(A_0)))
+            Return ToHexString(.ComputeHash(Text.Encoding.Unicode.GetBytes(password)))
         End With
     End Function
 

@@ -13,24 +13,24 @@ Namespace Forms
 
 #Region ""
   <STAThread()>
-  Public Shared Sub Main(ByVal A_0() As String)
+  Public Shared Sub Main(ByVal args() As String)
    Dim visible As Boolean
    ' Any first argument other than "/p" or "/s" keeps these defaults: a visible MainForm.
    Dim formType As Type = GetType(MainForm)
    visible = True
 
-   If A_0.Length > 0 Then
+   If args.Length > 0 Then
     ' Preview returns before _host is set, so Host stays Nothing.
-    If String.Compare(A_0(0), "/p", StringComparison.CurrentCultureIgnoreCase) = 0 Then
+    If String.Compare(args(0), "/p", StringComparison.CurrentCultureIgnoreCase) = 0 Then
      ' do nothing
      Return
-    ElseIf String.Compare(A_0(0), "/s", StringComparison.CurrentCultureIgnoreCase) = 0 Then
+    ElseIf String.Compare(args(0), "/s", StringComparison.CurrentCultureIgnoreCase) = 0 Then
      formType = GetType(ScreenSaverCycleForm)
      visible = False
     End If
    End If
 
-   _host = New ApplicationHost(A_0, formType, MineLor.WellaLor.ApplicationName.ScreenSaverRandomizer)
+   _host = New ApplicationHost(args, formType, MineLor.WellaLor.ApplicationName.ScreenSaverRandomizer)
    _host.WindowBehaviour = DisplayMode.independent_window
    _host.Visible = visible
    _host.Run()
