@@ -15,7 +15,7 @@ Friend NotInheritable Class Program
 
     <STAThread()> _
     Public Shared Sub Main(ByVal args As String())
-        app = New c.f.ApplicationHost(args, GetType(HashForm), CType(0, MineLor.WellaLor.ApplicationName))
+        app = New c.f.ApplicationHost(args, GetType(HashForm), MineLor.WellaLor.ApplicationName.Checksum)
         CType(app, c.IApplicationHost).AddStartupHandler(New c.IApplicationHost.StartupHandler(AddressOf OnStartup))
         CType(app, c.IApplicationHost).Run()
     End Sub
@@ -37,10 +37,10 @@ Friend NotInheritable Class Program
                         ' value with 0 as default.
                         algorithm = [Enum].Parse(GetType(MineLor.HashAlgorithm), args.GetValue(SettingNames.HashArgument), True)
                     Catch
-                        algorithm = RegistryHelper.GetValue(Of MineLor.HashAlgorithm)(app.Settings.Key, SettingNames.HashAlgorithmKey, CType(0, MineLor.HashAlgorithm))
+                        algorithm = RegistryHelper.GetValue(Of MineLor.HashAlgorithm)(app.Settings.Key, SettingNames.HashAlgorithmKey, MineLor.HashAlgorithm.CRC32)
                     End Try
                 Else
-                    algorithm = RegistryHelper.GetValue(Of MineLor.HashAlgorithm)(app.Settings.Key, SettingNames.HashAlgorithmKey, CType(0, MineLor.HashAlgorithm))
+                    algorithm = RegistryHelper.GetValue(Of MineLor.HashAlgorithm)(app.Settings.Key, SettingNames.HashAlgorithmKey, MineLor.HashAlgorithm.CRC32)
                 End If
                 Dim lower As Boolean
                 If args.HasName(SettingNames.LowerArgument) Then

@@ -12,7 +12,7 @@ Friend NotInheritable Class Startup
 
     <STAThread()>
     Public Shared Sub Main(ByVal args As String())
-        _application = New c.f.ApplicationHost(args, GetType(MainForm), CType(4, MineLor.WellaLor.ApplicationName))
+        _application = New c.f.ApplicationHost(args, GetType(MainForm), MineLor.WellaLor.ApplicationName.FileRenamer)
         _application.SingleInstance = True
         _application.AddStartupHandler(New c.IApplicationHost.StartupHandler(AddressOf OnNextInstance))
         _application.Run()

@@ -128,7 +128,7 @@ Partial Public NotInheritable Class ContextMenuExtension
     ShellNative.SHGetSpecialFolderLocation(IntPtr.Zero, CSIDL.CSIDL_DESKTOP, desktopPidl)
 
     ' Default menu values
-    For id As MenuID = MenuID.GoUp To CType(40, MenuID)
+    For id As MenuID = MenuID.GoUp To MenuID.GoToFolder
       ' defaultItems has 41 slots (0 to 40), one per MenuID value up to 40.
       defaultItems(id) = New ShellMenuItem With {.MenuId = id}
     Next

@@ -28,7 +28,7 @@ Friend NotInheritable Class Program
     Public Shared Sub Main(ByVal args As String())
         Control.CheckForIllegalCrossThreadCalls = False
 
-        _application = New c.f.ApplicationHost(args, GetType(MainForm), CType(31, ApplicationName))
+        _application = New c.f.ApplicationHost(args, GetType(MainForm), ApplicationName.TrayIconManager)
         DirectCast(_application, c.IApplicationHost).SingleInstance = True
         DirectCast(_application, c.IApplicationHost).Run()
     End Sub
