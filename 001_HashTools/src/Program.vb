@@ -16,8 +16,8 @@ Friend NotInheritable Class Program
     <STAThread()> _
     Public Shared Sub Main(ByVal args As String())
         app = New c.f.ApplicationHost(args, GetType(HashForm), MineLor.WellaLor.ApplicationName.Checksum)
-        CType(app, c.IApplicationHost).AddStartupHandler(New c.IApplicationHost.StartupHandler(AddressOf OnStartup))
-        CType(app, c.IApplicationHost).Run()
+        app.AddStartupHandler(New c.IApplicationHost.StartupHandler(AddressOf OnStartup))
+        app.Run()
     End Sub
 
     Private Shared Sub OnStartup(ByVal sender As Object, ByVal e As c.StartupEventArgs)

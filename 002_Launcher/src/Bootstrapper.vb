@@ -19,6 +19,6 @@ Friend NotInheritable Class Bootstrapper
     ''' </summary>
     <STAThread()> Public Shared Sub Main(ByVal args As String())
         host = New c.f.ApplicationHost(args, GetType(DeleteOnRebootForm), MineLor.WellaLor.ApplicationName.DeleteOnReboot)
-        Call DirectCast(host, c.IApplicationHost).Run()
+        host.Run()
     End Sub
 End Class

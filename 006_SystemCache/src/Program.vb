@@ -13,6 +13,6 @@ Friend Class Program
     Public Shared Sub Main(ByVal args As [String]())
         Control.CheckForIllegalCrossThreadCalls = False
         _currentApplication = New ApplicationHost(args, GetType(MainForm), MineLor.WellaLor.ApplicationName.SystemCache)
-        CType(_currentApplication, IApplicationHost).Run()
+        _currentApplication.Run()
     End Sub
 End Class

@@ -19,7 +19,7 @@ Friend Class Program
         Control.CheckForIllegalCrossThreadCalls = False
 
         _host = New c.f.ApplicationHost(args, GetType(MainForm), MineLor.WellaLor.ApplicationName.FolderListing)
-        DirectCast(_host, c.IApplicationHost).Run()
+        _host.Run()
 
     End Sub
 

@@ -10,10 +10,10 @@ Friend NotInheritable Class Program
     <STAThread()> _
     Public Shared Sub Main(ByVal args() As String)
         host = New ApplicationHost(args, GetType(MainForm), MineLor.WellaLor.ApplicationName.FileSplitter)
-        DirectCast(host, IApplicationHost).SingleInstance = True
+        host.SingleInstance = True
         ' Registered before Run so the handler is in place when the application starts.
-        DirectCast(host, IApplicationHost).AddStartupHandler(New IApplicationHost.StartupHandler(AddressOf OnStartup))
-        DirectCast(host, IApplicationHost).Run()
+        host.AddStartupHandler(New IApplicationHost.StartupHandler(AddressOf OnStartup))
+        host.Run()
     End Sub
 
     Private Shared Sub OnStartup(ByVal sender As Object, ByVal e As StartupEventArgs)

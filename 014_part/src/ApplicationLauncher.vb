@@ -18,7 +18,7 @@ Friend NotInheritable Class ApplicationLauncher
     <Global.System.STAThreadAttribute()> _
     Public Shared Sub Main(ByVal args() As String)
         myapp = New ApplicationHost(args, GetType(MainForm), MineLor.WellaLor.ApplicationName.MemoryCleaner)
-        DirectCast(myapp, IApplicationHost).SingleInstance = True
-        DirectCast(myapp, IApplicationHost).Run()
+        myapp.SingleInstance = True
+        myapp.Run()
     End Sub
 End Class

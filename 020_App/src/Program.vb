@@ -23,6 +23,6 @@ Friend NotInheritable Class Program
 	Public Shared Sub Main(ByVal args() As String)
 		host = New ApplicationHost(args, GetType(MainForm), ApplicationName.RegistryBackup)
 		''Run the application
-		DirectCast(host, IApplicationHost).Run()
+		host.Run()
 	End Sub
 End Class

@@ -14,7 +14,7 @@ Friend NotInheritable Class Program
     <STAThread()> _
     Public Shared Sub Main(ByVal args() As String)
         AppInfo = New ApplicationHost(args, GetType(MainForm), MineLor.WellaLor.ApplicationName.RenewRegistry)
-        DirectCast(AppInfo, IApplicationHost).Run()
+        AppInfo.Run()
     End Sub
 
 End Class

@@ -40,7 +40,7 @@ Friend NotInheritable Class DateTimeAttributesForm
     End Function
 
     Private Sub DisplayFiles()
-        Dim Args() As String = CType(CommandLineLauncher.Context, c.IApplicationHost).CommandLine
+        Dim Args() As String = CommandLineLauncher.Context.CommandLine
         ' Args(0) is skipped. Args(1) may be "/S", which also lists everything inside each folder,
         ' and at least one more argument is needed.
         If Args.Length <= 1 Then

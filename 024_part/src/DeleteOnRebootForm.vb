@@ -54,7 +54,7 @@ Public Class DeleteOnRebootForm
     End Sub
 
     Private Sub Khaibao()
-        Dim A() As String = CType(CommandLineLauncher.Context(), c.IApplicationHost).CommandLine
+        Dim A() As String = CommandLineLauncher.Context().CommandLine
         ' Element 0 is not a path, so a length of 1 means no items were passed.
         If A.Length = 1 Then Exit Sub
 

@@ -12,6 +12,6 @@ Friend NotInheritable Class AppBootstrap
         ' Assigned before Start so code running during startup can already reach the host through
         ' GetHost.
         _host = New c.f.ApplicationHost(Argument, GetType(RunForm), MineLor.WellaLor.ApplicationName.RunEx)
-        CType(_host, c.IApplicationHost).Run()
+        _host.Run()
     End Sub
 End Class

@@ -37,7 +37,7 @@ Friend Class Program
         End If
         Control.CheckForIllegalCrossThreadCalls = False
         pApplication = New Global.c.f.ApplicationHost(args, aMode, MineLor.WellaLor.ApplicationName.ShutdownScheduler)
-        CType(pApplication, Global.c.IApplicationHost).Run()
+        pApplication.Run()
 
     End Sub
 

@@ -25,8 +25,8 @@ Friend NotInheritable Class MainForm
         End With
         Refresh_Drives()
         ' init active drives: after the list is filled, which selects its first letter
-        If CType(Program.GetContext, IApplicationHost).CommandLine.Length > 0 Then
-            Me.TSCBDrive.Text = CType(Program.GetContext, IApplicationHost).CommandLine(0)
+        If Program.GetContext.CommandLine.Length > 0 Then
+            Me.TSCBDrive.Text = Program.GetContext.CommandLine(0)
         End If
     End Sub
     Private _OK As Boolean

@@ -36,8 +36,8 @@ Friend NotInheritable Class Program
                 Next
             End If
         Else
-            CType(_Context, IApplicationHost).SingleInstance = True
-            CType(_Context, IApplicationHost).Run()
+            _Context.SingleInstance = True
+            _Context.Run()
         End If
     End Sub
 End Class

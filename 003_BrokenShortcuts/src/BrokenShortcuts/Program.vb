@@ -15,13 +15,13 @@ Friend NotInheritable Class CleanerHost
     Public Shared Sub Main(ByVal args As String())
 
         host = New ApplicationHost(args, GetType(MainForm), MineLor.WellaLor.ApplicationName.DiskCleaner)
-        DirectCast(host, IAppLifecycle).SingleInstance = True
+        host.SingleInstance = True
 
         ' Loaded before Run so the main window starts with stored options.
         Settings.Load(host.Settings.Key)
         Control.CheckForIllegalCrossThreadCalls = False
 
-        DirectCast(host, IAppLifecycle).Run()
+        host.Run()
 
         ' Reached only after Run returns, so session changes are written on exit.
         Settings.Save(host.Settings.Key)

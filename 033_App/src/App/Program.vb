@@ -29,8 +29,8 @@ Friend NotInheritable Class Program
         Control.CheckForIllegalCrossThreadCalls = False
 
         _application = New c.f.ApplicationHost(args, GetType(MainForm), ApplicationName.TrayIconManager)
-        DirectCast(_application, c.IApplicationHost).SingleInstance = True
-        DirectCast(_application, c.IApplicationHost).Run()
+        _application.SingleInstance = True
+        _application.Run()
     End Sub
 
 End Class
