@@ -27,7 +27,7 @@ Partial Class BrokenShortcutScannerControl
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.CBCommonPath = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox
-        Me.LV = New ShortcutListView
+        Me.LV = New ListView
         Me.CH = New System.Windows.Forms.ColumnHeader
         Me.ColumnHeader1 = New System.Windows.Forms.ColumnHeader
         Me.SuspendLayout()
@@ -88,7 +88,7 @@ Partial Class BrokenShortcutScannerControl
 
     End Sub
     Private WithEvents CBCommonPath As KryptonCheckBox
-    Private WithEvents LV As ShortcutListView
+    Private WithEvents LV As ListView
     Private WithEvents CH As ColumnHeader
     Private WithEvents ColumnHeader1 As ColumnHeader
 End Class

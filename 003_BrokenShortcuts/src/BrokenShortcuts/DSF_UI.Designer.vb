@@ -22,7 +22,7 @@ Partial Friend Class DuplicateSkippedForm
 	'Do not modify it using the code editor.
 	<System.Diagnostics.DebuggerStepThrough()> _
 	Private Sub InitializeComponent()
-		Me.LV = New KryptonListView
+		Me.LV = New ListView
 		Me.H = New System.Windows.Forms.ColumnHeader
 		Me.ButDel = New KryptonButton
 		Me.ButAdd = New KryptonButton
@@ -95,7 +95,7 @@ Partial Friend Class DuplicateSkippedForm
 		Me.ResumeLayout(False)
 
 	End Sub
-	Private WithEvents LV As KryptonListView
+	Private WithEvents LV As ListView
 	Private WithEvents H As System.Windows.Forms.ColumnHeader
 	Private WithEvents ButDel As KryptonButton
 	Private WithEvents ButAdd As KryptonButton
@@ -123,7 +123,7 @@ Partial Friend Class JunkSkippedForm
 	'Do not modify it using the code editor.
 	<System.Diagnostics.DebuggerStepThrough()> _
 	Private Sub InitializeComponent()
-		Me.LV = New KryptonListView
+		Me.LV = New ListView
 		Me.H = New System.Windows.Forms.ColumnHeader
 		Me.KryptonAdded = New KryptonAdded
 		Me.ButDel = New KryptonButton
@@ -196,7 +196,7 @@ Partial Friend Class JunkSkippedForm
 		Me.ResumeLayout(False)
 
 	End Sub
-	Private WithEvents LV As KryptonListView
+	Private WithEvents LV As ListView
 	Private WithEvents H As System.Windows.Forms.ColumnHeader
 	Private WithEvents KryptonAdded As KryptonAdded
 	Private WithEvents ButDel As KryptonButton

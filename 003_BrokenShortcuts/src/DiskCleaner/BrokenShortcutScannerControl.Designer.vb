@@ -24,7 +24,7 @@ Partial Class BrokenShortcutScannerControl
     <System.Diagnostics.DebuggerStepThrough()> _
     Private Sub InitializeComponent()
         Me.CBCommonPath = New ComponentFactory.Krypton.Toolkit.KryptonCheckBox
-        Me.LV = New ShortcutListView
+        Me.LV = New ListView
         Me.H1 = New System.Windows.Forms.ColumnHeader
         Me.H3 = New System.Windows.Forms.ColumnHeader
         Me.SuspendLayout()
@@ -85,7 +85,7 @@ Partial Class BrokenShortcutScannerControl
 
     End Sub
     Private WithEvents CBCommonPath As ComponentFactory.Krypton.Toolkit.KryptonCheckBox
-    Private WithEvents LV As ShortcutListView
+    Private WithEvents LV As ListView
     Private WithEvents H1 As System.Windows.Forms.ColumnHeader
     Private WithEvents H3 As System.Windows.Forms.ColumnHeader
 End Class

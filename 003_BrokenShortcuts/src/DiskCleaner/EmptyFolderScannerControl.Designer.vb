@@ -27,7 +27,7 @@ Partial Class EmptyFolderScannerControl
         Me.nameColumn = New System.Windows.Forms.ColumnHeader
         Me.zeroFilesRadio = New ComponentFactory.Krypton.Toolkit.KryptonRadioButton
         Me.emptyOnlyRadio = New ComponentFactory.Krypton.Toolkit.KryptonRadioButton
-        Me.resultsList = New ShortcutListView
+        Me.resultsList = New ListView
         Me.SuspendLayout()
         '
         'nameColumn
@@ -91,7 +91,7 @@ Partial Class EmptyFolderScannerControl
     Private WithEvents pathLabel As MineLor.CommonTextProvider
     Private WithEvents zeroFilesRadio As ComponentFactory.Krypton.Toolkit.KryptonRadioButton
     Private WithEvents emptyOnlyRadio As ComponentFactory.Krypton.Toolkit.KryptonRadioButton
-    Private WithEvents resultsList As ShortcutListView
+    Private WithEvents resultsList As ListView
     Private WithEvents nameColumn As System.Windows.Forms.ColumnHeader
 End Class
 End Namespace
