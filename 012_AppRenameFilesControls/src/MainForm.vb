@@ -756,8 +756,8 @@ Friend NotInheritable Class MainForm
         ButUndo.Enabled = False
     End Sub
 
-    Private Sub BackupRenameFile(ByVal dikk As String, ByVal tentruoc As String, ByVal tensau As String, ByVal bisForder As Boolean)
-        Dim spath1 As String = dikk & "\" & tentruoc
+    Private Sub BackupRenameFile(ByVal folder As String, ByVal tentruoc As String, ByVal tensau As String, ByVal bisForder As Boolean)
+        Dim spath1 As String = folder & "\" & tentruoc
         ' A change of letter case alone goes through a temporary ".RTtemp" name, since Windows
         ' treats names differing only in case as the same file.
         If String.Compare(tentruoc, tensau, StringComparison.CurrentCultureIgnoreCase) = 0 Then
@@ -812,9 +812,9 @@ Friend NotInheritable Class MainForm
     End Sub
 
     Private Sub Butbkupsl_Click(ByVal sender As Object, ByVal e As EventArgs) Handles Butbkupsl.Click
-        Dim dikk As String = AppDataPaths.DataFolder
+        Dim dataFolder As String = AppDataPaths.DataFolder
         ' The dialog starts in the backup folder only when that folder exists.
-        If PathNative.PathIsDirectory(dikk) Then
+        If PathNative.PathIsDirectory(dataFolder) Then
             SaveFileDialog.InitialDirectory = AppDataPaths.DataFolder
         End If
 
