@@ -57,7 +57,7 @@ Partial Friend NotInheritable Class MainForm
     Dim ClearPass As Integer
     Dim RefreshInterval As Integer
     Dim ClearMod As ClearModes
-    Dim flag As TrayIconMode
+    Dim iconMode As TrayIconMode
     Dim Color1 As Color
     Dim Color2 As Color
     Dim Color3 As Color
@@ -178,7 +178,7 @@ Partial Friend NotInheritable Class MainForm
             RegistryHelper.GetValue(Of Integer)(reg, Setting.Pass.ToString(), 1)
         RefreshInterval = RegistryHelper.GetValue(Of Integer)(reg, Setting.RefreshInterval.ToString(), _
            10)
-        flag = RegistryHelper.GetValue(Of TrayIconMode)(reg, Setting.NotifyIcon.ToString(), TrayIconMode.AppIcon)
+        iconMode = RegistryHelper.GetValue(Of TrayIconMode)(reg, Setting.NotifyIcon.ToString(), TrayIconMode.AppIcon)
         hotkeyEnabled = RegistryHelper.GetValue(Of Boolean)(reg, Setting.HotKeyEnable.ToString(), False)
         hotkey = RegistryHelper.GetValue(Of Integer)(reg, Setting.HotKey.ToString(), 0)
 
@@ -200,7 +200,7 @@ Partial Friend NotInheritable Class MainForm
         reg.SetValue(Setting.CheckInterval.ToString(), CheckInterval)
         reg.SetValue(Setting.Pass.ToString(), ClearPass)
         reg.SetValue(Setting.RefreshInterval.ToString(), RefreshInterval)
-        reg.SetValue(Setting.NotifyIcon.ToString(), CInt(flag))
+        reg.SetValue(Setting.NotifyIcon.ToString(), CInt(iconMode))
 
         reg.SetValue(Setting.Color1.ToString(), Color1.ToArgb())
         reg.SetValue(Setting.Color2.ToString(), Color2.ToArgb())
@@ -235,7 +235,7 @@ Partial Friend NotInheritable Class MainForm
         NUDRefreshInterval.Value = RefreshInterval
 
         ' The index must be 0 to 2, matching the CbBIcon item order and TrayIconMode.
-        CbBIcon.SelectedIndex = CInt(flag)
+        CbBIcon.SelectedIndex = CInt(iconMode)
 
         KClB1.SelectedColor = Color1
         KClB2.SelectedColor = Color2
@@ -264,7 +264,7 @@ Partial Friend NotInheritable Class MainForm
 
         RefreshInterval = CInt(NUDRefreshInterval.Value)
 
-        flag = CType(CbBIcon.SelectedIndex, TrayIconMode)
+        iconMode = CType(CbBIcon.SelectedIndex, TrayIconMode)
 
         Color1 = KClB1.SelectedColor
         Color2 = KClB2.SelectedColor
@@ -299,7 +299,7 @@ Partial Friend NotInheritable Class MainForm
         ' spans 100 ms to 60 s.
         CheckTimer.Interval = RefreshInterval * 100
 
-        If flag = TrayIconMode.AppIcon Then
+        If iconMode = TrayIconMode.AppIcon Then
             AppNotifyIcon.Icon = Me.Icon
         Else
             ' The colour bands follow the number drawn on the icon: 26 to 100 uses Color1, 13 to
@@ -473,7 +473,7 @@ Partial Friend NotInheritable Class MainForm
         Using b As SolidBrush = New SolidBrush(c)
             Using bm As Bitmap = New Bitmap(16, 16, Drawing.Imaging.PixelFormat.Format32bppArgb)
                 Using g As Graphics = Graphics.FromImage(bm)
-                    Dim invert As Boolean = (flag = TrayIconMode.FreeMemory)
+                    Dim invert As Boolean = (iconMode = TrayIconMode.FreeMemory)
 
                     For i As Integer = from To [to]
                         g.Clear(Color.Transparent)
@@ -635,7 +635,7 @@ Partial Friend NotInheritable Class MainForm
         ' so the free share draws the memory in use.
         TrackingControl.AddSample(freePercent)
         ' icons is indexed by used percent in both number modes.
-        If flag <> TrayIconMode.AppIcon Then AppNotifyIcon.Icon = icons(100 - freePercent)
+        If iconMode <> TrayIconMode.AppIcon Then AppNotifyIcon.Icon = icons(100 - freePercent)
     End Sub
 
     Private Sub AppNotifyIcon_MouseMove(ByVal sender As Object, ByVal e As MouseEventArgs)
