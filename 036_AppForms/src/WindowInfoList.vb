@@ -30,11 +30,11 @@ Partial Friend NotInheritable Class WindowInfoList
 
         If Me.ShowAll Then
             For Each X As WindowRule In ShellWindow._pendingHooks
-                Me.AddIconA(X, False)
+                Me.AddRule(X, False)
             Next
         Else
             For Each X As WindowRule In ShellWindow._hookedWindows
-                Me.AddIconA(X, False)
+                Me.AddRule(X, False)
             Next
         End If
 
@@ -42,37 +42,37 @@ Partial Friend NotInheritable Class WindowInfoList
 
     End Sub
 
-    Private Overloads Sub AddIconA(ByVal Icon1 As WindowRule, ByVal Doclon As Boolean)
+    Private Overloads Sub AddRule(ByVal rule As WindowRule, ByVal clone As Boolean)
 
         Dim LVI As ListViewItem
 
         ' Pasted rules are cloned so the list never shares an object with the copy buffer.
-        If Doclon Then Icon1 = DirectCast(Icon1.Clone(), WindowRule)
+        If clone Then rule = DirectCast(rule.Clone(), WindowRule)
 
         'Update RAM data------------
-        Dim K As String
-        K = ListViewHelper2.UniqueName(Me.LV, Icon1.Name)
+        Dim uniqueName As String
+        uniqueName = ListViewHelper2.UniqueName(Me.LV, rule.Name)
 
         ' The rule name is overwritten with the text shown in the list, so the two always match.
-        Icon1.Name = K
+        rule.Name = uniqueName
 
-        LVI = Me.LV.Items.Add(K)
+        LVI = Me.LV.Items.Add(uniqueName)
 
-        LVI.SubItems.Add(Icon1.ClassName)
-        LVI.SubItems.Add(Icon1.Caption)
-        LVI.SubItems.Add(Icon1.Program)
+        LVI.SubItems.Add(rule.ClassName)
+        LVI.SubItems.Add(rule.Caption)
+        LVI.SubItems.Add(rule.Program)
 
         Try
             ' ImageIndex = Count - 1 works because images are cleared together with the items. If
             ' the icon cast fails, the row is still added with no image.
-            Me.SmallIcons.Images.Add(DirectCast(Icon1.Icon, System.Drawing.Image))
+            Me.SmallIcons.Images.Add(DirectCast(rule.Icon, System.Drawing.Image))
             LVI.ImageIndex = Me.SmallIcons.Images.Count - 1
         Catch
         End Try
 
-        LVI.Checked = Icon1.Enabled
+        LVI.Checked = rule.Enabled
 
-        LVI.Tag = Icon1
+        LVI.Tag = rule
     End Sub
 
     Private Sub SaveChanges(ByVal o As Object, ByVal e As EventArgs) Handles ButSave.Click
@@ -112,7 +112,7 @@ Partial Friend NotInheritable Class WindowInfoList
         NewLVI.SubItems.Add(String.Empty)
         NewLVI.SubItems.Add(String.Empty)
         NewLVI.SubItems.Add(String.Empty)
-        ' The three empty subitems keep SubItems(1) to (3) present, which H1 relies on.
+        ' The three empty subitems keep SubItems(1) to (3) present, which ShowRule relies on.
         NewLVI.Checked = True
         NewLVI.Tag = Ys
         updating = False
@@ -127,9 +127,9 @@ Partial Friend NotInheritable Class WindowInfoList
         DirectCast(Launcher.Host.MainForm, WindowManagerForm)._selectedItems.Clear()
 
         For Each X As ListViewItem In LV.SelectedItems
-            Dim K = DirectCast(X.Tag, WindowRule)
+            Dim rule = DirectCast(X.Tag, WindowRule)
 
-            DirectCast(Launcher.Host.MainForm, WindowManagerForm)._selectedItems.Add(K)
+            DirectCast(Launcher.Host.MainForm, WindowManagerForm)._selectedItems.Add(rule)
         Next
     End Sub
 
@@ -138,7 +138,7 @@ Partial Friend NotInheritable Class WindowInfoList
         updating = True
 
         For Each X As WindowRule In DirectCast(Launcher.Host.MainForm, WindowManagerForm)._selectedItems
-            Me.AddIconA(X, True)
+            Me.AddRule(X, True)
         Next
 
         updating = False
@@ -169,7 +169,7 @@ Partial Friend NotInheritable Class WindowInfoList
                         Me.SW.WindowName = ListViewHelper2.UniqueName(Me.LV, Me.SW.WindowName)
                     End If
 
-                    If Me.SW.ApplyToRule() Then H1(e.Item)
+                    If Me.SW.ApplyToRule() Then ShowRule(e.Item)
 
                     Me.SW.Rule = Nothing
                 End If
@@ -194,24 +194,24 @@ Partial Friend NotInheritable Class WindowInfoList
         End If
     End Sub
 
-    Private Shared Sub H1(ByVal item As ListViewItem)
-        Dim Icon1 = DirectCast(item.Tag, WindowRule)
-        item.Checked = Icon1.Enabled
+    Private Shared Sub ShowRule(ByVal item As ListViewItem)
+        Dim rule = DirectCast(item.Tag, WindowRule)
+        item.Checked = rule.Enabled
 
-        item.Text = Icon1.Name
+        item.Text = rule.Name
 
-        item.SubItems(1).Text = Icon1.ClassName
-        item.SubItems(2).Text = Icon1.Caption
-        item.SubItems(3).Text = Icon1.Program
+        item.SubItems(1).Text = rule.ClassName
+        item.SubItems(2).Text = rule.Caption
+        item.SubItems(3).Text = rule.Program
     End Sub
 
     Private Sub DuplicateSelectedIcon(ByVal o As Object, ByVal e As EventArgs) Handles ButDuplicate.Click
         updating = True
 
         For Each X As ListViewItem In LV.SelectedItems
-            Dim Icon1 = DirectCast(X.Tag, WindowRule)
+            Dim rule = DirectCast(X.Tag, WindowRule)
 
-            AddIconA(DirectCast(Icon1.Clone(), WindowRule), True)
+            AddRule(DirectCast(rule.Clone(), WindowRule), True)
         Next
 
         updating = False
