@@ -40,7 +40,7 @@ Partial Friend NotInheritable Class HashForm
         ' values must therefore run 0, 1, 2 and so on with no gaps.
         Me.CbBMethod.Items.AddRange([Enum].GetNames(GetType(MineLor.HashAlgorithm)))
         'Đọc sốc Regs
-        Dim args As CommandLineArgs = New CommandLineArgs(CType(Program.GetApplication, c.IApplicationHost).CommandLine)
+        Dim args As CommandLineArgs = New CommandLineArgs(Program.GetApplication.CommandLine)
         Dim index As Integer
         If args.HasName(SettingNames.HashArgument) Then
             index += 1
@@ -51,17 +51,17 @@ Partial Friend NotInheritable Class HashForm
             Catch
             End Try
         End If
-        Dim regk As Microsoft.Win32.RegistryKey = Program.GetApplication.Settings.Key
+        Dim settingsKey As Microsoft.Win32.RegistryKey = Program.GetApplication.Settings.Key
         If Me.CbBMethod.SelectedIndex < 0 Then
-            Me.CbBMethod.SelectedIndex = RegistryHelper.GetValue(regk, SettingNames.HashAlgorithmKey, 0, 0, 5)
+            Me.CbBMethod.SelectedIndex = RegistryHelper.GetValue(settingsKey, SettingNames.HashAlgorithmKey, 0, 0, 5)
         End If
-        Me.CBAutoHash.Checked = RegistryHelper.GetValue(Of Boolean)(regk, "AutoHash", False)
-        Me.CBAutoCopy.Checked = RegistryHelper.GetValue(Of Boolean)(regk, "AutoCopy", False)
-        Me.CBLower.Checked = RegistryHelper.GetValue(Of Boolean)(regk, "LowerCase", False)
-        regk = Nothing
+        Me.CBAutoHash.Checked = RegistryHelper.GetValue(Of Boolean)(settingsKey, "AutoHash", False)
+        Me.CBAutoCopy.Checked = RegistryHelper.GetValue(Of Boolean)(settingsKey, "AutoCopy", False)
+        Me.CBLower.Checked = RegistryHelper.GetValue(Of Boolean)(settingsKey, "LowerCase", False)
+        settingsKey = Nothing
         ' Only /HA is counted here, so the file must be the argument right after it. For example,
         ' "/HA=name C:\a.bin" gives index 1.
-        If CType(Program.GetApplication, c.IApplicationHost).CommandLine.Length > index Then Me.filePath = IO.Path.GetFullPath(CType(Program.GetApplication, c.IApplicationHost).CommandLine(index))
+        If Program.GetApplication.CommandLine.Length > index Then Me.filePath = IO.Path.GetFullPath(Program.GetApplication.CommandLine(index))
         If Me.filePath IsNot Nothing Then
             Refresh()
             Start()
@@ -92,13 +92,13 @@ Partial Friend NotInheritable Class HashForm
 
     Protected Overrides Sub OnFormClosed(ByVal e As FormClosedEventArgs)
         'Lưu Regs
-        Dim regk As Microsoft.Win32.RegistryKey = Program.GetApplication.Settings.Key
+        Dim settingsKey As Microsoft.Win32.RegistryKey = Program.GetApplication.Settings.Key
         ' The index is stored as is and read back on the next start.
-        regk.SetValue("HashAlgorithm", Me.CbBMethod.SelectedIndex)
-        regk.SetValue("AutoHash", Me.CBAutoHash.Checked)
-        regk.SetValue("AutoCopy", Me.CBAutoCopy.Checked)
-        regk.SetValue("LowerCase", Me.CBLower.Checked)
-        regk = Nothing
+        settingsKey.SetValue("HashAlgorithm", Me.CbBMethod.SelectedIndex)
+        settingsKey.SetValue("AutoHash", Me.CBAutoHash.Checked)
+        settingsKey.SetValue("AutoCopy", Me.CBAutoCopy.Checked)
+        settingsKey.SetValue("LowerCase", Me.CBLower.Checked)
+        settingsKey = Nothing
         If Me.worker IsNot Nothing Then Me.worker.Abort()
         MyBase.OnFormClosed(e)
     End Sub

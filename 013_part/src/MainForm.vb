@@ -22,7 +22,7 @@ Friend NotInheritable Class MainForm
         FormChrome.Apply(Me)
         ' The command line is applied after settings, language and theme, and before the base Load
         ' runs.
-        ApplyCommandLine(CType(Program.GetHost(), IApplicationHost).CommandLine)
+        ApplyCommandLine(Program.GetHost().CommandLine)
         MyBase.OnLoad(e)
     End Sub
     Public Sub ApplyCommandLine(ByVal Parts() As String)

@@ -30,7 +30,7 @@ Friend NotInheritable Class CopyPathForm
         Me.Sorter = ColumnSorter.Attach(LV, New ColumnSorter.ColumnKind() {ColumnSorter.ColumnKind.Text, ColumnSorter.ColumnKind.Boolean})
         FormRegistry.RegisterVisitor(Me)
         FormRegistry.FormProcessing(Me)
-        args = DirectCast(CommandLineLauncher.Context, c.IApplicationHost).CommandLine
+        args = CommandLineLauncher.Context.CommandLine
         If args.Length > 1 Then
             ' Index 0 is skipped. Every later argument becomes one row, whether or not the path
             ' exists.

@@ -19,8 +19,8 @@ Partial Friend NotInheritable Class HardLinkForm
 
         ' The clipboard is read only when a destination argument is given. It is split on CRLF,
         ' one path per line.
-        If CType(CommandLineLauncher.Context, c.IApplicationHost).CommandLine.Length = 2 Then
-            TBdest.Text = CType(CommandLineLauncher.Context, c.IApplicationHost).CommandLine(1)
+        If CommandLineLauncher.Context.CommandLine.Length = 2 Then
+            TBdest.Text = CommandLineLauncher.Context.CommandLine(1)
             Dim xLines() As String = ListViewHelper.SplitString(Clipboard.GetText, Convert.ToChar(13) & Convert.ToChar(10))
             For Each xLi As String In xLines
                 Dim xCon As String = xLi

@@ -99,7 +99,7 @@ Friend NotInheritable Class RunExForm
         Me.CbBpri.SelectedIndex = 3
         Me.CbBwinstyle.SelectedIndex = 1
 
-        Dim args = CType(CommandLineLauncher.Context, c.IApplicationHost).CommandLine
+        Dim args = CommandLineLauncher.Context.CommandLine
 
         If args.Length >= 2 Then
             Curfilepath = args(1)

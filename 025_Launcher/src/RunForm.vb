@@ -17,8 +17,8 @@ Partial Friend NotInheritable Class RunForm
         ' Index 3 and index 1 are the normal entries of their lists.
         CbBPriority.SelectedIndex = 3 ' Bình thường
         CbBWinStyle.SelectedIndex = 1 ' Bình thường
-        If CType(AppBootstrap.GetHost(), c.IApplicationHost).CommandLine.Length > 0 Then
-            IPath = CType(AppBootstrap.GetHost(), c.IApplicationHost).CommandLine(0)
+        If AppBootstrap.GetHost().CommandLine.Length > 0 Then
+            IPath = AppBootstrap.GetHost().CommandLine(0)
             ' Load fills the lists and Reg first, since LRegCmd builds the command from them.
             Load()
             LRegCmd(Nothing, Nothing)

@@ -10,7 +10,7 @@ Friend NotInheritable Class NotifierForm
         ' options are read from the command line instead.
         If Me.m_Content Is Nothing Then
             '---Load Arguments
-            Dim CmdList As String() = CType(Program.App, IApplicationHost).CommandLine
+            Dim CmdList As String() = Program.App.CommandLine
 
             Me.m_Content = New ScheduleOptions
             If ArgumentParser.HasSwitch(CmdList, "/Shutdown") Then
