@@ -224,47 +224,47 @@ Namespace Shell
 
         'Lấy đường dẫn đầy đủ của tiến trình bằng pid.
         Public Shared Function QueryProcessImagePath(Pid As Integer) As Object
-            Dim PC As IntPtr = KernelNative.OpenProcess(ProcessAccess.QueryLimitedInformation Or ProcessAccess.QueryInformation, False, Pid)
+            Dim processHandle As IntPtr = KernelNative.OpenProcess(ProcessAccess.QueryLimitedInformation Or ProcessAccess.QueryInformation, False, Pid)
             Dim MaxLen As Integer
-            Dim J As Boolean
+            Dim succeeded As Boolean
             Dim Buffer As String = New String(ChrW(0), 1024)
             ' MaxLen goes in as the buffer capacity and comes back as the number of characters
             ' written, so it is used as the substring length.
             MaxLen = Buffer.Length
-            J = KernelNative.QueryFullProcessImageName(PC, 0, Buffer, MaxLen)
-            KernelNative.CloseHandle(PC)
-            If J Then
+            succeeded = KernelNative.QueryFullProcessImageName(processHandle, 0, Buffer, MaxLen)
+            KernelNative.CloseHandle(processHandle)
+            If succeeded Then
                 Return Buffer.Substring(0, MaxLen)
             End If
             Throw New Win32Exception()
         End Function
 
         Public Shared Function GetProcessImageName(Pid As Integer) As Object
-            Dim PC As IntPtr = KernelNative.OpenProcess(ProcessAccess.QueryInformation, False, Pid)
-            Dim K As Integer
-            Dim Z As String = New String(ChrW(0), 1024)
-            ' K is the number of characters copied, or 0 on failure.
-            K = NativePsapi.GetProcessImageFileName(PC, Z, Z.Length) 'K = Kết quả.
-            KernelNative.CloseHandle(PC)
-            If K = 0 Then
+            Dim processHandle As IntPtr = KernelNative.OpenProcess(ProcessAccess.QueryInformation, False, Pid)
+            Dim length As Integer
+            Dim buffer As String = New String(ChrW(0), 1024)
+            ' length is the number of characters copied, or 0 on failure.
+            length = NativePsapi.GetProcessImageFileName(processHandle, buffer, buffer.Length)
+            KernelNative.CloseHandle(processHandle)
+            If length = 0 Then
                 Throw New Win32Exception()
             End If
             ' The result is an NT device path, for example \Device\HarddiskVolume1\Windows\x.exe,
             ' and is converted to drive-letter form.
-            Return DevicePathConverter.ConvertFromNtPath(Z.Substring(0, K))
+            Return DevicePathConverter.ConvertFromNtPath(buffer.Substring(0, length))
         End Function
 
         Public Shared Function GetProcessModulePath(Pid As Integer) As Object
-            Dim PC As IntPtr = KernelNative.OpenProcess(ProcessAccess.QueryInformation Or ProcessAccess.VMRead, False, Pid)
-            Dim K As Integer
-            Dim Z As String = New String(ChrW(0), 1024)
+            Dim processHandle As IntPtr = KernelNative.OpenProcess(ProcessAccess.QueryInformation Or ProcessAccess.VMRead, False, Pid)
+            Dim length As Integer
+            Dim buffer As String = New String(ChrW(0), 1024)
             ' IntPtr.Zero as module handle means the main executable, which needs VMRead access.
-            K = NativePsapi.GetModuleFileNameEx(PC, IntPtr.Zero, Z, Z.Length) 'K = Kết quả.
-            KernelNative.CloseHandle(PC)
-            If K = 0 Then
+            length = NativePsapi.GetModuleFileNameEx(processHandle, IntPtr.Zero, buffer, buffer.Length)
+            KernelNative.CloseHandle(processHandle)
+            If length = 0 Then
                 Throw New Win32Exception()
             End If
-            Return Z.Substring(0, K)
+            Return buffer.Substring(0, length)
         End Function
     End Class
 End Namespace

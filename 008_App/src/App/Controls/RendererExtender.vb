@@ -9,7 +9,7 @@ Public NotInheritable Class RendererExtender
     Inherits Component
     Implements IExtenderProvider
 
-    Private DT As New Dictionary(Of ToolStrip, MenuSide)
+    Private renderers As New Dictionary(Of ToolStrip, MenuSide)
 
     Public Function CanExtend(extendee As Object) As Boolean Implements IExtenderProvider.CanExtend
         Return TypeOf extendee Is ToolStrip
@@ -18,14 +18,14 @@ Public NotInheritable Class RendererExtender
     <DefaultValue(GetType(MenuSide), "Left")>
     Public Function GetRenderer(strip As ToolStrip) As MenuSide
         ' Strips that were never set report Left.
-        If DT.ContainsKey(strip) Then Return DT(strip)
+        If renderers.ContainsKey(strip) Then Return renderers(strip)
         Return MenuSide.Left
     End Function
     Public Sub SetRenderer(strip As ToolStrip, value As MenuSide)
-        If DT.ContainsKey(strip) Then
-            DT(strip) = value
+        If renderers.ContainsKey(strip) Then
+            renderers(strip) = value
         Else
-            DT.Add(strip, value)
+            renderers.Add(strip, value)
         End If
 
         ' Left clears the custom renderer. Right uses the themed renderer only when
