@@ -168,16 +168,16 @@ Friend NotInheritable Class MainForm
             Dim Rs As String
             While reader.EndOfStream = False
                 Dim temp As String = reader.ReadLine
-                Dim num As Integer = temp.IndexOf("=")
-                Dim num2 As Integer = temp.LastIndexOf("=")
+                Dim firstEquals As Integer = temp.IndexOf("=")
+                Dim lastEquals As Integer = temp.LastIndexOf("=")
                 ' The name is taken up to the first "=" and the path after the last "=". So a name
                 ' must not contain "=", but the middle key may. For example, "A=B=\d\1_B.cab"
                 ' gives name A, key B, file BMdirectory + "\d\1_B.cab".
-                Dim name As String = temp.Substring(0, num)
-                Rs = temp.Substring(num + 1, (num2 - num) - 1)
+                Dim name As String = temp.Substring(0, firstEquals)
+                Rs = temp.Substring(firstEquals + 1, (lastEquals - firstEquals) - 1)
                 ' The stored path is relative to BMdirectory, so backups still resolve after they
                 ' are moved to a new folder.
-                Dim Sp As String = BMdirectory + temp.Substring(num2 + 1)
+                Dim Sp As String = BMdirectory + temp.Substring(lastEquals + 1)
                 Dim lvi As ListViewItem = LVfile.Items.Add(name)
                 lvi.SubItems.Add(Rs)
                 lvi.SubItems.Add(Sp)

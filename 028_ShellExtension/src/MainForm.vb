@@ -7,7 +7,7 @@ Imports ComponentFactory.Krypton.Toolkit
 Partial Friend NotInheritable Class MainForm
     Implements IMenuVisitor
 
-    Private sw As Boolean
+    Private loading As Boolean
     Private ci As RegistrySettings
     Private Shared ReadOnly guids() As String = {"{26121986-0000-0000-0000-000000000001}", _
                                            "{26121986-0000-0000-0000-000000000021}", _
@@ -38,11 +38,11 @@ Partial Friend NotInheritable Class MainForm
     End Sub
 
     ''' <summary>
-    ''' sw is True while controls are filled from stored settings, so the change handlers skip
+    ''' loading is True while controls are filled from stored settings, so the change handlers skip
     ''' their writes and do not mark the cache.
     ''' </summary>
     Private Sub LoadSettings()
-        sw = True
+        loading = True
         ci.LoadControls()
         CBCMCustomOnRoot.Checked = RegistryHelper.GetSubKeyValue(HandlerKeys.ContextMenuHandlerKey, "CustomMenu", "ShowOnRoot", False)
         If RegistryHelper.GetValue(Of Boolean)(HandlerKeys.ContextMenuHandlerKey, "AdvancedCustomization", False) Then
@@ -50,12 +50,12 @@ Partial Friend NotInheritable Class MainForm
         Else
             RBCMSimple.Checked = True
         End If
-        ' reload sets sw back to False when it ends, so the two editor reloads below run with
-        ' sw already False.
+        ' reload sets loading back to False when it ends, so the two editor reloads below run with
+        ' loading already False.
         reload()
         simpleMenuEditor.ReloadMenu()
         advancedMenuEditor.ReloadMenu()
-        sw = False
+        loading = False
     End Sub
 #End Region
 
@@ -64,28 +64,28 @@ Partial Friend NotInheritable Class MainForm
     ''' Only the cache is marked here; the values bound through ci are not written by this
     ''' handler.
     ''' </summary>
-    Private Sub MenuOptionChanged(ByVal A_0 As Object, ByVal A_1 As EventArgs) Handles CBShowIcon.CheckedChanged, CBShowDesc.CheckedChanged, CBOwnerDraw.CheckedChanged
-        If sw = False Then ContextMenuExtension.MarkCacheForUpdate()
+    Private Sub MenuOptionChanged(ByVal sender As Object, ByVal e As EventArgs) Handles CBShowIcon.CheckedChanged, CBShowDesc.CheckedChanged, CBOwnerDraw.CheckedChanged
+        If loading = False Then ContextMenuExtension.MarkCacheForUpdate()
     End Sub
 
-    Private Sub CustomOnRoot(ByVal A_0 As Object, ByVal A_1 As EventArgs) Handles CBCMCustomOnRoot.CheckedChanged
-        If sw = False Then
+    Private Sub CustomOnRoot(ByVal sender As Object, ByVal e As EventArgs) Handles CBCMCustomOnRoot.CheckedChanged
+        If loading = False Then
             RegistryHelper.SetSubKeyValue(HandlerKeys.ContextMenuHandlerKey, "CustomMenu", "ShowOnRoot", CBCMCustomOnRoot.Checked)
             ContextMenuExtension.MarkCacheForUpdate()
         End If
     End Sub
 
-    Private Sub ShowLinkMenu(ByVal A_0 As Object, ByVal A_1 As EventArgs) Handles RBCMAdvanced.CheckedChanged, RBCMSimple.CheckedChanged
+    Private Sub ShowLinkMenu(ByVal sender As Object, ByVal e As EventArgs) Handles RBCMAdvanced.CheckedChanged, RBCMSimple.CheckedChanged
         ' A radio switch raises CheckedChanged on both buttons, so acting only for the sender
         ' that became checked writes the mode once per switch.
-        If sw = False AndAlso CType(A_0, KryptonRadioButton).Checked Then
+        If loading = False AndAlso CType(sender, KryptonRadioButton).Checked Then
             HandlerKeys.ContextMenuHandlerKey.SetValue("AdvancedCustomization", RBCMAdvanced.Checked)
             ContextMenuExtension.MarkCacheForUpdate()
         End If
     End Sub
 
     Private Sub reload()
-        sw = True
+        loading = True
         CBse.Checked = HasCLSIDS
         CBCM.Checked = ContextMenuExtension.IsServerRegistered()
         CBCmLnk.Checked = ContextMenuExtension.IsLinkRegistered()
@@ -100,13 +100,13 @@ Partial Friend NotInheritable Class MainForm
             ColumnHandler.SetMaxFileSize(10)
         End If
         ' Setting Value outside Minimum..Maximum throws, so the stored size is clamped first;
-        ' a stored 5000 shows as 1000, and the clamped value is not written back because sw is
+        ' a stored 5000 shows as 1000, and the clamped value is not written back because loading is
         ' still True.
         NUDCSsize.Value = Math.Min(NUDCSsize.Maximum, Math.Max(NUDCSsize.Minimum, New Decimal(ColumnHandler.GetMaxFileSize())))
         ' The stored method is used as an index into the combo list, Adler at 0 through SHA512
         ' at 6, so that list order must match what ColumnHandler stores.
         CbBCs.SelectedIndex = ColumnHandler.GetChecksumMethod()
-        sw = False
+        loading = False
     End Sub
 
     ''' <summary>
@@ -125,10 +125,10 @@ Partial Friend NotInheritable Class MainForm
     End Property
 #End Region
 #Region "TẠB CONTEXT MENU"
-    Private Sub ChangeShellExt(ByVal A_0 As System.Object, ByVal A_1 As System.EventArgs) Handles CBse.CheckedChanged
-        If sw = False Then _
+    Private Sub ChangeShellExt(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CBse.CheckedChanged
+        If loading = False Then _
             RegisterClsids(CBse.Checked)
-        ' reload runs even while sw is set, so the box and the other controls show the
+        ' reload runs even while loading is set, so the box and the other controls show the
         ' registry state read back after the register call.
         reload()
     End Sub
@@ -155,8 +155,8 @@ Partial Friend NotInheritable Class MainForm
         End Try
     End Sub
 
-    Private Sub CheckAdmin(ByVal A_0 As Object, ByVal A_1 As EventArgs) Handles CBCM.CheckedChanged
-        If sw = False Then
+    Private Sub CheckAdmin(ByVal sender As Object, ByVal e As EventArgs) Handles CBCM.CheckedChanged
+        If loading = False Then
             Try
                 ContextMenuExtension.SetServerRegistration(CBCM.Checked)
             Catch ex As Exception
@@ -165,23 +165,23 @@ Partial Friend NotInheritable Class MainForm
         End If
     End Sub
 
-    Private Sub CMLnk(ByVal A_0 As Object, ByVal A_1 As EventArgs) Handles CBCmLnk.CheckedChanged
-        If sw = False Then ContextMenuExtension.SetLinkRegistration(CBCmLnk.Checked)
+    Private Sub CMLnk(ByVal sender As Object, ByVal e As EventArgs) Handles CBCmLnk.CheckedChanged
+        If loading = False Then ContextMenuExtension.SetLinkRegistration(CBCmLnk.Checked)
     End Sub
 #End Region
 #Region "Checksum"
-    Private Sub ChangeSize(ByVal A_0 As Object, ByVal A_1 As EventArgs) Handles NUDCSsize.ValueChanged
+    Private Sub ChangeSize(ByVal sender As Object, ByVal e As EventArgs) Handles NUDCSsize.ValueChanged
         ' CInt takes the whole count of MB shown in the box.
-        If sw = False Then ColumnHandler.SetMaxFileSize(CInt(NUDCSsize.Value))
+        If loading = False Then ColumnHandler.SetMaxFileSize(CInt(NUDCSsize.Value))
     End Sub
 
-    Private Sub CbBCs_SelectedIndexChanged(ByVal A_0 As Object, ByVal A_1 As EventArgs) Handles CbBCs.SelectedIndexChanged
-        If sw = False Then ColumnHandler.SetChecksumMethod(CbBCs.SelectedIndex)
+    Private Sub CbBCs_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) Handles CbBCs.SelectedIndexChanged
+        If loading = False Then ColumnHandler.SetChecksumMethod(CbBCs.SelectedIndex)
     End Sub
 #End Region
 #Region " ix : IO & Speed"
-    Private Sub IOJt(ByVal A_0 As Object, ByVal A_1 As EventArgs) Handles CBIOJt.CheckedChanged
-        If sw = False Then
+    Private Sub IOJt(ByVal sender As Object, ByVal e As EventArgs) Handles CBIOJt.CheckedChanged
+        If loading = False Then
             Try
                 JunctionOverlay.SetRegistered(CBIOJt.Checked)
             Catch ex As Exception
@@ -190,8 +190,8 @@ Partial Friend NotInheritable Class MainForm
         End If
     End Sub
 
-    Private Sub cIOH(ByVal A_0 As Object, ByVal A_1 As EventArgs) Handles CBIOHl.CheckedChanged
-        If sw = False Then
+    Private Sub cIOH(ByVal sender As Object, ByVal e As EventArgs) Handles CBIOHl.CheckedChanged
+        If loading = False Then
             Try
                 HardLinkOverlay.SetRegistered(CBIOHl.Checked)
             Catch ex As Exception
@@ -200,8 +200,8 @@ Partial Friend NotInheritable Class MainForm
         End If
     End Sub
 
-    Private Sub cIOAsm(ByVal A_0 As Object, ByVal A_1 As EventArgs) Handles CBIOAsm.CheckedChanged
-        If sw = False Then
+    Private Sub cIOAsm(ByVal sender As Object, ByVal e As EventArgs) Handles CBIOAsm.CheckedChanged
+        If loading = False Then
             Try
                 AssemblyOverlay.SetRegistered(CBIOAsm.Checked)
             Catch ex As Exception
@@ -210,15 +210,15 @@ Partial Friend NotInheritable Class MainForm
         End If
     End Sub
 
-    Private Sub cAsmFilter(ByVal A_0 As Object, ByVal A_1 As EventArgs) Handles CBIOAsmFilter.CheckedChanged
-        If sw = False Then AssemblyOverlay.SetEnableFilter(CBIOAsmFilter.Checked)
+    Private Sub cAsmFilter(ByVal sender As Object, ByVal e As EventArgs) Handles CBIOAsmFilter.CheckedChanged
+        If loading = False Then AssemblyOverlay.SetEnableFilter(CBIOAsmFilter.Checked)
     End Sub
 
     ''' <summary>
-    ''' A click is not guarded by sw, so the filter is written on every press, even when it is
+    ''' A click is not guarded by loading, so the filter is written on every press, even when it is
     ''' empty.
     ''' </summary>
-    Private Sub SetFilerAsm(ByVal A_0 As Object, ByVal A_1 As EventArgs) Handles ButIOAsmFilter.Click
+    Private Sub SetFilerAsm(ByVal sender As Object, ByVal e As EventArgs) Handles ButIOAsmFilter.Click
         Dim TBT As String = TBIOAsmFilter.Text
         ' Pipes at either end are removed before separators are collapsed, so "|exe|dll|" is
         ' saved as "exe|dll".
@@ -227,12 +227,12 @@ Partial Friend NotInheritable Class MainForm
         AssemblyOverlay.SetFilter(TBT)
     End Sub
 
-    Private Sub RtExplr(ByVal A_0 As Object, ByVal A_1 As EventArgs) Handles ButRtExplr.Click
+    Private Sub RtExplr(ByVal sender As Object, ByVal e As EventArgs) Handles ButRtExplr.Click
         ShellHelper.RestartExplorer()
     End Sub
 
-    Private Sub ChecksumContentMenu(ByVal A_0 As Object, ByVal A_1 As EventArgs) Handles CBCH.CheckedChanged
-        If sw = False Then
+    Private Sub ChecksumContentMenu(ByVal sender As Object, ByVal e As EventArgs) Handles CBCH.CheckedChanged
+        If loading = False Then
             Try
                 ColumnHandler.SetColumnHandlerRegistered(CBCH.Checked)
             Catch ex As Exception
@@ -243,10 +243,10 @@ Partial Friend NotInheritable Class MainForm
 #End Region
 
 #Region "IExplorerSelector"
-    Private Sub SelectionChanged(ByVal A_0 As ConfigNode) Implements IMenuVisitor.Visit
+    Private Sub SelectionChanged(ByVal node As ConfigNode) Implements IMenuVisitor.Visit
     End Sub
 
-    Private Sub SelectionChanging(ByVal A_0 As ConfigNode) Implements IMenuVisitor.Leave
+    Private Sub SelectionChanging(ByVal node As ConfigNode) Implements IMenuVisitor.Leave
     End Sub
 
     Private Function GetSelectorName() As String Implements IMenuVisitor.GetName

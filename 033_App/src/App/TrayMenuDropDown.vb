@@ -25,9 +25,9 @@ Friend Class TrayMenuDropDown
         Private Shared ReadOnly TopGradientBrush As LinearGradientBrush = New LinearGradientBrush(New Rectangle(0, 0, 1, 15), TopGradientStartColor, TopGradientEndColor, LinearGradientMode.Vertical)
         Private Shared ReadOnly BodyBrush As SolidBrush = New SolidBrush(BodyColor)
 
-        Protected Overrides Sub OnRenderToolStripBackground(ByVal A_0 As ToolStripRenderEventArgs)
-            Dim bounds As New Rectangle(System.Drawing.Point.Empty, A_0.ToolStrip.Size)
-            With A_0.Graphics
+        Protected Overrides Sub OnRenderToolStripBackground(ByVal e As ToolStripRenderEventArgs)
+            Dim bounds As New Rectangle(System.Drawing.Point.Empty, e.ToolStrip.Size)
+            With e.Graphics
                 .FillRectangle(TopGradientBrush, 0, 0, bounds.Width, 15)
                 ' The top and bottom bands take 15 pixels each, so height 100 leaves a 70-pixel
                 ' body, and 30 or less leaves none.
@@ -53,13 +53,13 @@ Friend Class TrayMenuDropDown
     Public ReadOnly MenuStrip As System.Windows.Forms.ToolStrip
 
 
-    Protected Overrides Sub OnOpening(ByVal A_0 As System.ComponentModel.CancelEventArgs)
+    Protected Overrides Sub OnOpening(ByVal e As System.ComponentModel.CancelEventArgs)
         ' The window goes to the foreground before the drop-down opens.
         NativeWindowHelper.SetForegroundWindow(Me.Handle)
         ' AutoSize is off, so the size comes from the content on every opening, with 300x300
         ' offered to the flow layout.
         Me.MenuStrip.Size = Me.MenuStrip.GetPreferredSize(New Size(300, 300))
-        MyBase.OnOpening(A_0)
+        MyBase.OnOpening(e)
     End Sub
 
     Public Sub New()
@@ -85,8 +85,8 @@ Friend Class TrayMenuDropDown
             Me.ShowItemToolTips = False
         End Sub
 
-        Protected Overrides Sub OnMouseMove(ByVal A_0 As MouseEventArgs)
-            Dim itemAt As ToolStripItem = Me.GetItemAt(A_0.Location)
+        Protected Overrides Sub OnMouseMove(ByVal e As MouseEventArgs)
+            Dim itemAt As ToolStripItem = Me.GetItemAt(e.Location)
             If itemAt Is Nothing Then
                 ' Clearing the item lets re-entering the same item show its tip again.
                 Me.hoveredItem = Nothing
@@ -99,7 +99,7 @@ Friend Class TrayMenuDropDown
                 End If
             End If
             ' The base handler still runs so the strip's own mouse handling is kept.
-            MyBase.OnMouseMove(A_0)
+            MyBase.OnMouseMove(e)
         End Sub 'OnMouseMove
 
     End Class
