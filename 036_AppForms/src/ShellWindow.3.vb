@@ -593,14 +593,14 @@ Partial Friend NotInheritable Class ShellWindow
         Private Shared _icon As Bitmap
 
         ''' <summary>
-        ''' Only two messages matter. &amp;H7E rebuilds the map layout. &amp;H1A refreshes the map
+        ''' Only two messages matter. WM_DISPLAYCHANGE rebuilds the map layout. WM_SETTINGCHANGE refreshes the map
         ''' only when its WParam is NotifyCode.SPI_SETDESKWALLPAPER and the mode is OnWallpaperChange.
         ''' </summary>
         Private Shared Sub OnWindowMessage(ByRef m As Message)
             Select Case CType(m.Msg, WindowMessage)
-                Case CType(&H7E, WindowMessage)
+                Case WindowMessage.WM_DISPLAYCHANGE
                     _monitorMap.UpdateLayout()
-                Case CType(&H1A, WindowMessage)
+                Case WindowMessage.WM_SETTINGCHANGE
                     Select Case CType(CInt(m.WParam), NotifyCode)
                         Case NotifyCode.SPI_SETDESKWALLPAPER
                             If _printScreenMode = PrintScreenMode.OnWallpaperChange Then
@@ -678,9 +678,9 @@ Partial Friend NotInheritable Class ShellWindow
         End Sub
 
         Private Sub MoveToMonitor(ByVal region As ScreenRegion)
-            ' Mode d is used only when keep-ratio is on and Owner.HasStyle reports the &H40000 style;
+            ' Mode d is used only when keep-ratio is on and Owner.HasStyle reports the WS_THICKFRAME style;
             ' otherwise mode c. OnAction repeats the same rule.
-            If Me._keepRatio = True AndAlso Owner.HasStyle(CType(&H40000, WindowFrameStyle)) = True Then
+            If Me._keepRatio = True AndAlso Owner.HasStyle(WindowFrameStyle.WS_THICKFRAME) = True Then
                 Window.MoveToMonitor(region, True)
             Else
                 Window.MoveToMonitor(region, False)
@@ -691,7 +691,7 @@ Partial Friend NotInheritable Class ShellWindow
             Select Case menuItemClickType
                 Case Feature.Trigger.MenuItem
                     Dim region As ScreenRegion = CType(CType(param, MenuEntry).Tag, ScreenRegion)
-                    If Me._keepRatio = True AndAlso Owner.HasStyle(CType(&H40000, WindowFrameStyle)) = True Then
+                    If Me._keepRatio = True AndAlso Owner.HasStyle(WindowFrameStyle.WS_THICKFRAME) = True Then
                         Window.MoveToMonitor(region, True)
                     Else
                         Window.MoveToMonitor(region, False)
