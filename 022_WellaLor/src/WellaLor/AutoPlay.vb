@@ -2,38 +2,38 @@ Namespace WellaLor
 Public Class AutoPlay
     ''' <Xet toan bo registry trong cac hien>
     Dim tam As String
-    Dim s1, s2 As String
+    Dim driveTypeBits, driveBits As String
     'Xet thu tu cac phan tu o day
     'Day trang thai cac drive ko tu dong chay
-    Dim a1() As CheckBox
+    Dim driveTypeBoxes() As CheckBox
     'Day trang thai cac drive ko tu dong chay o phia huong dan
-    Dim a2() As CheckBox
+    Dim driveBoxes() As CheckBox
     Private Sub AutoRun_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load 'loading form
-        a1 = New CheckBox() {CBdt0, CBdt1, CBdt2, CBdt3, CBdt4, CBdt5, CBdt6, CBdt7}
-        a2 = New CheckBox() {CBd0, CBd1, CBd2, CBd3, CBd4, CBd5, CBd6, CBd7, CBd8, CBd9, CBd10, CBd11, CBd12, CBd13, CBd14, CBd15, CBd16, CBd17, CBd18, CBd19, CBd20, CBd21, CBd22, CBd23, CBd24, CBd25}
+        driveTypeBoxes = New CheckBox() {CBdt0, CBdt1, CBdt2, CBdt3, CBdt4, CBdt5, CBdt6, CBdt7}
+        driveBoxes = New CheckBox() {CBd0, CBd1, CBd2, CBd3, CBd4, CBd5, CBd6, CBd7, CBd8, CBd9, CBd10, CBd11, CBd12, CBd13, CBd14, CBd15, CBd16, CBd17, CBd18, CBd19, CBd20, CBd21, CBd22, CBd23, CBd24, CBd25}
         Dim k As Integer
         Try
-            s1 = doi10_2(ndtar, 8)
+            driveTypeBits = doi10_2(ndtar, 8)
         Catch
             ' Only the first byte of a binary value is used.
             Dim tample() As Byte = CType(ndtar, Byte())
-            s1 = doi10_2(tample(0), 8)
+            driveTypeBits = doi10_2(tample(0), 8)
         End Try
         For k = 0 To 7
             ' A checked box means the bit is 0. A set bit turns autorun off for that drive type,
-            ' so s1(7 - k) is bit k.
-            a1(k).Checked = (s1(7 - k) = "0")
+            ' so driveTypeBits(7 - k) is bit k.
+            driveTypeBoxes(k).Checked = (driveTypeBits(7 - k) = "0")
         Next k
         Try
-            s2 = doi10_2(ndar, 26)
+            driveBits = doi10_2(ndar, 26)
         Catch
             Dim tample() As Byte = CType(ndar, Byte())
             ' Binary value read little-endian: the low 2 bits of byte 3, then bytes 2, 1 and 0,
             ' give 26 bits in all.
-            s2 = doi10_2(tample(3), 2) + doi10_2(tample(2), 8) + doi10_2(tample(1), 8) + doi10_2(tample(0), 8)
+            driveBits = doi10_2(tample(3), 2) + doi10_2(tample(2), 8) + doi10_2(tample(1), 8) + doi10_2(tample(0), 8)
         End Try
         For k = 0 To 25
-            a2(k).Checked = (s2(25 - k) = "0")
+            driveBoxes(k).Checked = (driveBits(25 - k) = "0")
         Next k
     End Sub
     Function doi10_2(ByVal n As Integer, ByVal bit As Integer) As String 'doi so n[0,2^5 -1] sang nhi phan
@@ -65,16 +65,16 @@ Public Class AutoPlay
         Return dem
     End Function
     Private Sub Butdtar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Butdtar.Click
-        s1 = ""
+        driveTypeBits = ""
         For index = 7 To 0 Step -1
-            s1 += (CInt(a1(index).Checked)).ToString
+            driveTypeBits += (CInt(driveTypeBoxes(index).Checked)).ToString
         Next index
         ' CInt(True) is -1, so each checked box gives "-1" and each unchecked box gives "0". The
         ' replacements must run in this order: unchecked "0" becomes "1" first, then "-1" becomes
         ' "0". For example, checked then unchecked gives "-10", then "-11", then "01".
-        s1 = s1.Replace("0", "1").Replace("-1", "0")
+        driveTypeBits = driveTypeBits.Replace("0", "1").Replace("-1", "0")
         Try
-            ndtar = doi2_10(s1)
+            ndtar = doi2_10(driveTypeBits)
         Catch ex As Exception
             If ex.GetType().Name = "SecurityException" Or ex.GetType().Name = "UnauthorizedAccessException" Then
                 MessageBox.Show(exc)
@@ -85,12 +85,12 @@ Public Class AutoPlay
         End Try
     End Sub
     Private Sub Butdar_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Butdar.Click
-        s2 = ""
+        driveBits = ""
         For index = 25 To 0 Step -1
-            s2 += (CInt(a2(index).Checked)).ToString
+            driveBits += (CInt(driveBoxes(index).Checked)).ToString
         Next index
-        s2 = s2.Replace("0", "1").Replace("-1", "0")
-        Try : ndar = doi2_10(s2)
+        driveBits = driveBits.Replace("0", "1").Replace("-1", "0")
+        Try : ndar = doi2_10(driveBits)
         Catch ex As Exception
             If ex.GetType().Name = "SecurityException" Or ex.GetType().Name = "UnauthorizedAccessException" Then
                 MessageBox.Show(exc)
@@ -101,13 +101,13 @@ Public Class AutoPlay
         End Try
     End Sub
     Private Sub Butselectall_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Butselectall.Click
-        For l As Integer = 0 To 25 : a2(l).Checked = True : Next
+        For l As Integer = 0 To 25 : driveBoxes(l).Checked = True : Next
     End Sub
     Private Sub Butdeselectall_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Butdeselectall.Click
-        For l As Integer = 0 To 25 : a2(l).Checked = False : Next
+        For l As Integer = 0 To 25 : driveBoxes(l).Checked = False : Next
     End Sub
     Private Sub Butinvert_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Butinvert.Click
-        For l As Integer = 0 To 25 : a2(l).Checked = Not (a2(l).Checked) : Next
+        For l As Integer = 0 To 25 : driveBoxes(l).Checked = Not (driveBoxes(l).Checked) : Next
     End Sub
     'NoDriveTypeAutoRun
     Public Property ndtar() As Object
