@@ -53,13 +53,7 @@ Public Class GroupArranger
 				' CountGroups holds the highest group still in use, and only removing a control of
 				' that group lowers it. For example, with groups {1, 3}, removing 3 gives 1.
 				If ClosingGroup = Me.CountGroups Then
-					Me.CountGroups = 0
-					
-					For Each p As ArrangeInfo In Me.ControlProperties.Values
-						If p.Group > Me.CountGroups Then
-							Me.CountGroups = p.Group
-						End If
-					Next p
+					RecountGroups()
 				End If
 			End If
 		Else
@@ -70,12 +64,7 @@ Public Class GroupArranger
 					AddHandler Control_.SizeChanged, AddressOf Group_SizeChanged
 				End If
 				
-				Me.CountGroups = 0
-				For Each p As ArrangeInfo In Me.ControlProperties.Values
-					If p.Group > Me.CountGroups Then
-						Me.CountGroups = p.Group
-					End If
-				Next p
+				RecountGroups()
 			Else
 				Me.ControlProperties.Add(Control_, New ArrangeInfo(Group, 0))
 				AddHandler Control_.SizeChanged, AddressOf Group_SizeChanged
@@ -85,6 +74,18 @@ Public Class GroupArranger
 				End If
 			End If
 		End If
+	End Sub
+	
+	''' <summary>
+	''' Sets CountGroups to the highest group still in use.
+	''' </summary>
+	Private Sub RecountGroups()
+		Me.CountGroups = 0
+		For Each p As ArrangeInfo In Me.ControlProperties.Values
+			If p.Group > Me.CountGroups Then
+				Me.CountGroups = p.Group
+			End If
+		Next p
 	End Sub
 	
 	<DefaultValue(0)> _
