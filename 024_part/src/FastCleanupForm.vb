@@ -1,6 +1,5 @@
 Imports Microsoft.Win32
 Imports System.IO, System.Environment
-Imports System.Collections.Generic
 
 ''' <summary>
 ''' Row indexes in LV are tied to SS, and each row's Tag names its saved checkbox value and its
