@@ -167,18 +167,25 @@ Public Class HiveToolsTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Chooses the System hive on the import page and imports the chosen file into it.
+    ''' </summary>
+    Private Shared Sub ImportChosenFile(ByVal run As ProgramRun, ByVal chosen As String)
+        run.Do(Sub(f)
+                   Find(Of TabControl)(f, "TC").SelectedIndex = 2
+                   List(f, "LVcustom").Items.Cast(Of ListViewItem).First(Function(i) i.Text = System).Selected = True
+                   Find(Of RadioButton)(f, "RB2").Checked = True
+                   Find(Of TextBox)(f, "TB3").Text = chosen
+                   ProgramRun.Call(f, "ButtonDoCU_Click", Nothing, EventArgs.Empty)
+               End Sub)
+    End Sub
+
     <Fact>
     Public Sub ImportCopiesTheChosenFileBesideTheHive()
         Dim chosen As String = Path.Combine(_root, "chosen.hiv")
         File.WriteAllText(chosen, "chosen")
         Using run As ProgramRun = Start(Sub() App.Program.Main(New String() {}))
-            run.Do(Sub(f)
-                       Find(Of TabControl)(f, "TC").SelectedIndex = 2
-                       List(f, "LVcustom").Items.Cast(Of ListViewItem).First(Function(i) i.Text = System).Selected = True
-                       Find(Of RadioButton)(f, "RB2").Checked = True
-                       Find(Of TextBox)(f, "TB3").Text = chosen
-                       ProgramRun.Call(f, "ButtonDoCU_Click", Nothing, EventArgs.Empty)
-                   End Sub)
+            ImportChosenFile(run, chosen)
             ProgramRun.WaitUntil(Function() File.Exists(_hive & ".tmp"))
             Assert.Equal(_hive, run.Get(Function(f) Find(Of TextBox)(f, "TB1").Text))
         End Using
@@ -191,13 +198,7 @@ Public Class HiveToolsTests
         File.WriteAllText(_hive & ".tmp", "from an earlier import")
         File.WriteAllText(_hive & ".bak", "from an earlier import")
         Using run As ProgramRun = Start(Sub() App.Program.Main(New String() {}))
-            run.Do(Sub(f)
-                       Find(Of TabControl)(f, "TC").SelectedIndex = 2
-                       List(f, "LVcustom").Items.Cast(Of ListViewItem).First(Function(i) i.Text = System).Selected = True
-                       Find(Of RadioButton)(f, "RB2").Checked = True
-                       Find(Of TextBox)(f, "TB3").Text = chosen
-                       ProgramRun.Call(f, "ButtonDoCU_Click", Nothing, EventArgs.Empty)
-                   End Sub)
+            ImportChosenFile(run, chosen)
             ProgramRun.WaitUntil(Function() Not File.Exists(_hive & ".bak"))
             Assert.Equal("chosen", File.ReadAllText(_hive & ".tmp"))
         End Using
