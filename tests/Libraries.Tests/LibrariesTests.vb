@@ -8,6 +8,7 @@ Imports TestKit
 ''' </summary>
 Public Class LibrariesTests
     Private Const StartCenterKey As String = "Software\SampleVendor\WellaLor\StartCenter"
+    Private Const HelperKey As String = "Software\SampleVendor\RegistryHelperTest"
 
     Private Shared Function ShowOptions() As ProgramRun
         Return New ProgramRun(Sub() Call New c.f.ApplicationHost(New String() {}, GetType(App.Forms.OptionsForm), ApplicationName.StartCenter).Run())
@@ -90,6 +91,16 @@ Public Class LibrariesTests
         Dim root As New Shell.ConfigNode() With {.Name = "app"}
         root.Childs.AddNode(New Shell.ConfigNode() With {.Name = "ui"})
         Assert.Equal("[app]" & Environment.NewLine & "[app.ui]" & Environment.NewLine, New Shell.ConfigNode.IniParser().ToIniString(root, True))
+    End Sub
+
+    <Fact>
+    Public Sub CopyingARegistryValueKeepsItInTheSourceKey()
+        Registry.CurrentUser.DeleteSubKeyTree(HelperKey, False)
+        Registry.CurrentUser.CreateSubKey(HelperKey & "\From").SetValue("Name", "text")
+        Shell.RegistryHelper.CopyValue("HKEY_CURRENT_USER\" & HelperKey & "\From", "HKEY_CURRENT_USER\" & HelperKey & "\To", "Name")
+        Assert.Equal("text", Registry.CurrentUser.OpenSubKey(HelperKey & "\To").GetValue("Name"))
+        Assert.Equal("text", Registry.CurrentUser.OpenSubKey(HelperKey & "\From").GetValue("Name"))
+        Registry.CurrentUser.DeleteSubKeyTree(HelperKey)
     End Sub
 
     ''' <summary>

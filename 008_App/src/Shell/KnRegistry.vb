@@ -392,7 +392,6 @@ Public NotInheritable Class RegistryHelper
         Dim value As [Byte](), valueType As Microsoft.Win32.RegistryValueKind
         value = QueryBinaryValue(sourceKeyName, valueName, valueType)
         SetRawValue(destinationKeyName, valueName, value, valueType)
-        DeleteValues(sourceKeyName, valueName)
     End Sub
 
     Public Shared Function GetValueAs(Of T)(ByVal keyName As String, ByVal valueName As String) As T
