@@ -103,6 +103,21 @@ Public Class LibrariesTests
         Registry.CurrentUser.DeleteSubKeyTree(HelperKey)
     End Sub
 
+    <Fact>
+    Public Sub BooleansStoredAsTextReadAsTheyWereWritten()
+        Dim keyName As String = "HKEY_CURRENT_USER\" & HelperKey
+        Registry.CurrentUser.DeleteSubKeyTree(HelperKey, False)
+        Shell.RegistryHelper.SetValueIf(False, keyName, "Off", "1", "0")
+        Shell.RegistryHelper.SetValueIf(True, keyName, "On", "1", "0")
+        Shell.RegistryHelper.SetValueIf(True, keyName, "Stored", True, False)
+        Assert.False(Shell.RegistryHelper.GetBoolValue(keyName, "Off"))
+        Assert.True(Shell.RegistryHelper.GetBoolValue(keyName, "On"))
+        Assert.True(Shell.RegistryHelper.GetBoolValue(keyName, "Stored"))
+        Assert.False(Shell.RegistryHelper.IsValueTrue(keyName, "Off"))
+        Assert.True(Shell.RegistryHelper.IsValueTrue(keyName, "On"))
+        Registry.CurrentUser.DeleteSubKeyTree(HelperKey)
+    End Sub
+
     ''' <summary>
     ''' A main form that takes long to make: a later start of the program comes in meanwhile.
     ''' </summary>

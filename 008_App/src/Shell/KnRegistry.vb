@@ -561,7 +561,7 @@ Public NotInheritable Class RegistryHelper
         Select Case key.GetValueKind(valueName)
             ' DWORD data arrives as a signed Integer, so 0xFFFFFFFF reads as -1 and gives False.
             Case Microsoft.Win32.RegistryValueKind.DWord : Return CType(ActiveValue, Integer) > 0
-            Case Microsoft.Win32.RegistryValueKind.String, Microsoft.Win32.RegistryValueKind.ExpandString : Return CType(ActiveValue, String).Length = 1
+            Case Microsoft.Win32.RegistryValueKind.String, Microsoft.Win32.RegistryValueKind.ExpandString : Return GetValue(Of Boolean)(key, valueName, False)
             Case Microsoft.Win32.RegistryValueKind.QWord : Return CType(ActiveValue, Long) > 0
             Case Else : Return False
         End Select
@@ -574,8 +574,8 @@ Public NotInheritable Class RegistryHelper
         If ActiveValue Is Nothing Then Return False
         Select Case key.GetValueKind(valueName)
             Case Microsoft.Win32.RegistryValueKind.DWord : Return CType(ActiveValue, Integer) > 0
-            ' Any non-empty string counts as True here, including "0".
-            Case Microsoft.Win32.RegistryValueKind.String, Microsoft.Win32.RegistryValueKind.ExpandString : Return CType(ActiveValue, String).Length > 0
+            ' Text reads as GetValue(Of Boolean) reads it: "0" is False, "1" and "True" are True.
+            Case Microsoft.Win32.RegistryValueKind.String, Microsoft.Win32.RegistryValueKind.ExpandString : Return GetValue(Of Boolean)(key, valueName, False)
             Case Microsoft.Win32.RegistryValueKind.QWord : Return CType(ActiveValue, Long) > 0
             Case Else : Return False
         End Select
