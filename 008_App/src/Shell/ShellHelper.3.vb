@@ -126,10 +126,10 @@ Namespace Shell
             Dim Start As IntPtr = Nothing, Limit As IntPtr
             If UseLargeIcon Then
                 Limit = IntPtr.Zero
-                NativeShell.ExtractIconEx(FilePath, Index, Limit, Start, 1)
+                NativeShell.ExtractIconEx(FilePath, Index, Start, Limit, 1)
             Else
                 Limit = IntPtr.Zero
-                NativeShell.ExtractIconEx(FilePath, Index, Start, Limit, 1)
+                NativeShell.ExtractIconEx(FilePath, Index, Limit, Start, 1)
             End If
             If Start = IntPtr.Zero Then Return Nothing
             Return Icon.FromHandle(Start)
