@@ -27,7 +27,7 @@ Partial Friend NotInheritable Class ColumnSelectorForm
         Try
             Dim num As Integer
             For Each num In FileRenamerSettings.ExplorerColumnIndexes
-                Me.LV.Items(num).Checked = True
+                Me.LV.Items.Cast(Of ListViewItem)().First(Function(item) item.SubItems(1).Text = num.ToString()).Checked = True
             Next
         Catch
         End Try
@@ -52,7 +52,7 @@ Partial Friend NotInheritable Class ColumnSelectorForm
         selected.Clear()
         selected.Capacity = Me.LV.CheckedIndices.Count
         For Each selected_item In Me.LV.CheckedIndices
-            selected.Add(selected_item)
+            selected.Add(CInt(Me.LV.Items(selected_item).SubItems(1).Text))
         Next
     End Sub
 

@@ -385,6 +385,35 @@ Public Class RenameFilesTests
     End Sub
 
     <Fact>
+    Public Sub ExplorerColumnsChosenInASortedListAreTheTickedOnes()
+        Using run As ProgramRun = Start("b.txt")
+            ' Opens the Explorer column selector, acts on its list and presses OK.
+            Dim choose As Action(Of Action(Of ListView)) =
+                Sub(act) run.Do(Sub(f)
+                                    f.BeginInvoke(New MethodInvoker(Sub()
+                                                                        Dim selector As Form = Application.OpenForms.OfType(Of ColumnSelectorForm)().Single()
+                                                                        act(Member(Of ListView)(selector, "LV"))
+                                                                        Member(Of Button)(selector, "ButOk").PerformClick()
+                                                                    End Sub))
+                                    Member(Of ToolStripMenuItem)(f, "TSMIViewExplorerColumns").Checked = True
+                                    Member(Of ToolStripMenuItem)(f, "TSMISelectExplorerColumns").PerformClick()
+                                End Sub)
+            ' Sorted by the column names, the rows no longer stand at their column numbers.
+            choose(Sub(columns)
+                       ProgramRun.Call(columns, "OnColumnClick", New ColumnClickEventArgs(2))
+                       For Each row As ListViewItem In columns.Items
+                           row.Checked = row.SubItems(2).Text = "Size"
+                       Next
+                   End Sub)
+            Assert.Equal({"Size"}, run.Get(Function(f) Member(Of ListView)(f, "LV").Columns.Cast(Of ColumnHeader)().Skip(3).Select(Function(c) c.Text).ToArray()))
+            ' Opened again, the sorted list ticks the chosen column and no other.
+            Dim ticked As String() = Nothing
+            choose(Sub(columns) ticked = columns.CheckedItems.Cast(Of ListViewItem)().Select(Function(r) r.SubItems(2).Text).ToArray())
+            Assert.Equal({"Size"}, ticked)
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub SettingsAreSavedOnCloseAndRestoredAtStart()
         Using run As ProgramRun = Start("a.txt")
             Preview(Of ReplaceControl)(run, 1, Replace, Sub(c) c.FindText = "q")
