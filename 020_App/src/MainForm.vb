@@ -293,10 +293,13 @@ Friend NotInheritable Class MainForm
     End Sub
 #Region "Work"
     Sub DoBackup()
-        ' The jobs run on BG's thread, so each change of a control is made on the window's thread.
+        ' The jobs run on BG's thread, so each change of a control is made on the window's thread,
+        ' and the list views, which answer through their window, are read there too.
+        Dim items As ListViewItem() = Nothing
         Invoke(New MethodInvoker(Sub()
         Me.TopMost = True
         PBbackup.Value = 0
+        items = Me.LV.CheckedItems.Cast(Of ListViewItem).ToArray()
         If CBcab.Checked Then
             ' When compressing, each item takes two steps, one to save and one to compress. The
             ' else branch below still takes the second step, so the bar reaches its maximum.
@@ -323,7 +326,7 @@ Friend NotInheritable Class MainForm
         rwr.WriteLine(CBcab.Checked)
         Dim DesP As String
         Dim key As String
-        For Each item As ListViewItem In Me.LV.CheckedItems
+        For Each item As ListViewItem In items
             i += 1
             key = item.SubItems(1).Text
             ' The "i_" prefix keeps file names distinct when two keys end in the same file name.
@@ -370,11 +373,13 @@ Friend NotInheritable Class MainForm
     End Sub
 
     Sub DoRestore()
+        Dim items As ListViewItem() = Nothing
         Invoke(New MethodInvoker(Sub()
         PBrestore.Value = 0
         PBrestore.ProgressBar.Maximum = Me.LVfile.CheckedItems.Count
+        items = Me.LVfile.CheckedItems.Cast(Of ListViewItem).ToArray()
                                  End Sub))
-        For Each i As ListViewItem In Me.LVfile.CheckedItems
+        For Each i As ListViewItem In items
             ' The .tmp and .bak files are placed next to the hive path in column 1.
             Dim rFRFD As String = i.SubItems(1).Text + ".bak"
             Dim RFD As String = i.SubItems(1).Text + ".tmp"
@@ -406,7 +411,8 @@ Friend NotInheritable Class MainForm
                 Exit Sub
             End Try
         End If
-        RegistryHelper.SaveKey(LoadedHive.ToStandardKeyPath(Me.LVcustom.SelectedItems(0).Text), Me.TB2.Text)
+        Dim hive As String = CStr(Invoke(New Func(Of String)(Function() Me.LVcustom.SelectedItems(0).Text)))
+        RegistryHelper.SaveKey(LoadedHive.ToStandardKeyPath(hive), Me.TB2.Text)
         Invoke(New MethodInvoker(Sub() SlbCustom.Text = re(8)))
     End Sub
     Sub DoCustom2()
@@ -417,7 +423,8 @@ Friend NotInheritable Class MainForm
         ' Any existing .tmp file is overwritten, and any .bak left earlier is removed before ReplaceKey runs.
         IO.File.Copy(Sp, RFD, True)
         If IO.File.Exists(rFRFD) Then IO.File.Delete(rFRFD)
-        RegistryHelper.ReplaceKey(LoadedHive.ToStandardKeyPath(Me.LVcustom.SelectedItems(0).Text), RFD, rFRFD)
+        Dim hive As String = CStr(Invoke(New Func(Of String)(Function() Me.LVcustom.SelectedItems(0).Text)))
+        RegistryHelper.ReplaceKey(LoadedHive.ToStandardKeyPath(hive), RFD, rFRFD)
         Invoke(New MethodInvoker(Sub() SlbCustom.Text = re(6)))
     End Sub
 #End Region
