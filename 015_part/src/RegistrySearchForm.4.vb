@@ -222,8 +222,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
 
     ''' <summary>
     ''' LoadBackupList skips two lines of each backup file and lists the next three, so changing the
-    ''' number or order of lines written here changes what the backups list shows. For ValueContents
-    ''' scope no Search line is written.
+    ''' number or order of lines written here changes what the backups list shows.
     ''' </summary>
     Private Sub WriteBackupHeader(ByVal bw As BackupWriter, ByVal bool As Boolean)
         bw.Write("WellaLor - Registry Search & Replace / Delete - Backup")
@@ -237,6 +236,8 @@ Partial Friend NotInheritable Class RegistrySearchForm
                 Else
                     bw.Write("Search : " & AppState.QwordSearchValue)
                 End If
+            Case SearchScope.ValueContents
+                bw.Write("Search : " & AppState.BinarySearchPattern)
         End Select
         ' bool True writes the replacement, and False marks the backup as a delete.
         If bool Then
@@ -249,6 +250,8 @@ Partial Friend NotInheritable Class RegistrySearchForm
                     Else
                         bw.Write("Replace : " & AppState.QwordReplaceValue)
                     End If
+                Case SearchScope.ValueContents
+                    bw.Write("Replace : " & AppState.BinaryReplacePattern)
             End Select
         Else
             bw.Write("Delete")

@@ -101,6 +101,8 @@ Partial Friend NotInheritable Class RegistrySearchForm
                 Else
                     r.AddLine("Search : " & SearchEngine.FindQword)
                 End If
+            Case SearchMode.Regex
+                r.AddLine("Search : " & SearchEngine.FindText)
         End Select
         If bReplaceDelete Then
             Select Case SearchEngine.Mode
@@ -111,6 +113,7 @@ Partial Friend NotInheritable Class RegistrySearchForm
                     Else
                         r.AddLine("Replace : " & SearchEngine.ReplaceQword)
                     End If
+                Case SearchMode.Regex : r.AddLine("Replace : " & SearchEngine.ReplaceWith)
             End Select
         Else
             ' A False flag records the operation as a delete instead of writing a Replace

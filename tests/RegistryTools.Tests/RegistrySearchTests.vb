@@ -229,6 +229,21 @@ Public Class RegistrySearchTests
     End Sub
 
     <Fact>
+    Public Sub SilentModeReplacesBytesInBinaryDataAndListsTheBytesInItsBackup()
+        Using run As ProgramRun = Start()
+            run.Do(Sub(f)
+                       CheckKey(f, TestPath)
+                       Find(Of ComboBox)(f, "CbBType").SelectedIndex = 2
+                       Find(Of TextBox)(f, "TBBin").Text = "de,ad"
+                       Find(Of TextBox)(f, "TBBinReplace").Text = "be,ef"
+                   End Sub)
+            ClickAndConfirm(run, "ButSilentStart")
+            Assert.Equal(New Byte() {1, &HBE, &HEF, 2}, Value("bin"))
+            Assert.Equal("Search : de,ad|Replace : be,ef", Rows(run, "LVBackup").Single().Split("|"c).Skip(2).Aggregate(Function(a, b) a & "|" & b))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub SilentDeleteTakesOnlyTheMatchingValues()
         Using run As ProgramRun = Start()
             run.Do(Sub(f)
