@@ -744,13 +744,13 @@ Namespace App
 			End If
 		End Function
 
-		Public Shared Function ReadIntInRange(ByVal fullKeyPath As String, ByVal name As String, ByVal value_if_outrange As Integer,
-		                                      ByVal minValue As Integer, ByVal maxValue As Integer, ByVal value_if_missing As Integer) As Integer
+		Public Shared Function ReadIntInRange(ByVal fullKeyPath As String, ByVal name As String, ByVal value_if_missing As Integer,
+		                                      ByVal minValue As Integer, ByVal maxValue As Integer, ByVal value_if_outrange As Integer) As Integer
 
 			Dim _value As Object = ReadValueFromPath(fullKeyPath, name, Nothing)
 
 			' Если значение не найдено, возвращаем значение по умолчанию
-			If _value Is Nothing Then Return value_if_outrange
+			If _value Is Nothing Then Return value_if_missing
 
 			Dim _int As Integer
 
@@ -760,12 +760,12 @@ Namespace App
 				Try
 					_int = CInt(_value)
 				Catch ex As Exception
-					Return value_if_outrange
+					Return value_if_missing
 				End Try
 			End If
 
 			If _int < minValue Or _int > maxValue Then
-				Return value_if_missing
+				Return value_if_outrange
 			Else
 				Return _int
 			End If

@@ -173,11 +173,11 @@ Namespace App
 		Public Shared Function SmartGetvalue(ByVal fullKeyPath As String, ByVal name As String, ByVal value_if_missing As Integer, ByVal minValue As Integer, ByVal maxValue As Integer, ByVal replace As Boolean) As Integer
 			Return ReadIntClamped(fullKeyPath, name, value_if_missing, minValue, maxValue, replace)
 		End Function
-		Public Shared Function a(ByVal fullKeyPath As String, ByVal name As String, ByVal value_if_outrange As Integer, ByVal minValue As Integer, ByVal maxValue As Integer, ByVal value_if_missing As Integer) As Integer
-			Return ReadIntInRange(fullKeyPath, name, value_if_outrange, minValue, maxValue, value_if_missing)
+		Public Shared Function a(ByVal fullKeyPath As String, ByVal name As String, ByVal value_if_missing As Integer, ByVal minValue As Integer, ByVal maxValue As Integer, ByVal value_if_outrange As Integer) As Integer
+			Return ReadIntInRange(fullKeyPath, name, value_if_missing, minValue, maxValue, value_if_outrange)
 		End Function
-		Public Shared Function ReadValue(ByVal fullKeyPath As String, ByVal name As String, ByVal value_if_outrange As Integer, ByVal minValue As Integer, ByVal maxValue As Integer, ByVal value_if_missing As Integer) As Integer
-			Return ReadIntInRange(fullKeyPath, name, value_if_outrange, minValue, maxValue, value_if_missing)
+		Public Shared Function ReadValue(ByVal fullKeyPath As String, ByVal name As String, ByVal value_if_missing As Integer, ByVal minValue As Integer, ByVal maxValue As Integer, ByVal value_if_outrange As Integer) As Integer
+			Return ReadIntInRange(fullKeyPath, name, value_if_missing, minValue, maxValue, value_if_outrange)
 		End Function
 		''' <summary>
 		''' A text of the registry, an indirect "@file,-id" one read from its module.
