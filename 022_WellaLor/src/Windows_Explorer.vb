@@ -45,7 +45,7 @@ End Class
 ''' </summary>
 Friend NotInheritable Class ScancodeMapPolicy
     Inherits Tweak(Of Boolean)
-    Private ReadOnly cba As Byte() = {0, 0, 0, 0, 0, 0, 0, 0, 3, 0, &H0, &HE0, 0, &HE0, 0, &HE1, 0, &HE1, 0, &H0, 0}
+    Private ReadOnly cba As Byte() = {0, 0, 0, 0, 0, 0, 0, 0, 3, 0, &H0, &H0, 0, 0, &H5B, &HE0, 0, 0, &H5C, &HE0, 0, &H0, 0, 0}
 
     Public Overrides Property Value As Boolean
         Get
@@ -67,8 +67,8 @@ Friend NotInheritable Class ScancodeMapPolicy
             Dim valueName As String = "Scancode Map"
             If value Then
                 ' The copy has to happen before cba is written below, or the existing map would be
-                ' overwritten instead of saved.
-                If Shell.RegistryHelper.ValueExists(keyPath, valueName) Then
+                ' overwritten instead of saved. A map that is cba already is not moved: the saved one stays.
+                If Shell.RegistryHelper.ValueExists(keyPath, valueName) AndAlso Not Me.Value Then
                     Shell.RegistryHelper.RenameValue(keyPath, valueName, "Scancode Map-")
                 End If
                 RegistryHelper2.a(keyPath, valueName, cba, False, Nothing)

@@ -16,6 +16,7 @@ Public Class WellaLorTests
     Private Const IEMainKey As String = "Software\Microsoft\Internet Explorer\Main"
     Private Const ExplorerPolicies As String = "Software\Microsoft\Windows\CurrentVersion\Policies\Explorer"
     Private Const WinlogonKey As String = "SOFTWARE\Microsoft\Windows NT\CurrentVersion\Winlogon"
+    Private Const KeyboardLayoutKey As String = "SYSTEM\CurrentControlSet\Control\Keyboard Layout"
     Private ReadOnly _language As String = Path.Combine(Application.StartupPath, "Language")
 
     Public Sub New()
@@ -42,6 +43,8 @@ Public Class WellaLorTests
         Registry.LocalMachine.DeleteSubKeyTree("SOFTWARE\Classes\wltestfile", False)
         Registry.LocalMachine.DeleteSubKeyTree("SOFTWARE\Classes\Directory\shell\wltest", False)
         Registry.LocalMachine.CreateSubKey("SOFTWARE\Classes\Directory\shell").DeleteValue("", False)
+        Registry.LocalMachine.CreateSubKey(KeyboardLayoutKey).DeleteValue("Scancode Map", False)
+        Registry.LocalMachine.CreateSubKey(KeyboardLayoutKey).DeleteValue("Scancode Map-", False)
         If Directory.Exists(_language) Then Directory.Delete(_language, True)
         If Directory.Exists("C:") Then Directory.Delete("C:", True)
     End Sub
@@ -383,5 +386,31 @@ Public Class WellaLorTests
         Assert.Contains("timeout=5" & vbCrLf, text)
         Assert.Contains("""Windows XP"" /fastdetect", text)
         Close(run)
+    End Sub
+
+    ''' <summary>
+    ''' The policy that disables the Windows keys (in both trees' copies) writes a Scancode Map the
+    ''' system reads: version and flags, a count that takes in the closing null entry, the two
+    ''' Windows keys mapped to nothing, and four zero bytes. Enabling it twice keeps the user's own
+    ''' map (here Caps Lock as Ctrl) for the disable to put back.
+    ''' </summary>
+    <Fact>
+    Public Sub WindowsKeysMapIsOneTheSystemReadsAndTheUsersMapComesBack()
+        ' The root that InitializeRegistryPaths sets (its folder look-ups need shell32, which is not here).
+        App.RegistryRedirector.CurrentControlSetRoot = "HKEY_LOCAL_MACHINE\SYSTEM\CurrentControlSet\"
+        Dim own As Byte() = {0, 0, 0, 0, 0, 0, 0, 0, 2, 0, 0, 0, &H1D, 0, &H3A, 0, 0, 0, 0, 0}
+        Dim policy As New App.ExplorerPolicies.ScancodeMapKeyboardLayoutPolicy, rootPolicy As New ScancodeMapPolicy
+        For Each enable As Action(Of Boolean) In {New Action(Of Boolean)(AddressOf policy.SetValue), Sub(value) rootPolicy.Value = value}
+            Registry.LocalMachine.CreateSubKey(KeyboardLayoutKey).SetValue("Scancode Map", own, RegistryValueKind.Binary)
+            enable(True)
+            Dim map As Byte() = DirectCast(Registry.LocalMachine.OpenSubKey(KeyboardLayoutKey).GetValue("Scancode Map"), Byte())
+            Dim count As Integer = BitConverter.ToInt32(map, 8)
+            Assert.Equal(12 + 4 * count, map.Length)
+            Assert.Equal(0L, BitConverter.ToInt64(map, 0))
+            Assert.Equal(New Integer() {&HE05B0000, &HE05C0000, 0}, Enumerable.Range(0, count).Select(Function(entry) BitConverter.ToInt32(map, 12 + 4 * entry)))
+            enable(True)
+            enable(False)
+            Assert.Equal(own, Registry.LocalMachine.OpenSubKey(KeyboardLayoutKey).GetValue("Scancode Map"))
+        Next
     End Sub
 End Class

@@ -413,9 +413,9 @@ Namespace App.ExplorerPolicies
         ''' backup be restored.
         ''' </summary>
         Private ReadOnly Disabled_Value As Byte() = {0, 0, 0, 0, 0, 0,
-                                                     0, 0, 3, 0, &H0, &HE0,
-                                                     0, &HE0, 0, &HE1, 0, &HE1,
-                                                     0, &H0, 0}
+                                                     0, 0, 3, 0, &H0, &H0,
+                                                     0, 0, &H5B, &HE0, 0, 0,
+                                                     &H5C, &HE0, 0, &H0, 0, 0}
 
         ''' <summary>
         ''' True only when the stored Scancode Map equals Disabled_Value. Any other mapping,
@@ -446,9 +446,9 @@ Namespace App.ExplorerPolicies
             If value Then
                 ' The rename has to come before the write. Otherwise the write would replace the
                 ' existing map and there would be nothing left to restore. If the live value is
-                ' already Disabled_Value, as after enabling twice, that copy becomes the backup,
-                ' and the restore branch below has to allow for it.
-                If Global.Shell.RegistryHelper.ValueExists(KeyPath, ValueName) Then
+                ' already Disabled_Value, as after enabling twice, it is not moved, and the saved
+                ' copy stays the map to restore.
+                If Global.Shell.RegistryHelper.ValueExists(KeyPath, ValueName) AndAlso Not ApplyOff() Then
                     Global.Shell.RegistryHelper.RenameValue(KeyPath, ValueName, "Scancode Map-")
                 End If
                 RegistryRedirector.WriteValueUnlessDefault(KeyPath, ValueName, Disabled_Value, False, Nothing)
@@ -463,9 +463,8 @@ Namespace App.ExplorerPolicies
 
                 Dim valueToImport As Object = Registry.GetValue(KeyPath, "Scancode Map-", Nothing)
                 Try
-                    ' A saved copy equal to Disabled_Value can only come from enabling while
-                    ' already enabled. Restoring it would leave the keys disabled, so it stays
-                    ' under "Scancode Map-" instead.
+                    ' A saved copy equal to Disabled_Value would leave the keys disabled if it
+                    ' were restored, so it stays under "Scancode Map-" instead.
                     If Not CType(valueToImport, Byte()).SequenceEqual(Disabled_Value) Then
                         Global.Shell.RegistryHelper.RenameValue(KeyPath, "Scancode Map-", ValueName)
                     End If
