@@ -413,4 +413,17 @@ Public Class WellaLorTests
             Assert.Equal(own, Registry.LocalMachine.OpenSubKey(KeyboardLayoutKey).GetValue("Scancode Map"))
         Next
     End Sub
+
+    ''' <summary>
+    ''' A flag set on a class whose key is missing is left unwritten, as its text values are.
+    ''' </summary>
+    <Fact>
+    Public Sub FlagOfAMissingClassIsLeftUnwritten()
+        App.RegistryRedirector.LocalMachineSoftware = "HKEY_LOCAL_MACHINE\SOFTWARE\"
+        Registry.LocalMachine.CreateSubKey("SOFTWARE\Classes").Close()
+        Dim missing As New App.ShellClass(".wltest", True, True)
+        Assert.True(missing.IsMissing)
+        missing.IsShortcut = True
+        Assert.Null(Registry.LocalMachine.OpenSubKey("SOFTWARE\Classes\.wltest"))
+    End Sub
 End Class

@@ -50,7 +50,7 @@ Friend NotInheritable Class ShellClass
 	''' only whether the value exists, never its data.
 	''' </summary>
 	Private Sub SetCommon(ByVal sName As String, ByVal bValue As Boolean)
-		If IsMissing And Not bItemCanBeWritten Then Exit Sub
+		If IsMissing Or Not bItemCanBeWritten Then Exit Sub
 		If bValue Then
 			RegistryRedirector.WriteValueAutoKind(hkParentKey, sName, "")
 		Else
