@@ -14,10 +14,10 @@ Friend NotInheritable Class MenuEditorControl
     Private Shared RootPositionText As String() = New String() {"Trên cùng", "Giữa", "Cuối cùng"}
     Private WithEvents DragDropHelper As TreeBinder
     ''' <summary>
-    ''' One flag per built-in ItemID, 0 to 39, set when that item is already in TV. It is reset on
+    ''' One flag per built-in ItemID, 0 to 40, set when that item is already in TV. It is reset on
     ''' every root-mode load.
     ''' </summary>
-    Private RootMenuItems(39) As Boolean
+    Private RootMenuItems(40) As Boolean
 
     Public Sub New()
         Me.InitializeComponent()
@@ -389,7 +389,7 @@ Friend NotInheritable Class MenuEditorControl
         Me.ChangeSelectForgot.Text = Me.TBName.Text
     End Sub
     Private Sub TV_DragOver(ByVal sender As Object, ByVal e As NodeDragEventArgs) Handles DragDropHelper.DragOver
-        If TypeOf (e.HoverNode.Tag) Is Level Then
+        If e.HoverNode IsNot Nothing AndAlso TypeOf (e.HoverNode.Tag) Is Level Then
             e.Effect = DragDropEffects.None
         End If
     End Sub

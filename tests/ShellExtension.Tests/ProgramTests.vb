@@ -212,6 +212,34 @@ Public Class ProgramTests
         ProgramRun.WaitUntil(Function() File.Exists(P("copy.txt")))
     End Sub
 
+    <Fact>
+    Public Sub RootEditorLoadsASavedGoToFolderItem()
+        Dim item As RegistryKey = HandlerKeys.ContextMenuHandlerKey.CreateSubKey("RootMenu\00")
+        item.SetValue("MenuID", "GoToFolder")
+        item.SetValue("RootMenuItemPosition", 2)
+        Using run As ProgramRun = Start()
+            Assert.Equal("GoToFolder", run.Get(Function(f) DirectCast(Ctl(Of TreeView)(Ctl(Of Control)(f, "advancedMenuEditor"), "TV").Nodes(3).Tag, ShellMenuItem).MenuId.ToString()))
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ANodeDraggedOverTheEmptyPartOfTheEditorTreeCanBeDropped()
+        Using run As ProgramRun = Start()
+            Dim effect As DragDropEffects = run.Get(Function(f)
+                                                        Ctl(Of TabControl)(f, "TC").SelectedIndex = 1
+                                                        Ctl(Of TabControl)(f, "TCCM").SelectedIndex = 1
+                                                        Dim editor As Control = Ctl(Of Control)(f, "simpleMenuEditor")
+                                                        Dim tree As TreeView = Ctl(Of TreeView)(editor, "TV")
+                                                        Ctl(Of ToolStripMenuItem)(editor, "TSMIAddRoot").PerformClick()
+                                                        Dim below As Point = tree.PointToScreen(New Point(5, tree.ClientSize.Height - 5))
+                                                        Dim drag As New DragEventArgs(New DataObject(tree.Nodes(tree.Nodes.Count - 1)), 0, below.X, below.Y, DragDropEffects.Move, DragDropEffects.None)
+                                                        ProgramRun.Call(tree, "OnDragOver", drag)
+                                                        Return drag.Effect
+                                                    End Function)
+            Assert.Equal(DragDropEffects.Move, effect)
+        End Using
+    End Sub
+
     Private Shared Function Flatten(ByVal nodes As TreeNodeCollection) As IEnumerable(Of TreeNode)
         Return nodes.Cast(Of TreeNode).SelectMany(Function(n) {n}.Concat(Flatten(n.Nodes)))
     End Function
