@@ -674,7 +674,13 @@ Partial Public NotInheritable Class ContextMenuExtension
     If flags = NativeFormatSpec.HELPTEXTA OrElse flags = NativeFormatSpec.HELPTEXTW Then
       text = item.Description ' Help (description) text
     End If
-    Marshal.Copy(CType(text & vbNullChar, Char()), 0, buffer, text.Length + 1)
+    ' bufferSize counts characters with the closing null: bytes for an ANSI request, UTF-16 units
+    ' for a Unicode one. A longer text is cut to fit.
+    Dim charSize As Integer = If(flags = NativeFormatSpec.HELPTEXTA OrElse flags = NativeFormatSpec.VERBA, 1, 2)
+    Dim bytes As Byte() = If(charSize = 1, System.Text.Encoding.Default, System.Text.Encoding.Unicode).GetBytes(text)
+    Dim count As Integer = Math.Min(bytes.Length, (bufferSize - 1) * charSize)
+    Marshal.Copy(bytes, 0, buffer, count)
+    Marshal.Copy(New Byte(charSize - 1) {}, 0, buffer + count, charSize)
   End Function
 
   Private Function HandleMenuMsg(ByVal message As NativeEventSource, ByVal wParam As IntPtr, ByVal lParam As IntPtr) As Integer Implements IAdvancedSink.NotifyEvent

@@ -106,6 +106,25 @@ Public Class ExtensionTests
     End Sub
 
     <Fact>
+    Public Sub HelpTextIsCutToTheBufferAndWrittenInTheCharactersAsked()
+        ProgramRun.Sta(Sub()
+                           Dim extension As ContextMenuExtension = Open(Nothing, P("a.txt"))
+                           Dim id As Integer = FindId(Query(extension), "Copy đường dẫn") - FirstId
+                           Dim help As IntPtr = Marshal.AllocHGlobal(256)
+                           Try
+                               Marshal.Copy(Enumerable.Repeat(CByte(&H2A), 256).ToArray(), 0, help, 256)
+                               DirectCast(extension, IDataObjectHandler).ProcessDataRequest(id, NativeFormatSpec.HELPTEXTW, 0, help, 10)
+                               Assert.Equal("Copy file", Marshal.PtrToStringUni(help))
+                               Assert.Equal(&H2A, Marshal.ReadByte(help, 20))
+                               DirectCast(extension, IDataObjectHandler).ProcessDataRequest(id, NativeFormatSpec.HELPTEXTA, 0, help, 10)
+                               Assert.Equal("Copy file", Marshal.PtrToStringAnsi(help))
+                           Finally
+                               Marshal.FreeHGlobal(help)
+                           End Try
+                       End Sub)
+    End Sub
+
+    <Fact>
     Public Sub EachOverlayShowsForItsKindOfItem()
         Process.Start("ln", "-s """ & P("sub").Replace("\", "/") & """ """ & P("jlink").Replace("\", "/") & """").WaitForExit()
         Process.Start("ln", """" & P("a.txt").Replace("\", "/") & """ """ & P("a2.txt").Replace("\", "/") & """").WaitForExit()
