@@ -26,7 +26,7 @@ Partial Friend NotInheritable Class ShellWindow
     Public Shared ReadOnly _hookedWindows As List(Of StoredWindowRule)
     Public Shared ReadOnly _pendingHooks As List(Of StoredWindowRule)
     Public Shared ReadOnly _messageProxies As List(Of LiveWindowRule)
-    Public Shared ActiveWindows As ShellWindowList
+    Public Shared ReadOnly ActiveWindows As ShellWindowList
     Private Shared _themeSubscriber As ShellSubscriber
     Private Shared _pendingItems As List(Of ShellItem)
     Private Shared _isStarted As Boolean
@@ -182,7 +182,9 @@ Partial Friend NotInheritable Class ShellWindow
                     builder.Skip(index)
                 End If
             Next
-            ActiveWindows = builder.Build()
+            Dim kept As ShellWindowList = builder.Build()
+            ActiveWindows.Clear()
+            ActiveWindows.AddRange(kept)
         End SyncLock
     End Sub
 

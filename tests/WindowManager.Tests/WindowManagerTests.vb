@@ -425,6 +425,36 @@ Public Class WindowManagerTests
         callbacks(keys.FindLastIndex(Function(k) k.Value = key.Value)).Invoke(window)
     End Sub
 
+    ''' <summary>
+    ''' A thread that waits on the lock of the shell list while PruneWindows runs holds, once in,
+    ''' the lock of the list every other thread locks.
+    ''' </summary>
+    <Fact>
+    Public Sub PruningKeepsTheListItsWaiterLocks()
+        ProgramRun.Sta(Sub()
+                           Dim entered As New Threading.ManualResetEvent(False), done As New Threading.ManualResetEvent(False)
+                           Dim waiter As New Threading.Thread(Sub()
+                                                                  SyncLock ShellWindow.ActiveWindows
+                                                                      entered.Set()
+                                                                      done.WaitOne()
+                                                                  End SyncLock
+                                                              End Sub)
+                           SyncLock ShellWindow.ActiveWindows
+                               waiter.Start()
+                               While (waiter.ThreadState And Threading.ThreadState.WaitSleepJoin) = 0
+                                   Threading.Thread.Sleep(10)
+                               End While
+                               ShellWindow.PruneWindows()
+                           End SyncLock
+                           entered.WaitOne()
+                           Dim taken As Boolean = Threading.Monitor.TryEnter(ShellWindow.ActiveWindows)
+                           If taken Then Threading.Monitor.Exit(ShellWindow.ActiveWindows)
+                           done.Set()
+                           waiter.Join()
+                           Assert.False(taken)
+                       End Sub)
+    End Sub
+
     <Fact>
     Public Sub HiddenWindowsListed()
         Using run As ProgramRun = Start()
