@@ -77,9 +77,9 @@ Public NotInheritable Class StoredWindowRule
         copy.MatchProgram = MatchProgram
         copy.Program = Program
         copy.ExactProgram = ExactProgram
-        ' The icon is shared with the original. The section is copied, so the copy saves under its own
-        ' name and the original keeps its section.
-        copy.Icon = Icon
+        ' The icon and the section are copied, so the copy keeps its icon when the original is disposed,
+        ' saves under its own name, and the original keeps its section.
+        If Icon IsNot Nothing Then copy.Icon = DirectCast(Icon.Clone(), Bitmap)
         copy.wmDef = CopySection(wmDef)
         Return copy
     End Function

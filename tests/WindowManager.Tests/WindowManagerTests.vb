@@ -121,6 +121,34 @@ Public Class WindowManagerTests
         Assert.Equal("False", Stored("Programs\New (2)", "Enabled"))
     End Sub
 
+    ''' <summary>
+    ''' A rule with an icon, pasted into the other list, keeps its icon when its own list is saved
+    ''' first.
+    ''' </summary>
+    <Fact>
+    Public Sub PastedRuleKeepsItsIconWhenItsSourceListIsSaved()
+        Using key As RegistryKey = Registry.CurrentUser.CreateSubKey(KeyPath & "\Options\Programs\notepad")
+            Using bmp As New Bitmap(16, 16), ms As New MemoryStream()
+                bmp.Save(ms, Drawing.Imaging.ImageFormat.Png)
+                key.SetValue("Icon", ms.ToArray())
+            End Using
+            key.SetValue("ClassName", "Notepad")
+        End Using
+        Using run As ProgramRun = Start()
+            run.Do(Sub(f)
+                       Dim form As WindowManagerForm = DirectCast(f, WindowManagerForm)
+                       Dim list As WindowInfoList = Front(form.ProgramRules)
+                       Find(Of ListView)(list, "LV").Items(0).Selected = True
+                       Click(list, "ButCopy")
+                       Click(Front(form.ExcludedWindows), "ButPaste")
+                       Click(Front(list), "ButSave")
+                       Click(Front(form.ExcludedWindows), "ButSave")
+                   End Sub)
+        End Using
+        Assert.Equal("Notepad", Stored("ExcludedWindows\notepad", "ClassName"))
+        Assert.NotNull(Stored("ExcludedWindows\notepad", "Icon"))
+    End Sub
+
     <Fact>
     Public Sub RuleMatchesClassCaptionAndProgram()
         ProgramRun.Sta(Sub()
