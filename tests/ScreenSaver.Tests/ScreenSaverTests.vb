@@ -195,6 +195,24 @@ Public Class ScreenSaverTests
     End Sub
 
     <Fact>
+    Public Sub TheIntervalSwitchRunsOnTheWindowsThread()
+        Key.SetValue("SelectedScreenSavers", New String() {Saver("One.scr", True), Saver("Two.scr", True)})
+        Dim onWindowThread As Boolean? = Nothing
+        Dim second As Integer
+        Using run As New ProgramRun(Sub() Program.Main(New String() {"/s"}))
+            Dim timer As Timers.Timer = run.Get(Function(f) DirectCast(ProgramRun.Field(f, "_cycleTimer"), Timers.Timer))
+            ' Raised with the form's own handler, so it runs where the queue and the process are changed.
+            AddHandler timer.Elapsed, Sub() onWindowThread = Not run.Window.InvokeRequired
+            timer.AutoReset = False
+            timer.Interval = 200
+            ProgramRun.WaitUntil(Function() onWindowThread.HasValue)
+            second = run.Get(Function(f) DirectCast(ProgramRun.Field(f, "_screenSaverProcess"), Process).Id)
+        End Using
+        Process.GetProcessById(second).Kill()
+        Assert.True(onWindowThread)
+    End Sub
+
+    <Fact>
     Public Sub SaverModeWithNothingSelectedOpensTheSettings()
         Program.Main(New String() {"/p"})
         Using run As New ProgramRun(Sub() Program.Main(New String() {"/s"}))

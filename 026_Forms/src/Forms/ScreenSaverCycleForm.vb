@@ -49,6 +49,8 @@ Namespace Forms
                 ' Converts minutes to milliseconds, so 5 becomes 300000. A timer waits at most
                 ' Integer.MaxValue milliseconds (about 35791 minutes), so longer intervals wait that.
                 .Interval = Math.Min(intervalMinutes * 60000L, Integer.MaxValue)
+                ' Ticks run on the form's thread, as the saver's exits do.
+                .SynchronizingObject = Me
                 .Start()
             End With
 
