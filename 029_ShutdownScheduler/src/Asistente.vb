@@ -85,10 +85,11 @@ Friend NotInheritable Class WizardNavigator
     End Sub
 
     ''' <summary>
-    ''' Needs at least one page. With none, CurrentPage is Nothing and this line throws. No
+    ''' Needs Start first. Before it, CurrentPage is Nothing and the first line throws. No
     ''' event is raised and no check runs.
     ''' </summary>
     Public Sub Last()
+        CType(CurrentPage, Control).Visible = False
         pageIndex = pages.Count - 1
         CType(CurrentPage, Control).Visible = True
     End Sub

@@ -100,6 +100,25 @@ Public Class ShutdownSchedulerTests
     End Sub
 
     <Fact>
+    Public Sub WizardLastLeavesOnlyTheLastPageShown()
+        Using run As New ProgramRun(Sub() Program.Main(New String() {}))
+            Click(run.Window, "ButCreate")
+            Dim wizard As CreateTaskForm = WaitForm(Of CreateTaskForm)()
+            Dim shown As Boolean()() = wizard.Invoke(Function()
+                                                         Dim navigator As WizardNavigator = DirectCast(ProgramRun.Field(wizard, "_pUI"), WizardNavigator)
+                                                         Dim pages As Control() = DirectCast(ProgramRun.Field(navigator, "pages"), List(Of IWizardPage)).Cast(Of Control).ToArray()
+                                                         navigator.Last()
+                                                         Dim afterLast As Boolean() = pages.Select(Function(p) p.Visible).ToArray()
+                                                         navigator.Previous()
+                                                         Return {afterLast, pages.Select(Function(p) p.Visible).ToArray()}
+                                                     End Function)
+            Assert.Equal({False, False, False, True}, shown(0))
+            Assert.Equal({False, False, True, False}, shown(1))
+            wizard.Invoke(New MethodInvoker(AddressOf wizard.Close))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub TaskNameMustBeGivenAndFree()
         AddTask("Nightly", Creator, "/bin/true")
         ProgramRun.Sta(Sub()
