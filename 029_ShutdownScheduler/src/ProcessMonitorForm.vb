@@ -39,6 +39,7 @@ Partial Friend NotInheritable Class ProcessMonitorForm
 
                 Try
                     proc.EnableRaisingEvents = True
+                    proc.SynchronizingObject = Me
                     AddHandler proc.Exited, AddressOf ProcessExited
                     Dim Lv As ListViewItem = LV1.Items.Add(proc.ProcessName)
                     Lv.SubItems.Add(proc.MainWindowTitle)
@@ -69,6 +70,7 @@ Partial Friend NotInheritable Class ProcessMonitorForm
                 Try
                     Dim procces As Process = Process.GetProcessById(CInt(item("ProcessId")))
                     procces.EnableRaisingEvents = True
+                    procces.SynchronizingObject = Me
                     AddHandler procces.Exited, AddressOf ProcessExited
                     Dim Lv As New ListViewItem(procces.ProcessName)
                     Lv.SubItems.Add(procces.MainWindowTitle)
@@ -322,6 +324,7 @@ Partial Friend NotInheritable Class ProcessMonitorForm
             _running = value
             If Not value Then
                 _idleSeconds = 0
+                _killRequested = False
                 If _killThread IsNot Nothing AndAlso _killThread.IsAlive Then
                     _killThread.Abort()
                 End If

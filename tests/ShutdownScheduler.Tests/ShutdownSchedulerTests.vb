@@ -226,12 +226,14 @@ Public Class ShutdownSchedulerTests
     End Sub
 
     ''' <summary>
-    ''' Opens the monitor, watches the program with a message as the action, and starts.
+    ''' Opens the monitor, watches the program with a message as the action (ending the program once
+    ''' idle if kill is set), and starts.
     ''' </summary>
-    Private Shared Function Watch(ByVal run As ProgramRun, ByVal program As Process) As ProcessMonitorForm
+    Private Shared Function Watch(ByVal run As ProgramRun, ByVal program As Process, Optional ByVal kill As Boolean = False) As ProcessMonitorForm
         Click(run.Window, "ButMonitor")
         Dim monitor As ProcessMonitorForm = WaitForm(Of ProcessMonitorForm)()
         monitor.Invoke(Sub()
+                           Find(Of CheckBox)(monitor, "CBKill").Checked = kill
                            Find(Of ListView)(monitor, "LV1").Items.Cast(Of ListViewItem).First(Function(i) CInt(i.Tag) = program.Id).Selected = True
                            ProgramRun.Call(monitor, "LVLst_DoubleClick", monitor, EventArgs.Empty)
                            ' Two idle seconds stand for the shortest idle time the box offers (a minute).
@@ -264,6 +266,28 @@ Public Class ShutdownSchedulerTests
             End Using
         Finally
             sleeper.Kill()
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MonitorStoppedDuringAKillEndsTheIdleProgramAfterTheRestart()
+        ' A program that does not close when asked (here SIGTERM), so each kill waits before it ends it.
+        Dim sleeper As Process = Process.Start("sh", "-c ""trap '' TERM; exec sleep 60""")
+        Try
+            Using run As New ProgramRun(Sub() Program.Main(New String() {}))
+                Dim monitor As ProcessMonitorForm = Watch(run, sleeper, True)
+                ProgramRun.WaitUntil(Function() CBool(monitor.Invoke(Function() Find(Of ListView)(monitor, "LV2").Items(0).Tag._killRequested)))
+                ' Stopped while the kill waits for the program to close, then started again.
+                monitor.Invoke(Sub()
+                                   Find(Of Button)(monitor, "ButStop").PerformClick()
+                                   Find(Of Button)(monitor, "ButStart").PerformClick()
+                               End Sub)
+                ' The new kill waits its 20 seconds for the program to close, then ends it.
+                ProgramRun.WaitUntil(Function() sleeper.HasExited, 40)
+                monitor.Invoke(New MethodInvoker(AddressOf monitor.Close))
+            End Using
+        Finally
+            If Not sleeper.HasExited Then sleeper.Kill()
         End Try
     End Sub
 
