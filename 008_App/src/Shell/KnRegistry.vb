@@ -568,17 +568,7 @@ Public NotInheritable Class RegistryHelper
     End Function
 
     Public Shared Function IsValueTrue(ByVal keyName As String, ByVal valueName As String) As Boolean
-        Dim key As Microsoft.Win32.RegistryKey = OpenKeyWithAccess(keyName, False)
-        If key Is Nothing Then Return False
-        Dim ActiveValue As Object = key.GetValue(valueName, Nothing)
-        If ActiveValue Is Nothing Then Return False
-        Select Case key.GetValueKind(valueName)
-            Case Microsoft.Win32.RegistryValueKind.DWord : Return CType(ActiveValue, Integer) > 0
-            ' Text reads as GetValue(Of Boolean) reads it: "0" is False, "1" and "True" are True.
-            Case Microsoft.Win32.RegistryValueKind.String, Microsoft.Win32.RegistryValueKind.ExpandString : Return GetValue(Of Boolean)(key, valueName, False)
-            Case Microsoft.Win32.RegistryValueKind.QWord : Return CType(ActiveValue, Long) > 0
-            Case Else : Return False
-        End Select
+        Return GetBoolValue(keyName, valueName)
     End Function
 
     Public Shared Function GetFlagValue(ByVal keyName As String, ByVal valueName As String, Optional ByVal onlyOneIsTrue As Boolean = False) As Boolean
