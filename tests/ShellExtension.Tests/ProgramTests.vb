@@ -41,6 +41,17 @@ Public Class ProgramTests
         Return DirectCast(target.GetType().GetProperty(name, BindingFlags.Instance Or BindingFlags.NonPublic).GetValue(target), T)
     End Function
 
+    ''' <summary>
+    ''' Opens the simple menu editor of the window and adds a root item, the last node of its tree.
+    ''' </summary>
+    Private Shared Function AddRootItem(ByVal f As Form) As Control
+        Ctl(Of TabControl)(f, "TC").SelectedIndex = 1
+        Ctl(Of TabControl)(f, "TCCM").SelectedIndex = 1
+        Dim editor As Control = Ctl(Of Control)(f, "simpleMenuEditor")
+        Ctl(Of ToolStripMenuItem)(editor, "TSMIAddRoot").PerformClick()
+        Return editor
+    End Function
+
     <Fact>
     Public Sub CopyPathFormatsEachPartOfThePathsAndCopiesThem()
         Using run As ProgramRun = Start("/CopyPath", P("a.txt"), P("sub"), P("b.log"))
@@ -193,11 +204,8 @@ Public Class ProgramTests
     Public Sub ItemMadeInTheEditorShowsInTheMenuAndRunsItsProgram()
         Using run As ProgramRun = Start()
             run.Do(Sub(f)
-                       Ctl(Of TabControl)(f, "TC").SelectedIndex = 1
-                       Ctl(Of TabControl)(f, "TCCM").SelectedIndex = 1
-                       Dim editor As Control = Ctl(Of Control)(f, "simpleMenuEditor")
+                       Dim editor As Control = AddRootItem(f)
                        Dim tree As TreeView = Ctl(Of TreeView)(editor, "TV")
-                       Ctl(Of ToolStripMenuItem)(editor, "TSMIAddRoot").PerformClick()
                        tree.SelectedNode = tree.Nodes(tree.Nodes.Count - 1)
                        tree.SelectedNode.Checked = True
                        Ctl(Of TextBox)(editor, "TBName").Text = "Copy here"
@@ -226,11 +234,7 @@ Public Class ProgramTests
     Public Sub ANodeDraggedOverTheEmptyPartOfTheEditorTreeCanBeDropped()
         Using run As ProgramRun = Start()
             Dim effect As DragDropEffects = run.Get(Function(f)
-                                                        Ctl(Of TabControl)(f, "TC").SelectedIndex = 1
-                                                        Ctl(Of TabControl)(f, "TCCM").SelectedIndex = 1
-                                                        Dim editor As Control = Ctl(Of Control)(f, "simpleMenuEditor")
-                                                        Dim tree As TreeView = Ctl(Of TreeView)(editor, "TV")
-                                                        Ctl(Of ToolStripMenuItem)(editor, "TSMIAddRoot").PerformClick()
+                                                        Dim tree As TreeView = Ctl(Of TreeView)(AddRootItem(f), "TV")
                                                         Dim below As Point = tree.PointToScreen(New Point(5, tree.ClientSize.Height - 5))
                                                         Dim drag As New DragEventArgs(New DataObject(tree.Nodes(tree.Nodes.Count - 1)), 0, below.X, below.Y, DragDropEffects.Move, DragDropEffects.None)
                                                         ProgramRun.Call(tree, "OnDragOver", drag)
