@@ -245,9 +245,14 @@ Public Class ShutdownSchedulerTests
                            Find(Of ComboBox)(options, "CbBType").SelectedIndex = 1
                            Find(Of TextBox)(options, "TBMsgTitle").Text = "Xong"
                            Find(Of CheckBox)(options, "CBsound").Checked = False
-                           DirectCast(options.Controls(1), Button).PerformClick()
                        End Sub)
-        ProgramRun.WaitUntil(Function() CBool(ProgramRun.Field(monitor, "IsExist")))
+        ' A click that comes while the dialog is still being shown can go unheard, so OK is clicked
+        ' (on the monitor's thread, which the dialog shares) until the monitor has the settings.
+        Dim ok As Button = DirectCast(options.Controls(1), Button)
+        ProgramRun.WaitUntil(Function()
+                                 monitor.Invoke(New MethodInvoker(AddressOf ok.PerformClick))
+                                 Return CBool(ProgramRun.Field(monitor, "IsExist"))
+                             End Function)
         monitor.Invoke(Sub() Find(Of Button)(monitor, "ButStart").PerformClick())
         Return monitor
     End Function
