@@ -1034,9 +1034,9 @@ Partial Public NotInheritable Class ContextMenuExtension
 
   Private Sub ClearSystemCache()
     Dim reader As New MemoryInfoReader
-    Dim cacheBytes, cacheMegabytes As UInteger
+    Dim cacheBytes, cacheMegabytes As ULong
     Dim info As MemoryInfoReader.CacheInformation = reader.GetCache()
-    cacheBytes = CUInt(CInt(info.CurrentSize))
+    cacheBytes = CULng(info.CurrentSize.ToInt64())
     ' Example: 52,428,800 bytes \ 1024 \ 1024 gives 50 MB. Integer division drops the remainder.
     cacheMegabytes = CUInt(cacheBytes \ 1024 \ 1024)
     Dim message, caption As String
