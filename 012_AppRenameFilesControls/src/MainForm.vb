@@ -349,10 +349,10 @@ Friend NotInheritable Class MainForm
         ' position in SelectedItems.
         If manualRenameForm.ShowNames(ListViewHelper.GetColumnValues(LV, ListViewScope.Selected, 2)) = DialogResult.OK Then
             Dim newNames As String() = manualRenameForm.GetNewNames()
+            AutoCorrectNewName(newNames, ListViewHelper.GetColumnValues(LV, ListViewScope.Selected, 1))
             For i As Integer = 0 To newNames.Length - 1
                 LV.SelectedItems(i).SubItems(2).Text = newNames(i)
             Next
-            AutoCorrectNewName()
         End If
     End Sub
 
@@ -536,7 +536,7 @@ Friend NotInheritable Class MainForm
 
             curILanguageAction.Finish()
             ' Correction runs before pasting, so the preview shows the corrected names.
-            AutoCorrectNewName()
+            AutoCorrectNewName(curNewNames, curOldNames)
             PasteNewValue()
         End If
     End Sub
@@ -544,26 +544,26 @@ Friend NotInheritable Class MainForm
     ''' <summary>
     ''' Automatic correction when the new name is empty or invalid.
     ''' </summary>
-    Private Sub AutoCorrectNewName()
+    Private Sub AutoCorrectNewName(ByVal newNames As String(), ByVal oldNames As String())
         ' Does nothing unless auto-correct is on and at least one of its two options is set.
         If FileRenamerSettings.AutoCorrect Then
             If (Not FileRenamerSettings.AutoRevert) AndAlso (Not FileRenamerSettings.AutoReplace) Then
                 Exit Sub
             End If
-            Dim range As Integer = curOldNames.Length - 1
+            Dim range As Integer = oldNames.Length - 1
             Dim i As Integer = 0
             Dim maxi As Integer = range
             Do While (i <= maxi)
                 ' An empty result goes back to the old name only in the FileName and Extension
                 ' areas; in the other two areas the empty part is kept.
-                If (curNewNames(i).Length = 0) Then
+                If (newNames(i).Length = 0) Then
                     If FileRenamerSettings.AutoRevert Then
                         If (curActionType = NameAreaKind.FileName OrElse curActionType = NameAreaKind.Extension) Then
-                            curNewNames(i) = curOldNames(i)
+                            newNames(i) = oldNames(i)
                         End If
                     End If
                 ElseIf FileRenamerSettings.AutoReplace Then
-                    FileRenamerSettings.ReplaceInvalidChars(curNewNames(i))
+                    FileRenamerSettings.ReplaceInvalidChars(newNames(i))
                 End If
                 i = i + 1
             Loop

@@ -303,6 +303,27 @@ Public Class RenameFilesTests
     End Sub
 
     <Fact>
+    Public Sub ManualNamesAreAutoCorrectedAfterRowsWereAddedWithoutRefresh()
+        Using run As ProgramRun = Start("a.txt")
+            File.WriteAllText(Path.Combine(_folder, "b.txt"), "")
+            run.Do(Sub(f)
+                       Member(Of ToolStripButton)(f, "ButAutoCorrect").Checked = True
+                       Member(Of ToolStripButton)(f, "TSBAutoRefresh").Checked = False
+                       ' Added with auto refresh off, b.txt gets no slot among the computed new names.
+                       ProgramRun.Call(f, "ProceedMergeFile", New Object() {New String() {"/A", Path.Combine(_folder, "b.txt")}})
+                       Rows(f)(1).Selected = True
+                       f.BeginInvoke(New MethodInvoker(Sub()
+                                                           Dim dialog As Form = Application.OpenForms.OfType(Of RenameDialog)().Single()
+                                                           dialog.Controls.OfType(Of TextBox)().Single().Text = "x/y.txt"
+                                                           dialog.DialogResult = DialogResult.OK
+                                                       End Sub))
+                       Member(Of ToolStripMenuItem)(f, "TSMIManually").PerformClick()
+                   End Sub)
+            Assert.Equal("xy.txt", Names(run, 2)(1))
+        End Using
+    End Sub
+
+    <Fact>
     Public Sub AMacroIsRecordedSavedLoadedAndReplayed()
         Using run As ProgramRun = Start("ab.txt", "cd.txt")
             Dim macro As MacroForm = run.Get(Function(f)
