@@ -17,6 +17,7 @@ Friend NotInheritable Class ServiceStartupProfiles
             Case WindowsVersion.Windows7
                 reader = New StringReader(ServiceResources.ServiceVista)
         End Select
+        If reader Is Nothing Then Return
         document = New XmlDocument()
         document.XmlResolver = Nothing
         document.Load(reader)
@@ -40,6 +41,7 @@ Friend NotInheritable Class ServiceStartupProfiles
             Case WindowsVersion.Windows7
                 reader = New StringReader(ServiceResources.ServiceVista)
         End Select
+        If reader Is Nothing Then Return
         document = New XmlDocument()
         document.XmlResolver = Nothing
         document.Load(reader)

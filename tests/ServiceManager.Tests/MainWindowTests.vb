@@ -21,6 +21,9 @@ Public Class MainWindowTests
         Using key As RegistryKey = Registry.LocalMachine.CreateSubKey(VersionKey)
             key.SetValue("CurrentVersion", "5.1")
         End Using
+        For Each profile As String In {"s_primaryStartTypes", "s_secondaryStartTypes"} ' loaded once per process, for the version then set
+            GetType(ServiceStartupProfiles).GetField(profile, Reflection.BindingFlags.Static Or Reflection.BindingFlags.NonPublic).SetValue(Nothing, Nothing)
+        Next
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
@@ -97,6 +100,17 @@ Public Class MainWindowTests
             Assert.Equal("Disabled", run.Get(Function(f) Row(f, "RemoteRegistry").SubItems(1).Text))
             run.Do(Sub(f) Click(f, "BDefault"))
             Assert.Equal({2, 2, 3}, {StartType("RemoteRegistry"), StartType("WebClient"), StartType("ALG")})
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ProfilesChangeNothingOnAVersionTheyHaveNoListFor()
+        Registry.SetValue("HKEY_LOCAL_MACHINE\" & VersionKey, "CurrentVersion", "6.0")
+        Using run As ProgramRun = Start()
+            run.Do(Sub(f) Click(f, "BDefault"))
+            run.Do(Sub(f) Click(f, "BRecommended"))
+            Assert.Equal(2, StartType("RemoteRegistry"))
+            Assert.Equal("Automatic", run.Get(Function(f) Row(f, "RemoteRegistry").SubItems(1).Text))
         End Using
     End Sub
 End Class
