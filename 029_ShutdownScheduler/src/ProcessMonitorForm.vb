@@ -342,12 +342,16 @@ Partial Friend NotInheritable Class ProcessMonitorForm
         ''' termination.
         ''' </summary>
         Private Sub KillProcess()
-            Dim proc As Process = Process.GetProcessById(ProcessId)
-            proc.CloseMainWindow()
-            proc.WaitForExit(20000)
-            If Not proc.HasExited Then
-                proc.Kill()
-            End If
+            Try
+                Dim proc As Process = Process.GetProcessById(ProcessId)
+                proc.CloseMainWindow()
+                proc.WaitForExit(20000)
+                If Not proc.HasExited Then
+                    proc.Kill()
+                End If
+            Catch
+
+            End Try
         End Sub
     End Class
 
