@@ -39,6 +39,7 @@ Friend NotInheritable Class SelectWindowControl
             If Me.currentRule Is Nothing Then
                 Me.ClearControls()
             Else
+                windowIcon = Nothing
                 Me.LoadFromRule()
             End If
         End Set
