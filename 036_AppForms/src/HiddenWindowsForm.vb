@@ -7,9 +7,10 @@ Partial Friend NotInheritable Class HiddenWindowsForm
 
     ''' <summary>
     ''' Closing is cancelled and the form only hidden, so the same instance can be shown again and
-    ''' keeps its list.
+    ''' keeps its list; an application exit or Windows shutdown closes it.
     ''' </summary>
-    Protected Overrides Sub OnClosing(ByVal e As System.ComponentModel.CancelEventArgs)
+    Protected Overrides Sub OnFormClosing(ByVal e As FormClosingEventArgs)
+        If e.CloseReason = CloseReason.ApplicationExitCall OrElse e.CloseReason = CloseReason.WindowsShutDown Then Return
         e.Cancel = True
         Me.Hide()
     End Sub

@@ -499,4 +499,20 @@ Public Class WindowManagerTests
                    End Sub)
         End Using
     End Sub
+
+    ''' <summary>
+    ''' An application exit while the hidden windows are listed closes the list too.
+    ''' </summary>
+    <Fact>
+    Public Sub ApplicationExitClosesTheHiddenWindowsList()
+        Using run As ProgramRun = Start()
+            run.Do(Sub(f)
+                       Click(f, "HiddenWindowsButton")
+                       Dim hidden As Form = Application.OpenForms.OfType(Of HiddenWindowsForm).Single()
+                       Application.Exit()
+                       Assert.True(hidden.IsDisposed)
+                   End Sub)
+            Assert.True(run.WaitForExit())
+        End Using
+    End Sub
 End Class
