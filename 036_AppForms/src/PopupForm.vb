@@ -1,5 +1,6 @@
 ''' <summary>
-''' A topmost tool popup that hides instead of closing and keeps itself on screen.
+''' A topmost tool popup that hides instead of closing (an application exit or Windows shutdown
+''' closes it) and keeps itself on screen.
 ''' </summary>
 Public Class PopupForm
     Inherits PopupFormBase
@@ -79,8 +80,9 @@ Public Class PopupForm
         End If
     End Sub
 
-    Protected Overrides Sub OnClosing(ByVal e As System.ComponentModel.CancelEventArgs)
-        MyBase.OnClosing(e)
+    Protected Overrides Sub OnFormClosing(ByVal e As FormClosingEventArgs)
+        MyBase.OnFormClosing(e)
+        If e.CloseReason = CloseReason.ApplicationExitCall OrElse e.CloseReason = CloseReason.WindowsShutDown Then Return
 
         ' Cancelling keeps the form and its handle for the next Show.
         e.Cancel = True
