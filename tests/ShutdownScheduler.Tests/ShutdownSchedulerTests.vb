@@ -115,6 +115,7 @@ Public Class ShutdownSchedulerTests
             Assert.Equal({False, False, False, True}, shown(0))
             Assert.Equal({False, False, True, False}, shown(1))
             wizard.Invoke(New MethodInvoker(AddressOf wizard.Close))
+            ProgramRun.WaitUntil(Function() wizard.IsDisposed)
         End Using
     End Sub
 
