@@ -286,18 +286,23 @@ Public Class RenameFilesTests
         End Using
     End Sub
 
+    ''' <summary>
+    ''' Selects the row and gives it the name in the manual rename dialog.
+    ''' </summary>
+    Private Shared Sub RenameByHand(ByVal f As Form, ByVal row As Integer, ByVal name As String)
+        Rows(f)(row).Selected = True
+        f.BeginInvoke(New MethodInvoker(Sub()
+                                            Dim dialog As Form = Application.OpenForms.OfType(Of RenameDialog)().Single()
+                                            dialog.Controls.OfType(Of TextBox)().Single().Text = name
+                                            dialog.DialogResult = DialogResult.OK
+                                        End Sub))
+        Member(Of ToolStripMenuItem)(f, "TSMIManually").PerformClick()
+    End Sub
+
     <Fact>
     Public Sub ManualNamesAreTakenFromTheDialog()
         Using run As ProgramRun = Start("a.txt", "b.txt")
-            run.Do(Sub(f)
-                       Rows(f)(1).Selected = True
-                       f.BeginInvoke(New MethodInvoker(Sub()
-                                                           Dim dialog As Form = Application.OpenForms.OfType(Of RenameDialog)().Single()
-                                                           dialog.Controls.OfType(Of TextBox)().Single().Text = "new.txt"
-                                                           dialog.DialogResult = DialogResult.OK
-                                                       End Sub))
-                       Member(Of ToolStripMenuItem)(f, "TSMIManually").PerformClick()
-                   End Sub)
+            run.Do(Sub(f) RenameByHand(f, 1, "new.txt"))
             Assert.Equal({"a.txt", "new.txt"}, Names(run, 2))
         End Using
     End Sub
@@ -311,13 +316,7 @@ Public Class RenameFilesTests
                        Member(Of ToolStripButton)(f, "TSBAutoRefresh").Checked = False
                        ' Added with auto refresh off, b.txt gets no slot among the computed new names.
                        ProgramRun.Call(f, "ProceedMergeFile", New Object() {New String() {"/A", Path.Combine(_folder, "b.txt")}})
-                       Rows(f)(1).Selected = True
-                       f.BeginInvoke(New MethodInvoker(Sub()
-                                                           Dim dialog As Form = Application.OpenForms.OfType(Of RenameDialog)().Single()
-                                                           dialog.Controls.OfType(Of TextBox)().Single().Text = "x/y.txt"
-                                                           dialog.DialogResult = DialogResult.OK
-                                                       End Sub))
-                       Member(Of ToolStripMenuItem)(f, "TSMIManually").PerformClick()
+                       RenameByHand(f, 1, "x/y.txt")
                    End Sub)
             Assert.Equal("xy.txt", Names(run, 2)(1))
         End Using
